@@ -1,0 +1,53 @@
+Partial Class frmImage
+    Inherits MetroFramework.Forms.MetroForm
+
+    Friend WithEvents FileToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents bSize As Button
+    Friend WithEvents CHRZ As CheckBox
+    Friend WithEvents PTH4 As PictureBox
+    Friend WithEvents PTH1 As PictureBox
+    Friend WithEvents PTH5 As PictureBox
+    Friend WithEvents PTH2 As PictureBox
+    Friend WithEvents PTH7 As PictureBox
+    Friend WithEvents PTH8 As PictureBox
+    Friend WithEvents PTH3 As PictureBox
+    Friend WithEvents PTH6 As PictureBox
+    Friend WithEvents Label31 As Label
+    Friend WithEvents Label32 As Label
+    Friend WithEvents CloseToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As ToolStripSeparator
+    Friend WithEvents OpenImageToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SaveAsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents Panel6 As Panel
+    Friend WithEvents TB01 As PictureBox
+    Friend WithEvents TB02 As PictureBox
+    Friend WithEvents TB03 As PictureBox
+    Friend WithEvents TB04 As PictureBox
+    Friend WithEvents TB05 As PictureBox
+    Friend WithEvents EditToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SettingsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents KeepShapeAspectRatioToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ResizeImageToShapeSizeToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CopyToClipboardToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PasteFromClipboardToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SelectPhotofiltreToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents UndoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ResetDefaultImageToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As ToolStripSeparator
+    Friend WithEvents MakeTransparentToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GrayscaleImageToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents InvertColorsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem4 As ToolStripSeparator
+    Friend WithEvents UXBP As uScroll
+    Friend WithEvents Label46 As Label
+    Friend WithEvents Label47 As Label
+    Friend WithEvents Label22 As Label
+    Friend WithEvents Label30 As Label
+    Friend WithEvents Label45 As Label
+    Friend WithEvents Label17 As Label
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmMain
+    Inherits MetroFramework.Forms.MetroForm
+
+    Friend WithEvents CHMB As uCheck
+    Friend WithEvents UABV As uScroll
+    Friend WithEvents LABV As System.Windows.Forms.TextBox
+    Friend WithEvents Label63 As System.Windows.Forms.Label
+    Friend WithEvents StyleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PasteStyleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyStyleColorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyOnlyColorsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyOnlyStyleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents ColorLevelsMinusToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ColorLevelsPlusToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ShowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RawShapesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PM1G As System.Windows.Forms.Panel
+    Friend WithEvents LM1E As System.Windows.Forms.Label
+    Friend WithEvents LM5B As System.Windows.Forms.Label
+    Friend WithEvents PM6E As System.Windows.Forms.Panel
+    Friend WithEvents LM6C As System.Windows.Forms.Label
+    Friend WithEvents CMRF As ContextMenuStrip
+    Friend WithEvents TrayIcon As NotifyIcon
+    Public WithEvents TmLive As Timer
+    Friend WithEvents PNTM As Panel
+    Friend WithEvents PETM As PictureBox
+    Friend WithEvents UTemplates1 As uTemplates
+    Friend WithEvents FileToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem15 As ToolStripSeparator
+    Friend WithEvents NewToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OpenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SaveToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SaveAsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PrintNowToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PrintPreviewToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PrintSettingsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem18 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem19 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem20 As ToolStripSeparator
+    Friend WithEvents TemplatesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ClearBoardToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ResetShapeToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem21 As ToolStripSeparator
+    Friend WithEvents ExportSelectedToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ExportAllToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ImportFileToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem23 As ToolStripSeparator
+    Friend WithEvents AddToVariantToolStripMenuItem As ToolStripMenuItem
+End Class

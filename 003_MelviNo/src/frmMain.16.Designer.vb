@@ -1,0 +1,50 @@
+Partial Class frmMain
+    Inherits MetroFramework.Forms.MetroForm
+
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents MakeImageTransparentToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem60 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents TmIcons As System.Windows.Forms.Timer
+    Friend WithEvents RegionDataImageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PCM1 As System.Windows.Forms.PictureBox
+    Public WithEvents TmSlide As System.Windows.Forms.Timer
+    Friend WithEvents AlignmentAutoSelectedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem73 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents TmResize As System.Windows.Forms.Timer
+    Friend WithEvents CMZO As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents Zoom100ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Zoom200ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Zoom300ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CHVP As uCheck
+    Friend WithEvents PALB2 As pLabel
+    Friend WithEvents PALB1 As pLabel
+    Friend WithEvents PALB4 As pLabel
+    Friend WithEvents PALB3 As pLabel
+    Friend WithEvents PALB7 As pLabel
+    Friend WithEvents PALB6 As pLabel
+    Friend WithEvents PALB5 As pLabel
+    Friend WithEvents PALB13 As pLabel
+    Friend WithEvents PALB12 As pLabel
+    Friend WithEvents PALB11 As pLabel
+    Friend WithEvents PALB10 As pLabel
+    Friend WithEvents PALB9 As pLabel
+    Friend WithEvents PALB8 As pLabel
+    Friend WithEvents PALF1 As pLabel
+    Friend WithEvents PALF10 As pLabel
+    Friend WithEvents PALF9 As pLabel
+    Friend WithEvents PALF8 As pLabel
+    Friend WithEvents PALF7 As pLabel
+    Friend WithEvents PALF5 As pLabel
+    Friend WithEvents PALF4 As pLabel
+    Friend WithEvents PALF3 As pLabel
+    Friend WithEvents PALC5 As pLabel
+    Friend WithEvents PALC4 As pLabel
+    Friend WithEvents PALC2 As pLabel
+    Friend WithEvents PALC1 As pLabel
+    Friend WithEvents PALC3 As pLabel
+    Friend WithEvents PALD2 As pLabel
+    Friend WithEvents PALD1 As pLabel
+    Friend WithEvents PALD4 As pLabel
+    Friend WithEvents PALD3 As pLabel
+    Friend WithEvents PALG3 As pLabel
+End Class

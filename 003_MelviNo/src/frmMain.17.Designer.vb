@@ -1,0 +1,50 @@
+Partial Class frmMain
+    Inherits MetroFramework.Forms.MetroForm
+
+    Friend WithEvents NewEmptyProjectToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LockShapeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PictureBox20 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox19 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox18 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox21 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox22 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox23 As System.Windows.Forms.PictureBox
+    Friend WithEvents CalvavexStudioHelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SelectLinksAreaToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem88 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents DetectSameColorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ShowLocationArrowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveImageAsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PNSN As System.Windows.Forms.Panel
+    Friend WithEvents UStyle2 As MelviNo.uStyle
+    Friend WithEvents PPSN As System.Windows.Forms.PictureBox
+    Friend WithEvents Ad14ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InsertBackgroundImageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PRCH As System.Windows.Forms.PictureBox
+    Friend WithEvents CMTX As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents InsertCheckboxToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RenameShapeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem81 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PTCP As System.Windows.Forms.PictureBox
+    Public WithEvents TmImageArray As System.Windows.Forms.Timer
+    Friend WithEvents ToolStripMenuItem91 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PNDS As System.Windows.Forms.PictureBox
+    Friend WithEvents CMDS As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents FillObjectWithTextToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PNGD As System.Windows.Forms.PictureBox
+    Friend WithEvents CMGD As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ShowGridToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Ad15ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveAsTransparentToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CloseCreativeStudioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PIDRM As System.Windows.Forms.PictureBox
+    Friend WithEvents ToolStripMenuItem80 As System.Windows.Forms.ToolStripSeparator
+End Class

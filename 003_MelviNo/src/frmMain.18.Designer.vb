@@ -1,0 +1,57 @@
+Partial Class frmMain
+    Inherits MetroFramework.Forms.MetroForm
+
+    Friend WithEvents TextboxOptionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DrawRoundedCornersToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ShowTextboxGrabpointToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TextFormStyleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem69 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents DrawTextOnPathToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem84 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents FillObjectWithTextToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DrawTextOnPathToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HideObjectNotTextToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChangeFontAndSizeToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PTI08 As System.Windows.Forms.PictureBox
+    Friend WithEvents UATR As MelviNo.uScroll
+    Friend WithEvents LATR As System.Windows.Forms.TextBox
+    Friend WithEvents PRTB As System.Windows.Forms.PictureBox
+    Friend WithEvents PALF6 As Cratic.pLabel
+    Friend WithEvents PEAB As System.Windows.Forms.PictureBox
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents PNAC As System.Windows.Forms.Panel
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label78 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox9 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents LACL As System.Windows.Forms.Label
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents Label61 As System.Windows.Forms.Label
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents LHOM As System.Windows.Forms.Label
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents LC03 As System.Windows.Forms.Label
+    Friend WithEvents LC04 As System.Windows.Forms.Label
+    Friend WithEvents Label73 As System.Windows.Forms.Label
+    Friend WithEvents LMAI As System.Windows.Forms.Label
+    Friend WithEvents ToolStripMenuItem30 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents DontPrintZeroValuesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CalculateCodeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CodeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CodeToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CodeToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CodeToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CodeToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CodeToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PGCO As System.Windows.Forms.PictureBox
+    Friend WithEvents PSAVE As System.Windows.Forms.PictureBox
+    Friend WithEvents OpenNewWindowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyHtmlToClipboardToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

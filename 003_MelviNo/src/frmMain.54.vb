@@ -1,0 +1,4 @@
+Partial Public Class frmMain
+    Inherits MetroFramework.Forms.MetroForm
+
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmMain
+    Inherits MetroFramework.Forms.MetroForm
+
+    Friend WithEvents LOTA As System.Windows.Forms.TextBox
+    Friend WithEvents LM2B As System.Windows.Forms.Label
+    Friend WithEvents LOSB As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents LOSA As System.Windows.Forms.TextBox
+    Friend WithEvents PM2B As System.Windows.Forms.PictureBox
+    Friend WithEvents PM2G As System.Windows.Forms.Panel
+    Friend WithEvents LM2E As System.Windows.Forms.Label
+    Friend WithEvents UOSD As MelviNo.uScroll
+    Friend WithEvents UOSC As MelviNo.uScroll
+    Friend WithEvents CVIS As MelviNo.uCheck
+    Friend WithEvents CHLC As MelviNo.uCheck
+    Friend WithEvents UAOR As MelviNo.uScroll
+    Friend WithEvents PM3A As System.Windows.Forms.Panel
+    Friend WithEvents PM3C As System.Windows.Forms.Panel
+    Friend WithEvents PM3D As System.Windows.Forms.Panel
+    Friend WithEvents LM3B As System.Windows.Forms.Label
+    Friend WithEvents PM3B As System.Windows.Forms.PictureBox
+    Friend WithEvents PM3F As System.Windows.Forms.Panel
+    Friend WithEvents PM3E As System.Windows.Forms.Panel
+    Friend WithEvents CHIT As MelviNo.uCheck
+    Friend WithEvents LM3C As System.Windows.Forms.Label
+    Friend WithEvents PM6A As System.Windows.Forms.Panel
+    Friend WithEvents PM6C As System.Windows.Forms.Panel
+    Friend WithEvents LM6A As System.Windows.Forms.Label
+    Friend WithEvents PM6B As System.Windows.Forms.PictureBox
+    Friend WithEvents PM6F As System.Windows.Forms.Panel
+    Friend WithEvents LM6D As System.Windows.Forms.Label
+    Public WithEvents TmScroll As System.Windows.Forms.Timer
+    Friend WithEvents PTLC As System.Windows.Forms.PictureBox
+    Friend WithEvents PTLA As System.Windows.Forms.PictureBox
+    Friend WithEvents PNSS As System.Windows.Forms.Panel
+    Friend WithEvents PPSS As System.Windows.Forms.PictureBox
+    Friend WithEvents PBUI As System.Windows.Forms.PictureBox
+    Friend WithEvents TXSW As System.Windows.Forms.TextBox
+    Friend WithEvents pGradient As System.Windows.Forms.PictureBox
+    Friend WithEvents pBlend As System.Windows.Forms.PictureBox
+    Friend WithEvents TXGB As System.Windows.Forms.TextBox
+    Friend WithEvents TXTR As System.Windows.Forms.TextBox
+    Friend WithEvents pEdge As System.Windows.Forms.PictureBox
+    Friend WithEvents USCW As MelviNo.uScroll
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents pHatch As System.Windows.Forms.PictureBox
+    Friend WithEvents PCOG As System.Windows.Forms.PictureBox
+    Friend WithEvents PCOH As System.Windows.Forms.PictureBox
+    Friend WithEvents PCOI As System.Windows.Forms.PictureBox
+End Class

@@ -1,0 +1,50 @@
+Partial Class frmMain
+    Inherits MetroFramework.Forms.MetroForm
+
+    Friend WithEvents PCOJ As System.Windows.Forms.PictureBox
+    Friend WithEvents UndoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TGRD As System.Windows.Forms.TextBox
+    Friend WithEvents UGRD As uScroll
+    Friend WithEvents PM7A As System.Windows.Forms.Panel
+    Friend WithEvents PM7B As System.Windows.Forms.PictureBox
+    Friend WithEvents PM8A As System.Windows.Forms.Panel
+    Friend WithEvents PM8B As System.Windows.Forms.PictureBox
+    Friend WithEvents CMPL As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents PaletteOpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PaletteSaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PaletteSelectToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PalettePasteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PaletteCopyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CHDE As uCheck
+    Friend WithEvents PHSG As System.Windows.Forms.PictureBox
+    Friend WithEvents PHDE As System.Windows.Forms.PictureBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents UXGB As uScroll
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents UXTR As uScroll
+    Friend WithEvents PBCP As System.Windows.Forms.PictureBox
+    Friend WithEvents PM6G As System.Windows.Forms.Panel
+    Friend WithEvents LM6E As System.Windows.Forms.Label
+    Friend WithEvents BlockTip As System.Windows.Forms.ToolTip
+    Friend WithEvents pShadow As System.Windows.Forms.PictureBox
+    Friend WithEvents PCOK As System.Windows.Forms.PictureBox
+    Friend WithEvents UCRF As uScroll
+    Friend WithEvents LCRF As System.Windows.Forms.TextBox
+    Friend WithEvents LCRX As System.Windows.Forms.TextBox
+    Friend WithEvents LCRY As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents pSmooth As System.Windows.Forms.PictureBox
+    Public WithEvents TmPixel As System.Windows.Forms.Timer
+    Friend WithEvents ColorFromPointToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents UXGS As uScroll
+    Friend WithEvents TXGS As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents LE10 As System.Windows.Forms.Label
+    Friend WithEvents PVA7 As System.Windows.Forms.Panel
+    Friend WithEvents PTLE As System.Windows.Forms.PictureBox
+End Class

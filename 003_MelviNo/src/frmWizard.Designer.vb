@@ -1,0 +1,210 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmWizard
+    Inherits MetroFramework.Forms.MetroForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.bAccept = New System.Windows.Forms.Button()
+        Me.bClose = New System.Windows.Forms.Button()
+        Me.CHWZ = New System.Windows.Forms.CheckBox()
+        Me.CMPL = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.CloseToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.TmFocus = New System.Windows.Forms.Timer(Me.components)
+        Me.TmScroll = New System.Windows.Forms.Timer(Me.components)
+        Me.PSLC = New System.Windows.Forms.PictureBox()
+        Me.PSLA = New System.Windows.Forms.PictureBox()
+        Me.PAEN = New System.Windows.Forms.Panel()
+        Me.PTEM = New System.Windows.Forms.PictureBox()
+        Me.pLogo = New System.Windows.Forms.PictureBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.CMPL.SuspendLayout()
+        CType(Me.PSLC,System.ComponentModel.ISupportInitialize).BeginInit
+        CType(Me.PSLA,System.ComponentModel.ISupportInitialize).BeginInit
+        Me.PAEN.SuspendLayout
+        CType(Me.PTEM,System.ComponentModel.ISupportInitialize).BeginInit
+        CType(Me.pLogo,System.ComponentModel.ISupportInitialize).BeginInit
+        Me.SuspendLayout
+        '
+        'bAccept
+        '
+        Me.bAccept.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right),System.Windows.Forms.AnchorStyles)
+        Me.bAccept.Location = New System.Drawing.Point(418, 396)
+        Me.bAccept.Name = "bAccept"
+        Me.bAccept.Size = New System.Drawing.Size(78, 24)
+        Me.bAccept.TabIndex = 1
+        Me.bAccept.Text = "Ok"
+        Me.bAccept.UseVisualStyleBackColor = true
+        '
+        'bClose
+        '
+        Me.bClose.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right),System.Windows.Forms.AnchorStyles)
+        Me.bClose.Location = New System.Drawing.Point(508, 396)
+        Me.bClose.Name = "bClose"
+        Me.bClose.Size = New System.Drawing.Size(78, 24)
+        Me.bClose.TabIndex = 0
+        Me.bClose.Text = "Close"
+        Me.bClose.UseVisualStyleBackColor = true
+        '
+        'CHWZ
+        '
+        Me.CHWZ.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left),System.Windows.Forms.AnchorStyles)
+        Me.CHWZ.BackColor = System.Drawing.Color.FromArgb(CType(CType(240,Byte),Integer), CType(CType(240,Byte),Integer), CType(CType(240,Byte),Integer))
+        Me.CHWZ.ForeColor = System.Drawing.Color.FromArgb(CType(CType(11,Byte),Integer), CType(CType(11,Byte),Integer), CType(CType(11,Byte),Integer))
+        Me.CHWZ.Location = New System.Drawing.Point(30, 396)
+        Me.CHWZ.Name = "CHWZ"
+        Me.CHWZ.Size = New System.Drawing.Size(246, 22)
+        Me.CHWZ.TabIndex = 2
+        Me.CHWZ.Text = "Don't show this dialog again"
+        Me.CHWZ.UseVisualStyleBackColor = false
+        '
+        'CMPL
+        '
+        Me.CMPL.BackColor = System.Drawing.Color.FromArgb(CType(CType(253,Byte),Integer), CType(CType(253,Byte),Integer), CType(CType(253,Byte),Integer))
+        Me.CMPL.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CloseToolStripMenuItem})
+        Me.CMPL.Name = "CMPD"
+        Me.CMPL.Size = New System.Drawing.Size(147, 26)
+        '
+        'CloseToolStripMenuItem
+        '
+        Me.CloseToolStripMenuItem.Name = "CloseToolStripMenuItem"
+        Me.CloseToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Q),System.Windows.Forms.Keys)
+        Me.CloseToolStripMenuItem.Size = New System.Drawing.Size(146, 22)
+        Me.CloseToolStripMenuItem.Text = "Close"
+        '
+        'TmFocus
+        '
+        '
+        'TmScroll
+        '
+        '
+        'PSLC
+        '
+        Me.PSLC.BackColor = System.Drawing.Color.White
+        Me.PSLC.Location = New System.Drawing.Point(582, 132)
+        Me.PSLC.Margin = New System.Windows.Forms.Padding(2, 3, 2, 3)
+        Me.PSLC.Name = "PSLC"
+        Me.PSLC.Size = New System.Drawing.Size(18, 18)
+        Me.PSLC.TabIndex = 2933
+        Me.PSLC.TabStop = false
+        '
+        'PSLA
+        '
+        Me.PSLA.BackColor = System.Drawing.Color.White
+        Me.PSLA.Location = New System.Drawing.Point(582, 114)
+        Me.PSLA.Margin = New System.Windows.Forms.Padding(2, 3, 2, 3)
+        Me.PSLA.Name = "PSLA"
+        Me.PSLA.Size = New System.Drawing.Size(18, 18)
+        Me.PSLA.TabIndex = 2932
+        Me.PSLA.TabStop = false
+        '
+        'PAEN
+        '
+        Me.PAEN.BackColor = System.Drawing.Color.White
+        Me.PAEN.Controls.Add(Me.PTEM)
+        Me.PAEN.Location = New System.Drawing.Point(12, 90)
+        Me.PAEN.Name = "PAEN"
+        Me.PAEN.Size = New System.Drawing.Size(571, 280)
+        Me.PAEN.TabIndex = 2931
+        '
+        'PTEM
+        '
+        Me.PTEM.BackColor = System.Drawing.Color.White
+        Me.PTEM.Location = New System.Drawing.Point(6, 6)
+        Me.PTEM.Name = "PTEM"
+        Me.PTEM.Size = New System.Drawing.Size(210, 228)
+        Me.PTEM.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.PTEM.TabIndex = 2691
+        Me.PTEM.TabStop = false
+        '
+        'pLogo
+        '
+        Me.pLogo.Location = New System.Drawing.Point(12, 12)
+        Me.pLogo.Name = "pLogo"
+        Me.pLogo.Size = New System.Drawing.Size(64, 64)
+        Me.pLogo.TabIndex = 2935
+        Me.pLogo.TabStop = false
+        Me.pLogo.Visible = false
+        '
+        'Label4
+        '
+        Me.Label4.AutoEllipsis = true
+        Me.Label4.BackColor = System.Drawing.Color.White
+        Me.Label4.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label4.ForeColor = System.Drawing.Color.DimGray
+        Me.Label4.Location = New System.Drawing.Point(90, 24)
+        Me.Label4.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(492, 36)
+        Me.Label4.TabIndex = 2934
+        Me.Label4.Text = "Welcome to CalvaVex Creative Studio - Select a template as a starting point..."
+        Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'frmWizard
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6!, 13!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(610, 433)
+        Me.ContextMenuStrip = Me.CMPL
+        Me.Controls.Add(Me.pLogo)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.PAEN)
+        Me.Controls.Add(Me.PSLC)
+        Me.Controls.Add(Me.bAccept)
+        Me.Controls.Add(Me.PSLA)
+        Me.Controls.Add(Me.CHWZ)
+        Me.Controls.Add(Me.bClose)
+        Me.DisplayHeader = false
+        Me.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.MaximizeBox = false
+        Me.MinimizeBox = false
+        Me.Name = "frmWizard"
+        Me.Opacity = 0R
+        Me.Padding = New System.Windows.Forms.Padding(20, 30, 20, 20)
+        Me.Resizable = false
+        Me.ShadowType = MetroFramework.Forms.MetroFormShadowType.AeroShadow
+        Me.ShowIcon = false
+        Me.ShowInTaskbar = false
+        Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Hide
+        Me.Text = "Wizard..."
+        Me.CMPL.ResumeLayout(false)
+        CType(Me.PSLC,System.ComponentModel.ISupportInitialize).EndInit
+        CType(Me.PSLA,System.ComponentModel.ISupportInitialize).EndInit
+        Me.PAEN.ResumeLayout(false)
+        CType(Me.PTEM,System.ComponentModel.ISupportInitialize).EndInit
+        CType(Me.pLogo,System.ComponentModel.ISupportInitialize).EndInit
+        Me.ResumeLayout(false)
+
+End Sub
+    Friend WithEvents bAccept As System.Windows.Forms.Button
+    Friend WithEvents bClose As System.Windows.Forms.Button
+    Friend WithEvents CHWZ As System.Windows.Forms.CheckBox
+    Friend WithEvents CMPL As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CloseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TmFocus As System.Windows.Forms.Timer
+    Public WithEvents TmScroll As System.Windows.Forms.Timer
+    Friend WithEvents PSLC As System.Windows.Forms.PictureBox
+    Friend WithEvents PSLA As System.Windows.Forms.PictureBox
+    Friend WithEvents PAEN As System.Windows.Forms.Panel
+    Friend WithEvents PTEM As System.Windows.Forms.PictureBox
+    Friend WithEvents pLogo As System.Windows.Forms.PictureBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+End Class
