@@ -1,7 +1,6 @@
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Printing
 Imports System.IO
-Imports Interop
 
 Partial Module Guardian
 

@@ -171,7 +171,7 @@ Partial Module Guardian
     ''' </summary>
     Public PathShape As New GraphicsPath(FillMode.Winding)
     Public PathBase As New GraphicsPath(FillMode.Winding)
-    Private CalvaVexFusion As New Fusion
+    Private CalvaVexFusion As New Global.CalvaVex.Fusion
     Public BackgroundX As Integer = 0
     Public BackgroundY As Integer = 0
     Public BackgroundW As Integer = 0

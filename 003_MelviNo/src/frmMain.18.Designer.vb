@@ -16,7 +16,7 @@ Partial Class frmMain
     Friend WithEvents UATR As MelviNo.uScroll
     Friend WithEvents LATR As System.Windows.Forms.TextBox
     Friend WithEvents PRTB As System.Windows.Forms.PictureBox
-    Friend WithEvents PALF6 As Cratic.pLabel
+    Friend WithEvents PALF6 As pLabel
     Friend WithEvents PEAB As System.Windows.Forms.PictureBox
     Friend WithEvents Label66 As System.Windows.Forms.Label
     Friend WithEvents PNAC As System.Windows.Forms.Panel

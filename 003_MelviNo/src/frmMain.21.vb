@@ -229,7 +229,7 @@ Partial Public Class frmMain
                     ' Drawings
 
                     Dim hTml2 As String = ""
-                    Dim grx2 As New CalvaVex.Fusion
+                    Dim grx2 As New Global.CalvaVex.Fusion
                     Dim gphUnsuitable2 As New GraphicsPath(System.Drawing.Drawing2D.FillMode.Alternate)
                     ' The empty path is handed over together with the type, the box and field 10,
                     ' and its points are read back below.

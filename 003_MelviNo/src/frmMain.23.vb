@@ -17,14 +17,6 @@ Imports System.Drawing.Printing
 
 Partial Public Class frmMain
     Inherits MetroFramework.Forms.MetroForm
-    ''' <summary>
-    ''' GetPixel returns the colour of one device-context pixel as an Integer.
-    ''' </summary>
-    Private Declare Function GetPixel Lib "gdi32" (ByVal hDC As IntPtr, ByVal X As Integer, ByVal Y As Integer) As Integer
-    ''' <summary>
-    ''' The value 20 is the SystemParametersInfo action that sets the desktop wallpaper.
-    ''' </summary>
-    Private Const SPI_SETDESKWALLPAPER As Int32 = 20
 
     Private Sub OpenCloneDataFromToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenCloneDataFromToolStripMenuItem.Click
         ' With On Error Resume Next, a failing line is skipped and the next one runs. An index

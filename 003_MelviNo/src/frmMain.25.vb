@@ -9,7 +9,6 @@ Imports System.IO.Compression
 Partial Public Class frmMain
     Inherits MetroFramework.Forms.MetroForm
 
-    Private Declare Function GetPixel Lib "gdi32" (ByVal hDC As IntPtr, ByVal X As Integer, ByVal Y As Integer) As Integer
 
     Public Sub PasteOfImage()
         Dim AllowOnce As Boolean = True

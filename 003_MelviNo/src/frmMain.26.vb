@@ -9,11 +9,6 @@ Imports Cratic
 Partial Public Class frmMain
     Inherits MetroFramework.Forms.MetroForm
 
-    ''' <summary>
-    ''' SystemParametersInfo action code that sets the desktop wallpaper. The call passes the file
-    ''' path as the parameter, and flag 1 writes the setting to the user profile.
-    ''' </summary>
-    Private Const SPI_SETDESKWALLPAPER As Int32 = 20
 
     '****************************************************************************************************
     '

@@ -18,7 +18,6 @@ Partial Public Class frmMain
     Inherits MetroFramework.Forms.MetroForm
 
 
-    Const SPI_SETDESKWALLPAPER As Int32 = 20
 
 
     ''' <summary>

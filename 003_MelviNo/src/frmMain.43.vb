@@ -187,7 +187,6 @@ Partial Public Class frmMain
     End Sub
 
 #Region "Functions"
-    Const SPI_SETDESKWALLPAPER As Int32 = 20
 #End Region
 
     Private Sub GetScreenPixel()

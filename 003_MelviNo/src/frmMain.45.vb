@@ -11,17 +11,6 @@ Imports CalvaVex
 Partial Public Class frmMain
     Inherits MetroFramework.Forms.MetroForm
 
-    Private Declare Function BitBlt Lib "gdi32.dll" _
-           (ByVal hdcDest As IntPtr, _
-            ByVal nXDest As Integer, _
-            ByVal ByValnYDest As Integer, _
-            ByVal nWidth As Integer, _
-            ByVal nHeight As Integer, _
-            ByVal hdcScr As IntPtr, _
-            ByVal nXSrc As Integer, _
-            ByVal NySrc As Integer, _
-            ByVal dwRop As Integer) _
-            As Long
 
     ''' <summary>
     ''' Empty text leaves the shadow value as it was, so clearing the box before typing does not

@@ -7,7 +7,6 @@ Imports MelviNo.CalvaVex
 Imports System.Windows.Forms
 Imports System.ComponentModel
 Imports WIA
-Imports GrafS = MelviNo.GrafS
 Imports GrafQ = MelviNo.GrafQ
 
 Partial Public Class frmMain
