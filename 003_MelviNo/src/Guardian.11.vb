@@ -4,7 +4,7 @@ Imports namespace_AcrylicPanel
 Imports namespace_AlphaBlend
 Imports namespace_Laser
 Imports namespace_WepPic
-Imports GrafQ
+Imports Fusion = CalvaVex.Fusion
 
 Partial Module Guardian
 

@@ -23,7 +23,8 @@ Public Class uScroll
 
         'Font definition
         Dim Segoe As New Font("Segoe UI", 8.75, FontStyle.Regular, GraphicsUnit.Point)
-        Me.Font = Segoe
+        ' Mono raises FontChanged again even for an equal font, so set it only when it differs.
+        If Not Me.Font.Equals(Segoe) Then Me.Font = Segoe
 
     End Sub
 
