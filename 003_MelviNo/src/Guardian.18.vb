@@ -121,6 +121,7 @@ Partial Module Guardian
             WatermarkProject = False
 
             TemplateCode = ""
+            ThumbnailImageOf = "" : PreviewImageOf = "" : PreviewInsideOf = ""
 
             LogoDefaultSettings()
 
@@ -328,7 +329,7 @@ Partial Module Guardian
 
                         Case LCase("EdgeIndex")
 
-                            EdgeFindSize(ObjInfo(1))
+                            EdgeSet(ObjInfo(1))
 
                         Case LCase("ShowEdge")
 
@@ -731,8 +732,7 @@ Partial Module Guardian
 
                             Select Case Len(ThumbImage)
                                 Case Is > 2
-
-
+                                    ThumbnailImageOf = ThumbImage
                             End Select
                         Case LCase("PreviewImage")
 
@@ -740,8 +740,7 @@ Partial Module Guardian
 
                             Select Case Len(PreviewImage)
                                 Case Is > 2
-
-
+                                    PreviewImageOf = PreviewImage
                             End Select
                         Case LCase("PreviewInside")
 
@@ -749,7 +748,7 @@ Partial Module Guardian
 
                             Select Case Len(PreviewInside)
                                 Case Is > 2
-
+                                    PreviewInsideOf = PreviewInside
                             End Select
                     End Select
 

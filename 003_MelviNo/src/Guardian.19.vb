@@ -22,6 +22,8 @@ Partial Module Guardian
         On Error Resume Next
         ' Load Settings
         Cursor.Current = Cursors.WaitCursor
+        ' The recent files are kept next to the settings and read with them.
+        RecentOpen()
 
         Dim dir$ = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Beldanix\Creative Studio\"
         ' Collapses doubled separators in the path.

@@ -461,20 +461,22 @@ DataLoopNext:
         End Select
     End Sub
 
-    Public Sub DirectoryGroupOpen(ByVal FileName As String)
+    Public Sub DirectoryGroupOpen(ByVal FileName As String, Optional ByVal GroupOf As Collection = Nothing)
         Dim LineData, LinePart() As String
         Dim DataOfGroup As String
 
         On Error Resume Next
 
-        DirectoryGroup.Clear()
+        ' The group names go to GroupOf, DirectoryGroup unless another list is given.
+        If GroupOf Is Nothing Then GroupOf = DirectoryGroup
+        GroupOf.Clear()
 
         ' Collapsing doubled backslashes lets the folder be passed with or without a trailing
         ' backslash.
         FileName = FileName & "\Group.txt"
         FileName = Replace(FileName, "\\", "\")
 
-        ' Without Group.txt, DirectoryGroup stays empty and every group folder is shown.
+        ' Without Group.txt, the list stays empty and every group folder is shown.
         If System.IO.File.Exists(FileName) = True Then
         Else
             GoTo GroupOpenNext
@@ -498,7 +500,7 @@ DataLoopNext:
                                 ' so it is kept once.
                                 Case "", "0"
                                 Case Else
-                                    DirectoryGroup.Add(GroupName, GroupName)
+                                    GroupOf.Add(GroupName, GroupName)
                             End Select
                     End Select
             End Select

@@ -65,6 +65,13 @@ Partial Module Guardian
     '------------------------------------------------------------------------
     Public TemplateCode As String = ""
     Public TemplateForDanish As Boolean = False
+    ''' <summary>
+    ''' The project's ThumbnailImage, PreviewImage and PreviewInside records (Base64 PNG, "" for
+    ''' none). OpenLibrary keeps them, frmThumbnail makes the first two, SaveLibrary writes them.
+    ''' </summary>
+    Public ThumbnailImageOf As String = ""
+    Public PreviewImageOf As String = ""
+    Public PreviewInsideOf As String = ""
 
     '------------------------------------------------------------------------
     '  Created By
@@ -590,6 +597,7 @@ Partial Module Guardian
         CommandFileName = "Untitled.xd4"
         CompareFile = "Untitled.xd4"
         CommandFilePare = "Untitled.xd4"
+        ThumbnailImageOf = "" : PreviewImageOf = "" : PreviewInsideOf = ""
 
         frmMain.OU10.Invalidate()
         UpdateChanges(20)

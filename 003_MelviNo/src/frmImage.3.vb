@@ -1,4 +1,4 @@
-Imports Quametro.Technology
+Imports Cratic.Technology
 Imports System.Drawing.Imaging
 Imports System.Math
 

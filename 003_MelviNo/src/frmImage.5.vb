@@ -298,24 +298,7 @@ Partial Public Class frmImage
 
     Private Sub PCOLOR_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles PCOLOR.Paint
         On Error Resume Next
-        DrawColorBox(sender, e)
-    End Sub
-
-    Private Sub DrawColorBox(sender As Object, e As System.Windows.Forms.PaintEventArgs)
-        On Error Resume Next
-        e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
-        ' Colours are rebuilt from R, G and B only, so the swatch is always drawn opaque. This
-        ' first fill covers the whole box, one pixel past each edge, in the parent's colour so
-        ' only the circle shows.
-        Dim BoxColor As Pen = New Pen(Color.FromArgb(sender.Parent.BackColor.R, sender.Parent.BackColor.G, sender.Parent.BackColor.B))
-        e.Graphics.FillRectangle(BoxColor.Brush, -1, -1, sender.Width + 2, sender.Height + 2)
-        BoxColor = New Pen(Color.FromArgb(sender.BackColor.R, sender.BackColor.G, sender.BackColor.B))
-        ' Colour circle inset 2 pixels, then a ring in the parent colour and an outer outline in
-        ' frmMain.LineColor.
-        e.Graphics.FillEllipse(BoxColor.Brush, 2, 2, sender.Width - 5, sender.Height - 5)
-        BoxColor = New Pen(Color.FromArgb(sender.Parent.BackColor.R, sender.Parent.BackColor.G, sender.Parent.BackColor.B))
-        e.Graphics.DrawEllipse(BoxColor, 1, 1, sender.Width - 3, sender.Height - 3)
-        e.Graphics.DrawEllipse(frmMain.LineColor, 0, 0, sender.Width - 1, sender.Height - 1)
+        uStyle.DrawColorBox(sender, e)
     End Sub
 
     Private Sub PTH1_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles PTH1.MouseDown

@@ -542,12 +542,9 @@ Partial Public Class frmMain
 
                     End Select
 
-                    ' The lookup key is the type and the first comma part of field 10. For
-                    ' example, type "500" with "3,4" gives "500.3".
-                    Dim ModifyOf() As String = Split(PatternOf(10), ",")
-                    Dim SetOfThem As String = PatternOf(2) + "." + ModifyOf(0)
-
-                    Select Case UShape1.ModifyBase.Contains(SetOfThem)
+                    ' ComposingCheck looks up the type and the first comma part of field 10 in
+                    ' ModifyBase. For example, type "500" with "3,4" gives "500.3".
+                    Select Case UShape1.ComposingCheck(Guardian.ObjectBase.Item(Guardian.SelectedOf))
 
                         Case True
 

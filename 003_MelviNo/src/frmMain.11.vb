@@ -167,15 +167,15 @@ Partial Public Class frmMain
                                                         ' where the stored stroke ends. For
                                                         ' "0,0,10,10#10,10,20,5#" the last segment is
                                                         ' "10,10,20,5", so the start is (20,5).
-                                                        tmpText = Right(tmpPrev, 1)
+                                                        tmpText = Strings.Right(tmpPrev, 1)
                                                         Select Case tmpText
                                                             Case "#"
-                                                                tmpPrev = Left(tmpPrev, Len(tmpPrev) - 1)
+                                                                tmpPrev = Strings.Left(tmpPrev, Len(tmpPrev) - 1)
                                                         End Select
                                                         Select Case tmpPrev.Contains("#")
                                                             Case True
                                                                 MultiY = tmpPrev.LastIndexOf("#") + 1
-                                                                tmpPrev = Right(tmpPrev, Len(tmpPrev) - MultiY)
+                                                                tmpPrev = Strings.Right(tmpPrev, Len(tmpPrev) - MultiY)
                                                                 tmpArray = Split(tmpPrev, ",")
                                                                 DrawingMouseX = CInt(tmpArray(2))
                                                                 DrawingMouseY = CInt(tmpArray(3))
@@ -463,9 +463,9 @@ Partial Public Class frmMain
                                                             yOf = GridY
                                                         End If
 
-                                                        Select Case Right(tmpPrev, 1)
+                                                        Select Case Strings.Right(tmpPrev, 1)
                                                             Case "#"
-                                                                tmpPrev = Left(tmpPrev, Len(tmpPrev) - 1)
+                                                                tmpPrev = Strings.Left(tmpPrev, Len(tmpPrev) - 1)
                                                         End Select
 
                                                         tmpDraw = ""
@@ -517,9 +517,9 @@ Partial Public Class frmMain
                                                             End Select
                                                         Next
 
-                                                        Select Case Right(tmpDraw, 1)
+                                                        Select Case Strings.Right(tmpDraw, 1)
                                                             Case "#"
-                                                                tmpDraw = Left(tmpDraw, Len(tmpDraw) - 1)
+                                                                tmpDraw = Strings.Left(tmpDraw, Len(tmpDraw) - 1)
                                                         End Select
 
                                                         ' Code 0 means no point was grabbed, and nothing is
@@ -652,9 +652,9 @@ Partial Public Class frmMain
                 Guardian.UndoPoint()
         End Select
 
-        Select Case Right(DrawingCopyString, 1)
+        Select Case Strings.Right(DrawingCopyString, 1)
             Case "#"
-                DrawingCopyString = Left(DrawingCopyString, Len(DrawingCopyString) - 1)
+                DrawingCopyString = Strings.Left(DrawingCopyString, Len(DrawingCopyString) - 1)
         End Select
 
         ' Wrapping the copy in '#' and collapsing "##" leaves a single separator at the join,
@@ -662,9 +662,9 @@ Partial Public Class frmMain
         ' "0,0,5,5#7,7,7,7".
         DrawingMouseString &= "#" & DrawingCopyString & "#"
         DrawingMouseString = Replace(DrawingMouseString, "##", "#")
-        Select Case Right(DrawingMouseString, 1)
+        Select Case Strings.Right(DrawingMouseString, 1)
             Case "#"
-                DrawingMouseString = Left(DrawingMouseString, Len(DrawingMouseString) - 1)
+                DrawingMouseString = Strings.Left(DrawingMouseString, Len(DrawingMouseString) - 1)
         End Select
 
         Guardian.ObjectChange(Guardian.SelectedOf, 12, DrawingMouseString, True)

@@ -179,7 +179,7 @@ Partial Public Class frmMain
 
                                 ' ObjectMovePoints output can end in "#". Trimming it keeps the
                                 ' list from ending in an empty segment.
-                                Select Case Right(NewMovePoints, 1)
+                                Select Case Strings.Right(NewMovePoints, 1)
                                     Case "#"
                                         NewMovePoints = Microsoft.VisualBasic.Left(NewMovePoints, Len(NewMovePoints) - 1)
                                 End Select
@@ -208,7 +208,7 @@ Partial Public Class frmMain
                                             NewArrayString = NewArrayString & NewMyPoint.X & "," & NewMyPoint.Y & "," & NewMyPoint.X & "," & NewMyPoint.Y & "#"
                                         Next
 
-                                        Select Case Right(NewArrayString, 1)
+                                        Select Case Strings.Right(NewArrayString, 1)
                                             Case "#"
                                                 NewArrayString = Microsoft.VisualBasic.Left(NewArrayString, Len(NewArrayString) - 1)
                                         End Select
@@ -225,7 +225,7 @@ Partial Public Class frmMain
                                         ' 0;1.36 0;1.36#0;1.36 0.107812;1.36#0.00455826;1.29487 0.107812;1.36
                                         NewMovePoints = Guardian.ObjectMovePoints(NewArrayString, 0, 0, 0, 0)
 
-                                        Select Case Right(NewMovePoints, 1)
+                                        Select Case Strings.Right(NewMovePoints, 1)
                                             Case "#"
                                                 NewMovePoints = Microsoft.VisualBasic.Left(NewMovePoints, Len(NewMovePoints) - 1)
                                         End Select

@@ -163,7 +163,7 @@ Partial Public Class frmMain
                                     GoTo RERUN
                                 End If
 
-                                Dim path As GraphicsPath = New GraphicsPath(FillMode.Winding)
+                                Dim path As GraphicsPath = New GraphicsPath(Drawing2D.FillMode.Winding)
                                 Dim mtrx As Matrix = New Matrix()
 
                                 'Style GFX
@@ -253,8 +253,8 @@ Partial Public Class frmMain
                                             ' the RulerText suffix is added.
                                             Dim s As String = cx - ix
                                             Dim s1 As String = cy - iy
-                                            s = Replace(s, "-", "")
-                                            s1 = Replace(s1, "-", "")
+                                            s = Strings.Replace(s, "-", "")
+                                            s1 = Strings.Replace(s1, "-", "")
 
                                             s = CalculateSize(s, 1, RulerIndex, RulerIndex)
                                             s1 = CalculateSize(s1, 1, RulerIndex, RulerIndex)
@@ -277,8 +277,8 @@ Partial Public Class frmMain
 
                                                 Dim s2 As String = cx - ix_1
                                                 Dim s3 As String = cy - iy_1
-                                                s2 = Replace(s2, "-", "")
-                                                s3 = Replace(s3, "-", "")
+                                                s2 = Strings.Replace(s2, "-", "")
+                                                s3 = Strings.Replace(s3, "-", "")
 
                                                 s2 = CalculateSize(s2, 1, RulerIndex, RulerIndex)
                                                 s3 = CalculateSize(s3, 1, RulerIndex, RulerIndex)
@@ -338,8 +338,8 @@ Partial Public Class frmMain
 
                                                                 Dim s As String = DrawingMouseX - xRuler
                                                                 Dim s1 As String = DrawingMouseY - yRuler
-                                                                s = Replace(s, "-", "")
-                                                                s1 = Replace(s1, "-", "")
+                                                                s = Strings.Replace(s, "-", "")
+                                                                s1 = Strings.Replace(s1, "-", "")
 
                                                                 s = CalculateSize(s, 1, RulerIndex, RulerIndex)
                                                                 s1 = CalculateSize(s1, 1, RulerIndex, RulerIndex)

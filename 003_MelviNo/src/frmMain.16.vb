@@ -84,7 +84,7 @@ Partial Public Class frmMain
         Dim FlowString As String = CStr(FlowStyle)
         ' The figure field holds nine comma values: the figure type, its six values, then two
         ' fixed zeros.
-        Dim FigureString As String = FigureOf & "," & FigureValueA & "," & FigureValueB & "," & FigureValueC & "," & FigureValueD & "," & FigureValueE & "," & FigureValueF & "," & 0 & "," & 0
+        Dim FigureString As String = RoutineCommand(FigureOf)
         Dim RotateString As String = CStr(RotateObject)
         Dim MouseString As String = DrawingMouseString
         Dim LockCodeString As String = CStr(DrawingLockCode)

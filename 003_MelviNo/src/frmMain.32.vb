@@ -260,7 +260,7 @@ Partial Public Class frmMain
         frmColumn.ShowDialog()
     End Sub
 
-    Private Sub InsertCheckboxToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InsertCheckboxToolStripMenuItem.Click
+    Private Sub InsertCheckboxToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InsertCheckboxToolStripMenuItem.Click, InsertCheckboxToolStripMenuItem1.Click
         On Error Resume Next
         InsertCheckbox()
     End Sub

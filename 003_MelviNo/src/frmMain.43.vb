@@ -92,7 +92,7 @@ Partial Public Class frmMain
         Dim FileName As String = Path.GetFileName(PaletteFile)
         ' Drops the last four characters, expected to be ".txt". The result is used only when
         ' PaletteFile exists; an empty PaletteFile makes Left fail and this statement is skipped.
-        FileName = Left(FileName, Len(FileName) - 4)
+        FileName = Strings.Left(FileName, Len(FileName) - 4)
         Dim ofd As OpenFileDialog = New OpenFileDialog
         With ofd
             .CheckFileExists = True
@@ -124,7 +124,7 @@ Partial Public Class frmMain
         On Error Resume Next
         PreventMouse = True
         Dim FileName As String = Path.GetFileName(PaletteFile)
-        FileName = Left(FileName, Len(FileName) - 4)
+        FileName = Strings.Left(FileName, Len(FileName) - 4)
         Dim ofd As SaveFileDialog = New SaveFileDialog
         With ofd
             ' AddExtension appends ".txt" when missing, which the four-character trim in the open

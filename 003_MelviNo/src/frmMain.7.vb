@@ -33,7 +33,7 @@ Partial Public Class frmMain
         ' 2 and sString "C:\a b.gfx". With no space, IndexOf returns -1, iCounter is 0 and the
         ' whole text is used.
         Dim iCounter As Integer = strValue.IndexOf(" ") + 1
-        Dim sString As String = Right(strValue, Len(strValue) - iCounter)
+        Dim sString As String = Strings.Right(strValue, Len(strValue) - iCounter)
         Select Case e.ClickedItem.Bounds.Y
             Case Is >= 0
         End Select
@@ -56,7 +56,7 @@ Partial Public Class frmMain
         Else
             ' A trailing backslash is added only when missing, so explorer always gets the folder
             ' ending in one.
-            Dim USEA As String = Right(USER, 1)
+            Dim USEA As String = Strings.Right(USER, 1)
             If USEA = "\" Then
             Else
                 USER = USER & "\"

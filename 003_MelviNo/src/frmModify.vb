@@ -188,7 +188,7 @@ Public Class frmModify
 
             ' CheckValue rejects text that does not end in a digit. A lone "-" therefore waits for
             ' the next key instead of being clamped.
-            Select Case CheckValue(sender.Text)
+            Select Case frmMain.CheckValue(sender.Text)
 
                 Case Is = True
 
@@ -262,7 +262,7 @@ Public Class frmModify
 
             End Select
 
-            Select Case CheckValue(sender.Text)
+            Select Case frmMain.CheckValue(sender.Text)
 
                 Case Is = True
 
@@ -326,7 +326,7 @@ Public Class frmModify
 
             End Select
 
-            Select Case CheckValue(sender.Text)
+            Select Case frmMain.CheckValue(sender.Text)
 
                 Case Is = True
 
@@ -389,7 +389,7 @@ Public Class frmModify
 
             End Select
 
-            Select Case CheckValue(sender.Text)
+            Select Case frmMain.CheckValue(sender.Text)
 
                 Case Is = True
 
@@ -455,7 +455,7 @@ Public Class frmModify
 
             End Select
 
-            Select Case CheckValue(sender.Text)
+            Select Case frmMain.CheckValue(sender.Text)
 
                 Case Is = True
 
@@ -507,7 +507,7 @@ Public Class frmModify
 
             End Select
 
-            Select Case CheckValue(sender.Text)
+            Select Case frmMain.CheckValue(sender.Text)
 
                 Case Is = True
 
@@ -635,29 +635,6 @@ Public Class frmModify
         End If
 
     End Sub
-
-    ''' <summary>
-    ''' Returns True only for non-empty text whose last character is a digit. For example, "12"
-    ''' gives True, "-" gives False, "" gives False and "-3" gives True. Only the last character is
-    ''' checked, so "1-2" passes and is left to Val in the handlers.
-    ''' </summary>
-    Public Function CheckValue(ValueOf As String)
-
-        On Error Resume Next
-
-        CheckValue = False
-
-        Select Case Microsoft.VisualBasic.Right(ValueOf, 1)
-            Case "0", "1", "2", "3", "4", "5", "6", "7", "8", "9"
-                CheckValue = True
-        End Select
-
-        Select Case ValueOf
-            Case Is = ""
-                CheckValue = False
-        End Select
-
-    End Function
 
     Private Sub CloseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CloseToolStripMenuItem.Click
         On Error Resume Next

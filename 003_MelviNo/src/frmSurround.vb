@@ -612,31 +612,11 @@ Public Class frmSurround
     Private Sub PSUC_Paint(sender As Object, e As PaintEventArgs) Handles PSUC.Paint
 
         On Error Resume Next
-        DrawColorBox(sender, e)
+        uStyle.DrawColorBox(sender, e)
 
 
     End Sub
 
-
-    Private Sub DrawColorBox(sender As Object, e As PaintEventArgs)
-        On Error Resume Next
-
-        e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
-        ' Clears the whole box with the parent colour so the round swatch has no square corners.
-        Dim Pen1 As New Pen(Color.FromArgb(sender.Parent.BackColor.R, sender.Parent.BackColor.G, sender.Parent.BackColor.B))
-        e.Graphics.FillRectangle(Pen1.Brush, -1, -1, sender.Width + 2, sender.Height + 2)
-
-        ' Built from RGB only, so the swatch always shows the colour fully opaque, whatever its
-        ' alpha.
-        Pen1 = New Pen(Color.FromArgb(sender.BackColor.R, sender.BackColor.G, sender.BackColor.B))
-        e.Graphics.FillEllipse(Pen1.Brush, 2, 2, sender.Width - 5, sender.Height - 5)
-
-        Pen1 = New Pen(Color.FromArgb(sender.Parent.BackColor.R, sender.Parent.BackColor.G, sender.Parent.BackColor.B))
-        e.Graphics.DrawEllipse(Pen1, 1, 1, sender.Width - 3, sender.Height - 3)
-
-        e.Graphics.DrawEllipse(frmMain.LineColor, 0, 0, sender.Width - 1, sender.Height - 1)
-
-    End Sub
 
     Private Sub FindAllSurroundsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FindAllSurroundsToolStripMenuItem.Click
         On Error Resume Next

@@ -123,23 +123,7 @@ Partial Public Class frmText
 
     Private Sub TCOA_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles TCOA.Paint
         On Error Resume Next
-        DrawColorBox(sender, e)
-    End Sub
-
-    Private Sub DrawColorBox(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
-        On Error Resume Next
-        e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
-        ' The parent colour first covers the control's square background, with one extra pixel per
-        ' side. Colours are rebuilt from R, G and B only, so they paint opaque.
-        Dim Pen As New Pen(Color.FromArgb(CInt(sender.Parent.BackColor.R), CInt(sender.Parent.BackColor.G), CInt(sender.Parent.BackColor.B)))
-        e.Graphics.FillRectangle(Pen.Brush, -1, -1, sender.Width + 2, sender.Height + 2)
-        Pen = New Pen(Color.FromArgb(CInt(sender.BackColor.R), CInt(sender.BackColor.G), CInt(sender.BackColor.B)))
-        e.Graphics.FillEllipse(Pen.Brush, 2, 2, sender.Width - 5, sender.Height - 5)
-        ' A ring in the parent colour separates the filled circle from the outer LineColor
-        ' outline.
-        Pen = New Pen(Color.FromArgb(CInt(sender.Parent.BackColor.R), CInt(sender.Parent.BackColor.G), CInt(sender.Parent.BackColor.B)))
-        e.Graphics.DrawEllipse(Pen, 1, 1, sender.Width - 3, sender.Height - 3)
-        e.Graphics.DrawEllipse(frmMain.LineColor, 0, 0, sender.Width - 1, sender.Height - 1)
+        uStyle.DrawColorBox(sender, e)
     End Sub
 
     Private Sub GetFontColor()

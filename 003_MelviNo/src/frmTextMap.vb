@@ -743,7 +743,7 @@ bPRoNone:
         Dim FileNames() As String = System.IO.Directory.GetFiles(Folder & "\", "*.texef", System.IO.SearchOption.TopDirectoryOnly)
         For Each Filename As String In FileNames
 
-            Dim Extension As String = Right(UCase(Filename), 6)
+            Dim Extension As String = Strings.Right(UCase(Filename), 6)
 
             Select Case Extension
                 Case UCase(".texef")

@@ -663,27 +663,7 @@ Public Class frmTexture
 
         On Error Resume Next
 
-        DrawColorBox(sender, e)
-
-    End Sub
-    Private Sub DrawColorBox(sender As Object, e As PaintEventArgs)
-
-        On Error Resume Next
-
-        e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
-        ' The parent color is filled first to hide the box's square corners. For a 21 x 21 box,
-        ' the swatch ellipse is 16 x 16 at (2, 2). The three-argument FromArgb makes the swatch
-        ' opaque even if the stored color has alpha.
-        Dim P1 As New Pen(Color.FromArgb(sender.Parent.BackColor.R, sender.Parent.BackColor.G, sender.Parent.BackColor.B))
-        e.Graphics.FillRectangle(P1.Brush, -1, -1, sender.Width + 2, sender.Height + 2)
-        P1 = New Pen(Color.FromArgb(sender.BackColor.R, sender.BackColor.G, sender.BackColor.B))
-        e.Graphics.FillEllipse(P1.Brush, 2, 2, sender.Width - 5, sender.Height - 5)
-
-        P1 = New Pen(Color.FromArgb(sender.Parent.BackColor.R, sender.Parent.BackColor.G, sender.Parent.BackColor.B))
-        ' A ring in the parent color separates the swatch from the outer border.
-        e.Graphics.DrawEllipse(P1, 1, 1, sender.Width - 3, sender.Height - 3)
-
-        e.Graphics.DrawEllipse(frmMain.LineColor, 0, 0, sender.Width - 1, sender.Height - 1)
+        uStyle.DrawColorBox(sender, e)
 
     End Sub
 

@@ -3,7 +3,7 @@ Imports System.IO
 Imports Scripting
 Imports CalvaVex.Studio_Functions
 Imports CalvaVex.Acceleration_Functions
-Imports Quametro.Technology
+Imports Cratic.Technology
 
 Partial Public Class uStyle
     Inherits System.Windows.Forms.UserControl

@@ -1,0 +1,114 @@
+''' <summary>
+''' The studio's user controls: the shape catalogue of uShape and the style variants of uStyle.
+''' The controls are created without a window, so these tests need a display (xvfb-run).
+''' </summary>
+Public Class ControlsTests
+
+    Private Shared Function Record(Key As String, ByVal ParamArray Fields() As Object) As String
+        ' A record of 71 "0" fields; Fields gives pairs of field index and value.
+        Dim R(70) As String
+        For i As Integer = 0 To 70 : R(i) = "0" : Next
+        R(0) = Key
+        For i As Integer = 0 To Fields.Length - 1 Step 2
+            R(CInt(Fields(i))) = CStr(Fields(i + 1))
+        Next
+        Return Join(R, "|")
+    End Function
+
+    Private Shared Function EntryRecord(Shapes As MelviNo.uShape, Index As Integer) As String()
+        Return Split(Split(CStr(Shapes.ComposingBase(Index)), "<Value>")(1), "|")
+    End Function
+
+    <Fact>
+    Public Sub CatalogueHoldsTheShapesOfTheCategoryInOrder()
+        Using Shapes As New MelviNo.uShape
+            Shapes.ComposingSetup(1)
+            Dim Keys() As String = Split("9999.0 1700.0 700.1000 700.1010 1300.1030 1300.1190 1300.1300 1300.1310 1340.1090 1340.1093 1340.1098 1325.1070 1315.1060 1315.1080 1335.1030 1335.1060 1330.1040 1330.1100 1325.1060 1325.1050 1320.1030 1320.1040", " ")
+            Assert.Equal(Keys.Length, Shapes.ComposingBase.Count)
+            For i As Integer = 0 To Keys.Length - 1
+                Dim R() As String = EntryRecord(Shapes, i + 1)
+                Assert.Equal(Keys(i), R(2) & "." & Split(R(10), ",")(0))
+                Assert.True(Shapes.ComposingBase.Contains(Keys(i)))
+            Next
+            ' ItemClick reads fields 12 and 13: a new stroke, unlocked.
+            Dim Freehand() As String = EntryRecord(Shapes, 3)
+            Assert.Equal(71, Freehand.Length)
+            Assert.Equal("0", Freehand(12))
+            Assert.Equal("0", Freehand(13))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ChangingCategoryReplacesTheCatalogueAndTheSameOneIsNotLoadedTwice()
+        Using Shapes As New MelviNo.uShape
+            Shapes.ComposingSetup(1)
+            Shapes.ComposingSetup(3)
+            Assert.Equal(12, Shapes.ComposingBase.Count)
+            Assert.False(Shapes.ComposingBase.Contains("1300.1030"))
+            Assert.True(Shapes.ComposingBase.Contains("1183.0"))
+            Shapes.ComposingSetup(3)
+            Assert.Equal(12, Shapes.ComposingBase.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OnlyTheShapesPassedAsEditableAreMarkedAndChecked()
+        Using Shapes As New MelviNo.uShape
+            Shapes.ComposingSetup(1)
+            Assert.Equal("True", Split(CStr(Shapes.ComposingBase("1340.1098")), "<Value>")(2))
+            Assert.Equal("False", Split(CStr(Shapes.ComposingBase("1340.1093")), "<Value>")(2))
+            Assert.True(Shapes.ComposingCheck(Record("a", 2, 1340, 10, "1098,5,5,0,0,0,0,0,0")))
+            Assert.False(Shapes.ComposingCheck(Record("b", 2, 1340, 10, "1093,0,0,0,0,0,0,0,0")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ComposingSetSelectsTheEntryOfTheRecordsShape()
+        Using Shapes As New MelviNo.uShape
+            Shapes.ComposingSetup(1)
+            Shapes.ComposingSet(Record("a", 2, 700, 10, "1010,0,0,0,0,0,0,0,0"))
+            Assert.Equal("700.1010", Shapes.ComposingKey)
+            Assert.Equal(4, Shapes.ComposingIndex)
+            ' A shape the category does not hold keeps its key but selects no cell.
+            Shapes.ComposingSet(Record("b", 2, 1395, 10, "1030,0,0,0,0,0,0,0,0"))
+            Assert.Equal("1395.1030", Shapes.ComposingKey)
+            Assert.Equal(-1, Shapes.ComposingIndex)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub VariantSavedAndOpenedAgainIsTheSame()
+        Dim FileName As String = Path.Combine(Path.GetTempPath(), "controls-test.efcs")
+        Dim Red As String = Record("r", 2, 1300, 28, "Red", 45, "1,255,220,40,40")
+        Dim Blue As String = Record("b", 2, 1300, 28, "Blue", 45, "1,255,40,100,210")
+        ' A text field with a line break must not split the variant.
+        Dim Note As String = Record("n", 2, 1700, 28, "two" & vbCrLf & "lines", 48, "1,255,0,0,0")
+        Using Style As New MelviNo.uStyle
+            Style.VariantAdd(Red, -1)
+            Style.VariantAdd(Blue, -1)
+            Style.VariantAdd(Note, 1)
+            Style.VariantSave(FileName)
+        End Using
+        Using Style As New MelviNo.uStyle
+            Style.LoadStyle(FileName, 2, True)
+            Assert.Equal(3, Style.VariantBase.Count)
+            Assert.Equal(Red, Style.VariantBase(1))
+            Assert.Equal(Note, Style.VariantBase(2))
+            Assert.Equal(Blue, Style.VariantBase(3))
+            Assert.Equal(3, Style.VariantImages.Count)
+            Assert.False(Style.VariantUpgrade)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StyleFileOlderThanTheProgramIsMarkedForUpgrade()
+        Dim FileName As String = Path.Combine(Path.GetTempPath(), "controls-old.efcs")
+        File.WriteAllText(FileName, "Version<Value>1.0.10</Value>" & vbCrLf & "Variant<Value>" & Record("r", 2, 1300) & "</Value>" & vbCrLf)
+        Using Style As New MelviNo.uStyle
+            Style.LoadStyle(FileName, 2, True)
+            Assert.Equal(1, Style.VariantBase.Count)
+            Assert.True(Style.VariantUpgrade)
+        End Using
+    End Sub
+
+End Class

@@ -1,0 +1,145 @@
+Imports System.Linq
+Imports System.Reflection
+
+' The template browser shares Guardian's template lists and the studio's main form, so these
+' tests run one after another in the studio's collection.
+<Collection("Studio")>
+Public Class TemplatesTests
+
+    Private Shared Function Folder() As String
+        Dim PathOf As String = Path.Combine(Path.GetTempPath(), "templates-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(PathOf)
+        Return PathOf
+    End Function
+
+    Private Shared Function Picture(W As Integer, H As Integer) As String
+        Using Bmp As New Bitmap(W, H), Stream As New MemoryStream
+            Bmp.Save(Stream, Imaging.ImageFormat.Png)
+            Return Convert.ToBase64String(Stream.ToArray())
+        End Using
+    End Function
+
+    ' A project file as the studio writes it: one length-prefixed UTF-8 string of records.
+    Private Shared Function WriteTemplate(PathOf As String, Name As String, Records As String) As String
+        Dim FileName As String = Path.Combine(PathOf, Name & ".xd4")
+        Using Writer As New BinaryWriter(File.Create(FileName), System.Text.Encoding.UTF8)
+            Writer.Write(Records)
+        End Using
+        Return FileName
+    End Function
+
+    Private Shared Function Template(PathOf As String, Name As String) As String
+        Return WriteTemplate(PathOf, Name, "Document<Value>XD4</Value>Version<Value>1.0.28</Value>ThumbnailImage<Value>" & Picture(30, 20) & "</Value>")
+    End Function
+
+    Private Shared ReadOnly Property Browser As MelviNo.uTemplates
+        Get
+            Return Global.MelviNo.My.MyProject.Forms.frmMain.UTemplates1
+        End Get
+    End Property
+
+    Private Shared Function Cells() As Integer
+        Return CType(GetType(MelviNo.uTemplates).GetField("LocationBase", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Browser), Collection).Count
+    End Function
+
+    Private Shared Function Names() As String()
+        Return (From EntryOf As String In MelviNo.Guardian.TemplatesEngine Select Split(EntryOf, "|")(1)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub TheBrowserListsTheTemplatesOfAFolder()
+        Dim PathOf As String = Folder()
+        Template(PathOf, "Card A")
+        Template(PathOf, "Card B")
+        WriteTemplate(PathOf, "No Thumbnail", "Document<Value>XD4</Value>Version<Value>1.0.28</Value>")
+        WriteTemplate(PathOf, "Other Document", "Document<Value>PDF</Value>ThumbnailImage<Value>" & Picture(30, 20) & "</Value>")
+        File.WriteAllText(Path.Combine(PathOf, "Notes.txt"), "not a template")
+
+        MelviNo.Guardian.TemplatesFiles(PathOf)
+        MelviNo.Guardian.TemplatesSearch("", False)
+
+        Assert.Equal({"Card A", "Card B"}, Names().OrderBy(Function(N) N).ToArray())
+        Assert.Equal(New Size(30, 20), CType(MelviNo.Guardian.TemplatesLayout(1), Image).Size)
+        Assert.Equal(2, Cells())
+    End Sub
+
+    <Fact>
+    Public Sub AnEmptyProjectTemplateHeadsItsFolder()
+        Dim PathOf As String = Folder()
+        Template(PathOf, "Alpha")
+        Template(PathOf, "Beta")
+        Template(PathOf, "Zeta Empty Project")
+
+        MelviNo.Guardian.TemplatesFiles(PathOf)
+        MelviNo.Guardian.TemplatesSearch("", False)
+
+        Assert.Equal(3, Names().Length)
+        Assert.Equal("Zeta Empty Project", Names()(0))
+    End Sub
+
+    <Fact>
+    Public Sub NavigationPassesOverGoBackAndCreateTemplatesOpensTheChosenTemplate()
+        Dim PathOf As String = Folder()
+        Template(PathOf, "Card A")
+        Template(PathOf, "Card B")
+        MelviNo.Guardian.TemplatesFiles(PathOf)
+        MelviNo.Guardian.TemplatesSearch("", True)
+        Assert.Equal(3, Cells())
+        Assert.StartsWith("<_Go_Back_>", CStr(MelviNo.Guardian.TemplatesEngine(1)))
+        Dim Last As String = Split(CStr(MelviNo.Guardian.TemplatesEngine(3)), "|")(0)
+
+        ' From no selection, Previous skips the Go Back entry and wraps round to the last template.
+        Browser.NavigateIndex(False)
+        Browser.CreateTemplates(False)
+
+        Assert.Equal(Last, MelviNo.Guardian.CommandFileName)
+        Assert.False(Global.MelviNo.My.MyProject.Forms.frmMain.PNTM.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub ACategoryListsItsGroupFoldersButNotAFolderWithOnlyAnEmptyProject()
+        Dim PathOf As String = Folder()
+        Dim Birthdays As String = Path.Combine(PathOf, "Birthdays")
+        Dim Blank As String = Path.Combine(PathOf, "Blank")
+        Directory.CreateDirectory(Birthdays)
+        Directory.CreateDirectory(Blank)
+        Template(Birthdays, "Balloons")
+        Template(Blank, "Empty Project")
+        Dim Groups As New Collection
+        Groups.Add(Birthdays)
+        Groups.Add(Blank)
+
+        MelviNo.Guardian.DirectoryGroupOpen(PathOf)
+        MelviNo.Guardian.TemplatesPostedAdd(Groups)
+
+        Assert.Equal({MelviNo.mLang.K10050A}, Names())
+        Assert.Equal("<Directory>" & Birthdays, Split(CStr(MelviNo.Guardian.TemplatesEngine(1)), "|")(0))
+        Assert.Equal(1, Cells())
+    End Sub
+
+    ' The Templates folder the build copies next to the exe: the template, the empty project of
+    ' File > New Empty Project and the wizard's first entry are projects the studio reads.
+    <Fact>
+    Public Sub TheShippedTemplatesOpen()
+        Dim Source As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until Directory.Exists(Path.Combine(Source, "003_MelviNo", "src", "Templates"))
+            Source = Path.GetDirectoryName(Source.TrimEnd(Path.DirectorySeparatorChar))
+        Loop
+        Dim Templates As String = Path.Combine(Source, "003_MelviNo", "src", "Templates")
+        Assert.True(File.Exists(Path.Combine(Templates, "CalvaVex Creative Studio.xd4")))
+        Assert.True(File.Exists(Path.Combine(Templates, "Wizard", "WZ01.png")))
+
+        MelviNo.Guardian.TemplatesFiles(Path.Combine(Templates, "Wizard"))
+        MelviNo.Guardian.TemplatesSearch("", False)
+        Assert.Equal({"WZ01 Empty Project"}, Names())
+
+        MelviNo.Guardian.TemplatesFiles(Path.Combine(Templates, "Greeting Card"))
+        MelviNo.Guardian.TemplatesSearch("", False)
+        Assert.Equal({"Birthday Card"}, Names())
+
+        MelviNo.Guardian.OpenLibrary(Path.Combine(Templates, "Greeting Card", "Birthday Card.xd4"), False, False)
+        Assert.Equal(New Size(1123, 794), MelviNo.Guardian.BackgroundBitmap.Size)
+        Assert.NotEqual("", MelviNo.Guardian.PreviewImageOf)
+    End Sub
+
+End Class
