@@ -9,100 +9,35 @@ Partial Public Class frmMain
     ' Each ribbon button runs the command of the menu item with the same caption or tooltip, and
     ' only on the left button, as PALE1 does.
 
-    Private Sub PALB1_MouseDown(sender As Object, e As MouseEventArgs) Handles PALB1.MouseDown
+    Private Sub RibbonCommand_MouseDown(sender As Object, e As MouseEventArgs) Handles PALB1.MouseDown, PALB2.MouseDown, PALB3.MouseDown, PALB4.MouseDown, PALB5.MouseDown, PALB6.MouseDown, PALB7.MouseDown, PALB8.MouseDown, PALG2.MouseDown, PALB9.MouseDown, PALB10.MouseDown, PALB11.MouseDown, PALB12.MouseDown, PALB13.MouseDown, PALC1.MouseDown, PALC2.MouseDown, PALC4.MouseDown, PALC5.MouseDown, PALD2.MouseDown, PALD3.MouseDown, PALD4.MouseDown, PALF8.MouseDown, PALF10.MouseDown
         On Error Resume Next
         If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        NewToolStripMenuItem_Click(sender, e)
-    End Sub
-
-    Private Sub PALB2_MouseDown(sender As Object, e As MouseEventArgs) Handles PALB2.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        OpenToolStripMenuItem_Click(sender, e)
-    End Sub
-
-    Private Sub PALB3_MouseDown(sender As Object, e As MouseEventArgs) Handles PALB3.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        SaveToolStripMenuItem_Click(sender, e)
-    End Sub
-
-    Private Sub PALB4_MouseDown(sender As Object, e As MouseEventArgs) Handles PALB4.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        SaveAsToolStripMenuItem_Click(sender, e)
-    End Sub
-
-    Private Sub PALB5_MouseDown(sender As Object, e As MouseEventArgs) Handles PALB5.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        PrintNowToolStripMenuItem_Click(sender, e)
-    End Sub
-
-    Private Sub PALB6_MouseDown(sender As Object, e As MouseEventArgs) Handles PALB6.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        PrintPreviewToolStripMenuItem_Click(sender, e)
-    End Sub
-
-    Private Sub PALB7_MouseDown(sender As Object, e As MouseEventArgs) Handles PALB7.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        PrintSettingsToolStripMenuItem_Click(sender, e)
-    End Sub
-
-    ''' <summary>
-    ''' "Templates" and "Select Edge" both open the paper and edge template dialog (File > Paper).
-    ''' </summary>
-    Private Sub PALB8_MouseDown(sender As Object, e As MouseEventArgs) Handles PALB8.MouseDown, PALG2.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        TemplatesToolStripMenuItem_Click(sender, e)
-    End Sub
-
-    Private Sub PALB9_MouseDown(sender As Object, e As MouseEventArgs) Handles PALB9.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        ClearBoardToolStripMenuItem_Click(sender, e)
-    End Sub
-
-    Private Sub PALB10_MouseDown(sender As Object, e As MouseEventArgs) Handles PALB10.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        ResetShapeToolStripMenuItem_Click(sender, e)
-    End Sub
-
-    Private Sub PALB11_MouseDown(sender As Object, e As MouseEventArgs) Handles PALB11.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        ExportSelectedToolStripMenuItem_Click(sender, e)
-    End Sub
-
-    Private Sub PALB12_MouseDown(sender As Object, e As MouseEventArgs) Handles PALB12.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        ExportAllToolStripMenuItem_Click(sender, e)
-    End Sub
-
-    Private Sub PALB13_MouseDown(sender As Object, e As MouseEventArgs) Handles PALB13.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        ImportFileToolStripMenuItem_Click(sender, e)
-    End Sub
-
-    ''' <summary>
-    ''' "Single": saves the selected shape alone to an image file.
-    ''' </summary>
-    Private Sub PALC1_MouseDown(sender As Object, e As MouseEventArgs) Handles PALC1.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        SaveOfObject()
-    End Sub
-
-    Private Sub PALC2_MouseDown(sender As Object, e As MouseEventArgs) Handles PALC2.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        SaveImageToolStripMenuItem_Click(sender, e)
+        Select Case True
+            Case sender Is PALB1 : NewToolStripMenuItem_Click(sender, e)
+            Case sender Is PALB2 : OpenToolStripMenuItem_Click(sender, e)
+            Case sender Is PALB3 : SaveToolStripMenuItem_Click(sender, e)
+            Case sender Is PALB4 : SaveAsToolStripMenuItem_Click(sender, e)
+            Case sender Is PALB5 : PrintNowToolStripMenuItem_Click(sender, e)
+            Case sender Is PALB6 : PrintPreviewToolStripMenuItem_Click(sender, e)
+            Case sender Is PALB7 : PrintSettingsToolStripMenuItem_Click(sender, e)
+            ' "Templates" and "Select Edge" both open the paper and edge template dialog (File > Paper).
+            Case sender Is PALB8, sender Is PALG2 : TemplatesToolStripMenuItem_Click(sender, e)
+            Case sender Is PALB9 : ClearBoardToolStripMenuItem_Click(sender, e)
+            Case sender Is PALB10 : ResetShapeToolStripMenuItem_Click(sender, e)
+            Case sender Is PALB11 : ExportSelectedToolStripMenuItem_Click(sender, e)
+            Case sender Is PALB12 : ExportAllToolStripMenuItem_Click(sender, e)
+            Case sender Is PALB13 : ImportFileToolStripMenuItem_Click(sender, e)
+            ' "Single": saves the selected shape alone to an image file.
+            Case sender Is PALC1 : SaveOfObject()
+            Case sender Is PALC2 : SaveImageToolStripMenuItem_Click(sender, e)
+            Case sender Is PALC4 : EditImageToolStripMenuItem_Click(sender, e)
+            Case sender Is PALC5 : RawShapesToolStripMenuItem_Click(sender, e)
+            Case sender Is PALD2 : EditShapeTextToolStripMenuItem_Click(sender, e)
+            Case sender Is PALD3 : InsertNewTextToolStripMenuItem_Click(sender, e)
+            Case sender Is PALD4 : AddATextboxToolStripMenuItem_Click(sender, e)
+            Case sender Is PALF8 : GetShortcutKeys()
+            Case sender Is PALF10 : CalvavexStudioHelpToolStripMenuItem_Click(sender, e)
+        End Select
     End Sub
 
     ''' <summary>
@@ -122,18 +57,6 @@ Partial Public Class frmMain
         End Select
     End Sub
 
-    Private Sub PALC4_MouseDown(sender As Object, e As MouseEventArgs) Handles PALC4.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        EditImageToolStripMenuItem_Click(sender, e)
-    End Sub
-
-    Private Sub PALC5_MouseDown(sender As Object, e As MouseEventArgs) Handles PALC5.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        RawShapesToolStripMenuItem_Click(sender, e)
-    End Sub
-
     ''' <summary>
     ''' "Art": opens the text art dialog for the selected object, as frmText's Select Text Art does.
     ''' </summary>
@@ -148,31 +71,19 @@ Partial Public Class frmMain
         frmTextArt.ShowDialog()
     End Sub
 
-    Private Sub PALD2_MouseDown(sender As Object, e As MouseEventArgs) Handles PALD2.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        EditShapeTextToolStripMenuItem_Click(sender, e)
-    End Sub
-
-    Private Sub PALD3_MouseDown(sender As Object, e As MouseEventArgs) Handles PALD3.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        InsertNewTextToolStripMenuItem_Click(sender, e)
-    End Sub
-
-    Private Sub PALD4_MouseDown(sender As Object, e As MouseEventArgs) Handles PALD4.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        AddATextboxToolStripMenuItem_Click(sender, e)
-    End Sub
-
     ''' <summary>
-    ''' "Visit Homepage" opens the address shown on the about panel (LHOM).
+    ''' "Visit Homepage" opens the address shown on the about panel (LHOM), "Purchase License Key"
+    ''' the same page as the tray balloon. "Facebook Profile" and "Meet us at facebook": the code
+    ''' holds no address of the studio's own page, so Facebook's start page is opened.
     ''' </summary>
-    Private Sub PALF1_MouseDown(sender As Object, e As MouseEventArgs) Handles PALF1.MouseDown
+    Private Sub RibbonWebSite_MouseDown(sender As Object, e As MouseEventArgs) Handles PALF1.MouseDown, PALF4.MouseDown, PALF9.MouseDown, PALF12.MouseDown
         On Error Resume Next
         If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        Guardian.WebVisitSite(LHOM.Text)
+        Select Case True
+            Case sender Is PALF1 : Guardian.WebVisitSite(LHOM.Text)
+            Case sender Is PALF4 : Guardian.WebVisitSite("http://www.vendor.example/download/")
+            Case sender Is PALF9, sender Is PALF12 : Guardian.WebVisitSite("www.facebook.com")
+        End Select
     End Sub
 
     ''' <summary>
@@ -187,26 +98,25 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' "Purchase License Key" opens the same page as the tray balloon.
+    ''' A fresh copy of the button's dialog, shown modal.
     ''' </summary>
-    Private Sub PALF4_MouseDown(sender As Object, e As MouseEventArgs) Handles PALF4.MouseDown
+    Private Sub RibbonDialog_MouseDown(sender As Object, e As MouseEventArgs) Handles PALF5.MouseDown, PALF6.MouseDown, PALF11.MouseDown, PALG3.MouseDown
         On Error Resume Next
         If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        Guardian.WebVisitSite("http://www.vendor.example/download/")
-    End Sub
-
-    Private Sub PALF5_MouseDown(sender As Object, e As MouseEventArgs) Handles PALF5.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        frmRegistered.Dispose()
-        frmRegistered.ShowDialog()
-    End Sub
-
-    Private Sub PALF6_MouseDown(sender As Object, e As MouseEventArgs) Handles PALF6.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        frmAbout.Dispose()
-        frmAbout.ShowDialog()
+        Select Case True
+            Case sender Is PALF5
+                frmRegistered.Dispose()
+                frmRegistered.ShowDialog()
+            Case sender Is PALF6
+                frmAbout.Dispose()
+                frmAbout.ShowDialog()
+            Case sender Is PALF11
+                frmLogo.Dispose()
+                frmLogo.ShowDialog()
+            Case sender Is PALG3
+                frmWatermark.Dispose()
+                frmWatermark.ShowDialog()
+        End Select
     End Sub
 
     ''' <summary>
@@ -220,42 +130,6 @@ Partial Public Class frmMain
         Guardian.SaveSettings()
     End Sub
 
-    Private Sub PALF8_MouseDown(sender As Object, e As MouseEventArgs) Handles PALF8.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        GetShortcutKeys()
-    End Sub
-
-    ''' <summary>
-    ''' "Facebook Profile" and "Meet us at facebook". The code holds no address of the studio's own
-    ''' page, so Facebook's start page is opened.
-    ''' </summary>
-    Private Sub PALF9_MouseDown(sender As Object, e As MouseEventArgs) Handles PALF9.MouseDown, PALF12.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        Guardian.WebVisitSite("www.facebook.com")
-    End Sub
-
-    Private Sub PALF10_MouseDown(sender As Object, e As MouseEventArgs) Handles PALF10.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        CalvavexStudioHelpToolStripMenuItem_Click(sender, e)
-    End Sub
-
-    Private Sub PALF11_MouseDown(sender As Object, e As MouseEventArgs) Handles PALF11.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        frmLogo.Dispose()
-        frmLogo.ShowDialog()
-    End Sub
-
-    Private Sub PALG3_MouseDown(sender As Object, e As MouseEventArgs) Handles PALG3.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        frmWatermark.Dispose()
-        frmWatermark.ShowDialog()
-    End Sub
-
 #End Region
 
 #Region "Position and Size Boxes"
@@ -265,7 +139,10 @@ Partial Public Class frmMain
     ' in. The sliders UOSC and UOSD write LOSC and LOSD. ControlTyping is set while a typed value
     ' is written to its pixel box, so that box does not rewrite the text the user is typing.
 
-    Private Sub LOTA_KeyPress(sender As Object, e As KeyPressEventArgs) Handles LOTA.KeyPress, LOTB.KeyPress, LOTC.KeyPress, LOTD.KeyPress
+    ''' <summary>
+    ''' The number boxes of the ribbon: these four and those of the next region.
+    ''' </summary>
+    Private Sub LOTA_KeyPress(sender As Object, e As KeyPressEventArgs) Handles LOTA.KeyPress, LOTB.KeyPress, LOTC.KeyPress, LOTD.KeyPress, LAOR.KeyPress, LATR.KeyPress, LCOR.KeyPress, LCOG.KeyPress, LCOB.KeyPress, LCOA.KeyPress, TXXC.KeyPress, TXYC.KeyPress, TGRD.KeyPress, TXSW.KeyPress
         On Error Resume Next
         e.Handled = Guardian.NumbersOnly(e.KeyChar, sender)
         ' Enter and Escape are always swallowed, whatever NumbersOnly returned.
@@ -275,41 +152,34 @@ Partial Public Class frmMain
         End Select
     End Sub
 
-    Private Sub LOTA_TextChanged(sender As Object, e As EventArgs) Handles LOTA.TextChanged
+    Private Sub LOTA_TextChanged(sender As Object, e As EventArgs) Handles LOTA.TextChanged, LOTB.TextChanged
         On Error Resume Next
-        RulerBoxApply(LOTA, LOSA)
-    End Sub
-
-    Private Sub LOTB_TextChanged(sender As Object, e As EventArgs) Handles LOTB.TextChanged
-        On Error Resume Next
-        RulerBoxApply(LOTB, LOSB)
-    End Sub
-
-    Private Sub LOTC_TextChanged(sender As Object, e As EventArgs) Handles LOTC.TextChanged
-        On Error Resume Next
-        If RulerBoxApply(LOTC, LOSC) = True Then UOSC.ScrollSet = Val(LOSC.Text)
-    End Sub
-
-    Private Sub LOTD_TextChanged(sender As Object, e As EventArgs) Handles LOTD.TextChanged
-        On Error Resume Next
-        If RulerBoxApply(LOTD, LOSD) = True Then UOSD.ScrollSet = Val(LOSD.Text)
-    End Sub
-
-    ''' <summary>
-    ''' The slider, Square Shape and CurrentGet write the width in pixels; the ruler box follows it
-    ''' and the value is applied to the selection.
-    ''' </summary>
-    Private Sub LOSC_TextChanged(sender As Object, e As EventArgs) Handles LOSC.TextChanged
-        On Error Resume Next
-        If ControlTyping = False Then RulerBoxShow(LOSC, LOTC)
-        Select Case CheckValue(sender.Text)
-            Case True : UpdateOf(1)
+        Select Case True
+            Case sender Is LOTA : RulerBoxApply(LOTA, LOSA)
+            Case sender Is LOTB : RulerBoxApply(LOTB, LOSB)
         End Select
     End Sub
 
-    Private Sub LOSD_TextChanged(sender As Object, e As EventArgs) Handles LOSD.TextChanged
+    Private Sub LOTC_TextChanged(sender As Object, e As EventArgs) Handles LOTC.TextChanged, LOTD.TextChanged
         On Error Resume Next
-        If ControlTyping = False Then RulerBoxShow(LOSD, LOTD)
+        Select Case True
+            Case sender Is LOTC : If RulerBoxApply(LOTC, LOSC) = True Then UOSC.ScrollSet = Val(LOSC.Text)
+            Case sender Is LOTD : If RulerBoxApply(LOTD, LOSD) = True Then UOSD.ScrollSet = Val(LOSD.Text)
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' The sliders, Square Shape and CurrentGet write the width and height in pixels; the ruler
+    ''' boxes follow them and the value is applied to the selection.
+    ''' </summary>
+    Private Sub LOSC_TextChanged(sender As Object, e As EventArgs) Handles LOSC.TextChanged, LOSD.TextChanged
+        On Error Resume Next
+        If ControlTyping = False Then
+            Select Case True
+                Case sender Is LOSC : RulerBoxShow(LOSC, LOTC)
+                Case sender Is LOSD : RulerBoxShow(LOSD, LOTD)
+            End Select
+        End If
         Select Case CheckValue(sender.Text)
             Case True : UpdateOf(1)
         End Select
@@ -348,28 +218,15 @@ Partial Public Class frmMain
     ''' The arrows above (POVX, POVY) and below (POTX, POTY) the position boxes move the selection
     ''' one pixel: up adds, down subtracts.
     ''' </summary>
-    Private Sub POVX_MouseDown(sender As Object, e As MouseEventArgs) Handles POVX.MouseDown
+    Private Sub POVX_MouseDown(sender As Object, e As MouseEventArgs) Handles POVX.MouseDown, POTX.MouseDown, POVY.MouseDown, POTY.MouseDown
         On Error Resume Next
         If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        PositionStep(LOSA, LOTA, 1)
-    End Sub
-
-    Private Sub POTX_MouseDown(sender As Object, e As MouseEventArgs) Handles POTX.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        PositionStep(LOSA, LOTA, -1)
-    End Sub
-
-    Private Sub POVY_MouseDown(sender As Object, e As MouseEventArgs) Handles POVY.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        PositionStep(LOSB, LOTB, 1)
-    End Sub
-
-    Private Sub POTY_MouseDown(sender As Object, e As MouseEventArgs) Handles POTY.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        PositionStep(LOSB, LOTB, -1)
+        Select Case True
+            Case sender Is POVX : PositionStep(LOSA, LOTA, 1)
+            Case sender Is POTX : PositionStep(LOSA, LOTA, -1)
+            Case sender Is POVY : PositionStep(LOSB, LOTB, 1)
+            Case sender Is POTY : PositionStep(LOSB, LOTB, -1)
+        End Select
     End Sub
 
     Private Sub PositionStep(PixelBox As TextBox, RulerBox As TextBox, StepOf As Integer)
@@ -387,24 +244,20 @@ Partial Public Class frmMain
     ''' (as Square Shape does), the up arrow beside the height gives the width the height's value.
     ''' LOSC and LOSD then apply the change.
     ''' </summary>
-    Private Sub POTC_MouseDown(sender As Object, e As MouseEventArgs) Handles POTC.MouseDown
+    Private Sub POTC_MouseDown(sender As Object, e As MouseEventArgs) Handles POTC.MouseDown, POTD.MouseDown
         On Error Resume Next
         If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
         Select Case CheckObjectSelected(True, False, False)
             Case False : Exit Sub
         End Select
-        LOSD.Text = LOSC.Text
-        UOSD.ScrollSet = Val(LOSC.Text)
-    End Sub
-
-    Private Sub POTD_MouseDown(sender As Object, e As MouseEventArgs) Handles POTD.MouseDown
-        On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        Select Case CheckObjectSelected(True, False, False)
-            Case False : Exit Sub
+        Select Case True
+            Case sender Is POTC
+                LOSD.Text = LOSC.Text
+                UOSD.ScrollSet = Val(LOSC.Text)
+            Case sender Is POTD
+                LOSC.Text = LOSD.Text
+                UOSC.ScrollSet = Val(LOSD.Text)
         End Select
-        LOSC.Text = LOSD.Text
-        UOSC.ScrollSet = Val(LOSD.Text)
     End Sub
 
     Private Sub POVX_Paint(sender As Object, e As PaintEventArgs) Handles POVX.Paint, POVY.Paint, POTD.Paint
@@ -440,21 +293,12 @@ Partial Public Class frmMain
 
 #Region "Rotation, Colour and Edge Boxes"
 
-    Private Sub LAOR_KeyPress(sender As Object, e As KeyPressEventArgs) Handles LAOR.KeyPress, LATR.KeyPress, LCOR.KeyPress, LCOG.KeyPress, LCOB.KeyPress, LCOA.KeyPress, TXXC.KeyPress, TXYC.KeyPress, TGRD.KeyPress, TXSW.KeyPress
-        On Error Resume Next
-        e.Handled = Guardian.NumbersOnly(e.KeyChar, sender)
-        ' Enter and Escape are always swallowed, whatever NumbersOnly returned.
-        Select Case e.KeyChar
-            Case Chr(13) : e.Handled = True
-            Case Chr(27) : e.Handled = True
-        End Select
-    End Sub
-
     ''' <summary>
-    ''' Shape rotation, shown from -180 to 180. The slider holds the stored angle, which carries
-    ''' +180 (CurrentGet shows field 11 minus 180), and CurrentSet reads it from the slider.
+    ''' Shape rotation (LAOR, slider UAOR, field 11) and text rotation (LATR, slider UATR, field
+    ''' 24), shown from -180 to 180. The slider holds the stored angle, which carries +180
+    ''' (CurrentGet shows the field minus 180), and CurrentSet reads it from the slider.
     ''' </summary>
-    Private Sub LAOR_TextChanged(sender As Object, e As EventArgs) Handles LAOR.TextChanged
+    Private Sub LAOR_TextChanged(sender As Object, e As EventArgs) Handles LAOR.TextChanged, LATR.TextChanged
         On Error Resume Next
         Select Case sender.Text
             Case Is = ""
@@ -465,27 +309,10 @@ Partial Public Class frmMain
                             Case Is < -180 : sender.Text = "-180"
                             Case Is > 180 : sender.Text = "180"
                         End Select
-                        UAOR.ScrollSet = Val(sender.Text) + 180
-                        UpdateOf(1)
-                End Select
-        End Select
-    End Sub
-
-    ''' <summary>
-    ''' Text rotation, the same rule as the shape rotation with UATR (field 24).
-    ''' </summary>
-    Private Sub LATR_TextChanged(sender As Object, e As EventArgs) Handles LATR.TextChanged
-        On Error Resume Next
-        Select Case sender.Text
-            Case Is = ""
-            Case Else
-                Select Case CheckValue(sender.Text)
-                    Case Is = True
-                        Select Case Val(sender.Text)
-                            Case Is < -180 : sender.Text = "-180"
-                            Case Is > 180 : sender.Text = "180"
+                        Select Case True
+                            Case sender Is LAOR : UAOR.ScrollSet = Val(sender.Text) + 180
+                            Case sender Is LATR : UATR.ScrollSet = Val(sender.Text) + 180
                         End Select
-                        UATR.ScrollSet = Val(sender.Text) + 180
                         UpdateOf(1)
                 End Select
         End Select
@@ -495,24 +322,14 @@ Partial Public Class frmMain
     ''' The red, green, blue and alpha of the active colour slot, 0 to 255. CurrentSet builds the
     ''' slot's pen from the four boxes; the swatch PCOX shows the colour at once.
     ''' </summary>
-    Private Sub LCOR_TextChanged(sender As Object, e As EventArgs) Handles LCOR.TextChanged
+    Private Sub LCOR_TextChanged(sender As Object, e As EventArgs) Handles LCOR.TextChanged, LCOG.TextChanged, LCOB.TextChanged, LCOA.TextChanged
         On Error Resume Next
-        ColorBoxApply(sender, UCOR)
-    End Sub
-
-    Private Sub LCOG_TextChanged(sender As Object, e As EventArgs) Handles LCOG.TextChanged
-        On Error Resume Next
-        ColorBoxApply(sender, UCOG)
-    End Sub
-
-    Private Sub LCOB_TextChanged(sender As Object, e As EventArgs) Handles LCOB.TextChanged
-        On Error Resume Next
-        ColorBoxApply(sender, UCOB)
-    End Sub
-
-    Private Sub LCOA_TextChanged(sender As Object, e As EventArgs) Handles LCOA.TextChanged
-        On Error Resume Next
-        ColorBoxApply(sender, UCOA)
+        Select Case True
+            Case sender Is LCOR : ColorBoxApply(sender, UCOR)
+            Case sender Is LCOG : ColorBoxApply(sender, UCOG)
+            Case sender Is LCOB : ColorBoxApply(sender, UCOB)
+            Case sender Is LCOA : ColorBoxApply(sender, UCOA)
+        End Select
     End Sub
 
     Private Sub ColorBoxApply(sender As Object, ScrollOf As uScroll)
@@ -625,34 +442,25 @@ Partial Public Class frmMain
     ''' Grid colour and edge colour: the colour dialog writes the pen back, and the board is rebuilt
     ''' with it.
     ''' </summary>
-    Private Sub PHSG_MouseDown(sender As Object, e As MouseEventArgs) Handles PHSG.MouseDown
+    Private Sub PHSG_MouseDown(sender As Object, e As MouseEventArgs) Handles PHSG.MouseDown, PHDE.MouseDown
         On Error Resume Next
         If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        ShowColorDialog(4, GridColor, sender)
-        PHSG.Invalidate()
+        Select Case True
+            Case sender Is PHSG : ShowColorDialog(4, GridColor, sender)
+            Case sender Is PHDE : ShowColorDialog(5, EdgeColor, sender)
+        End Select
+        sender.Invalidate()
         Guardian.CreateWorld(pDRAW, True)
         TmTech.Interval = 50
         TmTech.Enabled = True
     End Sub
 
-    Private Sub PHDE_MouseDown(sender As Object, e As MouseEventArgs) Handles PHDE.MouseDown
+    Private Sub PHSG_Paint(sender As Object, e As PaintEventArgs) Handles PHSG.Paint, PHDE.Paint
         On Error Resume Next
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        ShowColorDialog(5, EdgeColor, sender)
-        PHDE.Invalidate()
-        Guardian.CreateWorld(pDRAW, True)
-        TmTech.Interval = 50
-        TmTech.Enabled = True
-    End Sub
-
-    Private Sub PHSG_Paint(sender As Object, e As PaintEventArgs) Handles PHSG.Paint
-        On Error Resume Next
-        DrawSettingColor(sender, e, GridColor)
-    End Sub
-
-    Private Sub PHDE_Paint(sender As Object, e As PaintEventArgs) Handles PHDE.Paint
-        On Error Resume Next
-        DrawSettingColor(sender, e, EdgeColor)
+        Select Case True
+            Case sender Is PHSG : DrawSettingColor(sender, e, GridColor)
+            Case sender Is PHDE : DrawSettingColor(sender, e, EdgeColor)
+        End Select
     End Sub
 
     ''' <summary>
@@ -677,35 +485,21 @@ Partial Public Class frmMain
     ' The ribbon twins of frmText's align and style pickers: PTAA to PTAF set TextAlignOf 0 to 5
     ' (left, flip vertical, right, centre, flip horizontal, flip vertical and centre), PTSA to
     ' PTSE set TextMethods 0 to 4 (which of the fill, edge and texture colours the text uses).
+    ' Each picker's index is its place in its row.
 
-    Private Sub PTAA_MouseDown(sender As Object, e As MouseEventArgs) Handles PTAA.MouseDown
+    Private Function TextAlignIndex(sender As Object) As Integer
         On Error Resume Next
-        TextAlignSet(e, 0)
-    End Sub
+        Return Array.IndexOf(New Object() {PTAA, PTAB, PTAC, PTAD, PTAE, PTAF}, sender)
+    End Function
 
-    Private Sub PTAB_MouseDown(sender As Object, e As MouseEventArgs) Handles PTAB.MouseDown
+    Private Function TextStyleIndex(sender As Object) As Integer
         On Error Resume Next
-        TextAlignSet(e, 1)
-    End Sub
+        Return Array.IndexOf(New Object() {PTSA, PTSB, PTSC, PTSD, PTSE}, sender)
+    End Function
 
-    Private Sub PTAC_MouseDown(sender As Object, e As MouseEventArgs) Handles PTAC.MouseDown
+    Private Sub PTAA_MouseDown(sender As Object, e As MouseEventArgs) Handles PTAA.MouseDown, PTAB.MouseDown, PTAC.MouseDown, PTAD.MouseDown, PTAE.MouseDown, PTAF.MouseDown
         On Error Resume Next
-        TextAlignSet(e, 2)
-    End Sub
-
-    Private Sub PTAD_MouseDown(sender As Object, e As MouseEventArgs) Handles PTAD.MouseDown
-        On Error Resume Next
-        TextAlignSet(e, 3)
-    End Sub
-
-    Private Sub PTAE_MouseDown(sender As Object, e As MouseEventArgs) Handles PTAE.MouseDown
-        On Error Resume Next
-        TextAlignSet(e, 4)
-    End Sub
-
-    Private Sub PTAF_MouseDown(sender As Object, e As MouseEventArgs) Handles PTAF.MouseDown
-        On Error Resume Next
-        TextAlignSet(e, 5)
+        TextAlignSet(e, TextAlignIndex(sender))
     End Sub
 
     Private Sub TextAlignSet(e As MouseEventArgs, IndexOf As Integer)
@@ -720,29 +514,9 @@ Partial Public Class frmMain
         End Select
     End Sub
 
-    Private Sub PTSA_MouseDown(sender As Object, e As MouseEventArgs) Handles PTSA.MouseDown
+    Private Sub PTSA_MouseDown(sender As Object, e As MouseEventArgs) Handles PTSA.MouseDown, PTSB.MouseDown, PTSC.MouseDown, PTSD.MouseDown, PTSE.MouseDown
         On Error Resume Next
-        TextStyleSet(e, 0)
-    End Sub
-
-    Private Sub PTSB_MouseDown(sender As Object, e As MouseEventArgs) Handles PTSB.MouseDown
-        On Error Resume Next
-        TextStyleSet(e, 1)
-    End Sub
-
-    Private Sub PTSC_MouseDown(sender As Object, e As MouseEventArgs) Handles PTSC.MouseDown
-        On Error Resume Next
-        TextStyleSet(e, 2)
-    End Sub
-
-    Private Sub PTSD_MouseDown(sender As Object, e As MouseEventArgs) Handles PTSD.MouseDown
-        On Error Resume Next
-        TextStyleSet(e, 3)
-    End Sub
-
-    Private Sub PTSE_MouseDown(sender As Object, e As MouseEventArgs) Handles PTSE.MouseDown
-        On Error Resume Next
-        TextStyleSet(e, 4)
+        TextStyleSet(e, TextStyleIndex(sender))
     End Sub
 
     Private Sub TextStyleSet(e As MouseEventArgs, IndexOf As Integer)
@@ -755,34 +529,9 @@ Partial Public Class frmMain
         End Select
     End Sub
 
-    Private Sub PTAA_Paint(sender As Object, e As PaintEventArgs) Handles PTAA.Paint
+    Private Sub PTAA_Paint(sender As Object, e As PaintEventArgs) Handles PTAA.Paint, PTAB.Paint, PTAC.Paint, PTAD.Paint, PTAE.Paint, PTAF.Paint
         On Error Resume Next
-        DrawTextAlign(sender, e, 0)
-    End Sub
-
-    Private Sub PTAB_Paint(sender As Object, e As PaintEventArgs) Handles PTAB.Paint
-        On Error Resume Next
-        DrawTextAlign(sender, e, 1)
-    End Sub
-
-    Private Sub PTAC_Paint(sender As Object, e As PaintEventArgs) Handles PTAC.Paint
-        On Error Resume Next
-        DrawTextAlign(sender, e, 2)
-    End Sub
-
-    Private Sub PTAD_Paint(sender As Object, e As PaintEventArgs) Handles PTAD.Paint
-        On Error Resume Next
-        DrawTextAlign(sender, e, 3)
-    End Sub
-
-    Private Sub PTAE_Paint(sender As Object, e As PaintEventArgs) Handles PTAE.Paint
-        On Error Resume Next
-        DrawTextAlign(sender, e, 4)
-    End Sub
-
-    Private Sub PTAF_Paint(sender As Object, e As PaintEventArgs) Handles PTAF.Paint
-        On Error Resume Next
-        DrawTextAlign(sender, e, 5)
+        DrawTextAlign(sender, e, TextAlignIndex(sender))
     End Sub
 
     ''' <summary>
@@ -814,29 +563,9 @@ Partial Public Class frmMain
         End Select
     End Sub
 
-    Private Sub PTSA_Paint(sender As Object, e As PaintEventArgs) Handles PTSA.Paint
+    Private Sub PTSA_Paint(sender As Object, e As PaintEventArgs) Handles PTSA.Paint, PTSB.Paint, PTSC.Paint, PTSD.Paint, PTSE.Paint
         On Error Resume Next
-        DrawTextStyle(sender, e, 0)
-    End Sub
-
-    Private Sub PTSB_Paint(sender As Object, e As PaintEventArgs) Handles PTSB.Paint
-        On Error Resume Next
-        DrawTextStyle(sender, e, 1)
-    End Sub
-
-    Private Sub PTSC_Paint(sender As Object, e As PaintEventArgs) Handles PTSC.Paint
-        On Error Resume Next
-        DrawTextStyle(sender, e, 2)
-    End Sub
-
-    Private Sub PTSD_Paint(sender As Object, e As PaintEventArgs) Handles PTSD.Paint
-        On Error Resume Next
-        DrawTextStyle(sender, e, 3)
-    End Sub
-
-    Private Sub PTSE_Paint(sender As Object, e As PaintEventArgs) Handles PTSE.Paint
-        On Error Resume Next
-        DrawTextStyle(sender, e, 4)
+        DrawTextStyle(sender, e, TextStyleIndex(sender))
     End Sub
 
     ''' <summary>
@@ -915,29 +644,17 @@ Partial Public Class frmMain
     ''' <summary>
     ''' PNDS opens CMDS and PRCH opens CMTX, as PRTA opens CMRT; both menus open at the cursor.
     ''' </summary>
-    Private Sub PNDS_Click(sender As Object, e As EventArgs) Handles PNDS.Click
+    Private Sub PNDS_Click(sender As Object, e As EventArgs) Handles PNDS.Click, PRCH.Click
         On Error Resume Next
-        Select Case CMDS.Visible
+        Dim MenuOf As ContextMenuStrip = CMDS
+        If sender Is PRCH Then MenuOf = CMTX
+        Select Case MenuOf.Visible
             Case True : Exit Sub
-            Case Else : CMDS.Show()
+            Case Else : MenuOf.Show()
         End Select
     End Sub
 
-    Private Sub PRCH_Click(sender As Object, e As EventArgs) Handles PRCH.Click
-        On Error Resume Next
-        Select Case CMTX.Visible
-            Case True : Exit Sub
-            Case Else : CMTX.Show()
-        End Select
-    End Sub
-
-    Private Sub CMDS_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles CMDS.Opening, CMTX.Opening
-        On Error Resume Next
-        sender.Left = Cursor.Position.X
-        sender.Top = Cursor.Position.Y
-    End Sub
-
-    Private Sub CMDS_VisibleChanged(sender As Object, e As EventArgs) Handles CMDS.VisibleChanged, CMTX.VisibleChanged
+    Private Sub CMDS_Opening(sender As Object, e As EventArgs) Handles CMDS.Opening, CMTX.Opening, CMDS.VisibleChanged, CMTX.VisibleChanged
         On Error Resume Next
         sender.Left = Cursor.Position.X
         sender.Top = Cursor.Position.Y
@@ -1403,14 +1120,12 @@ Partial Public Class frmMain
 
 #Region "Rulers and Page Holder"
 
-    Private Sub PRUA_Paint(sender As Object, e As PaintEventArgs) Handles PRUA.Paint
+    ''' <summary>
+    ''' PRUA is the horizontal ruler, PRUB the vertical one.
+    ''' </summary>
+    Private Sub PRUA_Paint(sender As Object, e As PaintEventArgs) Handles PRUA.Paint, PRUB.Paint
         On Error Resume Next
-        RulerDraw(sender, e, True)
-    End Sub
-
-    Private Sub PRUB_Paint(sender As Object, e As PaintEventArgs) Handles PRUB.Paint
-        On Error Resume Next
-        RulerDraw(sender, e, False)
+        RulerDraw(sender, e, sender Is PRUA)
     End Sub
 
     ''' <summary>
