@@ -280,4 +280,13 @@ Public Class StudioCoreTests
         MelviNo.Guardian.SelectedOf = -1
     End Sub
 
+    <Fact>
+    Public Sub PdfExportWritesThePagesIntoAPdfFile()
+        Dim FileName As String = Path.Combine(Path.GetTempPath(), "studio-" & Guid.NewGuid().ToString("N") & ".pdf")
+        GetType(MelviNo.frmMain).GetMethod("PortableDocumentFormat", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Studio, New Object() {FileName})
+        Dim Head As String = System.Text.Encoding.ASCII.GetString(File.ReadAllBytes(FileName))
+        Assert.StartsWith("%PDF", Head)
+        Assert.Contains("/Image", Head)
+    End Sub
+
 End Class

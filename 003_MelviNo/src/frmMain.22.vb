@@ -653,7 +653,7 @@ NextIcon:
         TempHeight = TempImage.Height
         ' A fixed temp file name is reused for every page. It is deleted first so Save always
         ' writes a new file.
-        TempImageFile = System.IO.Path.GetTempPath & "\" & "XK22B1.dat"
+        TempImageFile = System.IO.Path.Combine(System.IO.Path.GetTempPath, "XK22B1.dat")
         If System.IO.File.Exists(TempImageFile) = True Then
             System.IO.File.Delete(TempImageFile)
         End If
