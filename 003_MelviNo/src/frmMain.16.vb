@@ -39,7 +39,7 @@ Partial Public Class frmMain
             ' When adding, the four arguments act as two drag points, and width and height are
             ' absolute differences. Dragging left or up still gives a positive size, e.g. xOf 120
             ' and wOf 40 give width 80.
-            NewRectangle = New Rectangle(Math.Min(0, wOf), Math.Min(0, hOf), Math.Abs(xOf - wOf), Math.Abs(yOf - hOf))
+            NewRectangle = New Rectangle(Math.Min(xOf, wOf), Math.Min(yOf, hOf), Math.Abs(xOf - wOf), Math.Abs(yOf - hOf))
         End If
         Select Case StateOf
             Case 1700
