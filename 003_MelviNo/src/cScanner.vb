@@ -63,7 +63,7 @@ AhHell:
                 Dicrti = FixString(Now.Year) & "-" & FixString(Now.Month) & "-" & Now.Day
                 ' Month, hour, minute and second are padded to two digits; the day is not, so the
                 ' folder name reads like "YYYY-MM-D" on single-digit days.
-                ScanDirectory = ScanDirectory & "\" & Dicrti
+                ScanDirectory = System.IO.Path.Combine(ScanDirectory, Dicrti)
                 ' ScanDirectory keeps the dated folder after this call, so a second Scann on the
                 ' same instance nests another dated folder inside the first one.
                 ScanDirectory = Replace(ScanDirectory, "\\", "\")
@@ -71,7 +71,7 @@ AhHell:
                 If IO.Directory.Exists(ScanDirectory) = False Then IO.Directory.CreateDirectory(ScanDirectory)
 
                 filename = FixString(Now.Hour) & "-" & FixString(Now.Minute) & "-" & FixString(Now.Second) & "_" & ScanCount
-                ScanFileName = ScanDirectory & "\" & Dicrti & " " & filename
+                ScanFileName = System.IO.Path.Combine(ScanDirectory, Dicrti & " " & filename)
                 ScanFileName = Replace(ScanFileName, "\\", "\")
 
                 '----SCANN---------------------------------------------
@@ -81,7 +81,7 @@ AhHell:
                                           WiaImageBias.MaximizeQuality)
 
                 '---save temp file-------------------------------
-                Dim FileOf As String = System.IO.Path.GetTempPath & "\SCANGRAFX.qcc"
+                Dim FileOf As String = System.IO.Path.Combine(System.IO.Path.GetTempPath, "SCANGRAFX.qcc")
                 ' WIA SaveFile fails if the target already exists, so the old temp file is removed
                 ' first.
                 If System.IO.File.Exists(FileOf) = True Then System.IO.File.Delete(FileOf)
@@ -156,7 +156,7 @@ AhHell:
                 End Select
 
                 '--save temp image-----------------------------------
-                Dim FileOf As String = System.IO.Path.GetTempPath & "\SCANGRAFX.xcc"
+                Dim FileOf As String = System.IO.Path.Combine(System.IO.Path.GetTempPath, "SCANGRAFX.xcc")
                 If System.IO.File.Exists(FileOf) <> False Then System.IO.File.Delete(FileOf)
 
                 TmpBmp.Save(FileOf, ImageFormatOf)
