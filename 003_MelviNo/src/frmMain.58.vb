@@ -531,60 +531,12 @@ Partial Public Class frmMain
 
     Private Sub PTAA_Paint(sender As Object, e As PaintEventArgs) Handles PTAA.Paint, PTAB.Paint, PTAC.Paint, PTAD.Paint, PTAE.Paint, PTAF.Paint
         On Error Resume Next
-        DrawTextAlign(sender, e, TextAlignIndex(sender))
-    End Sub
-
-    ''' <summary>
-    ''' Same drawing as frmText's DrawTextAlign: the picker whose index is TextAlignOf gets a ring
-    ''' in StyleColor, and each shows its icon.
-    ''' </summary>
-    Private Sub DrawTextAlign(sender As Object, e As PaintEventArgs, IndexOf As Integer)
-        On Error Resume Next
-        e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
-        Dim B As Pen
-        Select Case IndexOf
-            Case TextAlignOf
-                B = New Pen(Color.FromArgb(StyleColor.Color.R, StyleColor.Color.G, StyleColor.Color.B), 2)
-                e.Graphics.DrawEllipse(B, 1, 1, sender.Width - 3, sender.Height - 3)
-        End Select
-        Select Case IndexOf
-            Case 0
-                e.Graphics.DrawImage(My.Resources.XT01T.ToBitmap, 3, 3)
-            Case 1
-                e.Graphics.DrawImage(My.Resources.XT05T.ToBitmap, 3, 3)
-            Case 2
-                e.Graphics.DrawImage(My.Resources.XT03T.ToBitmap, 3, 3)
-            Case 3
-                e.Graphics.DrawImage(My.Resources.XT02T.ToBitmap, 3, 3)
-            Case 4
-                e.Graphics.DrawImage(My.Resources.XT01T.ToBitmap, 3, 3)
-            Case 5
-                e.Graphics.DrawImage(My.Resources.XT04T.ToBitmap, 3, 3)
-        End Select
+        frmText.DrawTextAlign(sender, e, TextAlignIndex(sender))
     End Sub
 
     Private Sub PTSA_Paint(sender As Object, e As PaintEventArgs) Handles PTSA.Paint, PTSB.Paint, PTSC.Paint, PTSD.Paint, PTSE.Paint
         On Error Resume Next
-        DrawTextStyle(sender, e, TextStyleIndex(sender))
-    End Sub
-
-    ''' <summary>
-    ''' Same drawing as frmText's DrawTextStyle: a ring on the picker whose index is TextMethods,
-    ''' and the preset number 1 to 5.
-    ''' </summary>
-    Private Sub DrawTextStyle(sender As Object, e As PaintEventArgs, IndexOf As Integer)
-        On Error Resume Next
-        e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
-        Dim B As Pen
-        Select Case IndexOf
-            Case TextMethods
-                B = New Pen(Color.FromArgb(StyleColor.Color.R, StyleColor.Color.G, StyleColor.Color.B), 2)
-                e.Graphics.DrawEllipse(B, 1, 1, sender.Width - 3, sender.Height - 3)
-        End Select
-        Dim F As New Pen(Color.FromArgb(51, 51, 51))
-        Dim FF As TextFormatFlags = TextFormatFlags.EndEllipsis Or TextFormatFlags.HorizontalCenter Or TextFormatFlags.NoPrefix Or TextFormatFlags.VerticalCenter
-        Dim FN As New Font("Arial", 8.25, FontStyle.Bold, GraphicsUnit.Point)
-        TextRenderer.DrawText(e.Graphics, CStr(IndexOf + 1), FN, New Rectangle(1, 1, sender.Width - 1, sender.Height - 1), F.Color, FF)
+        frmText.DrawTextStyle(sender, e, TextStyleIndex(sender))
     End Sub
 
 #End Region

@@ -3,7 +3,7 @@ Imports System.Windows
 Partial Public Class frmText
     Inherits MetroFramework.Forms.MetroForm
 
-    Private Sub DrawTextAlign(ByVal sender As Object, ByVal e As PaintEventArgs, ByVal IndexOf As Integer)
+    Public Shared Sub DrawTextAlign(ByVal sender As Object, ByVal e As PaintEventArgs, ByVal IndexOf As Integer)
         ' A failure while painting, such as a sender without Width, is skipped line by line rather
         ' than raised out of the paint event.
         On Error Resume Next
@@ -135,7 +135,7 @@ Partial Public Class frmText
                 frmMain.UpdateOf(1)
         End Select
     End Sub
-    Private Sub DrawTextStyle(ByVal sender As Object, ByVal e As PaintEventArgs, ByVal IndexOf As Integer)
+    Public Shared Sub DrawTextStyle(ByVal sender As Object, ByVal e As PaintEventArgs, ByVal IndexOf As Integer)
         On Error Resume Next
         e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
         Dim W As Integer = sender.Width
