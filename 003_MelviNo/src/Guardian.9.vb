@@ -574,12 +574,13 @@ Partial Module Guardian
 
             ' The bounds are stored as "X|Y|Width|Height". PathBase keeps every element, and
             ' PathShape keeps only the latest one. This must come before the effects block, which
-            ' may replace PathBasic.
+            ' may replace PathBasic. An empty path (a freehand without points yet) adds nothing,
+            ' and is not handed to AddPath, which kills the process under Mono's GDI+.
             If AddToBase = True Then
                 PointBase.Add(PathBasic.GetBounds().X & "|" & PathBasic.GetBounds().Y & "|" & PathBasic.GetBounds().Width & "|" & PathBasic.GetBounds().Height)
-                PathBase.AddPath(PathBasic, False)
+                If PathBasic.PointCount > 0 Then PathBase.AddPath(PathBasic, False)
                 PathShape.Reset()
-                PathShape.AddPath(PathBasic, False)
+                If PathBasic.PointCount > 0 Then PathShape.AddPath(PathBasic, False)
             End If
 
             '~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~
