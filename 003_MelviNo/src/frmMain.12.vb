@@ -236,7 +236,9 @@ Partial Public Class frmMain
         End If
         ' The undo point is taken before the shape is added, so undo can remove the shape.
         Call Guardian.UndoPoint()
-        Call Guardian.ObjectBase.Add(DrawGeometryShape)
+        ' The record is built and added as the gallery's Freehand > Add does; the fields below
+        ' then make it the drawing.
+        DrawGeometryShape = SetSettings(True, Guardian.GenerateIdentity, DrawGeometryType, 10, 10, 60, 60)
         Guardian.SelectedOf = Guardian.ObjectBase.Count - 1
         DrawGeometryOf = CStr(Guardian.SelectedOf)
         UView1.BodyIndex = CInt(DrawGeometryOf)
