@@ -277,6 +277,7 @@ Partial Public Class frmMain
         Dim Identity As String = GenerateIdentity()
         ' New text is placed at 10,10 with size 310 by 30.
         SetSettings(True, Identity, StateOf, 10, 10, 310, 30)
+        ChangesOf = True
 
         ' Unlike boxes and checkboxes, new text is left unselected.
         SelectedOf = -1
@@ -295,6 +296,7 @@ Partial Public Class frmMain
         StateOf = 9000
         Dim Identity As String = GenerateIdentity()
         SetSettings(True, Identity, StateOf, 10, 10, 310, 21)
+        ChangesOf = True
 
         ' The last record is taken as the new object.
         SelectedOf = ObjectBase.Count - 1
@@ -316,6 +318,7 @@ Partial Public Class frmMain
         StateOf = 9001
         Dim Identity As String = GenerateIdentity()
         SetSettings(True, Identity, StateOf, 10, 10, 310, 21)
+        ChangesOf = True
 
         SelectedOf = ObjectBase.Count - 1
 
