@@ -40,7 +40,7 @@ Partial Public Class frmMain
         svgStr = svgStr & "<!-- Generator: CalvaVex Creative Studio  -->" & vbNewLine
         svgStr = svgStr & "<!DOCTYPE svg PUBLIC " & ChrW(34) & "-//W3C//DTD SVG 1.1//EN" & ChrW(34) & vbNewLine
         svgStr = svgStr & ChrW(34) & "http://www.w3.org/Graphics/SVG/1.1/DTD/svg11.dtd" & ChrW(34) & ">" & vbNewLine
-        svgStr = svgStr & "<svg xmlns=" & ChrW(34) & "http://www.w3.org/2000/svg" & ChrW(34) & " version=" & ChrW(34) & "1.1" & ChrW(34) & " width=" & ChrW(34) & pDRAW.Width & "px" & ChrW(34) & " height=" & ChrW(34) & pDRAW.Height & "px" & ChrW(34) & ">" & vbNewLine
+        svgStr = svgStr & "<svg xmlns=" & ChrW(34) & "http://www.w3.org/2000/svg" & ChrW(34) & " xmlns:xlink=" & ChrW(34) & "http://www.w3.org/1999/xlink" & ChrW(34) & " version=" & ChrW(34) & "1.1" & ChrW(34) & " width=" & ChrW(34) & pDRAW.Width & "px" & ChrW(34) & " height=" & ChrW(34) & pDRAW.Height & "px" & ChrW(34) & ">" & vbNewLine
         ' This assumes FileName ends in the four characters ".svg". "C:\art\logo.svg" becomes
         ' "C:\art\logo".
         svgStr = svgStr & "<desc>" & Strings.Left(FileName, Len(FileName) - Len(".svg")) & "</desc>" & vbNewLine
@@ -201,7 +201,9 @@ Partial Public Class frmMain
                 Case "8000"
                     ' Image
 
-                    Dim newImageName As String = Strings.Left(FileName, Len(FileName) - Len("svg")) & "png"
+                    ' Each picture is written beside the SVG under its object's identity, e.g.
+                    ' "logo_35B967120BF67C.png", so no picture replaces another or a "logo.png".
+                    Dim newImageName As String = Strings.Left(FileName, Len(FileName) - Len(".svg")) & "_" & Replace(cisT(0), "#", "") & ".png"
 
                     Dim fe As Boolean = (File.Exists(newImageName))
 
