@@ -34,6 +34,9 @@ Partial Public Class frmMain
                     Case Else
                         EdgeIndex = ArrCor
                         sender.Invalidate()
+                        ' Stored before TXSW changes, whose handler puts EdgeStyle back into
+                        ' EdgeIndex.
+                        EdgeStyle = EdgeIndex
                         If EdgeIndex = 0 Then
 
                         Else
@@ -45,7 +48,6 @@ Partial Public Class frmMain
                                     TXSW.Text = "1"
                             End Select
                         End If
-                        EdgeStyle = EdgeIndex
                         UpdateOf(1)
                 End Select
             Case MouseButtons.Right
