@@ -158,6 +158,8 @@ Public Class frmColumn
             For ColumnOf As Integer = 0 To ColumnsOf - 1
                 frmMain.StateOf = 1300
                 frmMain.SetSettings(True, GenerateIdentity(), 1300, 0, 0, WidthOf, HeightOf)
+                ' Keeps successive GenerateIdentity calls at least 10 ms apart.
+                Threading.Thread.Sleep(10)
                 frmMain.StateOf = 0
                 Dim IndexOf As Integer = ObjectBase.Count - 1
                 ObjectChange(IndexOf, 10, "1030,0,0,0,0,0,0,0,0", False)

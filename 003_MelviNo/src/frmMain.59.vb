@@ -148,6 +148,8 @@ Partial Public Class frmMain
             ' below then find no record at IndexOf and do nothing.
             Dim IndexOf As Integer = ObjectBase.Count
             ObjectAdd(SetSettings(False, GenerateIdentity(), CodeOf, xOf, yOf, wOf, hOf), False)
+            ' Keeps successive GenerateIdentity calls at least 10 ms apart.
+            Threading.Thread.Sleep(10)
 
             Select Case CodeOf
                 Case 1300, 1335, 1355
