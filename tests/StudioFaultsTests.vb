@@ -1,0 +1,160 @@
+Imports System.Collections.Generic
+Imports System.Linq
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports System.Xml
+
+' Jobs of the running studio that gave a wrong result on good input: a freehand drawing opened
+' and one drawn, new labels as changes, pictures in an SVG export, the first pick of an edge and
+' the ids of objects made in one go.
+<Collection("Studio")>
+Public Class StudioFaultsTests
+
+    Private Shared ReadOnly Property Studio As MelviNo.frmMain
+        Get
+            Return Global.MelviNo.My.MyProject.Forms.frmMain
+        End Get
+    End Property
+
+    Private Shared Function Record(Index As Integer) As String()
+        Return Split(CStr(MelviNo.Guardian.ObjectBase(Index)), "|")
+    End Function
+
+    ' Runs the window's Load as the program's start does, on an empty board, with FileName as the
+    ' file it was started with; the window stays hidden, and the splash and the wizard timer are
+    ' put away.
+    Private Shared Sub StartWith(FileName As String)
+        MelviNo.Guardian.ObjectBase.Clear()
+        Dim Before As String = MelviNo.Guardian.CommandFileName
+        MelviNo.Guardian.CommandFileName = FileName
+        Try
+            GetType(Form).GetMethod("OnLoad", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Studio, {EventArgs.Empty})
+        Finally
+            Global.MelviNo.My.MyProject.Forms.frmLoad.Close()
+            Studio.TmWizard.Enabled = False
+            MelviNo.Guardian.CommandFileName = Before
+        End Try
+    End Sub
+
+    Private Shared Function PictureOf(ColorOf As Color) As String
+        Using Bmp As New Bitmap(20, 10), Stream As New MemoryStream
+            Using g As Graphics = Graphics.FromImage(Bmp)
+                g.Clear(ColorOf)
+            End Using
+            Bmp.Save(Stream, Imaging.ImageFormat.Png)
+            Return Convert.ToBase64String(Stream.ToArray())
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub AStartWithAFreehandFileAddsItsDrawing()
+        Dim FileName As String = Path.Combine(Path.GetTempPath(), "faults-" & Guid.NewGuid().ToString("N") & ".efdrw")
+        File.WriteAllText(FileName, "<Description>box|0|700|1000|0,1,0,0,0,0,0,0,0,0</Description>" & vbCrLf &
+                                    "<Points>0,0,40,0#40,0,40,30#40,30,0,30</Points>" & vbCrLf)
+        Try
+            StartWith(FileName)
+            ' The points, moved 10 px in, become a freehand object of the drawing's size.
+            Dim Drawing() As String = Record(MelviNo.Guardian.ObjectBase.Count - 1)
+            Assert.Equal(71, Drawing.Length)
+            Assert.Equal({"700", "10,10,50,10#50,10,50,40#50,40,10,40#", "40", "30"}, {Drawing(2), Drawing(12), Drawing(6), Drawing(7)})
+        Finally
+            File.Delete(FileName)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NewLabelTextBoxAndCheckBoxAreChanges()
+        Dim F As MelviNo.frmMain = Studio
+        For Each Insert As Action In New Action() {AddressOf F.InsertNewText, AddressOf F.InsertTextbox, AddressOf F.InsertCheckbox}
+            ' Nothing selected, as the studio's redraw leaves it.
+            MelviNo.Guardian.SelectedOf = -1
+            F.CompareSettings = "None"
+            MelviNo.Guardian.ChangesOf = False
+            Insert()
+            Assert.True(MelviNo.Guardian.ChangesOf)
+        Next
+        MelviNo.Guardian.ChangesOf = False
+    End Sub
+
+    <Fact>
+    Public Sub SvgExportKeepsEveryPictureAndOpensInAReader()
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "faults-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+        File.WriteAllText(Path.Combine(Folder, "art.png"), "mine")
+        Try
+            MelviNo.Guardian.ObjectBase.Clear()
+            Studio.AddNewImage(PictureOf(Color.Red), 20, 10)
+            Threading.Thread.Sleep(10)
+            Studio.AddNewImage(PictureOf(Color.Blue), 20, 10)
+            Studio.SvgSaveConstruct(Path.Combine(Folder, "art.svg"))
+
+            Dim Svg As New XmlDocument
+            Using Reader As XmlReader = XmlReader.Create(Path.Combine(Folder, "art.svg"), New XmlReaderSettings With {.DtdProcessing = DtdProcessing.Ignore})
+                Svg.Load(Reader)
+            End Using
+            Dim Colors As New List(Of Integer)
+            For Each Picture As XmlElement In Svg.GetElementsByTagName("image", "http://www.w3.org/2000/svg")
+                Using Bmp As New Bitmap(Path.Combine(Folder, Picture.GetAttribute("href", "http://www.w3.org/1999/xlink")))
+                    Colors.Add(Bmp.GetPixel(1, 1).ToArgb())
+                End Using
+            Next
+            Assert.Equal({Color.Red.ToArgb(), Color.Blue.ToArgb()}, Colors)
+            Assert.Equal("mine", File.ReadAllText(Path.Combine(Folder, "art.png")))
+        Finally
+            MelviNo.Guardian.ChangesOf = False
+            Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FirstEdgePickOnAnEdgelessShapeHolds()
+        Dim F As MelviNo.frmMain = Studio
+        ' The swatch size the window's Load gives the edge picker.
+        GetType(MelviNo.frmMain).GetField("EdgeBody", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(F, 30)
+        MelviNo.Guardian.SelectedOf = -1
+        F.EdgeStyle = 0
+        F.TXSW.Text = "0"
+        ' A press on the second swatch picks edge 1 and gives the edge width 1.
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(F.pEdge, {New MouseEventArgs(MouseButtons.Left, 1, 40, 10, 0)})
+        Assert.Equal({1, 1}, {F.EdgeStyle, F.EdgeWidth})
+    End Sub
+
+    <Fact>
+    Public Sub ObjectsMadeInOneGoHaveTheirOwnIds()
+        Dim First As Integer = MelviNo.Guardian.ObjectBase.Count
+        Using Columns As New MelviNo.frmColumn
+            Columns.TXRO.Text = "2" : Columns.TXCO.Text = "3" : Columns.TXRW.Text = "60" : Columns.TXRH.Text = "20"
+            GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Columns.bAccept, {EventArgs.Empty})
+        End Using
+        Dim FileName As String = Path.Combine(Path.GetTempPath(), "faults-" & Guid.NewGuid().ToString("N") & ".svg")
+        File.WriteAllText(FileName, "<svg width=""400px"" height=""300px"">" & vbCrLf & String.Concat(Enumerable.Range(1, 6).Select(Function(n) "<rect x=""" & n * 20 & """ y=""5"" width=""10"" height=""10""/>" & vbCrLf)) & "</svg>" & vbCrLf)
+        Try
+            Studio.SvgOpenConstruct(FileName)
+        Finally
+            File.Delete(FileName)
+        End Try
+        Dim Ids = Enumerable.Range(First, MelviNo.Guardian.ObjectBase.Count - First).Select(Function(n) Record(n)(0)).ToList()
+        Assert.Equal(12, Ids.Count)
+        Assert.Equal(12, Ids.Distinct().Count())
+        MelviNo.Guardian.ChangesOf = False
+    End Sub
+
+    <Fact>
+    Public Sub AFreehandWithoutPointsYetIsDrawn()
+        Dim F As MelviNo.frmMain = Studio
+        StartWith("")
+        MelviNo.Guardian.SelectedOf = -1
+        F.UShape1.FreehandAddToolStripMenuItem.PerformClick()
+        ' The redraw the add starts runs through the new drawing, which has no points yet.
+        Dim Until As DateTime = DateTime.Now.AddSeconds(5)
+        Do While F.TmTech.Enabled AndAlso DateTime.Now < Until
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Assert.False(F.TmTech.Enabled)
+        Assert.Equal({"700", MelviNo.Guardian.ObjectBase.Count.ToString()}, {Record(MelviNo.Guardian.ObjectBase.Count - 1)(2), MelviNo.Guardian.PointBase.Count.ToString()})
+        MelviNo.Guardian.SelectedOf = -1
+        MelviNo.Guardian.ChangesOf = False
+    End Sub
+
+End Class
