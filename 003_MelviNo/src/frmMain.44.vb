@@ -114,11 +114,9 @@ Partial Public Class frmMain
                             ' later run continues from the last value.
                             VariantStudy += 1 : vs = Split(ColorData(VariantStudy), "<ColorName>") : Dim SN, SV As String : SN = vs(0) : SV = vs(1) : vs = Split(SV, ",") : Dim cA, cB, cC As Integer : cA = vs(2) : cB = vs(3) : cC = vs(4)
                             Label14.Text = VariantStudy & "/" & b & " / " & SN & " / " & SV : Select Case VariantStudy
-                                ' When the counter equals the entry count, the timer stops and the
-                                ' batch ends.
-                                Case Is = b
-                                    TmVariant.Enabled = False : MsgBox("Palette added...")
-                                Case Else : LCOR.Text = cA : LCOG.Text = cB : LCOB.Text = cC : ColorClone() : ObjectChange(SelectedOf, 28, SN, False)
+                                ' Every entry up to the count is applied. The tick that applies the
+                                ' last one also stops the timer and ends the batch.
+                                Case Is <= b : LCOR.Text = cA : LCOG.Text = cB : LCOB.Text = cC : ColorClone() : ObjectChange(SelectedOf, 28, SN, False)
                                     ' The two menu states and CloneSettings are joined with "#",
                                     ' in that fixed order.
                                     Dim NB As String = UStyle1.UseSheetsForTextToolStripMenuItem.Checked & "#" & UStyle1.KeepShapeStyleToolStripMenuItem.Checked & "#" & CloneSettings : ChangesMultipleData(True, 44, NB, False)
@@ -126,6 +124,7 @@ Partial Public Class frmMain
                                     ' It is then added, written to the variant file and shown in
                                     ' the panel on the same tick.
                                     Dim LR As String = ObjectBase(SelectedOf) : UStyle1.VariantAdd(LR, -1) : UStyle1.VariantSave(UStyle1.VariantFile) : UStyle1.UpdatePanel(UStyle1.VariantBase.Count)
+                                    If VariantStudy = b Then TmVariant.Enabled = False : MsgBox("Palette added...")
                             End Select
                     End Select
                 End If

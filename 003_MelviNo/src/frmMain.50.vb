@@ -773,8 +773,6 @@ Partial Public Class frmMain
         '
         'ShowGridToolStripMenuItem
         '
-        Me.ShowGridToolStripMenuItem.Checked = True
-        Me.ShowGridToolStripMenuItem.CheckState = System.Windows.Forms.CheckState.Checked
         Me.ShowGridToolStripMenuItem.Name = "ShowGridToolStripMenuItem"
         Me.ShowGridToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.G), System.Windows.Forms.Keys)
         Me.ShowGridToolStripMenuItem.Size = New System.Drawing.Size(233, 22)

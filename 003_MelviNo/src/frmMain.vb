@@ -548,7 +548,7 @@ Partial Public Class frmMain
     Private ZoomGraphics As Graphics
     Public xZoom As Integer
     Public yZoom As Integer
-    Public ZoomValue As Integer
+    Public ZoomValue As Integer = 2
     Private ZoomImage As Bitmap
 
     Private ZoomWorking As Boolean

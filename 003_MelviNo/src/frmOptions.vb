@@ -481,10 +481,10 @@ Public Class frmOptions
         Dim dr As Integer = MsgBox(OP1005A, MsgBoxStyle.YesNo Or MsgBoxStyle.Question, Guardian.ApplicationTitle)
         ' 6 is the Yes result of MsgBox. Any other answer leaves the settings as they are.
         If dr <> 6 Then Exit Sub
-        ' Guardian is reset first, then the controls are reloaded from it. UpdateCodeOf is already
-        ' 1 here, so each reloaded checkbox triggers SaveNewSettings.
+        ' Guardian is reset first, then the controls are reloaded from it. UpdateCodeOf is 0 while
+        ' they reload, as during Load, so no half-reloaded box saves old values over the defaults.
         Guardian.SettingsDefault()
-        SettingsRestore()
+        UpdateCodeOf = 0 : SettingsRestore() : UpdateCodeOf = 1
     End Sub
 #End Region
 #End Region
