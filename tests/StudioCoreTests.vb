@@ -39,7 +39,7 @@ Public Class StudioCoreTests
 
     ' Runs Action while a timer answers every dialog it opens with Cancel (a message box, a file
     ' dialog); returns how many were answered.
-    Private Shared Function AnsweringDialogs(Action As Action) As Integer
+    Friend Shared Function AnsweringDialogs(Action As Action) As Integer
         Dim Answered As Integer = 0
         Dim Answer As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler Answer.Tick, Sub()

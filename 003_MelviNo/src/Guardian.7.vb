@@ -149,7 +149,7 @@ Partial Module Guardian
         FullStream = ""
         ' FILE COMMAND
         FullStream = String.Concat(FullStream, "ABC456F<Value>", CommandFileName, "</Value>" & vbCrLf)
-        FullStream = String.Concat(FullStream, "ACC456F<Value>", frmMain.PageIndex, "</Value>" & vbCrLf)
+        FullStream &= "ACC456F<Value>" & frmMain.PageIndex & "</Value>" & vbCrLf
         ' OBJECT LIST
         For Each BaseList As String In ObjectBase
             ' Records are split on vbCrLf when pasted, so line breaks inside an object are stored

@@ -266,8 +266,8 @@ Partial Public Class frmMain
                     SquareShape = False
                     MoveObject = False
                     ' Cleared before the hit test so a click that hits nothing leaves no object
-                    ' selected.
-                    Guardian.SelectedOf = -1
+                    ' selected. In the area state (5) the picture stays selected for the crop.
+                    If StateOf <> 5 Then Guardian.SelectedOf = -1
 
                     Select Case StateOf
 

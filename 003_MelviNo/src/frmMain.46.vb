@@ -178,10 +178,11 @@ Partial Public Class frmMain
             Case 5
                 SelectedOf = Page05Item
         End Select
-        ' A stored index can outlive the records it pointed to. Above Count it becomes -1, meaning
-        ' no selection, and CheckOfObject is skipped.
+        ' A stored index can outlive the records it pointed to, and a page not yet visited still
+        ' holds 0. At or above Count it becomes -1, meaning no selection, and CheckOfObject is
+        ' skipped.
         Select Case SelectedOf
-            Case Is > ObjectBase.Count
+            Case Is >= ObjectBase.Count
                 SelectedOf = -1
         End Select
         Select Case SelectedOf

@@ -1,0 +1,76 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+
+' The selection and page state the studio carries between a user's steps: a page not visited
+' before, the area tool over a selected picture, page content copied from one page to another.
+<Collection("Studio")>
+Public Class StudioStateTests
+
+    Private Shared Sub Mouse(ControlOf As Control, Handler As String, X As Integer, Y As Integer)
+        GetType(Control).GetMethod(Handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ControlOf, {New MouseEventArgs(MouseButtons.Left, 1, X, Y, 0)})
+    End Sub
+
+    <Fact>
+    Public Sub APaletteColourOnAPageNotVisitedBeforeColoursThatPage()
+        Dim F As MelviNo.frmMain = Global.MelviNo.My.MyProject.Forms.frmMain
+        Dim Before As Color = MelviNo.Guardian.BackColorPage6.Color
+        Try
+            F.PageMemory(5, False)
+            F.BackcolorUpdate(New Pen(Color.FromArgb(255, 10, 120, 200)))
+            Assert.Equal(Color.FromArgb(255, 10, 120, 200).ToArgb(), MelviNo.Guardian.BackColorPage6.Color.ToArgb())
+        Finally
+            MelviNo.Guardian.BackColorPage6.Color = Before
+            F.PageMemory(0, False)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CropSelectedAreaCropsThePictureSelectedBeforeTheAreaWasDrawn()
+        Dim F As MelviNo.frmMain = Global.MelviNo.My.MyProject.Forms.frmMain
+        Dim Picture As String
+        Using Bmp As New Bitmap(100, 80), Stream As New MemoryStream
+            Bmp.Save(Stream, Imaging.ImageFormat.Png)
+            Picture = Convert.ToBase64String(Stream.ToArray())
+        End Using
+        F.AddNewImage(Picture, 100, 80)
+        Dim Index As Integer = MelviNo.Guardian.ObjectBase.Count - 1
+        Try
+            MelviNo.Guardian.SelectedOf = Index
+            ' The area tool, then an area dragged from (20, 20) to (70, 50) on the board, which
+            ' the board's paint turns into RectangleOf once the timers have run.
+            Mouse(F.PTLG, "OnMouseDown", 4, 4)
+            Assert.True(StudioEventsTests.WaitFor(Function() Not F.TmTech.Enabled))
+            Mouse(F.pDRAW, "OnMouseDown", 20, 20)
+            Mouse(F.pDRAW, "OnMouseUp", 70, 50)
+            Assert.True(StudioEventsTests.WaitFor(Function() Not F.TmTech.Enabled AndAlso Not F.TmRefresh.Enabled))
+            MelviNo.Guardian.RectangleOf = New Rectangle(20, 20, 49, 29)
+
+            Assert.Equal(0, StudioCoreTests.AnsweringDialogs(Sub() F.CropImageArea()))
+            Dim Record() As String = Split(CStr(MelviNo.Guardian.ObjectBase(Index)), "|")
+            Assert.Equal({"50", "30"}, {Record(6), Record(7)})
+        Finally
+            F.StateOf = 0
+            MelviNo.Guardian.SelectedOf = -1
+            MelviNo.Guardian.ObjectBase.RemoveAt(Index)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PageContentPastesOntoAnotherPageButNotOntoItsOwn()
+        Dim F As MelviNo.frmMain = Global.MelviNo.My.MyProject.Forms.frmMain
+        F.InsertNewText()
+        Dim Count As Integer = MelviNo.Guardian.ObjectBase.Count
+        MelviNo.Guardian.PageCopyContent()
+        Assert.Equal(1, StudioCoreTests.AnsweringDialogs(Sub() MelviNo.Guardian.PagePasteContent(F.PageIndex, MelviNo.Guardian.CommandFileName)))
+        Try
+            F.PageMemory(4, False)
+            Assert.Equal(0, StudioCoreTests.AnsweringDialogs(Sub() MelviNo.Guardian.PagePasteContent(F.PageIndex, MelviNo.Guardian.CommandFileName)))
+            Assert.Equal(Count, MelviNo.Guardian.ObjectBase.Count)
+        Finally
+            MelviNo.Guardian.ObjectBase.Clear()
+            MelviNo.Guardian.SelectedOf = -1
+            F.PageMemory(0, False)
+        End Try
+    End Sub
+
+End Class
