@@ -253,7 +253,8 @@ Partial Module Guardian
         ' plain open parsing.
         If CommandString.Contains(UCase(".xd4")) = MsgResponse Then
             If CommandString.Contains(UCase("-xigprintdoc")) = MsgResponse Then
-                SideReceive = Split(Environment.CommandLine, "-xigprintdoc")(1)
+                ' Trimmed of the space after the switch, which Mono's GetFullPath would keep.
+                SideReceive = Trim(Split(Environment.CommandLine, "-xigprintdoc")(1))
                 CommandFileName = "(Print)" & Path.GetFullPath(SideReceive)
                 Exit Sub
             End If
