@@ -7,7 +7,8 @@ Partial Module mLang
     ''' into the public text fields of mLang: the key names the field, matched without regard to
     ''' case, and unknown keys are ignored. &amp; is doubled for menus, {BR}, &lt;BR&gt; and &lt;/BR&gt;
     ''' become line breaks, ST texts are lowercased with the product names restored, and the first
-    ''' letter is uppercased. A missing file keeps the texts as they are.
+    ''' letter is uppercased. "PaperAndEdge = " lines (category|key|code|width|height) make up the
+    ''' paper dialog's table anew. A missing file keeps the texts and the table as they are.
     ''' </summary>
     Private Sub LoadLanguages(ByVal FileName As String)
 
@@ -17,6 +18,7 @@ Partial Module mLang
 
         If IO.File.Exists(FileName) = True Then
 
+            PaperAndEdge.Clear()
             Dim File_Read As Integer = FreeFile()
             FileOpen(File_Read, FileName, OpenMode.Input)
             While Not (EOF(File_Read))
@@ -63,6 +65,7 @@ Partial Module mLang
                     Dim FieldOf As FieldInfo = Nothing
                     FieldOf = GetType(mLang).GetField(parts(0), BindingFlags.Public Or BindingFlags.Static Or BindingFlags.IgnoreCase)
                     If FieldOf IsNot Nothing AndAlso FieldOf.FieldType Is GetType(String) Then FieldOf.SetValue(Nothing, parts(1))
+                    If UCase(parts(0)) = "PAPERANDEDGE" Then PaperAndEdge.Add(parts(1))
 
                 End If
             End While
