@@ -51,8 +51,10 @@ Partial Module mLang
                 ' with False.
                 LoadLanguages(Application.StartupPath & "\Languages\" & LanguagesFile)
         End Select
+        TooltipLoad()
         ShowLanguages()
         frmMain.ToolTipHelp(Guardian.ShowHelpInterface)
+        frmMain.ToolTipGetText()
         ' Repaints the drawing panels so they pick up the new texts.
         frmMain.pDRAW.Invalidate()
         frmMain.PPSD.Invalidate()
