@@ -118,7 +118,7 @@ Public Class TemplatesTests
     End Sub
 
     ' The Templates folder the build copies next to the exe: the template, the empty project of
-    ' File > New Empty Project and the wizard's first entry are projects the studio reads.
+    ' File > New Empty Project and the wizard's entries are projects the studio reads.
     <Fact>
     Public Sub TheShippedTemplatesOpen()
         Dim Source As String = AppDomain.CurrentDomain.BaseDirectory
@@ -131,7 +131,7 @@ Public Class TemplatesTests
 
         MelviNo.Guardian.TemplatesFiles(Path.Combine(Templates, "Wizard"))
         MelviNo.Guardian.TemplatesSearch("", False)
-        Assert.Equal({"WZ01 Empty Project"}, Names())
+        Assert.Equal(Enumerable.Range(1, 9).Select(Function(i) "WZ0" & i & " Empty Project"), Names().OrderBy(Function(N) N))
 
         MelviNo.Guardian.TemplatesFiles(Path.Combine(Templates, "Greeting Card"))
         MelviNo.Guardian.TemplatesSearch("", False)
