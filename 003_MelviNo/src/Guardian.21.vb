@@ -83,7 +83,7 @@ Partial Module Guardian
                     End If
                     ' The largest icon frame is written out as a PNG to a fixed temp file, and
                     ' FileName is pointed at it. Later steps then load the PNG and never the .ico.
-                    Dim fT As String = Path.GetTempPath + "\" + "XCDGFT.dat"
+                    Dim fT As String = Path.Combine(Path.GetTempPath, "XCDGFT.dat")
                     Dim fExist As Boolean = File.Exists(fT)
                     If fExist = True Then
                         File.Delete(fT)

@@ -573,7 +573,7 @@ Partial Module Guardian
         ' The file is deleted first so that the File.Exists check below only sees a PNG written by
         ' this call. If the year does not parse or rendering fails, On Error Resume Next skips
         ' ahead and nothing is added or replaced.
-        Dim TempOf As String = Path.GetTempPath() & "\XCDGFT.dat"
+        Dim TempOf As String = Path.Combine(Path.GetTempPath(), "XCDGFT.dat")
         If File.Exists(TempOf) = True Then
             File.Delete(TempOf)
         End If

@@ -350,7 +350,7 @@ Public Class frmCalendar
         Guardian.CalendarAdd(False, Guardian.SelectedOf)
         'Controls Aktualisiun
 
-        ImageFileNameTemp = Path.GetTempPath & "\" & "XCDGFT.dat"
+        ImageFileNameTemp = Path.Combine(Path.GetTempPath, "XCDGFT.dat")
 
         If File.Exists(ImageFileNameTemp) = True Then
 

@@ -320,7 +320,7 @@ Partial Public Class frmImage
             Dim Newbmp As New Bitmap(My.Computer.Clipboard.GetImage)
             ' The pasted bitmap goes to the temp file first, and it is applied only when that file
             ' exists, so a bitmap that cannot be saved never replaces the current one.
-            Dim TempName As String = Path.GetTempPath & "\XCDGFT.dat"
+            Dim TempName As String = Path.Combine(Path.GetTempPath, "XCDGFT.dat")
             Select Case File.Exists(TempName)
                 Case True
                     File.Delete(TempName)
@@ -341,7 +341,7 @@ Partial Public Class frmImage
         If My.Computer.Clipboard.ContainsFileDropList = True Then
             Dim Files As System.Collections.Specialized.StringCollection = My.Computer.Clipboard.GetFileDropList()
             Dim SEF As System.Collections.Specialized.StringEnumerator = Files.GetEnumerator()
-            While SEF.MoveNext
+            While SEF IsNot Nothing AndAlso SEF.MoveNext
                 Dim FNS As String = SEF.Current
                 Select Case File.Exists(FNS)
                     Case True
@@ -352,7 +352,7 @@ Partial Public Class frmImage
                         End Select
                         If FNSEX = True Then
                             Dim Newbmp As New Bitmap(FNS)
-                            Dim TempName As String = Path.GetTempPath & "\XCDGFT.dat"
+                            Dim TempName As String = Path.Combine(Path.GetTempPath, "XCDGFT.dat")
                             Select Case File.Exists(TempName)
                                 Case True
                                     File.Delete(TempName)

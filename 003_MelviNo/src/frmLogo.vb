@@ -270,7 +270,7 @@ Public Class frmLogo
                 Dim OriginalImage As New Bitmap(Bitmap0, 32, 32)
                 ' Fixed temp name; the old file is deleted before the PNG is saved and read back
                 ' into a string stream.
-                Dim TempImageFileName As String = System.IO.Path.GetTempPath & "\" & "XCDGFT.dat"
+                Dim TempImageFileName As String = System.IO.Path.Combine(System.IO.Path.GetTempPath, "XCDGFT.dat")
                 If System.IO.File.Exists(TempImageFileName) = True Then
                     Call System.IO.File.Delete(TempImageFileName)
                 End If

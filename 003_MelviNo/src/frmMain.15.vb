@@ -102,7 +102,7 @@ Partial Public Class frmMain
         ' shape colouring or placement.
         If e.Data.GetDataPresent(DataFormats.Bitmap) Then
             Dim BitmapObject As Bitmap = e.Data.GetData(DataFormats.Bitmap)
-            Dim SetupFileTarget As String = (Path.GetTempPath() & "\XCDGFT.dat")
+            Dim SetupFileTarget As String = Path.Combine(Path.GetTempPath(), "XCDGFT.dat")
             ' The temp file has a fixed name and is deleted first, so each drop overwrites the
             ' previous guide image source.
             If System.IO.File.Exists(SetupFileTarget) = True Then
@@ -116,7 +116,7 @@ Partial Public Class frmMain
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             Dim BitmapObject As Bitmap =
                 Image.FromFile(CType(e.Data.GetData(DataFormats.FileDrop), Array).GetValue(0).ToString())
-            Dim SetupFileTarget As String = (Path.GetTempPath() & "\XCDGFT.dat")
+            Dim SetupFileTarget As String = Path.Combine(Path.GetTempPath(), "XCDGFT.dat")
             If System.IO.File.Exists(SetupFileTarget) = True Then
                 System.IO.File.Delete(SetupFileTarget)
             End If

@@ -199,7 +199,7 @@ NextIcon:
     Private Sub OpenStudioViewerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenStudioViewerToolStripMenuItem.Click
         Dim FilenameOf As String
         On Error Resume Next
-        FilenameOf = System.Windows.Forms.Application.StartupPath & "\" & "CalvaVex Studio Viewer.exe"
+        FilenameOf = System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "CalvaVex Studio Viewer.exe")
         ' At a drive root StartupPath already ends in a backslash, so the doubled separator is
         ' collapsed.
         FilenameOf = Replace(FilenameOf, "\\", "\")

@@ -148,7 +148,7 @@ Leading:
         ' Color !
         g.FillRectangle(ColorX.Brush, ((TopX - PosX) * ceX), ((TopY - PosY) * ceY), (sW * ceX), (sH * ceY))
         ' Save Selected Image
-        Dim FileStringTemp As String = IO.Path.GetTempPath & "\XCDGFT.dat"
+        Dim FileStringTemp As String = IO.Path.Combine(IO.Path.GetTempPath, "XCDGFT.dat")
         ' Both area routines share this fixed temp file. It is deleted first, and the edited image
         ' is read back through ImageGetStream to get the string stored in the object record.
         Select Case IO.File.Exists(FileStringTemp)
@@ -223,7 +223,7 @@ Leading:
         ' Crop Image, Rectangle Frame, SelectedImage
         g.DrawImage(ImageOf, 0, 0, Rect, GraphicsUnit.Pixel)
         ' Save Selected Image
-        Dim FileStringTemp As String = IO.Path.GetTempPath & "\XCDGFT.dat"
+        Dim FileStringTemp As String = IO.Path.Combine(IO.Path.GetTempPath, "XCDGFT.dat")
         Select Case IO.File.Exists(FileStringTemp)
             Case True : IO.File.Delete(FileStringTemp)
         End Select
@@ -650,7 +650,7 @@ Leading:
                 ' bitmap data, so the transparency is kept for targets that accept files.
                 Select Case SaveAsTransparentToolStripMenuItem.Checked
                     Case True
-                        Dim TmpString As String = IO.Path.GetTempPath & "\TMPL022.png"
+                        Dim TmpString As String = IO.Path.Combine(IO.Path.GetTempPath, "TMPL022.png")
                         ' GetTempPath already ends with a backslash; this collapses the doubled
                         ' separator.
                         TmpString = Replace(TmpString, "\\", "\")

@@ -15,7 +15,7 @@ Partial Public Class frmMain
         On Error Resume Next
         If My.Computer.Clipboard.ContainsImage Then
             Dim cBitMap As New Bitmap(My.Computer.Clipboard.GetImage)
-            Dim FileTemp As String = Path.GetTempPath() & "\XCDGFT.dat"
+            Dim FileTemp As String = Path.Combine(Path.GetTempPath(), "XCDGFT.dat")
             Dim fExist As Boolean = File.Exists(FileTemp)
             If fExist = AllowOnce Then File.Delete(FileTemp)
             Select Case Guardian.ApplicationProvide
@@ -53,7 +53,7 @@ Partial Public Class frmMain
         ElseIf My.Computer.Clipboard.ContainsFileDropList Then
             Dim oDropOBJ As Specialized.StringCollection = My.Computer.Clipboard.GetFileDropList()
             Dim oDolEnum As Specialized.StringEnumerator = oDropOBJ.GetEnumerator()
-            While oDolEnum.MoveNext
+            While oDolEnum IsNot Nothing AndAlso oDolEnum.MoveNext
                 Dim cFile As String = oDolEnum.Current
                 Dim fExists As Boolean = File.Exists(cFile)
                 If fExists <> AllowOnce Then Continue While
@@ -90,7 +90,7 @@ Partial Public Class frmMain
                 Dim cBitMap As New Bitmap(cFile)
                 ' Every dropped file reuses the same temp file, which is cleared before each save.
                 ' Each file is loaded through GuideImage before the next one overwrites it.
-                Dim FileTemp As String = Path.GetTempPath() & "\XCDGFT.dat"
+                Dim FileTemp As String = Path.Combine(Path.GetTempPath(), "XCDGFT.dat")
                 Dim fExist As Boolean = File.Exists(FileTemp)
                 If fExist <> AllowOnce Then
                 Else

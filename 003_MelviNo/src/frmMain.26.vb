@@ -234,25 +234,25 @@ Partial Public Class frmMain
         gr = Graphics.FromImage(NewBmp) : Guardian.DrawWatermark(gr, NewBmp.Width, NewBmp.Height, Guardian.WatermarkCode)
         Bmp = NewBmp
 
-        Dim WallFolder As String = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\CalvaVex Creative Studio\"
+        Dim WallFolder As String = Path.Combine(System.Environment.GetFolderPath(Environment.SpecialFolder.Personal), "CalvaVex Creative Studio")
         ' Collapses a doubled separator when the special folder path already ends in one.
         WallFolder = Replace(WallFolder, "\\", "\") : Select Case Directory.Exists(WallFolder)
             Case Is = True
             Case Else : Directory.CreateDirectory(WallFolder)
         End Select
 
-        Dim WallName As String = WallFolder & "CalvaVex Wallpaper.bmp" : Select Case File.Exists(WallName)
+        Dim WallName As String = Path.Combine(WallFolder, "CalvaVex Wallpaper.bmp") : Select Case File.Exists(WallName)
             Case Is = True : File.Delete(WallName)
         End Select : Bmp.Save(WallName, System.Drawing.Imaging.ImageFormat.Bmp)
         Select Case File.Exists(WallName)
             Case Is = True
             Case Else
-                WallFolder = System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Beldanix\Creative Studio\"
+                WallFolder = Path.Combine(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Beldanix", "Creative Studio")
                 WallFolder = Replace(WallFolder, "\\", "\") : Select Case Directory.Exists(WallFolder)
                     Case Is = True
                     Case Else : Directory.CreateDirectory(WallFolder)
                 End Select
-                WallName = WallFolder & "CalvaVex Wallpaper.bmp" : Select Case File.Exists(WallName)
+                WallName = Path.Combine(WallFolder, "CalvaVex Wallpaper.bmp") : Select Case File.Exists(WallName)
                     Case Is = True : File.Delete(WallName)
                 End Select
         End Select : Bmp.Save(WallName, System.Drawing.Imaging.ImageFormat.Bmp)

@@ -401,7 +401,7 @@ Partial Public Class frmMain
                 ' a file chosen in the dialog. The old file is deleted first, so the existence
                 ' check after Save only passes if this save wrote it. Texture paste uses the same
                 ' file name.
-                Dim btx As String = IO.Path.GetTempPath & "\XCDGFT.dat"
+                Dim btx As String = IO.Path.Combine(IO.Path.GetTempPath, "XCDGFT.dat")
                 Select Case IO.File.Exists(btx)
                     Case True
                         IO.File.Delete(btx)
@@ -653,7 +653,7 @@ Partial Public Class frmMain
         Select Case My.Computer.Clipboard.ContainsImage
             Case True
                 Dim img As New Bitmap(My.Computer.Clipboard.GetImage())
-                Dim btx As String = IO.Path.GetTempPath & "\XCDGFT.dat"
+                Dim btx As String = IO.Path.Combine(IO.Path.GetTempPath, "XCDGFT.dat")
                 Select Case IO.File.Exists(btx)
                     Case True
                         IO.File.Delete(btx)

@@ -192,17 +192,13 @@ Partial Public Class frmMain
     Private Sub GetScreenPixel()
         On Error Resume Next
         Dim xPoint As System.Drawing.Point = System.Windows.Forms.Cursor.Position
-        Dim intDesktopDC As IntPtr = GetDesktopWindow()
-        Dim intWindowDC As IntPtr = GetWindowDC(intDesktopDC)
-        Dim lngRGB As Int32 = GetPixel(intWindowDC, xPoint.X, xPoint.Y)
-        Dim sysclr As System.Drawing.Color = System.Drawing.Color.FromArgb(lngRGB)
-        ' GetPixel returns a COLORREF laid out as 0x00BBGGRR, but FromArgb(Int32) reads
-        ' 0xAARRGGBB, so red and blue arrive swapped and alpha is 0. Swapping them back with the
-        ' three-argument FromArgb gives an opaque colour: a pure red pixel, 0x000000FF, reads as
-        ' B=255 and becomes A 255, R 255, G 0, B 0.
-        ColorOfPoint = New Pen(Color.FromArgb(sysclr.B, sysclr.G, sysclr.R))
-        ' The DC must be released on every call; this runs every 20 ms while picking.
-        ReleaseDC(intDesktopDC, intWindowDC)
+        ' The screen pixel under the cursor is copied into a 1 x 1 bitmap and read from there.
+        Using ScreenPixel As New Bitmap(1, 1)
+            Using ScreenGraphics As Graphics = Graphics.FromImage(ScreenPixel)
+                ScreenGraphics.CopyFromScreen(xPoint, Point.Empty, New Size(1, 1))
+            End Using
+            ColorOfPoint = New Pen(ScreenPixel.GetPixel(0, 0))
+        End Using
     End Sub
 
     Private Sub TmPixel_Tick(sender As Object, e As EventArgs) Handles TmPixel.Tick

@@ -137,13 +137,13 @@ Deb:
     End Sub
     Private Sub AD07ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AD07ToolStripMenuItem.Click
         On Error Resume Next
-        Dim WMF_IMGOf As String = Application.StartupPath + "\Clipart"
+        Dim WMF_IMGOf As String = Path.Combine(Application.StartupPath, "Clipart")
         Dim DirCount As String
         ' Only subfolders are searched, so WMF files lying directly in Clipart are not converted.
         For Each foundDir As String In Directory.GetDirectories(WMF_IMGOf, "*.*", SearchOption.AllDirectories)
             ' A three-letter pattern such as "*.wmf" also matches longer extensions that start
             ' with "wmf", so the Right check below keeps exact ".wmf" files only.
-            For Each foundFile As String In Directory.GetFiles(foundDir + "\", "*.wmf", SearchOption.AllDirectories)
+            For Each foundFile As String In Directory.GetFiles(foundDir, "*.wmf", SearchOption.AllDirectories)
                 Select Case Microsoft.VisualBasic.Right(UCase(foundFile), 4)
                     Case UCase(".wmf")
                         DirCount = Path.GetFileName(foundFile)

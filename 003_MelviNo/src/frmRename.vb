@@ -111,7 +111,7 @@ Or ControlStyles.DoubleBuffer, True)
     End Sub
     Private Sub TryRename()
         On Error Resume Next
-        Dim pa As String = Path.GetDirectoryName(FileName) & "\"
+        Dim pa As String = Path.GetDirectoryName(FileName) & Path.DirectorySeparatorChar
         ' For a file in a drive root, GetDirectoryName already ends in "\", so the added "\" would
         ' double it.
         pa = Replace(pa, "\\", "\")

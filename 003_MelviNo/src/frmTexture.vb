@@ -291,7 +291,7 @@ Public Class frmTexture
 
         ' The same file name in the temp folder is reused on every run. It is deleted first, so
         ' the existence check after Save reflects this run.
-        Yota4 = String.Concat(IO.Path.GetTempPath, "\XCDGFT.dat")
+        Yota4 = IO.Path.Combine(IO.Path.GetTempPath, "XCDGFT.dat")
 
         If IO.File.Exists(Yota4) = True Then
 

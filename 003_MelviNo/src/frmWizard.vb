@@ -641,7 +641,7 @@ Public Class frmWizard
         Cursor.Current = Cursors.WaitCursor
         ' The collection is cleared first so a repeated search does not add duplicate keys.
         WizardBase.Clear()
-        Dim Path As String = Application.StartupPath & "\Templates\Wizard\"
+        Dim Path As String = IO.Path.Combine(Application.StartupPath, "Templates", "Wizard")
         Dim FileArray As String()
         Dim Counter As Integer = 0
         FileArray = IO.Directory.GetFiles(Path, "*.png", IO.SearchOption.TopDirectoryOnly)
