@@ -15,7 +15,7 @@ Public Class StudioEventsTests
     End Property
 
     ' Turns the message loop (so the studio's timers tick) until the condition holds or 5 s pass.
-    Private Shared Function WaitFor(Condition As Func(Of Boolean)) As Boolean
+    Friend Shared Function WaitFor(Condition As Func(Of Boolean)) As Boolean
         Dim Until As DateTime = DateTime.Now.AddSeconds(5)
         Do While Not Condition() AndAlso DateTime.Now < Until
             Application.DoEvents()
