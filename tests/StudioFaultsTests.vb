@@ -157,4 +157,21 @@ Public Class StudioFaultsTests
         MelviNo.Guardian.ChangesOf = False
     End Sub
 
+    <Fact>
+    Public Sub AFreehandStrokeStaysWhereItWasDrawn()
+        Dim F As MelviNo.frmMain = Studio
+        StartWith("")
+        MelviNo.Guardian.SelectedOf = -1
+        F.UShape1.FreehandAddToolStripMenuItem.PerformClick()
+        Assert.True(StudioEventsTests.WaitFor(Function() Not F.TmTech.Enabled))
+        ' Pressed at (100,100), dragged through (150,100) and released at (200,150) on the board.
+        For Each StepOf As String In {"OnMouseDown 100 100", "OnMouseMove 150 100", "OnMouseMove 200 150", "OnMouseUp 200 150"}
+            Dim Part() As String = Split(StepOf)
+            GetType(Control).GetMethod(Part(0), BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(F.pDRAW, {New MouseEventArgs(MouseButtons.Left, 1, CInt(Part(1)), CInt(Part(2)), 0)})
+        Next
+        Assert.Equal("100,100,150,100#150,100,200,150#200,150,200,150#", Record(MelviNo.Guardian.ObjectBase.Count - 1)(12))
+        MelviNo.Guardian.SelectedOf = -1
+        MelviNo.Guardian.ChangesOf = False
+    End Sub
+
 End Class

@@ -540,9 +540,10 @@ Partial Module Guardian
                         frmMain.PCWRT.Image = Nothing
                 End Select
 
-            ' With no settings file, only the ruler, page and menu defaults are applied. No file
-            ' is written here.
+            ' With no settings file, only the ruler, page, edge and menu defaults are applied. No
+            ' file is written here.
             Case Else
+                EdgeSet(EdgeName)
                 ' Set default Menu
                 frmMain.RulerIndex = 1
                 frmMain.RulerShow(frmMain.RulerIndex)

@@ -65,8 +65,8 @@ Partial Public Class frmMain
     ''' 0 is mouse down, 1 move, 2 up, 3 Open File (locks the stroke), 4 drag a point, 5 delete, 6
     ''' add and 7 copy. The stroke is kept in field 12 as segments "x1,y1,x2,y2" joined by '#'.
     ''' Field 13 set to "1" marks it locked. The first item of field 10 picks the mode: "1000" is
-    ''' live freehand and "1010" is click to click. Returns True only from an unlocked mouse down or
-    ''' move; every other path returns False.
+    ''' live freehand and "1010" is click to click. Returns True only from an unlocked mouse down,
+    ''' move or up; every other path returns False.
     ''' </summary>
     Public Function DrawingFreehand(ByVal CodeOf As Integer, ByVal xOf As Integer, ByVal yOf As Integer)
         ' With On Error Resume Next a failing statement is skipped, not raised. An out-of-range
@@ -318,6 +318,7 @@ Partial Public Class frmMain
                                             Case "1"
 
                                             Case Else
+                                                tmpBoolean = True
 
                                                 If UShape1.FreehandGridfitToolStripMenuItem.Checked = True Then
                                                     MultiX = Math.Round(xOf / Guardian.GridWidth)

@@ -352,12 +352,12 @@ Deb:
     Private Sub PZOOM_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles PZOOM.DragDrop
         On Error Resume Next
         Dim xZoomV, yZoomV As Integer
-        ' Converts the pointer to drawing coordinates: with ZoomValue 2, xZoom 100, ZoomX 40 and
-        ' ZoomHorizontal 20, x is 50 + 20 + 10 = 80. The pointer part is the position stored at
-        ' the last left mouse-down, not the drop point.
+        ' Converts the drop point to drawing coordinates: with ZoomValue 2, xZoom 100, the drop at
+        ' box x 40 and ZoomHorizontal 20, x is 50 + 20 + 10 = 80. e.X and e.Y are screen points.
+        Dim DropAt As Point = PZOOM.PointToClient(New Point(e.X, e.Y))
         xZoomV = CInt(xZoom / ZoomValue) : yZoomV = CInt(yZoom / ZoomValue)
-        xZoomV += (ZoomX / ZoomValue) + (ZoomHorizontal / ZoomValue)
-        yZoomV += (ZoomY / ZoomValue) + (ZoomVertical / ZoomValue)
+        xZoomV += (DropAt.X / ZoomValue) + (ZoomHorizontal / ZoomValue)
+        yZoomV += (DropAt.Y / ZoomValue) + (ZoomVertical / ZoomValue)
         Application.DoEvents()
         DragDropObject(sender, e, xZoomV, yZoomV)
         Application.DoEvents()
@@ -365,10 +365,11 @@ Deb:
     Private Sub PZOOM_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles PZOOM.DragEnter
         On Error Resume Next
         Dim xZoomV, yZoomV As Integer
-        ' Same conversion as DragDrop, using the last stored mouse-down position.
+        ' Same conversion as DragDrop, from the point where the drag enters the box.
+        Dim DropAt As Point = PZOOM.PointToClient(New Point(e.X, e.Y))
         xZoomV = CInt(xZoom / ZoomValue) : yZoomV = CInt(yZoom / ZoomValue)
-        xZoomV += (ZoomX / ZoomValue) + (ZoomHorizontal / ZoomValue)
-        yZoomV += (ZoomY / ZoomValue) + (ZoomVertical / ZoomValue)
+        xZoomV += (DropAt.X / ZoomValue) + (ZoomHorizontal / ZoomValue)
+        yZoomV += (DropAt.Y / ZoomValue) + (ZoomVertical / ZoomValue)
         Application.DoEvents()
         DragEnterObject(sender, e, xZoomV, yZoomV)
         Application.DoEvents()
@@ -385,8 +386,8 @@ Deb:
         Dim xZoomV, yZoomV As Integer
         Select Case e.Button
             Case Windows.Forms.MouseButtons.Left
-                ' The press position is stored before the corner check, so the drag handlers use
-                ' it even when the corner button was hit.
+                ' The press position is stored before the corner check, even when the corner
+                ' button was hit.
                 ZoomX = e.X : ZoomY = e.Y
                 Select Case e.X
                     ' A press in the 5 to 20 pixel square at the top-left corner starts zooming

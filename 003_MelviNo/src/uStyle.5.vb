@@ -502,6 +502,9 @@ Partial Public Class uStyle
         End Select
         ' A pattern must already be selected. Choosing None leaves index 0 and stops here.
         If Guardian.TextureCodeIndex = 0 Then Exit Sub
+        ' The pattern's picture is one the user chooses; Cancel leaves everything as it was.
+        Dim DilOpen As New OpenFileDialog With {.CheckFileExists = True, .Filter = "Image Files|*.ico;*.jpg;*.gif;*.bmp;*.png;*.jpeg;*.tif;*.wmf"}
+        If DilOpen.ShowDialog <> DialogResult.OK Then Exit Sub
         NoneTextureToolStripMenuItem.Checked = False
         CircleTextureToolStripMenuItem.Checked = False
         SquareTextureToolStripMenuItem.Checked = False
@@ -512,7 +515,7 @@ Partial Public Class uStyle
         ' CheckTextureTool then returns False.
         Guardian.TextureCodeIndex = 999
 
-        Dim StreamIn As New Bitmap("C:\Users\Designer\Desktop\000.png")
+        Dim StreamIn As New Bitmap(DilOpen.FileName)
         Dim CoEff As New Bitmap32(StreamIn)
         CoEff.AdjustBrightness(-1)
         ' The colour components are scaled into the 0 to 1 range. For example, R = 128 gives about
@@ -526,7 +529,7 @@ Partial Public Class uStyle
         
         ' The temp file is removed first so that the insert below only ever reads the image saved
         ' now.
-        Dim FileSTR As String = Path.GetTempPath & "\XCDGFT.dat"
+        Dim FileSTR As String = Path.Combine(Path.GetTempPath, "XCDGFT.dat")
         Dim FileEX As Boolean = File.Exists(FileSTR)
         ' A True Boolean compares equal to -1 in VB, so this test passes when the file exists.
         If FileEX = -1 Then
