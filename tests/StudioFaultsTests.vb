@@ -139,19 +139,20 @@ Public Class StudioFaultsTests
         MelviNo.Guardian.ChangesOf = False
     End Sub
 
-    <Fact>
-    Public Sub AFreehandWithoutPointsYetIsDrawn()
+    ' Freehand > Add on an empty board, then the redraw it starts runs to its end.
+    Private Shared Function AddFreehand() As MelviNo.frmMain
         Dim F As MelviNo.frmMain = Studio
         StartWith("")
         MelviNo.Guardian.SelectedOf = -1
         F.UShape1.FreehandAddToolStripMenuItem.PerformClick()
+        Assert.True(StudioEventsTests.WaitFor(Function() Not F.TmTech.Enabled))
+        Return F
+    End Function
+
+    <Fact>
+    Public Sub AFreehandWithoutPointsYetIsDrawn()
         ' The redraw the add starts runs through the new drawing, which has no points yet.
-        Dim Until As DateTime = DateTime.Now.AddSeconds(5)
-        Do While F.TmTech.Enabled AndAlso DateTime.Now < Until
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-        Assert.False(F.TmTech.Enabled)
+        AddFreehand()
         Assert.Equal({"700", MelviNo.Guardian.ObjectBase.Count.ToString()}, {Record(MelviNo.Guardian.ObjectBase.Count - 1)(2), MelviNo.Guardian.PointBase.Count.ToString()})
         MelviNo.Guardian.SelectedOf = -1
         MelviNo.Guardian.ChangesOf = False
@@ -159,11 +160,7 @@ Public Class StudioFaultsTests
 
     <Fact>
     Public Sub AFreehandStrokeStaysWhereItWasDrawn()
-        Dim F As MelviNo.frmMain = Studio
-        StartWith("")
-        MelviNo.Guardian.SelectedOf = -1
-        F.UShape1.FreehandAddToolStripMenuItem.PerformClick()
-        Assert.True(StudioEventsTests.WaitFor(Function() Not F.TmTech.Enabled))
+        Dim F As MelviNo.frmMain = AddFreehand()
         ' Pressed at (100,100), dragged through (150,100) and released at (200,150) on the board.
         For Each StepOf As String In {"OnMouseDown 100 100", "OnMouseMove 150 100", "OnMouseMove 200 150", "OnMouseUp 200 150"}
             Dim Part() As String = Split(StepOf)

@@ -386,9 +386,6 @@ Deb:
         Dim xZoomV, yZoomV As Integer
         Select Case e.Button
             Case Windows.Forms.MouseButtons.Left
-                ' The press position is stored before the corner check, even when the corner
-                ' button was hit.
-                ZoomX = e.X : ZoomY = e.Y
                 Select Case e.X
                     ' A press in the 5 to 20 pixel square at the top-left corner starts zooming
                     ' and returns early, so no navigation or focus happens.

@@ -47,9 +47,6 @@ Partial Public Class frmMain
         Select Case e.Button
             Case Windows.Forms.MouseButtons.Left
 
-                ZoomX = e.X
-                ZoomY = e.Y
-
                 ' Converts a panel position to a page position: (view origin + mouse + scroll
                 ' offset) / zoom, rounded in steps. E.g. xZoom 400, e.X 60, ZoomHorizontal 20 at
                 ' zoom 2 gives 200 + 30 + 10 = 240.
@@ -75,9 +72,6 @@ Partial Public Class frmMain
 
         Select Case e.Button
             Case Windows.Forms.MouseButtons.Left
-
-                ZoomX = e.X
-                ZoomY = e.Y
 
                 Dim xx As Integer = CInt(xZoom / ZoomValue)
                 Dim yy As Integer = CInt(yZoom / ZoomValue)

@@ -554,8 +554,6 @@ Partial Public Class frmMain
     Private ZoomWorking As Boolean
     Private ZoomVertical As Integer
     Private ZoomHorizontal As Integer
-    Private ZoomX As Integer
-    Private ZoomY As Integer
 
 #End Region
 
