@@ -70,8 +70,9 @@ Public Class Fusion
         End Select
 
         ' LongString has to be emptied first because TryStructure only ever appends to it.
-        ' GeneratorOf is not reset, so it keeps its earlier value when the new file has no
+        ' GeneratorOf is reset as well, so it stays empty when the new file has no
         ' comment.
+        GeneratorOf = ""
         TitelOf = ""
         SvgWidth = "0"
         SvgHeight = "0"
@@ -316,7 +317,7 @@ Public Class Fusion
         Select Case ReedOf.Contains("<" & "rect")
             Case True
                 AR = Split(ReedOf, "<" & "rect")
-                For SRI As Long = 0 To UBound(AR)
+                For SRI As Long = 1 To UBound(AR)
                     Dim SRString As String = AR(SRI)
 
                     Select Case SRString.Contains("width")
@@ -409,6 +410,12 @@ Public Class Fusion
                 AR = Split(ReedOf, "<" & "line")
                 For SRI As Long = 0 To UBound(AR)
                     Dim SRString As String = AR(SRI)
+
+                    ' A piece that continues a longer tag name, such as linearGradient, is not a line.
+                    Select Case Left(SRString, 1) Like "[A-Za-z]"
+                        Case True
+                            Continue For
+                    End Select
 
                     Select Case SRString.Contains("x1")
 
@@ -675,7 +682,7 @@ Public Class Fusion
 
             ' For example, fill=#FF0000 gives the field fill:#ff0000=ARGB:255,255,0,0. A fill of
             ' none is written as black, so it cannot be told apart from an explicit black fill.
-            Select Case LCase(SRString).Contains(LCase("fill"))
+            Select Case Replace(LCase(SRString), LCase("fill-"), "").Contains(LCase("fill"))
                 Case True
                     AR2 = Split(LCase(SRString), LCase("fill"))
                     AR2(1) = FixString(AR2(1))
@@ -692,7 +699,7 @@ Public Class Fusion
                     LongString = LongString & "fill:" & AR2(1) & "=ARGB:" & HtmlToColor(AR2(1)) & vbTab
             End Select
 
-            Select Case LCase(SRString).Contains(LCase("stroke"))
+            Select Case Replace(LCase(SRString), LCase("stroke-"), "").Contains(LCase("stroke"))
                 Case True
                     ' Tokens containing stroke-width are left to the next branch, so they are not
                     ' also read as a stroke colour.
@@ -724,7 +731,7 @@ Public Class Fusion
             ' gives x1:10=y1:20=x2:30=y2:40.
             Select Case LCase(SRString).Contains(LCase("<" & "polyline"))
                 Case False
-                    Select Case LCase(SRString).Contains(LCase("line"))
+                    Select Case LCase(SRString) = LCase("<" & "line")
                         Case True
                             AR2 = Split(LCase(NewString), LCase("x1"))
                             AR2(1) = FixString(AR2(1))
@@ -816,12 +823,12 @@ Public Class Fusion
                     Dim RY As String = ""
 
 
-                    ' The y value follows the same rule as x: rx and ry tokens are kept apart, and
-                    ' the last other token containing "y" wins.
+                    ' The y value is read from tokens starting with "y" or "ry": ry tokens are kept
+                    ' apart, and the last other token starting with "y" wins.
                     ARPX = Split(NewString, " ")
                     For PSI = 0 To UBound(ARPX)
 
-                        Select Case LCase(ARPX(PSI)).Contains(LCase("y"))
+                        Select Case LCase(ARPX(PSI)).StartsWith(LCase("y")) OrElse LCase(ARPX(PSI)).StartsWith(LCase("ry"))
                             Case True
 
                                 Select Case LCase(ARPX(PSI)).Contains(LCase("ry"))
@@ -974,11 +981,11 @@ Public Class Fusion
                     Dim FontSize As String = "12"
                     Select Case LCase(NewString).Contains(LCase("font-size"))
                         Case True
-                            ' Takes everything after font-size up to the next ">". The result is a
-                            ' plain number only when font-size is the last attribute before ">".
-                            ' For example, font-size=14 fill=red gives "14 fillred".
+                            ' Takes the first word after font-size, up to the next ">" or space.
+                            ' For example, font-size=14 fill=red gives "14".
                             AR2 = Split(LCase(StructureOf), LCase("font-size"))
                             AR2 = Split(AR2(1), LCase(">"))
+                            AR2 = Split(FixString(AR2(0)), " ")
                             FontSize = FixString(AR2(0))
                     End Select
 
@@ -1046,7 +1053,8 @@ Public Class Fusion
 
                                     Select Case PathOf
                                         Case ""
-                                            LongString = ""
+                                            LongString = Left(LongString, Len(LongString) - Len("path" & vbTab))
+                                            Exit Sub
                                         Case Else
                                             LongString += "d:" & AddToPath(AR2(0)) & vbTab
                                     End Select
@@ -1186,7 +1194,8 @@ Public Class Fusion
         On Error Resume Next
         Dim Pen As New System.Drawing.Pen(System.Drawing.Color.FromArgb(255, 255, 255, 255))
         Pen.Color = System.Drawing.ColorTranslator.FromHtml(ColorStringOf)
-        Return Pen.Color.A & "," & Pen.Color.R & "," & Pen.Color.G & "," & Pen.Color.B
+        HtmlToColor = Pen.Color.A & "," & Pen.Color.R & "," & Pen.Color.G & "," & Pen.Color.B
+        Pen.Dispose()
     End Function
 
     ''' <summary>
