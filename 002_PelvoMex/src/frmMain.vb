@@ -115,12 +115,14 @@ Partial Public Class frmMain
         ' the form bottom.
         e.Graphics.DrawLine(NewPen, Me.lstFiles.Left - 5, Me.lstFiles.Top, Me.lstFiles.Left - 5, Me.Height - 115)
         e.Graphics.DrawLine(NewPen, 0, sender.Height - 100, sender.Width, sender.Height - 100)
+        NewPen.Dispose()
 
         ' Background
         NewPen = New Pen(Color.FromArgb(255, 240, 240, 240))
         ' Fills the light band behind the buttons, starting one pixel below the line at Height -
         ' 100.
         e.Graphics.FillRectangle(NewPen.Brush, 0, sender.Height - 99, sender.Width, sender.Height - 99)
+        NewPen.Dispose()
 
     End Sub
 
@@ -267,6 +269,8 @@ Partial Public Class frmMain
                     If Strings.Left(parts(0), 2) = "ST" Then parts(1) = StrConv(parts(1), VbStrConv.Lowercase)
 
                     ' Fix Name
+                    parts(1) = Replace(parts(1), LCase("CalvaVex Studio Viewer"), "CalvaVex Studio Viewer")
+                    parts(1) = Replace(parts(1), LCase("Studio Viewer"), "Studio Viewer")
                     parts(1) = Replace(parts(1), LCase("CalvaVex Creative Studio"), "CalvaVex Creative Studio")
                     parts(1) = Replace(parts(1), LCase("Creative Studio"), "Creative Studio")
                     parts(1) = Replace(parts(1), LCase("CalvaVex Creative"), "CalvaVex Creative")
@@ -274,8 +278,6 @@ Partial Public Class frmMain
                     parts(1) = Replace(parts(1), LCase("BELDANIX"), "BELDANIX")
                     parts(1) = Replace(parts(1), LCase("CalvaVex"), "CalvaVex")
                     parts(1) = Replace(parts(1), LCase("Brisanix Telrelix"), "Brisanix Telrelix")
-                    parts(1) = Replace(parts(1), LCase("CalvaVex Studio Viewer"), "CalvaVex Studio Viewer")
-                    parts(1) = Replace(parts(1), LCase("Studio Viewer"), "Studio Viewer")
 
                     ' Upper First Letter
                     parts(1) = UppercaseFirstLetter(parts(1))
@@ -452,7 +454,10 @@ Partial Public Class frmMain
                                 ' previous image stays shown.
                                 Case Is > 2
                                     ' Set image
-                                    Dim NewBitmap As New Bitmap(Me.ImageSetStream(Vendor1(1), 0, 0))
+                                    Dim SetImage As Image = Me.ImageSetStream(Vendor1(1), 0, 0)
+                                    Dim NewBitmap As New Bitmap(SetImage)
+                                    SetImage.Dispose()
+                                    If ImageOf IsNot Nothing Then ImageOf.Dispose()
                                     ImageOf = NewBitmap
                             End Select
                         Case LCase("PreviewInside")
@@ -525,6 +530,7 @@ Partial Public Class frmMain
             End Select
 
             ' Memorystream
+            GSI.Dispose()
             MS.Dispose()
         End Using
 ZD0129: ' End Function
@@ -877,11 +883,12 @@ ZD0129: ' End Function
 
                         ' Select File
                         Select Case Vendor1
-                            ' File.Copy does not overwrite an existing target. After the copy, the
-                            ' viewer refers to the new file.
+                            ' File.Copy overwrites an existing target, which the dialog has
+                            ' confirmed; the project is not copied onto itself, which would empty
+                            ' it. After the copy, the viewer refers to the new file.
                             Case "xd4"
                                 ' Copy
-                                IO.File.Copy(Me.ProjectFileName, SaveFileDialog1.FileName)
+                                If LCase(IO.Path.GetFullPath(Replace(Me.ProjectFileName, "\", "/"))) <> LCase(IO.Path.GetFullPath(Replace(SaveFileDialog1.FileName, "\", "/"))) Then IO.File.Copy(Me.ProjectFileName, SaveFileDialog1.FileName, True)
                                 ProjectFileName = SaveFileDialog1.FileName
                         End Select
 
@@ -957,8 +964,8 @@ ZD0129: ' End Function
                 ' Select File
                 Select Case Vendor1
                     Case "exe"
-                        ' Copy
-                        IO.File.Copy(SaveFile, .FileName)
+                        ' Copy, overwriting a confirmed target, but not onto this file itself
+                        If LCase(IO.Path.GetFullPath(Replace(SaveFile, "\", "/"))) <> LCase(IO.Path.GetFullPath(Replace(.FileName, "\", "/"))) Then IO.File.Copy(SaveFile, .FileName, True)
                 End Select
 
                 System.Windows.Forms.Application.DoEvents()
@@ -991,7 +998,12 @@ ZD0129: ' End Function
         Me.PIMAGE.Invalidate()
 
         ' Load Files
-        Me.LoadAllFiles(Me.InputDirectory)
+        Select Case Me.InputDirectory
+            Case "None"
+                Me.LoadAllFiles(IO.Path.GetFullPath(Application.StartupPath) & "\")
+            Case Else
+                Me.LoadAllFiles(Me.InputDirectory)
+        End Select
 
     End Sub
 
@@ -1065,6 +1077,8 @@ ZD0129: ' End Function
 
                 ' Write
                 TextRenderer.DrawText(e.Graphics, Me.ST1120A, FontOf, New Rectangle(10, 10, sender.Width - 20, sender.Height - 20), PenOF.Color, FormatOf)
+                PenOF.Dispose()
+                FontOf.Dispose()
             Case Else
                 ' Size
                 Dim wwwImage2 As Integer = ImageOf.Width / 2
@@ -1084,7 +1098,9 @@ ZD0129: ' End Function
         End Select
 
         ' Defind Brush
+        BackOfBrush.Dispose()
         BackOfBrush = New Pen(Color.FromArgb(240, 240, 240))
+        BackOfBrush.Dispose()
 
     End Sub
 
