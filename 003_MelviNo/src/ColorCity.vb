@@ -90,6 +90,12 @@ Public Class ColorCity
 		Dim lgBrush As New Drawing2D.LinearGradientBrush(rect, Pencil.Color, PencilB.Color, Drawing2D.LinearGradientMode.Vertical)
 		NewGraph.FillPath(lgBrush, RoundPath)
 		RoundPath.Reset()
+		lgBrush.Dispose()
+		Pencil.Dispose()
+		PencilB.Dispose()
+		PencilB2.Dispose()
+		RoundPath.Dispose()
+		NewGraph.Dispose()
 		ButtonOf.BackgroundImage = NewImage
 	End Sub
 
