@@ -13,7 +13,7 @@ Partial Module Guardian
         If ColorOf.Color.R <> 0 Then Return ColorOf
         If ColorOf.Color.G <> 0 Then Return ColorOf
         If ColorOf.Color.B <> 0 Then Return ColorOf
-        Return New Pen(Color.FromArgb(ColorOf.Color.A, 1, 2, 3))
+        Return New Pen(Color.FromArgb(ColorOf.Color.A, 1, 2, 3), WidthOf)
     End Function
 
     Public Sub DrawWatermark(GraphicsOf As Graphics, wOf As Integer, hOf As Integer, CodeOf As Integer)
@@ -22,6 +22,7 @@ Partial Module Guardian
         Dim Z As Integer = 0
         Dim F As Font = New Font("Arial", 9, FontStyle.Regular, GraphicsUnit.Point)
         Dim C As Pen = New Pen(Color.FromArgb(100, 0, 0, 0))
+        Dim OwnC As Pen = C
         Dim O As String() = New String() {}
         Dim S1 As String = ""
         Dim S2 As String = ""
@@ -34,8 +35,8 @@ Partial Module Guardian
                     O = Split(WatermarkText, " ")
                     For X = 0 To UBound(O)
                         Select Case X
-                            ' Only the first four words are kept, and Z counts them. Both flag
-                            ' blocks add to Z, so with both flags set Z is twice the word count.
+                            ' Only the first four words are kept, and Z counts them. The project
+                            ' block recounts Z from zero, so both flags give the same count.
                             ' Values above 4 fall to the whole-text case.
                             Case 0 : S1 = O(X) : Z = Z + 1
                             Case 1 : S2 = O(X) : Z = Z + 1
@@ -47,7 +48,7 @@ Partial Module Guardian
             End Select
             Select Case WatermarkProject
                 Case True
-                    O = Split(WatermarkText, " ")
+                    O = Split(WatermarkText, " ") : Z = 0
                     For X = 0 To UBound(O)
                         Select Case X
                             Case 0 : S1 = O(X) : Z = Z + 1
@@ -68,7 +69,7 @@ Partial Module Guardian
 
         ' W is set only by a branch above. When none of them ran, nothing is drawn and the cursor
         ' is left unchanged.
-        If W <> 1 Then Exit Sub
+        If W <> 1 Then F.Dispose() : OwnC.Dispose() : Exit Sub
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
         GraphicsOf.SmoothingMode = SmoothingMode.AntiAlias
         GraphicsOf.TextRenderingHint = TextRenderingHint.ClearTypeGridFit
@@ -139,7 +140,7 @@ Partial Module Guardian
                     Dim PSplit As String() = Split(GraphicsTextMeasure(S), "|")
                     Dim PixelW As Integer = PSplit(0)
                     Dim PixelH As Integer = PSplit(1)
-                    Path.AddString(S, New FontFamily(F.Name), F.Style, F.Size, New Rectangle(InitWidth + inc, X - 50 + F.Size, PixelW + 10, PixelH + 2), SF)
+                    Path.AddString(S, F.FontFamily, F.Style, F.Size, New Rectangle(InitWidth + inc, X - 50 + F.Size, PixelW + 10, PixelH + 2), SF)
                 Next
                 ' The whole path turns -30 degrees about the page centre after all the text is
                 ' added. The 200-pixel margin beyond each edge leaves text in the corners after
@@ -147,8 +148,11 @@ Partial Module Guardian
                 Matr.RotateAt(-30, New PointF((wOf / 2), (hOf / 2)), MatrixOrder.Append)
                 Path.Transform(Matr)
                 GraphicsOf.FillPath(C.Brush, Path)
+                Path.Dispose() : SF.Dispose() : Matr.Dispose()
         End Select
         System.Windows.Forms.Cursor.Current = Cursors.Default
+        F.Dispose() : OwnC.Dispose()
+        If C IsNot OwnC AndAlso C IsNot WatermarkColor Then C.Dispose()
     End Sub
 
     Private Sub DrawControlTextBox(GraphicsOf As Graphics, StringOf As String)
@@ -170,8 +174,8 @@ Partial Module Guardian
         Select Case DontPrintZeroValues
             Case True
                 Select Case ctrol.Text
-                    Case "" : Exit Sub
-                    Case "p * 0" : Exit Sub
+                    Case "" : CT01A.Dispose() : CT01B.Dispose() : CT01C.Dispose() : frnt.Dispose() : Exit Sub
+                    Case "p * 0" : CT01A.Dispose() : CT01B.Dispose() : CT01C.Dispose() : frnt.Dispose() : Exit Sub
                 End Select
         End Select
 
@@ -216,6 +220,7 @@ Partial Module Guardian
                     DrawRoundRectangle(GraphicsOf, False, False, CT01B, rBMP.X, rBMP.Y, rBMP.Width, rBMP.Height, RoundOf)
             End Select
         End If
+        CT01A.Dispose() : CT01B.Dispose() : CT01C.Dispose() : frnt.Dispose() : sformOne.Dispose()
     End Sub
 
     Private Sub DrawControlCheckBox(GraphicsOf As Graphics, StringOf As String)
@@ -251,7 +256,10 @@ Partial Module Guardian
             DrawRoundRectangle(GraphicsOf, False, False, CT01B, rBMP.X, rBMP.Y, rBMP.Width, rBMP.Height, RoundOf)
         End If
         Select Case ctrol.Checked
-            Case True : GraphicsOf.DrawImage(My.Resources.XF02A.ToBitmap, ctrol.Left - 1, ctrol.Top + 1)
+            Case True
+                Dim CheckOf As Bitmap = My.Resources.XF02A.ToBitmap
+                GraphicsOf.DrawImage(CheckOf, ctrol.Left - 1, ctrol.Top + 1)
+                CheckOf.Dispose()
         End Select
     End Sub
 
