@@ -123,7 +123,7 @@ Partial Module Guardian
                         Select Case SmoothType
                             Case 3, 4, 5
                             Case Else
-                                ShadowSetup(GraphicsOf, PathOf, True, xOf, yOf, wOf, hOf, ShadowColor, CommandOf, RotationOf, ShearCode, 0)
+                                ShadowSetup(GraphicsOf, AngularObject.GraphicsPathOf, True, xOf, yOf, wOf, hOf, ShadowColor, CommandOf, RotationOf, ShearCode, 0)
                         End Select
                     End If
                 End If
@@ -241,18 +241,21 @@ Partial Module Guardian
                 End Select
 
                 ' For smooth types 3 to 5 the shadow is drawn over the fill. Unlike the earlier
-                ' pass, this one runs even when Implantation is True. It receives PathOf, the
-                ' caller's guide path, rather than the text outline.
+                ' pass, this one runs even when Implantation is True.
                 If BlendType <> 0 Then
                     Select Case SmoothType
                         Case 3, 4, 5
-                            ShadowSetup(GraphicsOf, PathOf, False, xOf, yOf, wOf, hOf, ShadowColor, CommandOf, RotationOf, ShearCode, 0)
+                            ShadowSetup(GraphicsOf, AngularObject.GraphicsPathOf, False, xOf, yOf, wOf, hOf, ShadowColor, CommandOf, RotationOf, ShearCode, 0)
                     End Select
                 End If
 
                 ' Clears Fusion's outline once it has been drawn; PathOf is not reset.
                 AngularObject.GraphicsPathOf.Reset()
                 Matrix.Reset()
+                ColorBrush.Dispose()
+                Matrix.Dispose()
+                MyFont.Dispose()
+                AngularObject.GraphicsPathOf.Dispose()
             End If
         Catch ex As Exception
         End Try
@@ -293,7 +296,8 @@ Partial Module Guardian
                 strText = ""
             End If
 
-            Dim strFont As New Font(New FontFamily(SubjectOf), SizeOf, StyleOf)
+            Dim strFamily As New FontFamily(SubjectOf)
+            Dim strFont As New Font(strFamily, SizeOf, StyleOf)
 
             ' Each tile advances by the measured size of the whole string, which includes
             ' MeasureString's padding.
@@ -313,7 +317,7 @@ Partial Module Guardian
             For x As Integer = xOf To xOf + rectArea
 
                 'add string path
-                PathObject.AddString(strText, New FontFamily(SubjectOf), StyleOf, SizeOf, New Point(calulatedX, calulatedY), sFormat)
+                PathObject.AddString(strText, strFamily, StyleOf, SizeOf, New Point(calulatedX, calulatedY), sFormat)
                 'calulate next string X position
                 calulatedX = CInt(calulatedX + width)
 
@@ -358,6 +362,11 @@ Partial Module Guardian
             End Select
             PathObject.Transform(Matrix)
             GraphicsOf.FillPath(ColorOf, PathObject)
+            Matrix.Dispose()
+            PathObject.Dispose()
+            sFormat.Dispose()
+            strFont.Dispose()
+            strFamily.Dispose()
 
         Catch ex As Exception
         End Try
@@ -533,6 +542,8 @@ Partial Module Guardian
                     End Select
                 End If
                 Matrix.Reset()
+                ColorBrush.Dispose()
+                Matrix.Dispose()
             End If
         Catch ex As Exception
         End Try
