@@ -209,7 +209,6 @@ Partial Module Guardian
                         Select Case TextureObject
                             Case "0"
                                 GraphicsOf.FillPath(Brusher, PathOf)
-                                GraphicsOf.FillPath(Brusher, PathOf)
                                 SmoothEffect(GraphicsOf, PathOf, System.Drawing.Pens.Transparent, xColor.SmoothColor, GlowEdge, SmoothEdge, SoftenEdge) '-> Smooth and Soften Edge
                             Case Else
                                 DrawTexture(GraphicsOf, PathOf, TextureObject, RotationOf) '-> Draw Texture
@@ -241,6 +240,7 @@ Partial Module Guardian
     Public Sub DrawShapesSurround(ByVal GraphicsOf As Graphics, ByVal AsPrinter As Boolean)
         Try
             Dim ObjectCells() As String
+            Dim LastFrame As System.Drawing.Pen = Nothing
             For Each A As Object In ObjectBase
                 ObjectCells = Split(A, "|")
 
@@ -282,6 +282,8 @@ Partial Module Guardian
                                         ObjectCells(33), ObjectCells(17))
                                     ' Object types 9000 and 9001 never get a band.
                                     Case "9000", "9001"
+                                        ObjectGraphics.Dispose()
+                                        RotateMatrix.Dispose()
                                         Continue For
                                     Case Else
                                         CalvaVexFusion.ShapesUniverse(ObjectCells(2), ObjectGraphics, xOf, yOf, wOf, hOf, ObjectCells(10))
@@ -294,9 +296,11 @@ Partial Module Guardian
                                 'Reflect Horiz/Vert
                                 Select Case ReflectNo
                                     Case 1
+                                        RotateMatrix.Dispose()
                                         RotateMatrix = New Drawing2D.Matrix(1, 0, 0, -1, 0, ObjectGraphics.GetBounds.Y + ObjectGraphics.GetBounds.Height)
                                         RotateMatrix.Translate(0, ObjectGraphics.GetBounds.Y, Drawing2D.MatrixOrder.Append)
                                     Case 2
+                                        RotateMatrix.Dispose()
                                         RotateMatrix = New Drawing2D.Matrix(-1, 0, 0, 1, ObjectGraphics.GetBounds.X + ObjectGraphics.GetBounds.Width, 0)
                                         RotateMatrix.Translate(ObjectGraphics.GetBounds.X, 0, Drawing2D.MatrixOrder.Append)
                                     Case 0
@@ -336,6 +340,8 @@ Partial Module Guardian
                                 ObjectGraphics.Transform(RotateMatrix)
 
                                 xColor.ObjectFrame = New System.Drawing.Pen(ToColor(ObjectCells(47)).Color, ToColor(ObjectCells(47)).Width)
+                                If Not LastFrame Is Nothing Then LastFrame.Dispose()
+                                LastFrame = xColor.ObjectFrame
                                 ClusterPieces = Split(ObjectCells(19), "/")
                                 ' FromArgb throws if any of the four pieces falls outside 0-255.
                                 ' The width adds the frame width, so an extra of 4 over a 2-wide
@@ -350,6 +356,9 @@ Partial Module Guardian
                                 GraphicsOf.DrawPath(SurroundColor, ObjectGraphics)
                                 ObjectGraphics.Reset()
                                 RotateMatrix.Reset()
+                                SurroundColor.Dispose()
+                                ObjectGraphics.Dispose()
+                                RotateMatrix.Dispose()
                         End Select
                 End Select
             Next
@@ -383,6 +392,7 @@ Partial Module Guardian
             Dim ShadowPath As New Drawing2D.GraphicsPath(Drawing2D.FillMode.Alternate)
             ' The clone replaces the new path, so the shadow keeps PathOf's fill mode and not
             ' Alternate. PathOf itself is never changed here.
+            ShadowPath.Dispose()
             ShadowPath = CType(PathOf.Clone, Drawing2D.GraphicsPath)
 
             If Not FlattenValue = "0" Then
@@ -393,9 +403,11 @@ Partial Module Guardian
                 Case True
                     Select Case ReflectNo
                         Case 1
+                            ShadowMatrix.Dispose()
                             ShadowMatrix = New Drawing2D.Matrix(1, 0, 0, -1, 0, ShadowPath.GetBounds.Y + ShadowPath.GetBounds.Height)
                             ShadowMatrix.Translate(0, ShadowPath.GetBounds.Y, Drawing2D.MatrixOrder.Append)
                         Case 2
+                            ShadowMatrix.Dispose()
                             ShadowMatrix = New Drawing2D.Matrix(-1, 0, 0, 1, ShadowPath.GetBounds.X + ShadowPath.GetBounds.Width, 0)
                             ShadowMatrix.Translate(ShadowPath.GetBounds.X, 0, Drawing2D.MatrixOrder.Append)
                         Case 0
@@ -450,6 +462,8 @@ Partial Module Guardian
 
             ShadowPath.Reset()
             ShadowMatrix.Reset()
+            ShadowPath.Dispose()
+            ShadowMatrix.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -463,6 +477,7 @@ Partial Module Guardian
         ' GradSelect stays 0 and the shadow is plain colour.
         On Error Resume Next
         Dim PreviewPath As New GraphicsPath(FillMode.Alternate)
+        PreviewPath.Dispose()
         PreviewPath = CType(PathOf.Clone, GraphicsPath)
         Dim Penner As New System.Drawing.Pen(System.Drawing.Color.FromArgb(ShadowColor.Color.A, ShadowColor.Color.R, _
                                            ShadowColor.Color.G, ShadowColor.Color.B), CType(ShadowColor.Width, Single))
@@ -481,27 +496,31 @@ Partial Module Guardian
         Else
             Penner.Brush = GradientHatch(Penner, System.Drawing.Pens.Transparent, GradSelect - 1)
         End If
+        Dim PenBrush As System.Drawing.Brush = Penner.Brush
 
         ' Codes 0 and 4 fill, 1 and 3 outline, and 2 and 5 do both, filling first so the outline
         ' stays visible. Any other code draws nothing.
         Select Case ShadowCode
             Case 0
-                GraphicsOf.FillPath(Penner.Brush, PreviewPath)
+                GraphicsOf.FillPath(PenBrush, PreviewPath)
             Case 1
                 GraphicsOf.DrawPath(Penner, PreviewPath)
             Case 2
-                GraphicsOf.FillPath(Penner.Brush, PreviewPath)
+                GraphicsOf.FillPath(PenBrush, PreviewPath)
                 GraphicsOf.DrawPath(Penner, PreviewPath)
             Case 3
                 GraphicsOf.DrawPath(Penner, PreviewPath)
             Case 4
-                GraphicsOf.FillPath(Penner.Brush, PreviewPath)
+                GraphicsOf.FillPath(PenBrush, PreviewPath)
             Case 5
-                GraphicsOf.FillPath(Penner.Brush, PreviewPath)
+                GraphicsOf.FillPath(PenBrush, PreviewPath)
                 GraphicsOf.DrawPath(Penner, PreviewPath)
         End Select
 
         PreviewPath.Reset()
+        PreviewPath.Dispose()
+        PenBrush.Dispose()
+        Penner.Dispose()
     End Sub
 #End Region
 
