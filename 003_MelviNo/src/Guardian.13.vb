@@ -55,6 +55,8 @@ Partial Module Guardian
         ' CodeOf 0 takes the font colours, and any other value keeps the object colours.
         If CodeOf <> 0 Then
         Else
+            PenOfObjectColor.Dispose()
+            PenOfObjectFrame.Dispose()
             PenOfObjectColor = New Pen(Color.FromArgb(ArgbColor, CInt(xColor.FontColor.Color.R), _
                                                     CInt(xColor.FontColor.Color.G), _
                                                     CInt(xColor.FontColor.Color.B)), xColor.FontColor.Width)
@@ -65,6 +67,8 @@ Partial Module Guardian
 
         ' A value of 1 overrides both colour sources with the reflection colour at width 1.
         If ReflectionLength = 1 Then
+            PenOfObjectColor.Dispose()
+            PenOfObjectFrame.Dispose()
             PenOfObjectColor = New Pen(Color.FromArgb(ArgbColor, CInt(xColor.ReflectColor.Color.R), _
                                                    CInt(xColor.ReflectColor.Color.G), _
                                                    CInt(xColor.ReflectColor.Color.B)), 1)
@@ -75,7 +79,7 @@ Partial Module Guardian
 
 
         Dim MatrixOf As New Drawing2D.Matrix
-        Dim APath As New Drawing2D.GraphicsPath(FillMode.Alternate)
+        Dim APath As Drawing2D.GraphicsPath
         ' The transform is done on a clone so the caller's path stays unchanged.
         APath = PathOf.Clone
         If FlattenStyle = 0 Then
@@ -95,6 +99,7 @@ Partial Module Guardian
 
                 ' This mirrors about the bottom edge, giving y' = 2(Y+H) - y + Reflect_Y. With
                 ' Y=10 and H=40, the top edge 10 maps to 90 and the bottom edge 50 stays at 50.
+                MatrixOf.Dispose()
                 MatrixOf = New Drawing2D.Matrix(1, 0, 0, -1, 0, PathOf.GetBounds.Y + PathOf.GetBounds.Height + 0)
                 MatrixOf.Translate((Reflect_X), (PathOf.GetBounds.Y + PathOf.GetBounds.Height) + Reflect_Y, Drawing2D.MatrixOrder.Append)
                 Select Case Reflect_TypeOFStyle
@@ -114,6 +119,7 @@ Partial Module Guardian
             Case 1
                 ' This shifts the path down by its height plus Reflect_Y plus 4, with no
                 ' mirroring.
+                MatrixOf.Dispose()
                 MatrixOf = New Drawing2D.Matrix(1, 0, 0, 1, 0, PathOf.GetBounds.Height + Reflect_Y + 4)
                 MatrixOf.Translate((Reflect_X), 0 _
                                    , Drawing2D.MatrixOrder.Append)
@@ -134,6 +140,7 @@ Partial Module Guardian
 
                 ' This mirrors both axes within the bounds. With X=10 and W=30, x=10 maps to 40
                 ' and x=40 maps to 10, before Reflect_X.
+                MatrixOf.Dispose()
                 MatrixOf = New Drawing2D.Matrix(-1, 0, 0, -1, 0, PathOf.GetBounds.Y + PathOf.GetBounds.Height)
                 MatrixOf.Translate((PathOf.GetBounds.X + PathOf.GetBounds.X + PathOf.GetBounds.Width + Reflect_X), (PathOf.GetBounds.Y + PathOf.GetBounds.Height) + Reflect_Y, Drawing2D.MatrixOrder.Append)
 
@@ -160,6 +167,7 @@ Partial Module Guardian
         ' This 23-pixel gradient stays in use for the ellipse designs 2 to 5.
         rectOf = New Rectangle(APath.GetBounds.X, APath.GetBounds.Y, APath.GetBounds.Width, 23)
         gBrush = New Drawing2D.LinearGradientBrush(rectOf, Color.FromArgb(ArgbColor, PenOfObjectColor.Color), Color.Transparent, 90, False)
+        Dim FirstBrush As System.Drawing.Drawing2D.LinearGradientBrush = gBrush
         PenOfObjectColor.Brush = gBrush
         PenOfObjectFrame.Brush = gBrush
 
@@ -179,7 +187,7 @@ Partial Module Guardian
                                                                  APath.GetBounds.Y - APath.GetBounds.Height,
                                                                  APath.GetBounds.Width + 10,
                                                                  APath.GetBounds.Height + mH)
-                        GraphicsOf.Clip = New System.Drawing.Region(rect)
+                        GraphicsOf.SetClip(rect)
                         GraphicsOf.FillPath(gBrush, APath)
                     Case 1
                         rectOf = New System.Drawing.Rectangle(APath.GetBounds.X, APath.GetBounds.Y, APath.GetBounds.Width, mH)
@@ -189,7 +197,7 @@ Partial Module Guardian
                                                                  APath.GetBounds.Y - APath.GetBounds.Height,
                                                                  APath.GetBounds.Width + 10,
                                                                  APath.GetBounds.Height + mH)
-                        GraphicsOf.Clip = New System.Drawing.Region(rect)
+                        GraphicsOf.SetClip(rect)
                         PenOfObjectFrame.Brush = gBrush
                         GraphicsOf.DrawPath(PenOfObjectFrame, APath)
 
@@ -210,6 +218,12 @@ Partial Module Guardian
                 MatrixOf.Reset()
                 APath.Reset()
         End Select
+        If Not FirstBrush Is gBrush Then FirstBrush.Dispose()
+        gBrush.Dispose()
+        MatrixOf.Dispose()
+        APath.Dispose()
+        PenOfObjectColor.Dispose()
+        PenOfObjectFrame.Dispose()
 
     End Sub
 End Module
