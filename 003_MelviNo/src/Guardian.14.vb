@@ -26,6 +26,7 @@ Partial Module Guardian
 
         Dim MainPath As New Drawing2D.GraphicsPath(Drawing2D.FillMode.Alternate)
         ' Works on a copy so the glow offset below never moves the caller's path.
+        MainPath.Dispose()
         MainPath = PathOf.Clone
 
         Dim nPen As New Pen(Color.FromArgb(EdgeColor.Color.A, EdgeColor.Color.R, EdgeColor.Color.G, EdgeColor.Color.B), EdgeColor.Width + UserWidth)
@@ -107,6 +108,12 @@ Partial Module Guardian
                 nmnPen.Alignment = Drawing2D.PenAlignment.Center
                 nmnPen.LineJoin = Drawing2D.LineJoin.Round
                 GraphicsOf.DrawPath(nmnPen, MainPath)
+                nbPen.Dispose()
+                nmPen.Dispose()
+                ntPen.Dispose()
+                nsPen.Dispose()
+                nmnPen.Dispose()
+                LPen.Dispose()
             End If
 
             ' Grow the Glow
@@ -177,25 +184,33 @@ Partial Module Guardian
                         Case 9 ' Wide
                             Dim S As New Drawing2D.Matrix(2.0F, 0.0F, 0.0F, 0.5F, 0.0F, 0.0F)
                             GlowPen.Transform = S
+                            S.Dispose()
                         Case 10 ' Tall
                             Dim S As New Drawing2D.Matrix(0.5F, 0.0F, 0.0F, 2.0F, 0.0F, 0.0F)
                             GlowPen.Transform = S
+                            S.Dispose()
                         Case 11 ' Wide + Slant L
                             Dim S As New Drawing2D.Matrix(2.0F, 1.0F, 0.0F, 0.5F, 0.0F, 0.0F)
                             GlowPen.Transform = S
+                            S.Dispose()
                         Case 12 ' Wide + Slant R
                             Dim S As New Drawing2D.Matrix(2.0F, -1.0F, 0.0F, 0.5F, 0.0F, 0.0F)
                             GlowPen.Transform = S
+                            S.Dispose()
                     End Select
 
                     GraphicsOf.DrawPath(GlowPen, MainPath)
+                    myPathGradientBrush.Dispose()
             End Select
 
+            GlowPen.Dispose()
+            MX.Dispose()
         End If
 
         ' The glow pass offset MainPath, so a fresh copy is taken. The outline then draws at the
         ' shape's real position, on top of the glow.
         MainPath.Reset()
+        MainPath.Dispose()
         MainPath = PathOf.Clone
 
         Select Case CodeOf
@@ -251,23 +266,28 @@ Partial Module Guardian
                 nPen.Transform = S
                 nPen.RotateTransform(50)
                 GraphicsOf.DrawPath(nPen, MainPath)
+                S.Dispose()
             Case 10 ' Tall
                 nPen.Alignment = Drawing2D.PenAlignment.Center
                 nPen.LineJoin = Drawing2D.LineJoin.Round
                 Dim S As New Drawing2D.Matrix(0.5, 0, 0, 2, 0, 0)
                 nPen.Transform = S
                 GraphicsOf.DrawPath(nPen, MainPath)
+                S.Dispose()
             Case 11 ' Wide + Slant L
                 nPen.Alignment = Drawing2D.PenAlignment.Center
                 nPen.LineJoin = Drawing2D.LineJoin.Round
                 Dim S As New Drawing2D.Matrix(2, 1, 0, 0.5, 0, 0)
+                nPen.Transform = S
                 GraphicsOf.DrawPath(nPen, MainPath)
+                S.Dispose()
             Case 12 ' Wide + Slant R
                 nPen.Alignment = Drawing2D.PenAlignment.Center
                 nPen.LineJoin = Drawing2D.LineJoin.Round
                 Dim S As New Drawing2D.Matrix(2, -1, 0, 0.5, 0, 0)
                 nPen.Transform = S
                 GraphicsOf.DrawPath(nPen, MainPath)
+                S.Dispose()
             Case 13
                 nPen.Alignment = Drawing2D.PenAlignment.Center
                 nPen.LineJoin = Drawing2D.LineJoin.Round
@@ -336,6 +356,7 @@ Partial Module Guardian
                     pG.LineJoin = Drawing2D.LineJoin.Round
 
                     GraphicsOf.DrawPath(pG, MainPath)
+                    pG.Dispose()
 
             End Select
         End If
@@ -343,6 +364,8 @@ Partial Module Guardian
         ' Clears any clip region the caller had set on GraphicsOf.
         GraphicsOf.ResetClip()
         MainPath.Reset()
+        MainPath.Dispose()
+        nPen.Dispose()
 
     End Sub
 
@@ -362,6 +385,7 @@ Partial Module Guardian
         Else
 
             Dim MainPath As New Drawing2D.GraphicsPath(Drawing2D.FillMode.Alternate)
+            MainPath.Dispose()
             MainPath = PathOf.Clone
 
             Dim OColor As Pen = New Pen(Color.FromArgb(ColorOne.Color.A, ColorOne.Color.R, ColorOne.Color.G, ColorOne.Color.B))
@@ -382,6 +406,7 @@ Partial Module Guardian
             ' it follow the path's own outline.
             If CodeOf <> Nothing Then
             Else
+                Brush.Dispose()
                 Brush = New Drawing2D.PathGradientBrush(MainPath)
             End If
 
@@ -479,6 +504,9 @@ Partial Module Guardian
             Brush.Dispose()
 
             MainPath.Reset()
+            MainPath.Dispose()
+            OColor.Dispose()
+            TColor.Dispose()
 
         End If
 
