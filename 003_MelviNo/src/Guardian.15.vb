@@ -28,6 +28,7 @@ Partial Module Guardian
             ' Styles 50 and above produce a hatch fill, with HatchStyle equal to GradientStyle -
             ' 50 (55 gives style 5). The linear brush built above is discarded.
             Case Is > 49
+                Brush.Dispose()
                 Brush = GradientHatch(ColorOne, ColorTwo, GradientStyle - 50)
         End Select
 
@@ -71,6 +72,7 @@ Partial Module Guardian
 
 
                 Brush1.InterpolationColors = blendInfo1
+                Brush.Dispose()
                 Brush = Brush1
 
             Case "2"
@@ -88,6 +90,7 @@ Partial Module Guardian
 
 
                 Brush2.InterpolationColors = blendInfo2
+                Brush.Dispose()
                 Brush = Brush2
 
             Case "3"
@@ -105,6 +108,7 @@ Partial Module Guardian
 
 
                 Brush3.InterpolationColors = blendInfo3
+                Brush.Dispose()
                 Brush = Brush3
 
             Case "4"
@@ -122,6 +126,7 @@ Partial Module Guardian
 
 
                 Brush4.InterpolationColors = blendInfo4
+                Brush.Dispose()
                 Brush = Brush4
 
 
@@ -143,6 +148,7 @@ Partial Module Guardian
 
 
                 Brush5.InterpolationColors = blendInfo5
+                Brush.Dispose()
                 Brush = Brush5
 
             Case "6"
@@ -318,6 +324,8 @@ Partial Module Guardian
                                                        Color.FromArgb(ColorOne.Color.A, ColorOne.Color.R, ColorOne.Color.G, ColorOne.Color.B))
 
 
+        Dim FirstBrush As Drawing2D.LinearGradientBrush = Brush
+
         Select Case MethodsOf
             ' In cases 1 to 8 ColorTwo is at the first point and ColorOne at the second. Case 1
             ' runs top-left to bottom-right, 2 top-right to bottom-left, 3 bottom-left to
@@ -397,6 +405,7 @@ Partial Module Guardian
                 Brush = New Drawing2D.LinearGradientBrush(New Rectangle(xOf, yOf, wOf, hOf), Color.FromArgb(ColorOne.Color.A, ColorOne.Color), ColorTwo.Color, 90.0F, True)
 
         End Select
+        If Not FirstBrush Is Brush Then FirstBrush.Dispose()
 
         ' Gamma correction applies only to the angle-based cases 9 to 16.
         Select Case MethodsOf
