@@ -38,6 +38,7 @@ Partial Module Guardian
                         ObjImage.RotateFlip(RotateFlipType.Rotate180FlipNone)
                 End Select
                 GraphicsOf.DrawImage(ObjImage, aX, aY, 32, 32)
+                ObjImage.Dispose()
 
         End Select
 
@@ -62,6 +63,7 @@ Partial Module Guardian
                 ' The parent's back color is rebuilt from RGB only, so the ring is opaque.
                 Dim MyPen = New Pen(Color.FromArgb(Obj.Parent.BackColor.R, Obj.Parent.BackColor.G, Obj.Parent.BackColor.B), 2)
                 GraphicsOf.DrawEllipse(MyPen, xOf + 3, yOf + 3, wOf - 5, hOf - 5)
+                MyPen.Dispose()
                 GraphicsOf.DrawEllipse(frmMain.LineColor, xOf + 2, yOf + 2, wOf - 3, hOf - 3)
 
             Case Else
@@ -118,11 +120,11 @@ Partial Module Guardian
         WH = Replace(WH, "-", "")
 
         Select Case WW
-            Case Is < 5 : Exit Sub
+            Case Is < 5 : Pen0.Dispose() : Pen1.Dispose() : GB.Dispose() : Exit Sub
         End Select
 
         Select Case WH
-            Case Is < 5 : Exit Sub
+            Case Is < 5 : Pen0.Dispose() : Pen1.Dispose() : GB.Dispose() : Exit Sub
         End Select
 
         ' Normalized so a drag in any direction gives a positive size. X2 is the end minus one, so
@@ -152,6 +154,9 @@ Partial Module Guardian
         e.Graphics.DrawRectangle(Pen0, O)
         ' A dashed black line over solid white keeps the outline visible on light and dark images.
         e.Graphics.DrawRectangle(Pen1, O)
+        Pen0.Dispose()
+        Pen1.Dispose()
+        GB.Dispose()
 
     End Sub
     Public Sub CropMouseDown(ByVal Obj As Object, ByVal e As MouseEventArgs)
@@ -272,6 +277,9 @@ Partial Module Guardian
                 GraphicsOf.DrawImage(WF, NewRegion)
                 GraphicsOf.ResetClip()
                 GraphicsOf.ResetTransform()
+                GF.Dispose()
+                WF.Dispose()
+                Br.Dispose()
 
         End Select
 
@@ -294,6 +302,8 @@ Partial Module Guardian
                 pb.Clear(Color.White)
                 pb.DrawImage(Bmp, 0, 0, Bmp.Width, Bmp.Height)
                 Z = New Bitmap(Bp, Bmp.Width, Bmp.Height)
+                pb.Dispose()
+                Bp.Dispose()
                 My.Computer.Clipboard.Clear()
                 My.Computer.Clipboard.SetImage(Z)
 
@@ -428,6 +438,8 @@ Partial Module Guardian
 
         Cursor.Current = Cursors.Default
 
+        G.Dispose()
+        GraphicsPathOf.Dispose()
         Return bmp
 
     End Function
@@ -496,6 +508,7 @@ Partial Module Guardian
 
         With New Region(PathOf)
             If .IsVisible(CSng(xOf), CSng(yOf)) Then Visible = True
+            .Dispose()
         End With
 
         Return Visible
