@@ -47,6 +47,10 @@ Partial Module Guardian
         Dim TextGraphics As Graphics = TextPictureBox.CreateGraphics
         Dim TextSize As SizeF = TextGraphics.MeasureString((If(TextString, "")), TextFont)
 
+        TextGraphics.Dispose()
+        TextFont.Dispose()
+        TextPictureBox.Dispose()
+
         Return (CType(TextSize.Width, String) & "|" & CType(TextSize.Height, String))
 
     End Function
@@ -145,10 +149,10 @@ Partial Module Guardian
                                 Case DocumentType
                                 Case Else
                                     MsgBox("Can't open file: File damage or file format is invalid!")
-                                    ' Exit For only stops reading records; duplicate removal,
-                                    ' upgrades and the change flag below still run, and objects
-                                    ' read before this point stay added.
-                                    Exit For
+                                    ' The import stops here; objects read before this point
+                                    ' stay added.
+                                    Cursor.Current = Cursors.Default
+                                    Exit Sub
                             End Select
 
                         Case LCase("Version")
