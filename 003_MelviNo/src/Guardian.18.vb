@@ -177,10 +177,13 @@ Partial Module Guardian
 
                                     End If
 
-                                    ' Exit For stops reading records, but the refresh, recent-file
-                                    ' entry and title update below still run. Any keys that came
+                                    ' Exit Sub stops reading records, and the refresh, recent-file
+                                    ' entry and title update below do not run. Any keys that came
                                     ' before Document have already been applied.
-                                    Exit For
+                                    frmMain.pDRAW.Visible = True
+                                    frmMain.pHOLD.Invalidate()
+                                    Cursor.Current = Cursors.Default
+                                    Exit Sub
 
                             End Select
 
@@ -219,6 +222,9 @@ Partial Module Guardian
                                     ' This leaves the method with the reset state from above
                                     ' already applied and no project loaded. The message is shown
                                     ' even when AnswerOf is False.
+                                    frmMain.pDRAW.Visible = True
+                                    frmMain.pHOLD.Invalidate()
+                                    Cursor.Current = Cursors.Default
                                     Exit Sub
 
                             End Select
@@ -905,9 +911,9 @@ Partial Module Guardian
             ' The folder path already ends in a backslash, so the doubled separator in SF is
             ' collapsed to one.
             Dim SN As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Beldanix\Creative Studio\"
-            SN = Replace(SN, "\\", "\")
+            SN = Left(SN, 2) & Replace(Mid(SN, 3), "\\", "\")
             Dim SF As String = SN & "\Settings.txt"
-            SF = Replace(SF, "\\", "\")
+            SF = Left(SF, 2) & Replace(Mid(SF, 3), "\\", "\")
 
             ' The wizard timer starts only on the first run. That means no settings file exists,
             ' the templates panel is hidden, and the wizard is neither flagged nor visible.
