@@ -27,7 +27,7 @@ Partial Module Guardian
 
         Dim dir$ = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Beldanix\Creative Studio\"
         ' Collapses doubled separators in the path.
-        dir$ = Replace(dir$, "\\", "\")
+        dir$ = Left(dir$, 2) & Replace(Mid(dir$, 3), "\\", "\")
         ' The settings folder is created if missing, even though this sub only reads from it.
         If Not Directory.Exists(dir$) Then
             Directory.CreateDirectory(dir$)
@@ -39,7 +39,7 @@ Partial Module Guardian
         Dim SetFile As String = dir$ & "\Settings.txt"
         ' The folder ends in "\" and the name starts with "\". For example, "...\Creative
         ' Studio\\Settings.txt" becomes "...\Creative Studio\Settings.txt".
-        SetFile = Replace(SetFile, "\\", "\")
+        SetFile = Left(SetFile, 2) & Replace(Mid(SetFile, 3), "\\", "\")
 
         Dim Content As String
         ' Kend is True, so this case runs when the settings file exists.
@@ -300,9 +300,9 @@ Partial Module Guardian
                             frmMain.CloneSettings = SubData(1)
                         Case LCase("ThemeColor")
                             Dim R() As String = Split(SubData(1), ",")
-                            ' The Pen only serves to build the Color from four ARGB numbers. Both
-                            ' panels get the same back colour.
-                            frmMain.OU10.BackColor = New Pen(Color.FromArgb(R(0), R(1), R(2), R(3))).Color
+                            ' The colour is built from four ARGB numbers. Both panels get the same
+                            ' back colour.
+                            frmMain.OU10.BackColor = Color.FromArgb(R(0), R(1), R(2), R(3))
                             frmMain.PBCP.BackColor = frmMain.OU10.BackColor
                         Case LCase("ThemesIndex")
                             frmMain.ThemesIndex = SubData(1)
@@ -335,65 +335,65 @@ Partial Module Guardian
                             ' example, "2,255,0,0,255" gives an opaque blue pen 2 wide. Do not mix
                             ' this up with the four-number ARGB keys.
                             Dim X1 As Pen = New Pen(Color.FromArgb(R(1), R(2), R(3), R(4)), R(0))
-                            frmMain.aColor = X1
+                            If X1 IsNot Nothing Then frmMain.aColor = X1
                         Case LCase("ColorIndex1")
                             Dim R() As String = Split(SubData(1), ",")
                             Dim X2 As Pen = New Pen(Color.FromArgb(R(1), R(2), R(3), R(4)), R(0))
-                            frmMain.bColor = X2
+                            If X2 IsNot Nothing Then frmMain.bColor = X2
                         Case LCase("ColorIndex2")
                             Dim R() As String = Split(SubData(1), ",")
                             Dim X3 As Pen = New Pen(Color.FromArgb(R(1), R(2), R(3), R(4)), R(0))
-                            frmMain.cColor = X3
+                            If X3 IsNot Nothing Then frmMain.cColor = X3
                         Case LCase("ColorIndex3")
                             Dim R() As String = Split(SubData(1), ",")
                             Dim X4 As Pen = New Pen(Color.FromArgb(R(1), R(2), R(3), R(4)), R(0))
-                            frmMain.dColor = X4
+                            If X4 IsNot Nothing Then frmMain.dColor = X4
                         Case LCase("ColorIndex4")
                             Dim R() As String = Split(SubData(1), ",")
                             Dim X5 As Pen = New Pen(Color.FromArgb(R(1), R(2), R(3), R(4)), R(0))
-                            frmMain.eColor = X5
+                            If X5 IsNot Nothing Then frmMain.eColor = X5
                         Case LCase("ColorIndex5")
                             Dim R() As String = Split(SubData(1), ",")
                             Dim X6 As Pen = New Pen(Color.FromArgb(R(1), R(2), R(3), R(4)), R(0))
-                            frmMain.fColor = X6
+                            If X6 IsNot Nothing Then frmMain.fColor = X6
                         Case LCase("ColorIndex6")
                             Dim R() As String = Split(SubData(1), ",")
                             Dim X7 As Pen = New Pen(Color.FromArgb(R(1), R(2), R(3), R(4)), R(0))
-                            frmMain.gColor = X7
+                            If X7 IsNot Nothing Then frmMain.gColor = X7
                         Case LCase("ColorIndex7")
                             Dim R() As String = Split(SubData(1), ",")
                             Dim X8 As Pen = New Pen(Color.FromArgb(R(1), R(2), R(3), R(4)), R(0))
-                            frmMain.hColor = X8
+                            If X8 IsNot Nothing Then frmMain.hColor = X8
                         Case LCase("ColorIndex8")
                             Dim R() As String = Split(SubData(1), ",")
                             Dim X9 As Pen = New Pen(Color.FromArgb(R(1), R(2), R(3), R(4)), R(0))
-                            frmMain.iColor = X9
+                            If X9 IsNot Nothing Then frmMain.iColor = X9
                         Case LCase("ColorIndex9")
                             Dim R() As String = Split(SubData(1), ",")
                             Dim X10 As Pen = New Pen(Color.FromArgb(R(1), R(2), R(3), R(4)), R(0))
-                            frmMain.jColor = X10
+                            If X10 IsNot Nothing Then frmMain.jColor = X10
                         Case LCase("ColorIndex10")
                             Dim R() As String = Split(SubData(1), ",")
                             Dim X11 As Pen = New Pen(Color.FromArgb(R(1), R(2), R(3), R(4)), R(0))
-                            frmMain.kColor = X11
+                            If X11 IsNot Nothing Then frmMain.kColor = X11
                         Case LCase("ColorIndex11")
                             Dim R() As String = Split(SubData(1), ",")
                             Dim X12 As Pen = New Pen(Color.FromArgb(R(1), R(2), R(3), R(4)), R(0))
-                            frmMain.lColor = X12
+                            If X12 IsNot Nothing Then frmMain.lColor = X12
                         Case LCase("ColorIndex12")
                             Dim R() As String = Split(SubData(1), ",")
                             Dim X13 As Pen = New Pen(Color.FromArgb(R(1), R(2), R(3), R(4)), R(0))
-                            frmMain.mColor = X13
+                            If X13 IsNot Nothing Then frmMain.mColor = X13
                         Case LCase("ColorIndex13")
                             Dim R() As String = Split(SubData(1), ",")
                             Dim X14 As Pen = New Pen(Color.FromArgb(R(1), R(2), R(3), R(4)), R(0))
-                            frmMain.nColor = X14
+                            If X14 IsNot Nothing Then frmMain.nColor = X14
                         Case LCase("ColorIndex14")
                             Dim R() As String = Split(SubData(1), ",")
                             ' ColorIndex14 and BackColorPage1 both write BackColorPage1, so
                             ' whichever of the two comes later in the file wins.
                             Dim X15 As Pen = New Pen(Color.FromArgb(R(1), R(2), R(3), R(4)), R(0))
-                            BackColorPage1 = X15
+                            If X15 IsNot Nothing Then BackColorPage1 = X15
 
                         Case LCase("BackColorPage1")
                             Dim R() As String = Split(SubData(1), ",")
@@ -451,23 +451,28 @@ Partial Module Guardian
                             ' Only the colour is copied into the existing calendar pen. The width
                             ' given in the value is read but not kept.
                             CalendarBackColor.Color = X21.Color
+                            X21.Dispose()
                         Case LCase("CalendarBlockColor")
                             Dim R() As String = Split(SubData(1), ",")
                             Dim X22 As Pen = New Pen(Color.FromArgb(R(1), R(2), R(3), R(4)), R(0))
                             CalendarBlockColor.Color = X22.Color
+                            X22.Dispose()
                         Case LCase("CalendarYearColor")
                             Dim R() As String = Split(SubData(1), ",")
                             Dim X23 As Pen = New Pen(Color.FromArgb(R(1), R(2), R(3), R(4)), R(0))
                             CalendarYearColor.Color = X23.Color
+                            X23.Dispose()
 
                         Case LCase("CalendarDayColor")
                             Dim R() As String = Split(SubData(1), ",")
                             Dim X24 As Pen = New Pen(Color.FromArgb(R(1), R(2), R(3), R(4)), R(0))
                             CalendarDayColor.Color = X24.Color
+                            X24.Dispose()
                         Case LCase("CalendarDateColor")
                             Dim R() As String = Split(SubData(1), ",")
                             Dim X25 As Pen = New Pen(Color.FromArgb(R(1), R(2), R(3), R(4)), R(0))
                             CalendarDateColor.Color = X25.Color
+                            X25.Dispose()
                         Case LCase("CalendarBoardStyle")
                             CalendarBoardStyle = SubData(1)
 
