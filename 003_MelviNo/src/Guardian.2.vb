@@ -165,7 +165,7 @@ Partial Module Guardian
             Dim CheckHere As String = Right(NewStringOfOptions, 1)
             If CheckHere = "," Then NewStringOfOptions = Left(NewStringOfOptions, Len(NewStringOfOptions) - 1)
 
-            For SteadOf As Long = 0 To ObjectBase.Count
+            For SteadOf As Long = 0 To ObjectBase.Count - 1
 
                 'Get
                 SelectedArray = Split(ObjectBase(SteadOf), "|")
