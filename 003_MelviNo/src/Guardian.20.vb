@@ -11,21 +11,21 @@ Partial Module Guardian
     ''' line break or "&lt;/Value&gt;" would not stay on one entry line.
     ''' </summary>
     Public Sub SaveSettings()
-        ' Any statement that throws is skipped and the method continues. A failing property read
-        ' only drops that one entry, and the cursor is still reset at the end.
+        ' While the text is built, any statement that throws is skipped and the method continues.
+        ' A failing property read only drops that one entry. A failed file write goes to the caller.
         On Error Resume Next
         Cursor.Current = Cursors.WaitCursor
         Dim DataPath As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Beldanix\Creative Studio\"
         ' The folder path is built with a trailing separator. This collapses any doubled backslash
         ' where the base folder path already ends with one.
-        DataPath = Replace(DataPath, "\\", "\")
+        DataPath = Left(DataPath, 2) & Replace(Mid(DataPath, 3), "\\", "\")
         ' The folder is created only when it is missing, so later saves reuse it.
         If Directory.Exists(DataPath) = True Then Else Directory.CreateDirectory(DataPath)
         Dim DataFile As String = Path.GetTempPath & "\" & "XZB1V2.dat"
         ' DataPath already ends with "\", so this join gives "...\\Settings.txt", which the next
         ' line reduces to a single separator.
         Dim SettingsFile As String = DataPath & "\" & "Settings.txt"
-        SettingsFile = Replace(SettingsFile, "\\", "\")
+        SettingsFile = Left(SettingsFile, 2) & Replace(Mid(SettingsFile, 3), "\\", "\")
         Dim XML As String = ""
 
         ' The file starts with a blank line and then the [Settings] section header, before any
@@ -178,10 +178,12 @@ Partial Module Guardian
         XML &= "WatermarkColor<Value>" & CStr(WatermarkColor.Width) & "," & CStr(WatermarkColor.Color.A) & "," & CStr(WatermarkColor.Color.R) & "," & CStr(WatermarkColor.Color.G) & "," & CStr(WatermarkColor.Color.B) & "</Value>" & vbCrLf
         XML &= "WatermarkCode<Value>" & CStr(WatermarkCode) & "</Value>" & vbCrLf
 
-        ' The old file is removed first because FileMode.OpenOrCreate does not truncate. Without
+        On Error GoTo SaveFailed
+        Dim TempFile As String = SettingsFile & ".tmp"
+        ' A leftover temporary file is removed first because FileMode.OpenOrCreate does not truncate. Without
         ' the delete, a shorter new text would leave the tail of the old file after it.
-        If File.Exists(SettingsFile) = True Then File.Delete(SettingsFile)
-        Using s As New FileStream(SettingsFile, FileMode.OpenOrCreate, FileAccess.Write, FileShare.Write, 4096, FileOptions.None)
+        If File.Exists(TempFile) = True Then File.Delete(TempFile)
+        Using s As New FileStream(TempFile, FileMode.OpenOrCreate, FileAccess.Write, FileShare.Write, 4096, FileOptions.None)
             ' Encoding.UTF8 makes the writer emit a byte order mark at the start of the file.
             Using st As New StreamWriter(s, System.Text.Encoding.UTF8)
                 ' The stream was just created after the delete, so it is already at position 0.
@@ -191,11 +193,16 @@ Partial Module Guardian
             End Using
             s.Close()
         End Using
+        If File.Exists(SettingsFile) = True Then File.Replace(TempFile, SettingsFile, Nothing) Else File.Move(TempFile, SettingsFile)
         ' Releases the built text before the method returns.
         XML = ""
-        ' Restores the cursor set at the start. Because of On Error Resume Next, this line runs
-        ' even when an earlier step failed.
+        ' Restores the cursor set at the start. A failed file write restores it in the handler
+        ' below instead.
         Cursor.Current = Cursors.Default
+        Exit Sub
+SaveFailed:
+        Cursor.Current = Cursors.Default
+        Throw Err.GetException()
     End Sub
 #End Region
 
