@@ -12,6 +12,7 @@ Partial Module Guardian
         ImageToIcon(SourceImage).Save(objFileStream)
         objFileStream.Close()
     End Sub
+    Private Declare Function DestroyIcon Lib "user32" (ByVal hIcon As IntPtr) As Boolean
     ''' <summary>
     ''' Makes a square icon from the nearest standard size at or below the source. Because the
     ''' height Select runs second, it overrides the width whenever the height is at least 16. For
@@ -52,7 +53,10 @@ Partial Module Guardian
         Using gr = Graphics.FromImage(tempImage)
             gr.DrawImage(bMap, 0, 0, wOf, wOf)
         End Using
-        Dim icoImage As Icon = Icon.FromHandle(tempImage.GetHicon)
+        Dim hIcon As IntPtr = tempImage.GetHicon
+        Dim icoImage As Icon = CType(Icon.FromHandle(hIcon).Clone, Icon)
+        DestroyIcon(hIcon)
+        tempImage.Dispose()
         bMap.Dispose()
         Return icoImage
     End Function
@@ -73,6 +77,7 @@ Partial Module Guardian
             Select Case Funk
                 Case "ico"
                     Dim icoReader As New cIcons(FileName)
+                    bmp.Dispose()
                     bmp = New Bitmap(icoReader.findIcon(cIcons.iconCriteria.Largest).ToBitmap)
                     imgW = bmp.Width : imgH = bmp.Height
                     ' An icon that reports zero width and height is treated as 256x256.
@@ -92,6 +97,7 @@ Partial Module Guardian
                     FileName = fT
                 Case Else
             End Select
+            bmp.Dispose()
             Select Case imgW
                 ' A square image counts as portrait, because landscape needs the width to be
                 ' strictly greater.
@@ -201,6 +207,7 @@ Partial Module Guardian
         Dim rectSource As New Rectangle(0, 0, WidthOf, HeightOf)
         Thumb.DrawImage(bMapOf, rectDestination, rectSource, GraphicsUnit.Pixel)
         Dim imgStr As String = ImageGetString(thumbnailImage, Drawing.Imaging.ImageFormat.Png)
+        Thumb.Dispose() : thumbnailImage.Dispose() : bMapOf.Dispose()
         Return imgStr
     End Function
     Public Function ImageSetStream(StreamString As String, wOf As Integer, hOf As Integer, Optional TransparentOf As Boolean = False) As Image
@@ -241,6 +248,7 @@ Err_:
         On Error Resume Next
         Dim bMap As New Bitmap(Bmp.Width, Bmp.Height, Drawing.Imaging.PixelFormat.Format32bppPArgb) : Dim g As Graphics = Graphics.FromImage(bMap)
         g.SmoothingMode = Drawing.Drawing2D.SmoothingMode.AntiAlias : g.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit : g.DrawImage(Bmp, 0, 0)
+        g.Dispose()
         Return bMap
     End Function
     ''' <summary>
@@ -249,10 +257,11 @@ Err_:
     ''' </summary>
     Public Function ImageGetStream(FileName As String, FileFormat As Drawing.Imaging.ImageFormat) As String
         On Error GoTo Err_
-        Dim newImage = Image.FromFile(FileName)
-        Using ms As New MemoryStream()
-            newImage.Save(ms, FileFormat)
-            Return Convert.ToBase64String(ms.ToArray)
+        Using newImage As Image = Image.FromFile(FileName)
+            Using ms As New MemoryStream()
+                newImage.Save(ms, FileFormat)
+                Return Convert.ToBase64String(ms.ToArray)
+            End Using
         End Using
 Err_:
     End Function
@@ -270,11 +279,13 @@ Err_:
     ''' </summary>
     Public Function ImageGetThumbnail(FileName As String, FileFormat As Drawing.Imaging.ImageFormat) As String
         On Error GoTo Err_
-        Dim newImage = Image.FromFile(FileName)
-        Dim newBitmap = New Bitmap(newImage, 48, 48)
-        Using ms As New MemoryStream()
-            newBitmap.Save(ms, FileFormat)
-            Return Convert.ToBase64String(ms.ToArray)
+        Using newImage As Image = Image.FromFile(FileName)
+            Using newBitmap As New Bitmap(newImage, 48, 48)
+                Using ms As New MemoryStream()
+                    newBitmap.Save(ms, FileFormat)
+                    Return Convert.ToBase64String(ms.ToArray)
+                End Using
+            End Using
         End Using
 Err_:
     End Function
