@@ -252,7 +252,7 @@ Partial Module Guardian
                 TemplatesImages.Add(GroupBitmap, "<Go Back>")
                 ' The first field holds a marker instead of a file path.
                 TemplatesEngine.Add("<_Go_Back_><Go Back>|" & K10010D & "|" & TemplatesIconSize & "|" & TemplatesIconSize, , 1)
-                Dim LayoutImage = TemplatesImages(TemplateCount + 1)
+                Dim LayoutImage = GroupBitmap
                 TemplatesLayout.Add(LayoutImage, , 1)
         End Select
 
@@ -380,7 +380,9 @@ Partial Module Guardian
                                             End If
                                         Case Else
                                     End Select
-                                    Dim BitmapOf As New Bitmap(ImageSetStream(DataString, 0, 0, False))
+                                    Dim BitmapOf As Bitmap = Nothing
+                                    BitmapOf = New Bitmap(ImageSetStream(DataString, 0, 0, False))
+                                    If BitmapOf Is Nothing Then GoTo DataLoopNext
                                     ' Image and base entry are added together under the file
                                     ' path as key, so both collections keep the same order for
                                     ' GetTemplatesPoint.
@@ -450,9 +452,14 @@ DataLoopNext:
                         ' An "Empty Project" template is inserted at the start of its group's
                         ' run and keyed by that position, so it shows first in the group
                         ' instead of in file order.
-                        TemplatesEngine.Add(StringOf, TemplatesEmptyIndex.ToString, TemplatesEmptyIndex)
                         LayoutImage = TemplatesImages(CountOf + 1)
-                        TemplatesLayout.Add(LayoutImage, TemplatesEmptyIndex.ToString, TemplatesEmptyIndex)
+                        If TemplatesEmptyIndex > TemplatesEngine.Count Then
+                            TemplatesEngine.Add(StringOf, TemplatesEmptyIndex.ToString)
+                            TemplatesLayout.Add(LayoutImage, TemplatesEmptyIndex.ToString)
+                        Else
+                            TemplatesEngine.Add(StringOf, TemplatesEmptyIndex.ToString, TemplatesEmptyIndex)
+                            TemplatesLayout.Add(LayoutImage, TemplatesEmptyIndex.ToString, TemplatesEmptyIndex)
+                        End If
                 End Select
             Case Else
                 TemplatesEngine.Add(StringOf)
@@ -471,10 +478,8 @@ DataLoopNext:
         If GroupOf Is Nothing Then GroupOf = DirectoryGroup
         GroupOf.Clear()
 
-        ' Collapsing doubled backslashes lets the folder be passed with or without a trailing
-        ' backslash.
-        FileName = FileName & "\Group.txt"
-        FileName = Replace(FileName, "\\", "\")
+        ' Path.Combine lets the folder be passed with or without a trailing backslash.
+        FileName = System.IO.Path.Combine(FileName, "Group.txt")
 
         ' Without Group.txt, the list stays empty and every group folder is shown.
         If System.IO.File.Exists(FileName) = True Then
