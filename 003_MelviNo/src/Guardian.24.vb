@@ -348,17 +348,21 @@ Partial Module Guardian
         Else
             Dim ObjectPen9 As New Pen(Color.FromArgb(255, ColorCityTextBoxFontColorOf.R, ColorCityTextBoxFontColorOf.G, ColorCityTextBoxFontColorOf.B))
             bShadow = ObjectPen9.Brush
+            ObjectPen9.Dispose()
         End If
 
         Dim rfBound As RectangleF = e.Bounds
+        Dim bFill As SolidBrush
         If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
-            e.Graphics.FillRectangle(New SolidBrush(ColorCityButtonHighColorOf), rfBound)
-            e.Graphics.DrawString(sender.Items(index).ToString, e.Font, bShadow, e.Bounds, sf)
+            bFill = New SolidBrush(ColorCityButtonHighColorOf)
         Else
-            e.Graphics.FillRectangle(New SolidBrush(ColorCityTextBoxBackColorOf), rfBound)
-            e.Graphics.DrawString(sender.Items(index).ToString, e.Font, bShadow, e.Bounds, sf)
+            bFill = New SolidBrush(ColorCityTextBoxBackColorOf)
         End If
+        e.Graphics.FillRectangle(bFill, rfBound)
+        bFill.Dispose()
         e.Graphics.DrawString(sender.Items(index).ToString, e.Font, bShadow, e.Bounds, sf)
+        sf.Dispose()
+        If bShadow IsNot Brushes.White Then bShadow.Dispose()
     End Sub
 
 #End Region
