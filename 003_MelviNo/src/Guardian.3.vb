@@ -98,7 +98,8 @@ Partial Module Guardian
                 Case 45 To 56
                     ' Only the first five items are kept, and the first is capped at 5.
                     ValueSplit1 = Split(ValueChange, ",")
-                    Dim Extra As Integer = ValueSplit1(0)
+                    Dim Extra As Integer = 0
+                    Extra = ValueSplit1(0)
                     Select Case Extra
                         Case > 5
                             Extra = 5
@@ -106,7 +107,8 @@ Partial Module Guardian
                     ValueChange = Extra & "," & ValueSplit1(1) & "," & ValueSplit1(2) & "," & ValueSplit1(3) & "," & ValueSplit1(4)
                 Case 59 To 60
                     ValueSplit1 = Split(ValueChange, ",")
-                    Dim Extra As Integer = ValueSplit1(0)
+                    Dim Extra As Integer = 0
+                    Extra = ValueSplit1(0)
                     Select Case Extra
                         Case > 5
                             Extra = 5
