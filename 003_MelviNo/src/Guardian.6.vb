@@ -42,6 +42,7 @@ Partial Module Guardian
                     Builder = SubjectOf
             End Select
         Next
+        Fonts.Dispose()
         If Builder = "" Then
             Builder = "Arial"
         End If
@@ -199,6 +200,7 @@ ApplyLines:
         Select Case Array(13)
             ' Field 13 of "0" or "2" leaves the path unshifted, and only "1" moves it.
             Case "0", "2"
+                Calc = Array(12)
             Case "1"
                 Calc = ObjectMovePoints(Array(12), xOf, yOf, 0, 0)
         End Select
