@@ -580,6 +580,7 @@ JumpNext:
         End Select
         GraphicsOf.DrawImage(WorldBitmap, 0, 0, getWidth, getHeight)
         DrawResults(GraphicsOf, ShowPoint, ShowIndex)
+        GraphicsOf.Dispose()
         ' Image Zoom
         frmMain.ZoomCreate()
         Return DynamicBitmap
