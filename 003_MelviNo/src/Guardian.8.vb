@@ -124,6 +124,7 @@ Partial Module Guardian
                 ImplanteOfLogo(ImageDraw)
         End Select
 
+        ImageDraw.Dispose()
         FullImage = NewBitmap
     End Function
 
@@ -309,22 +310,26 @@ Partial Module Guardian
                 Select Case ShowPoint
                     Case True
                         Dim PenBrush As New Pen(Color.FromArgb(0, 0, 0))
+                        PenBrush.Dispose()
                         PenBrush = frmMain.MarkColor
                         Dim Pen As New Pen(PenBrush.Color, 1)
                         Pen.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
                         GraphicsOf.DrawLine(Pen, X, Y, X + 10, Y)
                         GraphicsOf.DrawLine(Pen, X, Y, X, Y + 10)
                         GraphicsOf.FillEllipse(PenBrush.Brush, X - 2, Y - 2, 4, 4)
+                        Pen.Dispose()
                 End Select
 
                 Select Case ShowIndex
                     Case True
                         Dim PenBrush As New Pen(Color.FromArgb(0, 0, 0))
+                        PenBrush.Dispose()
                         PenBrush = frmMain.MarkColor
                         Dim FontRender As New Font("Segoe UI", 8, FontStyle.Bold, GraphicsUnit.Point)
                         ' The label reads "1." for the first object and sits 15 px up and left of
                         ' its anchor.
                         GraphicsOf.DrawString(BC + 1 & ".", FontRender, PenBrush.Brush, X - 15, Y - 15)
+                        FontRender.Dispose()
                 End Select
 
                 BC += 1
