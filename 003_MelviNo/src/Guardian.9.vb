@@ -604,15 +604,17 @@ Partial Module Guardian
 
                                 Case "1"
                                     If sArray(2) = "1700" Then
-                                        ' The clip is the shape outline, and it is still set on
-                                        ' GraphicsOf when this method returns.
+                                        ' The clip is the shape outline, and it is cleared once
+                                        ' the text is filled.
                                         GraphicsOf.SetClip(PathBasic)
                                         '~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~
                                         DrawFillText(GraphicsOf, xObject, yObject, widthObject, heightObject, sArray(28), xColor.ObjectColor.Brush, sArray(25), 8, 0, sArray(24))
+                                        GraphicsOf.ResetClip()
                                     Else
                                         GraphicsOf.SetClip(PathBasic)
                                         '~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~
                                         DrawFillText(GraphicsOf, xObject, yObject, widthObject, heightObject, sArray(28), xColor.FontColor.Brush, sArray(25), sArray(27), sArray(26), sArray(24))
+                                        GraphicsOf.ResetClip()
                                     End If
 
                                 Case "2"
