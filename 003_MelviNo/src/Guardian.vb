@@ -719,49 +719,50 @@ Partial Module Guardian
 
         ' The integer is converted implicitly to a string, so a day of 5 gives "5" and needs the
         ' padding below.
-        Dim CodeDay As String = System.DateTime.Now.Day
+        Dim NowOf As DateTime = System.DateTime.Now
+        Dim CodeDay As String = NowOf.Day
 
         Select Case Len(CodeDay)
             Case 1
                 CodeDay = "0" & CodeDay
         End Select
 
-        Dim CodeMonth As String = System.DateTime.Now.Month
+        Dim CodeMonth As String = NowOf.Month
 
         Select Case Len(CodeMonth)
             Case 1
                 CodeMonth = "0" & CodeMonth
         End Select
 
-        Dim CodeYear As String = System.DateTime.Now.Year
+        Dim CodeYear As String = NowOf.Year
 
         Select Case Len(CodeYear)
             Case 1
                 CodeYear = "0" & CodeYear
         End Select
 
-        Dim CodeHour As String = System.DateTime.Now.Hour
+        Dim CodeHour As String = NowOf.Hour
 
         Select Case Len(CodeHour)
             Case 1
                 CodeHour = "0" & CodeHour
         End Select
 
-        Dim CodeMinute As String = System.DateTime.Now.Minute
+        Dim CodeMinute As String = NowOf.Minute
 
         Select Case Len(CodeMinute)
             Case 1
                 CodeMinute = "0" & CodeMinute
         End Select
 
-        Dim CodeSecond As String = System.DateTime.Now.Second
+        Dim CodeSecond As String = NowOf.Second
 
         Select Case Len(CodeSecond)
             Case 1
                 CodeSecond = "0" & CodeSecond
         End Select
 
-        Dim CodeMilliSecond As String = System.DateTime.Now.Millisecond
+        Dim CodeMilliSecond As String = NowOf.Millisecond
 
         Select Case Len(CodeMilliSecond)
             Case 1
@@ -787,21 +788,29 @@ Partial Module Guardian
             Case Else
                 ' Only ObjectBase is searched. Identities held in Page01Base to Page05Base are not
                 ' compared.
-                For Each ObjectString1 As String In ObjectBase
-                    ObjectString = Split(ObjectString1, "|")
-                    ' CodeIndex is the 1-based position of the entry being compared, counted for
-                    ' every entry whether it matches or not.
-                    CodeIndex = CodeIndex + 1
-                    Select Case ObjectString(0)
-                        Case CodeHex
-                            ' On a clash the number is offset by the position of the clashing
-                            ' entry, e.g. a clash at the third entry uses the 17-digit value plus
-                            ' 3. Scanning continues, so later entries are compared against the new
-                            ' value.
-                            Dim CodeBase As String = (Val(CodeString) + CodeIndex)
-                            CodeHex = "#" & Hex(CodeBase)
-                    End Select
-                Next
+                Dim CodeValue As Long = CLng(CodeString)
+                Dim CodeClash As Boolean = True
+                Do While CodeClash
+                    CodeClash = False
+                    CodeIndex = 0
+                    For Each ObjectString1 As String In ObjectBase
+                        ObjectString = Split(ObjectString1, "|")
+                        ' CodeIndex is the 1-based position of the entry being compared, counted for
+                        ' every entry whether it matches or not.
+                        CodeIndex = CodeIndex + 1
+                        Select Case ObjectString(0)
+                            Case CodeHex
+                                ' On a clash the current number is offset by the position of the
+                                ' clashing entry, e.g. a first clash at the third entry uses the
+                                ' 17-digit value plus 3. Scanning continues, and the whole list is
+                                ' scanned again until no entry matches the value.
+                                CodeValue = CodeValue + CodeIndex
+                                Dim CodeBase As String = CodeValue
+                                CodeHex = "#" & Hex(CodeBase)
+                                CodeClash = True
+                        End Select
+                    Next
+                Loop
         End Select
 
         Return CodeHex
