@@ -61,18 +61,20 @@ Partial Module Guardian
                     Case 1
                         ' Mirrors vertically inside the path bounds: with Y = 10 and Height = 50,
                         ' y = 10 maps to 60 and y = 60 maps to 10.
-                        Grafix = _
+                        Dim FlipY As _
                             New Drawing2D.Matrix(1, 0, 0, -1, 0,  _
                             PathOf.GetBounds.Y + PathOf.GetBounds.Height)
-                        Grafix.Translate(0, PathOf.GetBounds.Y, _
+                        FlipY.Translate(0, PathOf.GetBounds.Y, _
                             Drawing2D.MatrixOrder.Append)
+                        Grafix.Multiply(FlipY, Drawing2D.MatrixOrder.Prepend)
                     Case 2
                         ' Mirrors horizontally inside the path bounds: with X = 20 and Width =
                         ' 100, x = 20 maps to 120 and x = 120 maps to 20.
-                        Grafix = New Drawing2D.Matrix( _
+                        Dim FlipX As New Drawing2D.Matrix( _
                             -1, 0, 0, 1, PathOf.GetBounds.X + PathOf.GetBounds.Width, 0)
-                        Grafix.Translate(PathOf.GetBounds.X, 0, _
+                        FlipX.Translate(PathOf.GetBounds.X, 0, _
                             Drawing2D.MatrixOrder.Append)
+                        Grafix.Multiply(FlipX, Drawing2D.MatrixOrder.Prepend)
                     Case 0, 3, 4
                 End Select
 
@@ -105,11 +107,17 @@ Partial Module Guardian
                     Dim gx As Graphics = Graphics.FromImage(jx)
                     gx.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
                     Dim FramePen As New Pen(Color.FromArgb(xColor.ObjectFrame.Color.A, xColor.ObjectFrame.Color.R, xColor.ObjectFrame.Color.G, xColor.ObjectFrame.Color.B))
-                    gx.DrawImage(ImageAdjustColor(jxOf, FramePen, True), 0, 0)
+                    Dim AdjustOf As Image = ImageAdjustColor(jxOf, FramePen, True)
+                    gx.DrawImage(AdjustOf, 0, 0)
                     Dim Point_Frame As New Rectangle(Point.X - xa, Point.Y - xa, Point.Width + xa * 2, Point.Height + xa * 2)
-                    GraphicsOf.DrawImage(ImageAdjustColor(jx, FramePen, True), Point_Frame)
+                    Dim FrameOf As Image = ImageAdjustColor(jx, FramePen, True)
+                    GraphicsOf.DrawImage(FrameOf, Point_Frame)
                     gx.Dispose()
+                    FrameOf.Dispose()
                     jx.Dispose()
+                    AdjustOf.Dispose()
+                    jxOf.Dispose()
+                    FramePen.Dispose()
                 End If
                 GraphicsOf.DrawImage(ImageOf, Point)
                 ' The transform is reset so later drawing on the same Graphics is not rotated or
@@ -185,7 +193,7 @@ Partial Module Guardian
                 Dim ImageOf As Bitmap = ImageBase(Key)
                 Dim JumpOf As New Bitmap(ImageOf)
                 Dim PointFrame As New Rectangle(xOf, yOf, wOf, hOf)
-                Dim JumpNew As New Bitmap(ImageOf)
+                Dim JumpNew As Bitmap = JumpOf
                 Dim PointNew As New Rectangle(xOf, yOf, wOf, hOf)
 
                 'Glow
@@ -218,7 +226,7 @@ Partial Module Guardian
                     ' The cache key joins the image key, glow size and glow color. Cached glow
                     ' bitmaps are reused across redraws, and the cache is emptied once it holds
                     ' more than 50.
-                    Dim GlowKey As String = "#" & Key & GlowSize & xColor.GlowColor.Color.A & xColor.GlowColor.Color.R & xColor.GlowColor.Color.G & xColor.GlowColor.Color.B
+                    Dim GlowKey As String = "#" & Key & "|" & GlowSize & "|" & xColor.GlowColor.Color.A & "|" & xColor.GlowColor.Color.R & "|" & xColor.GlowColor.Color.G & "|" & xColor.GlowColor.Color.B
                     If ImageGlowBase.Contains(GlowKey) = False Then
                         If ImageGlowBase.Count > 50 Then ImageGlowBase.Clear()
                         Dim x As New Cratic.Technology.Bitmap32(JumpNew)
@@ -237,6 +245,7 @@ Partial Module Guardian
 
                 'Shadow
                 Dim WarpPoint As New Bitmap(ImageOf)
+                Dim WarpOf As Bitmap = WarpPoint
                 Dim WarpPointNew As New Rectangle(xOf, yOf, wOf, hOf)
                 ' ShadowSize is the offset distance in pixels, using the same codes as the glow;
                 ' code 9 grows the shadow by ShadowSize on each side. Shadow opacity comes from
@@ -264,7 +273,7 @@ Partial Module Guardian
 
                 'Shadow
                 If ShadowOffset <> 0 Then
-                    Dim ShadowKey As String = "#" & Key & ShadowSize & ShadowColor.Color.A & ShadowColor.Color.R & ShadowColor.Color.G & ShadowColor.Color.B
+                    Dim ShadowKey As String = "#" & Key & "|" & ShadowSize & "|" & ShadowColor.Color.A & "|" & ShadowColor.Color.R & "|" & ShadowColor.Color.G & "|" & ShadowColor.Color.B
                     If ImageShadowBase.Contains(ShadowKey) = False Then
                         If ImageShadowBase.Count > 50 Then ImageShadowBase.Clear()
                         Dim y As New Cratic.Technology.Bitmap32(WarpPoint)
@@ -281,6 +290,8 @@ Partial Module Guardian
 
                 ' The image is drawn last so it covers its glow and shadow.
                 GraphicsOf.DrawImage(ImageOf, PointFrame)
+                If GlowOffset = 0 OrElse JumpNew IsNot JumpOf Then JumpOf.Dispose()
+                If ShadowOffset = 0 OrElse WarpPoint IsNot WarpOf Then WarpOf.Dispose()
                 GraphicsOf.ResetTransform()
                 Grafix.Reset()
             End If
@@ -359,7 +370,7 @@ Partial Module Guardian
         Dim yPos As Integer = 0
         Dim PixelOf As Color = Nothing
         Dim AlphaOf As Integer = 0
-        For LoopOf As Long = 0 To CountOf
+        For LoopOf As Long = 0 To CountOf + hOf
             Select Case xPos
                 Case Is > wOf - 1
                     xPos = 0
@@ -390,6 +401,7 @@ Partial Module Guardian
                     Exit For
             End Select
         Next
+        FlipOf.Dispose()
         If DrawBackColorOf = True Then
             Dim BackOf As New Bitmap(wOf, hOf)
             Dim BackGraphics As Graphics = Graphics.FromImage(BackOf)
@@ -397,6 +409,8 @@ Partial Module Guardian
             ' before the reflection is laid over it.
             BackGraphics.FillRectangle(BackColorOf.Brush, -1, -1, wOf + 2, hOf + 2)
             BackGraphics.DrawImage(ImageReflection, 0, 0)
+            BackGraphics.Dispose()
+            ImageReflection.Dispose()
             ImageReflection = BackOf
         End If
     End Function
@@ -445,7 +459,7 @@ Partial Module Guardian
             Case 3
                 AlphaOf = 255
         End Select
-        For LoopOf As Long = 0 To CountOf
+        For LoopOf As Long = 0 To CountOf + hOf
             Select Case xPos
                 Case Is > wOf - 1
                     xPos = 0
@@ -475,7 +489,7 @@ Partial Module Guardian
                     Select Case AngelOf
                         Case 2
                             Select Case xPos
-                                Case Is > HeightLimit
+                                Case Is > WidthLimit
                                     AlphaOf = 255
                                 Case Else
                                     AlphaOf += StepOf
@@ -495,12 +509,12 @@ Partial Module Guardian
                             AlphaOf = 0
                     End Select
                     PixelOf = SourceOf.GetPixel(xPos, yPos)
-                    ' At 0 and 255 the source alpha is kept. In between, AlphaOf replaces the
+                    ' At 255 the source alpha is kept. Below that, AlphaOf replaces the
                     ' source alpha outright rather than scaling it, so transparent source pixels
                     ' inside the ramp become partly visible.
                     Select Case AlphaOf
                         Case 0
-                            ImageFade.SetPixel(xPos, yPos, Color.FromArgb(PixelOf.A, PixelOf.R, PixelOf.G, PixelOf.B))
+                            ImageFade.SetPixel(xPos, yPos, Color.FromArgb(0, PixelOf.R, PixelOf.G, PixelOf.B))
                         Case 255
                             ImageFade.SetPixel(xPos, yPos, Color.FromArgb(PixelOf.A, PixelOf.R, PixelOf.G, PixelOf.B))
                         Case Else
@@ -513,11 +527,14 @@ Partial Module Guardian
                     Exit For
             End Select
         Next
+        SourceOf.Dispose()
         If DrawBackColorOf = True Then
             Dim BackOf As New Bitmap(wOf, hOf)
             Dim BackGraphics As Graphics = Graphics.FromImage(BackOf)
             BackGraphics.FillRectangle(BackColorOf.Brush, -1, -1, wOf + 2, hOf + 2)
             BackGraphics.DrawImage(ImageFade, 0, 0)
+            BackGraphics.Dispose()
+            ImageFade.Dispose()
             ImageFade = BackOf
         End If
     End Function
@@ -569,7 +586,7 @@ Partial Module Guardian
         CalendarOf.CalendarRowHeight = RowHeight
         CalendarOf.CalendarWidth = RowWidth * 8
         CalendarOf.CalendarHeight = RowHeight * 8
-        Dim CalendarImage As New Bitmap(CalendarOf.CreateCalendar(CalendarMonthMumber, CInt(CalendarTextYear)))
+        Dim CalendarImage As Bitmap = CalendarOf.CreateCalendar(CalendarMonthMumber, CInt(CalendarTextYear))
         ' The file is deleted first so that the File.Exists check below only sees a PNG written by
         ' this call. If the year does not parse or rendering fails, On Error Resume Next skips
         ' ahead and nothing is added or replaced.
@@ -579,6 +596,7 @@ Partial Module Guardian
         End If
         ' The file holds PNG data despite the .dat name.
         CalendarImage.Save(TempOf, ImageFormat.Png)
+        CalendarImage.Dispose()
         If File.Exists(TempOf) = True Then
             ' With AddOf False the calendar is only rendered to the temporary file.
             If AddOf = True Then
