@@ -119,36 +119,42 @@ Public Class UndoSystem
                                     Select Case frmMain.PageIndex
                                         Case 0
                                             Dim plasDIM() As String = Split(ItemText, ",")
+                                            BackColorPage1.Dispose()
                                             BackColorPage1 = New Pen(Color.FromArgb(255, plasDIM(1), plasDIM(2), plasDIM(3)))
                                     End Select
                                 Case "BC2,"
                                     Select Case frmMain.PageIndex
                                         Case 1
                                             Dim plasDIM() As String = Split(ItemText, ",")
+                                            BackColorPage2.Dispose()
                                             BackColorPage2 = New Pen(Color.FromArgb(255, plasDIM(1), plasDIM(2), plasDIM(3)))
                                     End Select
                                 Case "BC3,"
                                     Select Case frmMain.PageIndex
                                         Case 2
                                             Dim plasDIM() As String = Split(ItemText, ",")
+                                            BackColorPage3.Dispose()
                                             BackColorPage3 = New Pen(Color.FromArgb(255, plasDIM(1), plasDIM(2), plasDIM(3)))
                                     End Select
                                 Case "BC4,"
                                     Select Case frmMain.PageIndex
                                         Case 3
                                             Dim plasDIM() As String = Split(ItemText, ",")
+                                            BackColorPage4.Dispose()
                                             BackColorPage4 = New Pen(Color.FromArgb(255, plasDIM(1), plasDIM(2), plasDIM(3)))
                                     End Select
                                 Case "BC5,"
                                     Select Case frmMain.PageIndex
                                         Case 4
                                             Dim plasDIM() As String = Split(ItemText, ",")
+                                            BackColorPage5.Dispose()
                                             BackColorPage5 = New Pen(Color.FromArgb(255, plasDIM(1), plasDIM(2), plasDIM(3)))
                                     End Select
                                 Case "BC6,"
                                     Select Case frmMain.PageIndex
                                         Case 5
                                             Dim plasDIM() As String = Split(ItemText, ",")
+                                            BackColorPage6.Dispose()
                                             BackColorPage6 = New Pen(Color.FromArgb(255, plasDIM(1), plasDIM(2), plasDIM(3)))
                                     End Select
                             End Select
