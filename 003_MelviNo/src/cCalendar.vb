@@ -81,6 +81,7 @@ Public Class cCalendar
             Case True
                 Dim XI02OBJECT As New Bitmap(CalendarImagePath)
                 XI00CANVAS.DrawImage(XI02OBJECT, 0, 0, XI00RM0, XI01RM0)
+                XI02OBJECT.Dispose()
         End Select
         ' Date columns start one column and a third in from the left, which leaves room for the
         ' week numbers and the title at x = CalendarRowWidth / 3. Example: a width of 28 gives 28
@@ -162,7 +163,7 @@ Public Class cCalendar
                             ' only in the Case Else branch below, so this cell is drawn as text
                             ' only.
                             Select Case XI01LN0
-                                Case System.DateTime.Now.Day + XI00VL0
+                                Case If(CalendarYear = System.DateTime.Now.Year AndAlso CalendarMonth = System.DateTime.Now.Month, System.DateTime.Now.Day + XI00VL0, -1)
                                     Select Case CalendarYear
                                         Case System.DateTime.Now.Year
                                             Select Case CalendarMonth
@@ -250,6 +251,7 @@ Public Class cCalendar
                     XI01rm3 = CInt((CalendarRowWidth) + (CalendarRowWidth / 3))
             End Select
         Next
+        XI00CANVAS.Dispose()
         Return XI00OBJECT
     End Function
     ''' <summary>
@@ -312,13 +314,17 @@ Public Class cCalendar
             Case True
                 CalendarSquadBloks = False
         End Select
-        ' The 30 pixels are added to the public fields, not to a local copy, so they carry over
-        ' into later calls on the same instance.
+        ' The 30 pixels are added to the public fields, not to a local copy, and are taken off
+        ' again after painting, so they do not carry over into later calls on the same instance.
         CalendarWidth += 30
         CalendarHeight += 30
         CalendarYear = YearOf
         GoToMonth(MonthOf)
-        Dim XI00OBJECT As New Bitmap(CalendarPaint())
+        Dim XI01OBJECT As Bitmap = CalendarPaint()
+        CalendarWidth -= 30
+        CalendarHeight -= 30
+        Dim XI00OBJECT As New Bitmap(XI01OBJECT)
+        XI01OBJECT.Dispose()
         ' White, the color CalendarPaint clears to in transparent mode, is keyed out here on a
         ' copy of the painted bitmap.
         Select Case CalendarTransparent
