@@ -60,8 +60,10 @@ Public Class frmAbout
         e.Graphics.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
         ' Takes the main window's colour with alpha forced to 255.
         Dim lp As New Pen(Color.FromArgb(255, frmMain.OU10.BackColor.R, frmMain.OU10.BackColor.G, frmMain.OU10.BackColor.B))
+        Dim lb As Brush = lp.Brush
         ' Starts at -1,-1 and is 2 px wider than the form so no edge is left unpainted.
-        e.Graphics.FillRectangle(lp.Brush, -1, -1, Me.Width + 2, 6)
+        e.Graphics.FillRectangle(lb, -1, -1, Me.Width + 2, 6)
+        lb.Dispose() : lp.Dispose()
         ' pLogo is hidden in the designer, so its image is drawn here, offset 1 px right and 4 px
         ' down.
         e.Graphics.DrawImage(pLogo.Image, pLogo.Left + 1, pLogo.Top + 4)
@@ -72,8 +74,8 @@ Public Class frmAbout
         HelpInterface = ActiveOf
         BlockTip.Active = ActiveOf
         BlockTip.IsBalloon = False
-        BlockTip.AutomaticDelay = -1
-        BlockTip.AutoPopDelay = -1
+        BlockTip.AutomaticDelay = 0
+        BlockTip.AutoPopDelay = Short.MaxValue
         BlockTip.UseFading = True
         BlockTip.UseAnimation = True
         BlockTip.OwnerDraw = True
