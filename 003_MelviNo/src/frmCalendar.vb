@@ -156,6 +156,7 @@ Public Class frmCalendar
         ' Draws a 6 px strip along the top in OU10's back colour. The -1 and +2 make it cover both
         ' side edges.
         e.Graphics.FillRectangle(BgLineColor.Brush, -1, -1, Me.Width + 2, 6)
+        BgLineColor.Dispose()
 
 
     End Sub
@@ -198,8 +199,8 @@ Public Class frmCalendar
         HelpInterface = ActiveOf
         BlockTip.Active = ActiveOf
         BlockTip.IsBalloon = False
-        BlockTip.AutomaticDelay = -1
-        BlockTip.AutoPopDelay = -1
+        BlockTip.AutomaticDelay = 0
+        BlockTip.AutoPopDelay = Short.MaxValue
         BlockTip.UseFading = True
         BlockTip.UseAnimation = True
         ' OwnerDraw hands rendering to BlockTip_Draw, which passes it to Guardian.TopTipDraw.
@@ -319,10 +320,13 @@ Public Class frmCalendar
         ' sender is read late-bound, so this relies on Option Strict being off.
         Dim backColorDi As New Pen(Color.FromArgb(255, sender.Parent.BackColor.R, sender.Parent.BackColor.G, sender.Parent.BackColor.B))
         e.Graphics.FillRectangle(backColorDi.Brush, -1, -1, sender.Width + 2, sender.Height + 2)
+        backColorDi.Dispose()
         backColorDi = New Pen(Color.FromArgb(255, sender.BackColor.R, sender.BackColor.G, sender.BackColor.B))
         e.Graphics.FillEllipse(backColorDi.Brush, 2, 2, sender.Width - 5, sender.Height - 5)
+        backColorDi.Dispose()
         backColorDi = New Pen(Color.FromArgb(255, sender.Parent.BackColor.R, sender.Parent.BackColor.G, sender.Parent.BackColor.B))
         e.Graphics.DrawEllipse(backColorDi, 1, 1, sender.Width - 3, sender.Height - 3)
+        backColorDi.Dispose()
 
         Select Case CodeOf
         End Select
@@ -362,9 +366,12 @@ Public Class frmCalendar
             Dim mBitmap2 As Bitmap = New Bitmap(IMGDAT.Width, IMGDAT.Height)
             Dim KSOF = Graphics.FromImage(mBitmap2)
             KSOF.DrawImage(IMGDAT, 0, 0, IMGDAT.Width, IMGDAT.Height)
+            KSOF.Dispose()
             IMGDAT.Dispose()
+            Dim oldImage As Image = ImageOf
             ImageOf = mBitmap2
             IMGR.Image = ImageOf
+            If oldImage IsNot Nothing Then oldImage.Dispose()
             IMGR.Invalidate()
 
             ' The temp file is removed once it is read, so each preview image is used only once.
@@ -481,7 +488,7 @@ Public Class frmCalendar
         Select Case MakeTransparentToolStripMenuItem.Checked
             Case True
                 PCOE.BackColor = Color.White
-                Guardian.CalendarBackColor = Pens.White
+                Guardian.CalendarBackColor = New Pen(Color.White)
         End Select
         Guardian.CalendarTransparent = MakeTransparentToolStripMenuItem.Checked
         GetCalendarSettings()
@@ -512,7 +519,7 @@ Public Class frmCalendar
                 MakeRoundBloksToolStripMenuItem.Checked = True
         End Select
         Guardian.CalendarRoundBloks = MakeRoundBloksToolStripMenuItem.Checked
-        MakeRoundBloksToolStripMenuItem.Checked = False
+        MakeSquadBloksToolStripMenuItem.Checked = False
         Guardian.CalendarSquadBloks = False
         GetCalendarSettings()
     End Sub
@@ -688,8 +695,11 @@ Public Class frmCalendar
                 Select Case ImageFileName.Substring(ImageFileName.LastIndexOf(".") + 1).ToLower()
                     Case "wmf"
                         Dim mMetafile As Imaging.Metafile = New Imaging.Metafile(ImageFileName)
+                        mBitmap.Dispose()
                         mBitmap = New Bitmap(mMetafile)
+                        mMetafile.Dispose()
                 End Select
+                mBitmap.Dispose()
 
                 Guardian.CalendarImagePath = ImageFileName
 
@@ -1042,7 +1052,7 @@ Public Class frmCalendar
                 Dim cR As String = data(1)
                 Dim cG As String = data(2)
                 Dim cB As String = data(3)
-                Dim colorName As Pen = New Pen(Color.FromArgb(255, 0, 0, 0))
+                Dim colorName As Pen = Nothing
                 Select Case cB
                     Case Is = "" 'RGB kontrol
                         ' Three values are read as R, G, B with full opacity.
@@ -1051,6 +1061,7 @@ Public Class frmCalendar
                         'R.G.B.A Kontrol
                         colorName = New Pen(Color.FromArgb(CInt(data(0)), CInt(data(1)), CInt(data(2)), CInt(data(3))))
                 End Select
+                If colorName Is Nothing Then Exit Sub
 
                 ' ColorIndexOf holds whichever box last got a mouse press. The right-click that
                 ' opens CMPL fires MouseDown first, so the shared menu acts on the box it was
