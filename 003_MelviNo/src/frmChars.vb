@@ -69,6 +69,8 @@ Public Class frmChars
 
         Dim RectOf As Rectangle = New Rectangle(0, 0, Me.Width, 24)
         Dim BrushOf As Brush = New Drawing2D.LinearGradientBrush(RectOf, Color.FromArgb(255, frmMain.OU10.BackColor.R - 10, frmMain.OU10.BackColor.G - 10, frmMain.OU10.BackColor.B - 10), Color.FromArgb(255, 255, 255, 255), 90.0F)
+        BrushOf.Dispose()
+        ColorOf.Dispose()
 
     End Sub
 
@@ -284,6 +286,7 @@ Public Class frmChars
 
             Dim BorderOf As Pen = New Pen(Color.FromArgb(11, 11, 11))
 
+            MainPen.Dispose()
             MainPen = New Pen(Color.FromArgb( _
                                 frmMain.LineColor.Color.R, _
                                 frmMain.LineColor.Color.G, _
@@ -294,6 +297,7 @@ Public Class frmChars
             Select Case BodyOf
                 Case Me.BodyIndex
                     Dim InsideOf As Pen = New Pen(Color.FromArgb(248, 248, 248))
+                    InsideOf.Dispose()
                     InsideOf = New Pen(Color.FromArgb(150, 150, 150))
                     DrawRoundEdged(e.Graphics, _
                                    False, False, _
@@ -301,7 +305,9 @@ Public Class frmChars
                                    CountOf + 1, IndexOf + 1, _
                                    Me.BodyWidth - 2, Me.BodyHeight - 2, _
                                    8)
+                    InsideOf.Dispose()
                 Case Else
+                    MainPen.Dispose()
                     MainPen = New Pen(Color.FromArgb(150, _
                                         frmMain.LineColor.Color.R, _
                                         frmMain.LineColor.Color.G, _
@@ -326,11 +332,16 @@ Public Class frmChars
 
             End Select
 
+            stringFont.Dispose()
+            BorderOf.Dispose()
+
             CountOf = CountOf + (Me.BodyWidth + Me.BodyPlus)
 
             BodyOf = BodyOf + 1
 
         Next
+
+        MainPen.Dispose()
 
     End Sub
 
@@ -439,6 +450,8 @@ wereNextOf:
                 g.DrawPath(ColorOf, shape)
 
         End Select
+
+        shape.Dispose()
 
     End Sub
 
@@ -603,8 +616,9 @@ wereNextOf:
                 Select Case HeightOf
                     Case Is < PAEN.Height
                         Exit Select
+                    Case Else
+                        PTEM.Top -= BodyHeight
                 End Select
-                PTEM.Top -= BodyHeight
 
             Case Else
 
