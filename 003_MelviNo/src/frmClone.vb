@@ -74,8 +74,11 @@ Public Class frmClone
         e.Graphics.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
         'Top Line
         Dim pn1 As Pen = New Pen(Color.FromArgb(255, frmMain.OU10.BackColor.R, frmMain.OU10.BackColor.G, frmMain.OU10.BackColor.B))
+        Dim br1 As Brush = pn1.Brush
         ' Starting at -1 with width +2 covers both edges with the 6 px strip.
-        e.Graphics.FillRectangle(pn1.Brush, -1, -1, Me.Width + 2, 6)
+        e.Graphics.FillRectangle(br1, -1, -1, Me.Width + 2, 6)
+        br1.Dispose()
+        pn1.Dispose()
         ' pLogo itself is hidden, so its image is painted here instead.
         e.Graphics.DrawImage(pLogo.Image, pLogo.Left + 1, pLogo.Top + 4)
 
