@@ -37,7 +37,10 @@ Public Class frmDate
         ' Alpha is forced to 255, so the strip is always opaque.
         Dim TOP As Pen = New Pen(Color.FromArgb(255, frmMain.OU10.BackColor.R, frmMain.OU10.BackColor.G, frmMain.OU10.BackColor.B))
         ' The strip spans -1 to Width + 1 and is 6 pixels high, covering both edges.
-        G.FillRectangle(TOP.Brush, -1, -1, Me.Width + 2, 6)
+        Dim TOPB As Brush = TOP.Brush
+        G.FillRectangle(TOPB, -1, -1, Me.Width + 2, 6)
+        TOPB.Dispose()
+        TOP.Dispose()
     End Sub
     Private Sub MCAL_DateChanged(sender As Object, e As DateRangeEventArgs) _
         Handles MCAL.DateChanged
