@@ -99,6 +99,7 @@ Public Class frmFilter
         ' The strip starts at -1 and is Width + 2 wide, so it covers the full top edge. With Width
         ' 508 it spans x = -1 to 509 and is 6 pixels high.
         e.Graphics.FillRectangle(bg.Brush, -1, -1, Me.Width + 2, 6)
+        bg.Dispose()
 
     End Sub
     Sub SetupFilter()
@@ -340,6 +341,7 @@ Public Class frmFilter
 
         Me.Cursor = Cursors.Default
 
+        If bmp2 Is Nothing Then Return Bmp
         Return bmp2.Bitmap
 
     End Function
