@@ -55,6 +55,7 @@ Public Class frmFind
         ' Starting at -1 and adding 2 to the width makes the 6-pixel strip overrun both side edges
         ' by one pixel; a 426-wide form gets a 428-wide strip.
         e.Graphics.FillRectangle(P.Brush, -1, -1, Me.Width + 2, 6)
+        P.Dispose()
         mLang.SetAllTextGraphics(Me, e.Graphics)
     End Sub
 
