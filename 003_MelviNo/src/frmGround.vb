@@ -204,8 +204,11 @@ Public Class frmGround
         MyBase.OnPaint(e)
         e.Graphics.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
         Dim UXx As New Pen(Color.FromArgb(255, frmMain.OU10.BackColor.R, frmMain.OU10.BackColor.G, frmMain.OU10.BackColor.B))
+        Dim UXb As Brush = UXx.Brush
         ' Starting at -1 and spanning Width + 2 lets the 6 px strip cover both side edges.
-        e.Graphics.FillRectangle(UXx.Brush, -1, -1, Width + 2, 6)
+        e.Graphics.FillRectangle(UXb, -1, -1, Width + 2, 6)
+        UXb.Dispose()
+        UXx.Dispose()
         ' pLogo is hidden, so its image is painted by the form itself, offset slightly from the
         ' control's position.
         e.Graphics.DrawImage(pLogo.Image, pLogo.Left + 1, pLogo.Top + 4)
