@@ -161,7 +161,10 @@ Partial Public Class frmImage
         Dim Pef As New Pen(Color.FromArgb(255, frmMain.OU10.BackColor.R, frmMain.OU10.BackColor.G, frmMain.OU10.BackColor.B))
         ' The rectangle starts at -1 and is 2 pixels wider than the form so the 6-pixel top strip
         ' leaves no gap at either edge.
-        e.Graphics.FillRectangle(Pef.Brush, -1, -1, Me.Width + 2, 6)
+        Dim PefBrush As Brush = Pef.Brush
+        e.Graphics.FillRectangle(PefBrush, -1, -1, Me.Width + 2, 6)
+        PefBrush.Dispose()
+        Pef.Dispose()
 
     End Sub
     Public Sub ScrollSetup()
