@@ -573,10 +573,13 @@ Partial Public Class frmImage
                     ' The reflection is drawn at full height starting SingleReflection + Height -
                     ' 2 down, so it overlaps the image by two rows. Only the part that falls
                     ' inside the canvas is kept.
-                    GraphicHR.DrawImage(Guardian.ImageReflection(NewBitmap, NewBitmap.Width, NewBitmap.Height, Guardian.ImageFadeColor, ChkReflection.Checked), 0, SingleReflection + (NewBitmap.Height - 2), NewBitmap.Width, NewBitmap.Height)
+                    Dim ReflectionHR As Image = Guardian.ImageReflection(NewBitmap, NewBitmap.Width, NewBitmap.Height, Guardian.ImageFadeColor, ChkReflection.Checked)
+                    GraphicHR.DrawImage(ReflectionHR, 0, SingleReflection + (NewBitmap.Height - 2), NewBitmap.Width, NewBitmap.Height)
+                    ReflectionHR.Dispose()
                     ' The original is drawn after the reflection, so it covers the rows where the
                     ' two overlap.
                     GraphicHR.DrawImage(NewBitmap, 0, 0)
+                    GraphicHR.Dispose()
                     NewBitmap = ImageHR
             End Select
 
