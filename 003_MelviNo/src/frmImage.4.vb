@@ -8,7 +8,7 @@ Partial Public Class frmImage
         On Error Resume Next
         ' UndoIndex counts the filled slots and 0 means nothing to undo. Slot n is filled when the
         ' count reaches n.
-        UndoIndex += 1
+        If UndoIndex < 30 Then UndoIndex += 1
         Select Case UndoIndex
             Case 1
                 _UndoBase.UndoImage01 = Img
@@ -70,9 +70,9 @@ Partial Public Class frmImage
                 _UndoBase.UndoImage29 = Img
             Case 30
                 _UndoBase.UndoImage30 = Img
-                ' Once all 30 slots are used, the index is held at 29, so every later add
+                ' Once all 30 slots are used, the index is held at 30, so every later add
                 ' overwrites slot 30 while slots 1 to 29 stay as they are.
-                UndoIndex = 29
+                UndoIndex = 30
         End Select
     End Sub
     Public Sub ImageUndo(IndexOf As Integer)
@@ -249,7 +249,7 @@ Partial Public Class frmImage
                 Select Case TemplateOf
                     Case "", "0"
                     Case Else
-                        For F As Long = 0 To ObjectBase.Count
+                        For F As Long = 0 To ObjectBase.Count - 1
                             IMGSplit = Split(ObjectBase(F), "|")
                             TemplateOf = IMGSplit(38)
                             Select Case TemplateOf.Contains(OldTemp)
@@ -312,6 +312,7 @@ Partial Public Class frmImage
         Dim Newbmp As New Bitmap(IMGP.Image, IMGP.Image.Width, IMGP.Image.Height)
         Dim FrameGraphics As Graphics = Graphics.FromImage(Newbmp)
         DrawWatermark(FrameGraphics, Newbmp.Width, Newbmp.Height, WatermarkCode)
+        FrameGraphics.Dispose()
         My.Computer.Clipboard.SetImage(Newbmp)
     End Sub
     Private Sub PasteOfImage()
@@ -396,11 +397,15 @@ Partial Public Class frmImage
                 ImageFileName = .FileName
                 ' WMF files are loaded again through a Metafile, and the result replaces the first
                 ' bitmap.
-                Dim Newbmp As New Bitmap(ImageFileName)
+                Dim SourceBmp As New Bitmap(ImageFileName)
+                Dim Newbmp As New Bitmap(SourceBmp)
+                SourceBmp.Dispose()
                 Select Case ImageFileName.Substring(ImageFileName.LastIndexOf(".") + 1).ToLower()
                     Case "wmf"
                         Dim metaFile As New Metafile(ImageFileName)
+                        Newbmp.Dispose()
                         Newbmp = New Bitmap(metaFile)
+                        metaFile.Dispose()
                 End Select
                 ' Opening only changes the preview and adds an undo step. The design is written
                 ' when the changes are accepted.
@@ -441,12 +446,14 @@ Partial Public Class frmImage
             Dim Newbmp As New Bitmap(IMGP.Image, IMGP.Image.Width, IMGP.Image.Height)
             Dim FrameGraphics As Graphics = Graphics.FromImage(Newbmp)
             DrawWatermark(FrameGraphics, Newbmp.Width, Newbmp.Height, WatermarkCode)
+            FrameGraphics.Dispose()
             Newbmp.SetResolution(DPISaveImageW, DPISaveImageH)
             Select Case MakeTransparentToolStripMenuItem.Checked
                 Case True
                     Newbmp.MakeTransparent()
             End Select
             If mysave.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                Err.Clear()
                 Select Case mysave.FileName.Substring(mysave.FileName.LastIndexOf(".") + 1).ToLower()
                     Case "bmp"
                         ImageFilter = 1
@@ -475,8 +482,14 @@ Partial Public Class frmImage
                         ImageFilter = 8
                         Newbmp.Save(mysave.FileName, ImageFormat.Exif)
                 End Select
-                ImageFileName = .FileName
+                Select Case Err.Number
+                    Case 0
+                        ImageFileName = .FileName
+                    Case Else
+                        MsgBox("The image could not be saved.", MsgBoxStyle.Exclamation)
+                End Select
             End If
+            Newbmp.Dispose()
         End With
     End Sub
     Private Sub RESIZEOF()
@@ -550,9 +563,11 @@ Partial Public Class frmImage
         Dim newImg As New Bitmap(WidthOf, HeightOf)
         Dim g As Graphics = Graphics.FromImage(newImg)
         g.DrawImage(Newbmp, New Rectangle(0 - ExtraOneLeft, 0 - ExtraOneTop, WidthOf + ExtraOneWidth, HeightOf + ExtraOneHeight), New Rectangle(0, 0, Newbmp.Width, Newbmp.Height), GraphicsUnit.Pixel)
+        g.Dispose()
         Dim Resizebmp As New Bitmap(WidthOf, HeightOf)
         g = Graphics.FromImage(Resizebmp)
         g.DrawImage(newImg, 0, 0)
+        g.Dispose()
         Return Resizebmp
     End Function
 End Class
