@@ -118,6 +118,7 @@ Partial Public Class frmImage
             ' This case matches only when the tab being painted is the current one, and that tab
             ' gets the highlight colour.
             Case TabSelected
+                pColor.Dispose()
                 pColor = New Pen(Color.FromArgb(132, 0, 46))
         End Select
         Dim textFMT As TextFormatFlags = TextFormatFlags.EndEllipsis Or TextFormatFlags.HorizontalCenter Or TextFormatFlags.NoPrefix Or TextFormatFlags.VerticalCenter
@@ -125,6 +126,8 @@ Partial Public Class frmImage
         ' The caption is drawn 2 pixels right and 4 pixels up from the given offset, clipped to
         ' the header's size with an ellipsis.
         TextRenderer.DrawText(e.Graphics, TitleOf, newFont, New Drawing.Rectangle(xOf + 2, yOf - 4, pW, pH - 2), pColor.Color, textFMT)
+        newFont.Dispose()
+        pColor.Dispose()
     End Sub
 
     Private Sub TB01_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TB01.MouseDown
@@ -197,7 +200,9 @@ Partial Public Class frmImage
         ' Both gradient ends shift each channel, up by 20 and down by 10, so every channel of
         ' ColorOf has to lie between 10 and 235. For example R 240 would give 260, which is not a
         ' valid component.
-        gradientBrush = New Drawing2D.LinearGradientBrush(rect, Color.FromArgb(ColorOf.Color.R + 20, ColorOf.Color.G + 20, ColorOf.Color.B + 20), Color.FromArgb(ColorOf.Color.R - 10, ColorOf.Color.G - 10, ColorOf.Color.B - 10), Drawing2D.LinearGradientMode.Vertical)
+        If FillOf AndAlso GradientOf Then
+            gradientBrush = New Drawing2D.LinearGradientBrush(rect, Color.FromArgb(ColorOf.Color.R + 20, ColorOf.Color.G + 20, ColorOf.Color.B + 20), Color.FromArgb(ColorOf.Color.R - 10, ColorOf.Color.G - 10, ColorOf.Color.B - 10), Drawing2D.LinearGradientMode.Vertical)
+        End If
 
         Dim GFP As New GraphicsPath()
         GFP.StartFigure()
@@ -228,6 +233,8 @@ Partial Public Class frmImage
             Case Else
                 g.DrawPath(ColorOf, GFP)
         End Select
+        If gradientBrush IsNot Nothing Then gradientBrush.Dispose()
+        GFP.Dispose()
 
     End Sub
 
