@@ -87,7 +87,10 @@ Public Class frmLogo
         ' Alpha is forced to 255 whatever OU10's back color alpha is.
         Dim Pen0 As New Pen(Color.FromArgb(255, frmMain.OU10.BackColor.R, frmMain.OU10.BackColor.G, frmMain.OU10.BackColor.B))
         ' A 6 px strip across the top, widened by 1 px on each side so no edge is left unpainted.
-        e.Graphics.FillRectangle(Pen0.Brush, -1, -1, Me.Width + 2, 6)
+        Dim Brush0 As Brush = Pen0.Brush
+        e.Graphics.FillRectangle(Brush0, -1, -1, Me.Width + 2, 6)
+        Brush0.Dispose()
+        Pen0.Dispose()
         ' pLogo is hidden, so its image is drawn here, offset 1 px right and 4 px down from its
         ' box.
         e.Graphics.DrawImage(pLogo.Image, pLogo.Left + 1, pLogo.Top + 4)
@@ -171,6 +174,9 @@ Public Class frmLogo
             frmMain.TmTech.Interval = 10
             frmMain.TmTech.Enabled = True
         End If
+        QQ.Dispose()
+        ColorWhiteColor.Dispose()
+        OldFonx.Dispose()
     End Sub
 
     Private Sub bAccept_Click(sender As Object, e As System.EventArgs) Handles bAccept.Click
@@ -261,13 +267,20 @@ Public Class frmLogo
                 Select Case ImageFileName.Substring(ImageFileName.LastIndexOf(".") + 1).ToLower
                     Case "wmf"
                         Dim Meta0 As New System.Drawing.Imaging.Metafile(ImageFileName)
+                        If Bitmap0 IsNot Nothing Then Bitmap0.Dispose()
                         Bitmap0 = New Bitmap(Meta0)
+                        If Meta0 IsNot Nothing Then Meta0.Dispose()
                     Case Else
                         ' Do nothing
                 End Select
                 ' Always scaled to 32 x 32 whatever the aspect ratio, matching the "32, 32px"
                 ' hint.
                 Dim OriginalImage As New Bitmap(Bitmap0, 32, 32)
+                If Bitmap0 IsNot Nothing Then Bitmap0.Dispose()
+                If OriginalImage Is Nothing Then
+                    OpenFileDialog00.Dispose()
+                    Exit Sub
+                End If
                 ' Fixed temp name; the old file is deleted before the PNG is saved and read back
                 ' into a string stream.
                 Dim TempImageFileName As String = System.IO.Path.Combine(System.IO.Path.GetTempPath, "XCDGFT.dat")
@@ -275,6 +288,7 @@ Public Class frmLogo
                     Call System.IO.File.Delete(TempImageFileName)
                 End If
                 OriginalImage.Save(TempImageFileName, System.Drawing.Imaging.ImageFormat.Png)
+                OriginalImage.Dispose()
                 Dim ImageStreamOpen As String = ImageGetStream(TempImageFileName, System.Drawing.Imaging.ImageFormat.Png)
                 LogoImage = ImageStreamOpen
                 PictureBox1.Image = ImageSetStream(LogoImage, 32, 32, False)
@@ -285,6 +299,7 @@ Public Class frmLogo
                 System.Windows.Forms.Application.DoEvents()
             End If
         End With
+        OpenFileDialog00.Dispose()
     End Sub
 
     Private Sub COTM_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles COTM.SelectedIndexChanged
