@@ -151,6 +151,7 @@ Partial Public Class frmMain
                                                         ' Draws straight onto the control's screen surface.
                                                         ' These lines are not kept; the image regenerated on
                                                         ' mouse up replaces them.
+                                                        If DrawingGraphics IsNot Nothing Then DrawingGraphics.Dispose()
                                                         DrawingGraphics = pDRAW.CreateGraphics
                                                         DrawingGraphics.SmoothingMode = SmoothingMode.AntiAlias
                                                         ' DrawingResume keeps the segments already in
@@ -277,6 +278,7 @@ Partial Public Class frmMain
                                                                                 ZoomUpdate()
                                                                         End Select
                                                                 End Select
+                                                                cPen.Dispose()
 
                                                                 DrawingMouseX = xOf
                                                                 DrawingMouseY = yOf
@@ -624,7 +626,7 @@ Partial Public Class frmMain
                                                                 End Select
                                                                 DrawingCopyString &= tmpText
                                                             Case Is = False
-                                                                DrawingCopyString = CStr(xOf) & "," & CStr(yOf) & "," & CStr(xOf) & "," & CStr(yOf)
+                                                                DrawingCopyString = CStr(xOf) & "," & CStr(yOf) & "," & CStr(xOf) & "," & CStr(yOf) & "#"
                                                         End Select
 
                                                 End Select
@@ -661,7 +663,12 @@ Partial Public Class frmMain
         ' Wrapping the copy in '#' and collapsing "##" leaves a single separator at the join,
         ' whether or not the stroke ended with '#'. "0,0,5,5" plus "7,7,7,7#" gives
         ' "0,0,5,5#7,7,7,7".
-        DrawingMouseString &= "#" & DrawingCopyString & "#"
+        Select Case DrawingMouseString
+            Case Is = "0"
+                DrawingMouseString = DrawingCopyString
+            Case Else
+                DrawingMouseString &= "#" & DrawingCopyString & "#"
+        End Select
         DrawingMouseString = Replace(DrawingMouseString, "##", "#")
         Select Case Strings.Right(DrawingMouseString, 1)
             Case "#"
