@@ -168,9 +168,9 @@ Partial Public Class frmMain
                                 Dim fNameDesc As String
 
                                 fNameDesc = System.IO.Path.GetFileName(GeometryFileName)
-                                ' Drops the last four characters: "notes.txt" gives "notes", and
-                                ' "house.efdrw" gives "house.e".
-                                fNameDesc = Microsoft.VisualBasic.Left(fNameDesc, Len(fNameDesc) - 4)
+                                ' Drops the extension: "notes.txt" gives "notes", and
+                                ' "house.efdrw" gives "house".
+                                fNameDesc = System.IO.Path.GetFileNameWithoutExtension(fNameDesc)
 
                                 ' Calcula o valor do ponto
                                 ' de movimentação da geometria
@@ -195,7 +195,7 @@ Partial Public Class frmMain
                                         Dim fNameDesc As String
 
                                         fNameDesc = System.IO.Path.GetFileName(GeometryFileName)
-                                        fNameDesc = Microsoft.VisualBasic.Left(fNameDesc, Len(fNameDesc) - 4)
+                                        fNameDesc = System.IO.Path.GetFileNameWithoutExtension(fNameDesc)
 
                                         NewMovePoints = ""
                                         NewDescriptionShape = fNameDesc & "|" & NewLineMsg(1) & "|" & NewLineMsg(2) & "|" & NewArrayPoints(0) & "|" & NewLineMsg(14)
@@ -218,7 +218,7 @@ Partial Public Class frmMain
                                         Dim fNameDesc As String
 
                                         fNameDesc = System.IO.Path.GetFileName(GeometryFileName)
-                                        fNameDesc = Microsoft.VisualBasic.Left(fNameDesc, Len(fNameDesc) - 4)
+                                        fNameDesc = System.IO.Path.GetFileNameWithoutExtension(fNameDesc)
 
                                         ' Calcula o valor do ponto
                                         ' de movimentação da geometria
@@ -315,12 +315,19 @@ Partial Public Class frmMain
                 Print(FileNumber, Chr(13) + Chr(10))
                 FileClose(FileNumber)
 
+                NewGra.Dispose()
+                NewReg.Dispose()
+                NewMatGeometry.Dispose()
+                NewPathShape.Dispose()
+
                 Application.DoEvents()
             End If
 
         End With
 
 EndSub:
+
+        saveFile.Dispose()
 
         ' Reached after a save, a cancel or a missing temp file. The 500 ms timer is restarted
         ' only if it is not already running.
