@@ -444,7 +444,7 @@ RERUN:
                                 ' A height below the grab-box height turns the corner outlines
                                 ' red. Otherwise they stay green.
                                 Case Is < tinyY
-                                    myPenTextA = New Pen(Color.FromArgb(193, 31, 55))
+                                    myPenTextA.Color = Color.FromArgb(193, 31, 55)
                                 Case Else
                             End Select
 
@@ -456,6 +456,7 @@ RERUN:
                             e.Graphics.DrawEllipse(myPenTextA, textObjX - 3, textObjY + textObjYres - 3, 6, 6)
                             e.Graphics.DrawEllipse(myPenTextA, textObjX + textObjXres - 3, textObjY + textObjYres - 3, 6, 6)
                             e.Graphics.DrawEllipse(myPenTextA, textObjX + textObjXres - 3, textObjY + textObjYres - 3, 6, 6)
+                            myPenTextA.Dispose()
                     End Select
 
                     GoTo SKIPIT
@@ -474,6 +475,7 @@ RERUN:
                             Dim textObjYres As Integer = sess(7)
 
                             Dim myPen As Pen = New Pen(Color.FromArgb(0, 0, 0))
+                            myPen.Dispose()
 
                             myPen = New Pen(Guardian.ToColor(sess(47)).Color, Guardian.ToColor(sess(47)).Width)
 
@@ -482,6 +484,7 @@ RERUN:
                             If myPen.Color.R = 255 Then
                                 If myPen.Color.G = 255 Then
                                     If myPen.Color.B = 255 Then
+                                        myPen.Dispose()
                                         myPen = New Pen(Color.FromArgb(255, 169, 176, 184))
                                     End If
                                 End If
@@ -491,6 +494,7 @@ RERUN:
                             ' The frame starts 1 px outside the object and its size grows by 1, so
                             ' its right edge is at x + width.
                             e.Graphics.DrawRectangle(myPen, textObjX - 1, textObjY - 1, textObjXres + 1, textObjYres + 1)
+                            myPen.Dispose()
 
                     End Select
 
@@ -766,6 +770,10 @@ ExitThis:
             e.Graphics.FillRectangle(myPenBack.Brush, -5, sender.Height - 25, sender.Width + 10, 30)
 
             TextRenderer.DrawText(e.Graphics, mLang.I10036A, fntText, New Rectangle(10, sender.Height - 22, sender.Width - SPI_SETDESKWALLPAPER, SPI_SETDESKWALLPAPER), myPenText.Color, flags)
+
+            myPenText.Dispose()
+            fntText.Dispose()
+            myPenBack.Dispose()
 
         End If
 
