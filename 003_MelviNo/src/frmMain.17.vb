@@ -221,6 +221,7 @@ Partial Public Class frmMain
         TextItalic = TextFont.Italic
         TextUnderline = TextFont.Underline
         TextStrikeout = TextFont.Strikeout
+        TextFont.Dispose()
         TextSize = LoadData(27)
         TextString = LoadData(28)
         TextMethods = LoadData(29)
