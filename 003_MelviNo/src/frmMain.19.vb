@@ -53,7 +53,9 @@ Partial Public Class frmMain
                                 Case "700"
                                     Select Case Positions(13)
                                         Case "0"
-                                            e.Graphics.DrawImage(My.Resources.IM04A.ToBitmap, 10, 10)
+                                            Using bmpIcon As Bitmap = My.Resources.IM04A.ToBitmap
+                                                e.Graphics.DrawImage(bmpIcon, 10, 10)
+                                            End Using
                                         Case "1"
                                             e.Graphics.DrawImage(My.Resources.IM03A.ToBitmap, 10, 10)
                                     End Select
@@ -178,6 +180,9 @@ Partial Public Class frmMain
         ' The text is centred in the whole control rather than in the band, and both share the
         ' same centre line.
         TextRenderer.DrawText(e.Graphics, StringOf, nFont, New Rectangle(0, 0, Obj.Width, Obj.Height), penText.Color, Flags)
+        nFont.Dispose()
+        penText.Dispose()
+        nPenShape.Dispose()
     End Sub
     Private Sub TmThumbnail_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TmThumbnail.Tick
         On Error Resume Next
