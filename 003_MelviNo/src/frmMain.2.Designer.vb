@@ -571,7 +571,7 @@ Partial Class frmMain
         '
         Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewToolStripMenuItem, Me.NewEmptyProjectToolStripMenuItem, Me.OpenToolStripMenuItem, Me.ToolStripMenuItem44, Me.ShowWizardToolStripMenuItem, Me.ToolStripMenuItem70, Me.SaveToolStripMenuItem, Me.SaveAsToolStripMenuItem, Me.SaveAsTransparentToolStripMenuItem, Me.ToolStripMenuItem18, Me.OpenNewWindowToolStripMenuItem, Me.OpenStudioViewerToolStripMenuItem, Me.ToolStripMenuItem19, Me.PrintNowToolStripMenuItem, Me.PrintPreviewToolStripMenuItem, Me.PrintSettingsToolStripMenuItem, Me.ToolStripMenuItem24, Me.PrinterToolStripMenuItem, Me.ToolStripMenuItem20, Me.TemplatesToolStripMenuItem, Me.PagesToolStripMenuItem, Me.ToolStripMenuItem80, Me.ClearBoardToolStripMenuItem, Me.ResetShapeToolStripMenuItem, Me.ToolStripMenuItem21, Me.ExportSelectedToolStripMenuItem, Me.ExportAllToolStripMenuItem, Me.ImportFileToolStripMenuItem, Me.ToolStripMenuItem57, Me.MoreOptionsToolStripMenuItem, Me.ToolStripMenuItem16, Me.CalvavexStudioHelpToolStripMenuItem, Me.CloseCreativeStudioToolStripMenuItem})
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
-        Me.FileToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F1
+        Me.FileToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.None
         Me.FileToolStripMenuItem.Size = New System.Drawing.Size(183, 22)
         Me.FileToolStripMenuItem.Text = "File"
         '
