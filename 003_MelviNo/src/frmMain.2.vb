@@ -175,7 +175,7 @@ Partial Public Class frmMain
         ControlSetup(pPANB, BoardColor.Color, 0)
 
         'BACK COLOR FILL
-        Dim BorderPen As New Pen(FromArgb(OU10.BackColor.R - GradientFade, OU10.BackColor.G - GradientFade, OU10.BackColor.B - GradientFade))
+        Dim BorderPen As New Pen(FromArgb(Math.Max(0, CInt(OU10.BackColor.R) - GradientFade), Math.Max(0, CInt(OU10.BackColor.G) - GradientFade), Math.Max(0, CInt(OU10.BackColor.B) - GradientFade)))
         PBUI.BackColor = BorderPen.Color
         PBCP.BackColor = OU10.BackColor
         PEGR.BackColor = BoardColor.Color
@@ -552,7 +552,7 @@ Partial Public Class frmMain
         PVA5.Visible = False
         PVA6.Visible = False
         PVA7.Visible = False
-        PVA7.Visible = False
+        PVA8.Visible = False
         PVA1.SendToBack()
         PVA2.SendToBack()
         PVA3.SendToBack()
