@@ -161,9 +161,12 @@ FunShiuon:
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Windows.Forms.Application.DoEvents()
 
+                Err.Clear()
                 ' The drawing is rendered at the canvas size for every format, including the
                 ' project save that does not use it.
-                Dim ImageMaxi As System.Drawing.Bitmap = New System.Drawing.Bitmap(ImageSupply(Guardian.SaveAsTransparent, True), pDRAW.Width, pDRAW.Height)
+                Dim ImageSource As System.Drawing.Bitmap = ImageSupply(Guardian.SaveAsTransparent, True)
+                Dim ImageMaxi As System.Drawing.Bitmap = New System.Drawing.Bitmap(ImageSource, pDRAW.Width, pDRAW.Height)
+                ImageSource.Dispose()
 
                 Dim ColdFunc As Boolean = True
 
@@ -182,7 +185,9 @@ FunShiuon:
                 Select Case ColdFunc
                     Case True
                         Dim ImageNus As New Bitmap(ImageMaxi)
+                        ImageMaxi.Dispose()
                         ImageMaxi = CType(ShrinkImage(ImageNus, Guardian.PXSaveImageW, Guardian.PXSaveImageH), Bitmap)
+                        ImageNus.Dispose()
                 End Select
 
                 ' Only the DPI stored with the image changes here, not the pixel count. For
@@ -240,6 +245,12 @@ FunShiuon:
                         SvgSaveConstruct(.FileName)
 
                 End Select
+
+                If Err.Number <> 0 Then
+                    MsgBox(Err.Description, MsgBoxStyle.Critical)
+                    Err.Clear()
+                End If
+                ImageMaxi.Dispose()
 
                 Windows.Forms.Application.DoEvents()
 
@@ -479,6 +490,8 @@ FunShiuon:
         ' Bilinear filtering smooths the result when pixels are dropped during the shrink.
         GraphicsOf.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBilinear
         GraphicsOf.DrawImage(NewShrink, 0, 0, WidthOf - 0, HeightOf - 0)
+        GraphicsOf.Dispose()
+        NewShrink.Dispose()
 
         Return SetImage
 
