@@ -50,7 +50,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub TmIcons_Tick(sender As Object, e As EventArgs) Handles TmIcons.Tick
-        Dim CurrentImage As Bitmap, lngWidth As Integer, lngHeight As Integer
+        Dim CurrentImage As Bitmap, lngWidth As Integer, lngHeight As Integer, SourceImage As Bitmap
         Dim lngIndex As Integer, strBitmap As String, NewIdentity As String
         Dim strValues() As String, strFileName As String
         On Error Resume Next
@@ -61,13 +61,18 @@ Partial Public Class frmMain
             Case Is > IconCountOf
                 TmIcons.Enabled = False
         End Select
-        CurrentImage = New Bitmap(ExtractIcons(IconCurrent).ToBitmap)
+        SourceImage = ExtractIcons(IconCurrent).ToBitmap
+        CurrentImage = New Bitmap(SourceImage)
+        SourceImage.Dispose()
         lngWidth = CurrentImage.Width
         lngHeight = CurrentImage.Height
         If lngWidth = 0 Then
             If lngHeight = 0 Then
                 ' A zero-size entry at this index is replaced by the largest icon in the file.
-                CurrentImage = New Bitmap(ExtractIcons.findIcon(cIcons.iconCriteria.Largest).ToBitmap)
+                CurrentImage.Dispose()
+                SourceImage = ExtractIcons.findIcon(cIcons.iconCriteria.Largest).ToBitmap
+                CurrentImage = New Bitmap(SourceImage)
+                SourceImage.Dispose()
                 lngWidth = CurrentImage.Width
                 lngHeight = CurrentImage.Height
             End If
@@ -113,6 +118,7 @@ Partial Public Class frmMain
                 IconYposition = IconYposition + Val(strValues(7)) + 24
         End Select
 NextIcon:
+        CurrentImage.Dispose()
         IconCurrent += 1
     End Sub
 
@@ -135,6 +141,7 @@ NextIcon:
         MyEncoderParameter = New EncoderParameter(MyEncoder, 4&)
         MyEncoderParameters.Param(0) = MyEncoderParameter
         CurrentBase.Save(Filename, ImageCodecInfo, MyEncoderParameters)
+        CurrentBase.Dispose()
         Cursor = Cursors.Default
     End Sub
 
@@ -590,6 +597,7 @@ NextIcon:
             PdfDocument = New Document(PageSize.A4, -1, 12, 3, 13)
         End If
         Cursor.Current = Cursors.WaitCursor
+        CurrentListing = PageIndex
         Try
             PdfWriter.GetInstance(PdfDocument, New FileStream(Filename, FileMode.Create))
             PdfDocument.Open()
@@ -601,7 +609,6 @@ NextIcon:
             PdfDocument.AddSubject("Graphics")
             PdfDocument.AddKeywords(mLang.I10410A)
             PdfDocument.AddCreator(ApplicationTitle & " v" & ApplicationVersion)
-            CurrentListing = PageIndex
             ' The current page is written first, then each of pages 1 to 5 that has content.
             PortableDocumentAdd(PdfDocument)
             If Page01Base.Count <> 0 Then
@@ -633,11 +640,17 @@ NextIcon:
             ' the page that was showing.
             PageMemory(CurrentListing, False)
         Catch DocumentError As DocumentException
+            MsgBox(DocumentError.Message, MsgBoxStyle.Exclamation, ApplicationTitle)
+            PageMemory(CurrentListing, False)
         Catch InputOutputError As IOException
+            MsgBox(InputOutputError.Message, MsgBoxStyle.Exclamation, ApplicationTitle)
+            PageMemory(CurrentListing, False)
         Catch OtherError As Exception
+            MsgBox(OtherError.Message, MsgBoxStyle.Exclamation, ApplicationTitle)
+            PageMemory(CurrentListing, False)
         Finally
-            ' Close runs in Finally, even after an exception. All exceptions are caught with no
-            ' message.
+            ' Close runs in Finally, even after an exception. All exceptions are caught and
+            ' reported with a message.
             PdfDocument.Close()
             Dim Exist_PDF_Failed As Boolean = File.Exists(Filename) = True
         End Try
