@@ -191,9 +191,9 @@ Partial Public Class frmMain
     '------------------------------------------------------------------------------------------------------------------------------
     Private Sub AlignmentAllToGridToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AlignmentAllToGridToolStripMenuItem.Click
         On Error Resume Next
-        ' The undo point is taken after the alignment in this handler.
-        AlignmentAllToGrid()
+        ' The undo point is taken before the alignment in this handler.
         Guardian.UndoPoint()
+        AlignmentAllToGrid()
     End Sub
     '------------------------------------------------------------------------------------------------------------------------------
     Private Sub AlignmentSelectedToGridToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AlignmentSelectedToGridToolStripMenuItem.Click
@@ -209,8 +209,8 @@ Partial Public Class frmMain
         End Select
         ' AlignmentSelectedToGrid repeats its own checks on the record, type and link before
         ' snapping anything.
-        AlignmentSelectedToGrid()
         Guardian.UndoPoint()
+        AlignmentSelectedToGrid()
     End Sub
     '------------------------------------------------------------------------------------------------------------------------------
     Private Sub AlignmentAutoSelectedToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AlignmentAutoSelectedToolStripMenuItem.Click
@@ -264,7 +264,7 @@ Partial Public Class frmMain
         Guardian.CheckString = QuickSplit(0)
 Conti:
         Dim Ia As Integer
-        For Ia = 0 To Guardian.ObjectBase.Count
+        For Ia = 0 To Guardian.ObjectBase.Count - 1
             Dim Qy As String
             QuickSplit = Split(Guardian.ObjectBase(Ia), "|")
             Qy = QuickSplit(0)
@@ -305,7 +305,7 @@ Conti:
                 End Select
         End Select
         Dim Ia As Integer
-        For Ia = 0 To Guardian.ObjectBase.Count
+        For Ia = 0 To Guardian.ObjectBase.Count - 1
             Guardian.ObjectGridFit(Ia, True, True)
         Next
     End Sub
@@ -719,6 +719,10 @@ Skip:
                 GR.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
                 GR.DrawImage(B2, 0, 0)
                 ImageRelsID = Guardian.ImageGetString(IX, Imaging.ImageFormat.Png)
+                GR.Dispose()
+                IX.Dispose()
+                B2.Dispose()
+                B1.Dispose()
                 ImageObject = ImageRelsID
                 ' The record is split again after UndoPoint, so ObjectFileName comes from the
                 ' record as it stands after the undo step was taken.
@@ -794,7 +798,7 @@ Skip:
                 ' A backslash is appended, and a doubled one is then collapsed. A drive root such
                 ' as "C:\" would otherwise become "C:\\".
                 Guardian.ScanOutputDirectory = .SelectedPath & "\"
-                Guardian.ScanOutputDirectory = Replace(Guardian.ScanOutputDirectory, "\\", "\")
+                If Guardian.ScanOutputDirectory.EndsWith("\\") Then Guardian.ScanOutputDirectory = Microsoft.VisualBasic.Left(Guardian.ScanOutputDirectory, Len(Guardian.ScanOutputDirectory) - 1)
             End If
         End With
         ' If TmRelease is already running, it is left alone rather than restarted.
