@@ -156,6 +156,10 @@ Leading:
         End Select
         ImageCopy.Save(FileStringTemp, Guardian.ImageFormatOf)
         ObjectString = Guardian.ImageGetStream(FileStringTemp, Guardian.ImageFormatOf)
+        g.Dispose()
+        ColorX.Dispose()
+        colorPic.Dispose()
+        ImageCopy.Dispose()
         ' The undo point is taken once the new image data exists and before ImageBase or the
         ' object record is touched.
         Guardian.UndoPoint()
@@ -221,7 +225,8 @@ Leading:
         ' RemoveImageArea.
         Dim Rect As New Rectangle(((TopX - PosX) * ceX), ((TopY - PosY) * ceY), (sW * ceX), (sH * ceY))
         ' Crop Image, Rectangle Frame, SelectedImage
-        g.DrawImage(ImageOf, 0, 0, Rect, GraphicsUnit.Pixel)
+        g.DrawImage(ImageOf, New Rectangle(0, 0, sW, sH), Rect, GraphicsUnit.Pixel)
+        g.Dispose()
         ' Save Selected Image
         Dim FileStringTemp As String = IO.Path.Combine(IO.Path.GetTempPath, "XCDGFT.dat")
         Select Case IO.File.Exists(FileStringTemp)
@@ -236,6 +241,7 @@ Leading:
         Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.WidthX, ImageCopy.Width)
         Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.WidthY, ImageCopy.Height)
         Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.ImageOf, ObjectString, True)
+        ImageCopy.Dispose()
         Guardian.ChangesOf = True
         StateOf = 0
         Me.pDRAW.Invalidate()
@@ -697,6 +703,8 @@ Leading:
         ImageCopyIntern = New Bitmap(ImageCopy, ImageOf.Width, ImageOf.Height)
         Guardian.DrawWatermark(g, ImageOf.Width, ImageOf.Height, Guardian.WatermarkCode)
         ImageOf = New Bitmap(ImageCopy, ImageOf.Width, ImageOf.Height)
+        g.Dispose()
+        ImageCopy.Dispose()
         My.Computer.Clipboard.Clear()
         My.Computer.Clipboard.SetImage(ImageOf)
     End Sub
