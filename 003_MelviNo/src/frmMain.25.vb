@@ -97,6 +97,7 @@ Partial Public Class frmMain
                     File.Delete(FileTemp)
                 End If
                 cBitMap.Save(FileTemp, Guardian.ImageFormatOf)
+                cBitMap.Dispose()
                 Dim fExists1 As Boolean = File.Exists(FileTemp)
                 If fExists1 <> AllowOnce Then Continue While
                 ' Each accepted file goes through GuideImage against the current selection with
@@ -115,6 +116,7 @@ Partial Public Class frmMain
         If MultiplyIndex = -99 Then MultiplyIndex = Guardian.SelectedOf
         Dim StringOf As String = Guardian.ImageGetStream(FileName, Guardian.ImageFormatOf)
         Dim cBitMap As New Bitmap(Guardian.ImageSetStream(StringOf, 0, 0, False))
+        If cBitMap Is Nothing Then GoTo StartTimers
         Dim FileWidth As Integer = cBitMap.Width
         Dim FileHeight As Integer = cBitMap.Height
         Dim Extension As String = FileName
@@ -418,7 +420,9 @@ StartTimers:
             End Select
             ' The export image is built before the dialog opens. By default it is the whole canvas
             ' at the drawing box size.
-            Dim ImageToSave As New Bitmap(ImageSupply(Guardian.SaveAsTransparent, True), pDRAW.Width, pDRAW.Height)
+            Dim ImageSource As Bitmap = ImageSupply(Guardian.SaveAsTransparent, True)
+            Dim ImageToSave As New Bitmap(ImageSource, pDRAW.Width, pDRAW.Height)
+            ImageSource.Dispose()
             ImageToSave.SetResolution(Guardian.DPISaveImageW, Guardian.DPISaveImageH)
             Select Case Guardian.SelectedOf
                 Case Is = -1
@@ -431,6 +435,7 @@ StartTimers:
                             Dim CurrentImage As Image = Guardian.ImageBase(sObject)
                             ' When the selection is an image object, only that image is exported,
                             ' with the watermark drawn over it.
+                            ImageToSave.Dispose()
                             ImageToSave = New Bitmap(CurrentImage)
                             ' A bitmap created from another image does not keep the DPI set
                             ' earlier, so the save resolution is applied again.
@@ -438,10 +443,12 @@ StartTimers:
                             Dim DrawArea As Graphics = Graphics.FromImage(ImageToSave)
                             DrawArea.SmoothingMode = SmoothingMode.AntiAlias
                             Guardian.DrawWatermark(DrawArea, ImageToSave.Width, ImageToSave.Height, Guardian.WatermarkCode)
+                            DrawArea.Dispose()
                     End Select
             End Select
 
             If .ShowDialog = System.Windows.Forms.DialogResult.OK Then
+                Err.Clear()
                 Select Case NewSaveFile.FileName.Substring(NewSaveFile.FileName.LastIndexOf(".") + 1).ToLower
                     Case Is = "bmp"
                         ImageFilter = 1
@@ -482,8 +489,13 @@ StartTimers:
                         ' unchanged.
                         PortableDocumentFormat(NewSaveFile.FileName)
                 End Select
+                If Err.Number <> 0 Then
+                    MsgBox(Err.Description, MsgBoxStyle.Critical)
+                    Err.Clear()
+                End If
                 ImageFileName = .FileName
             End If
+            ImageToSave.Dispose()
         End With
         If TmRelease.Enabled Then Exit Sub
         TmRelease.Interval = 500
