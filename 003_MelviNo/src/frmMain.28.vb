@@ -203,7 +203,7 @@ Partial Public Class frmMain
         End If
         Dim StorList As New ArrayList
         StorList.Clear()
-        For a = 0 To ObjectBase.Count
+        For a = 0 To ObjectBase.Count - 1
             mType = Split(ObjectBase(a), "|")
             Dim mCode As String = mType(0)
             ' Matching is by substring, so any code found anywhere in CheckString counts, and the
@@ -223,8 +223,9 @@ Partial Public Class frmMain
         ' 1 before ImageToColor.
         Select Case ObjectBitmap
             Case Is = "8000"
+                Dim PasteAlpha As Byte = aColor.Color.A
                 aColor = New Pen(Color.FromArgb(255, aColor.Color.R, aColor.Color.G, aColor.Color.B), 1)
-                UStyle1.ImageToColor(aColor, SelectedOf, aColor.Color.A, False)
+                UStyle1.ImageToColor(aColor, SelectedOf, PasteAlpha, False)
             Case Else
         End Select
         Dim Jmlh As Integer
