@@ -390,6 +390,8 @@ Partial Public Class frmMain
 
         My.Computer.Clipboard.Clear()
         My.Computer.Clipboard.SetImage(bt2)
+        target.Dispose()
+        bt1.Dispose()
     End Sub
     Private Sub PasteFromClipboardToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PasteFromClipboardToolStripMenuItem.Click
 
@@ -406,6 +408,7 @@ Partial Public Class frmMain
                     Case True
                         IO.File.Delete(btx)
                 End Select
+                If IO.File.Exists(btx) Then Exit Sub
                 img.Save(btx, ImageFormatOf)
                 Select Case IO.File.Exists(btx)
                     Case True
@@ -457,6 +460,7 @@ Partial Public Class frmMain
         UndoPoint()
         ChangesOf = True
         BackgroundBitmap = New Bitmap(bt)
+        bt.Dispose()
         ' With BackgroundAuto off, the previous placement and size are kept for the new image.
         Select Case BackgroundAuto
             Case True
@@ -534,7 +538,7 @@ Partial Public Class frmMain
 
         ' A comma in CheckString makes it a list of several shape names and it is used as is.
         ' Otherwise it is replaced by the name in field 0 of the single selected shape. Shapes
-        ' below match by Contains on this string.
+        ' below match by exact name against the comma separated items of this string.
         If CheckString.Contains(",") = True Then
 
         Else
@@ -559,7 +563,7 @@ Partial Public Class frmMain
             For Each item As String In mList
                 Stg = Split(item, "|")
                 Vname = Stg(0)
-                If CheckString.Contains(Vname) = True Then
+                If NameInList(CheckString, Vname) = True Then
                     Vene = Split(item, "|")
                     Dim Oriman As String = Vene(65)
                     ' The texture string in field 65 is also its key in TextureBase, so this drops
@@ -579,6 +583,12 @@ Partial Public Class frmMain
             TmTech.Enabled = True
         End If
     End Sub
+    Private Function NameInList(ListOf As String, ShapeName As String) As Boolean
+        For Each part As String In Split(ListOf, ",")
+            If Trim(part) = ShapeName Then Return True
+        Next
+        Return False
+    End Function
     Private Sub InsertTextureImageToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles InsertTextureImageToolStripMenuItem.Click
 
         On Error Resume Next
@@ -718,7 +728,7 @@ Partial Public Class frmMain
             For Each item As String In mList
                 Stg = Split(item, "|")
                 Vname = Stg(0)
-                If CheckString.Contains(Vname) = True Then
+                If NameInList(CheckString, Vname) = True Then
                     Vene = Split(item, "|")
                     ' Field 2 holds a shape type code. Type "700" gets field 1 set to 2, and type
                     ' "1700" gets text method 4 in field 29, before the texture is applied.
@@ -736,6 +746,8 @@ Partial Public Class frmMain
                     bt = New Bitmap(ImageSetStream(tmpstr, 128, 128, False))
                     bp = New Bitmap(bt, 128, 128)
                     tmpstr = ImageGetString(bp, Imaging.ImageFormat.Jpeg)
+                    bp.Dispose()
+                    bt.Dispose()
                     TextureObject = tmpstr
                     ' The JPEG string doubles as the TextureBase key. It is removed first so the
                     ' Add below never meets a duplicate key, and applying the same texture to
