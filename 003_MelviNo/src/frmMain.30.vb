@@ -74,7 +74,7 @@ Partial Public Class frmMain
             '// Load all values
             SBT = Split(aValue, "|")
             '// Look for value
-            Select Case CheckString.Contains(SBT(0))
+            Select Case Array.IndexOf(Split(CheckString, ","), SBT(0)) >= 0
                 '// True
                 Case True
                     '// Load all values
@@ -100,6 +100,7 @@ Partial Public Class frmMain
                     '// Up all values
                     bStream = ImageGetStream(FileName, ImageFormat.Png)
                     '// Up all values
+                    bBrushImage = Nothing
                     aBitmap = New Bitmap(ImageSetStream(bStream, IsProductValue, IsGoodWParam, False))
                     ' This Bitmap constructor scales the image to IsProductValue by IsGoodWParam
                     ' pixels.
@@ -109,9 +110,12 @@ Partial Public Class frmMain
                         '// Resize image
                         Case Is = 1
                             '// Up all values
+                            aBitmap.Dispose()
                             aBitmap = New Bitmap(ImageSetStream(bStream, 0, 0, False))
                             ' A new bitmap starts fully transparent, so where the picture is
                             ' smaller than the shape the rest stays clear.
+                            bBrushImage.Dispose()
+                            bBrushImage = Nothing
                             bBrushImage = New Bitmap(IsProductValue, IsGoodWParam)
                             '// Draw image
                             Dim newGraph As Graphics = Graphics.FromImage(bBrushImage)
@@ -123,9 +127,13 @@ Partial Public Class frmMain
                             Dim dRect As Rectangle = New Rectangle(0, 0, IsProductValue, IsGoodWParam)
                             '// Draw the image on the new graphics of the bitmap
                             newGraph.DrawImage(aBitmap, sRect, dRect, GraphicsUnit.Pixel)
+                            newGraph.Dispose()
                     End Select
+                    If bBrushImage Is Nothing Then uObject += 1 : Continue For
                     '// Set Base64
                     bStream = ImageGetString(bBrushImage, ImageFormat.Png)
+                    aBitmap.Dispose()
+                    bBrushImage.Dispose()
                     '// Save archives
                     TextureObject = bStream
                     '// Remove base64
@@ -319,6 +327,8 @@ Partial Public Class frmMain
                         TextureFile = .FileName
                     End If
                 End With
+                SaveFileDialog.Dispose()
+                bBitmap.Dispose()
                 '// Verify values
                 If TmRelease.Enabled = True Then Exit Sub
                 '// Timer
@@ -495,7 +505,6 @@ Partial Public Class frmMain
                             Dim RMCT As Integer = xRuler - Val(ArrayItems(3))
                             '// Renew object values
                             Dim RSCT As Integer = yRuler - Val(ArrayItems(4))
-                            ExchangePasteBase.Add(listvalue)
                             '// Add value
                             ObjectBase.Add(listvalue)
                             ' Each cut shape is placed relative to the ruler. RMCT + x equals
@@ -525,6 +534,7 @@ Partial Public Class frmMain
                                             ObjectChange(cBound, 4, SizeOf, False)
                                     End Select
                             End Select
+                            ExchangePasteBase.Add(ObjectBase.Item(cBound))
                             cBound += 1
                         Next
                         ExternalAdress(0, False, True)
@@ -552,7 +562,7 @@ Partial Public Class frmMain
                                     Select Case uObject
                                         Case Is < SelectedOf
                                             ExchangeObjectBase.Add(listvalue)
-                                        Case Else
+                                        Case Is < ObjectBase.Count - ExchangePasteBase.Count
                                             ExchangePastedBase.Add(listvalue)
                                     End Select
                                     uObject += 1
@@ -592,8 +602,8 @@ Partial Public Class frmMain
                                         Next
                                 End Select
                         End Select
-                        ' The appended records also fall into ExchangePastedBase, so the rebuilt
-                        ' list can hold them twice. RemoveDuplicates has to run after the rebuild,
+                        ' The appended records are kept out of ExchangePastedBase, so the rebuilt
+                        ' list holds each once. RemoveDuplicates has to run after the rebuild,
                         ' not before.
                         RemoveDuplicates(ObjectBase)
                         '// Verify values
@@ -701,7 +711,7 @@ Partial Public Class frmMain
                     '// Load all values
                     SBT = Split(listvalue, "|")
                     '// Look for value
-                    Select Case CheckString.Contains(SBT(0))
+                    Select Case Array.IndexOf(Split(CheckString, ","), SBT(0)) >= 0
                         ' Records whose ID appears in the comma list are stored whole before
                         ' deletion. ObjectDelete below removes them from ObjectBase, so this copy
                         ' must come first.
@@ -849,7 +859,7 @@ Partial Public Class frmMain
             End Select
             IntVal += 1
         Next
-        UView1.BodyIndex = SelectedOf + 1
+        UView1.BodyIndex = SelectedOf
         '// Verify values
         CheckString = Anext
         PIMG.Invalidate()
