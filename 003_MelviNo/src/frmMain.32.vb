@@ -42,7 +42,7 @@ Partial Public Class frmMain
 
                 Dim t4 As New ArrayList
                 t4.Clear()
-                For i As Integer = 0 To ObjectBase.Count
+                For i As Integer = 0 To ObjectBase.Count - 1
 
                     Dim m As String() = Split(ObjectBase(i), "|")
                     Select Case CheckString.Contains(m(0))
@@ -108,7 +108,7 @@ Partial Public Class frmMain
 
         Dim t4 As New ArrayList
         t4.Clear()
-        For i As Integer = 0 To ObjectBase.Count
+        For i As Integer = 0 To ObjectBase.Count - 1
             Dim m As String() = Split(ObjectBase(i), "|")
             Select Case CheckString.Contains(m(0))
                 Case True
@@ -580,7 +580,7 @@ Partial Public Class frmMain
         ' Each grip is hit when the pointer is 2 to 10 pixels past the page edge. With pDRAW.Left
         ' 30 and Width 500, the right grip spans x 532 to 540.
         Dim XLeftOfPanel As Integer = pDRAW.Left + pDRAW.Width
-        Dim YLeftOfPanel As Integer = CInt(pDRAW.Height / 2)
+        Dim YLeftOfPanel As Integer = pDRAW.Top + CInt(pDRAW.Height / 2)
         Select Case e.X
             Case XLeftOfPanel + 2 To XLeftOfPanel + 10
                 Select Case e.Y
@@ -604,8 +604,8 @@ Partial Public Class frmMain
         End Select
 
 
-        XLeftOfPanel = CInt(pDRAW.Width / 2)
-        YLeftOfPanel = pDRAW.Height
+        XLeftOfPanel = pDRAW.Left + CInt(pDRAW.Width / 2)
+        YLeftOfPanel = pDRAW.Top + pDRAW.Height
         Select Case e.X
             Case XLeftOfPanel + 2 To XLeftOfPanel + 10
                 Select Case e.Y
