@@ -42,7 +42,7 @@ Partial Public Class frmMain
         ' first "|" field of each entry is the id compared against LinkObject.
         For Each Elementor In Guardian.ObjectBase
             Dim Parts() As String = Split(Elementor, "|")
-            If LinkObject.Contains(Parts(0)) = False Then
+            If ("," & LinkObject & ",").Contains("," & Parts(0) & ",") = False Then
 
             Else
                 ExecuteCommand = True
@@ -61,11 +61,11 @@ Partial Public Class frmMain
 
             For i As Integer = 0 To UBound(PartsX)
 
-                ' Each id in Guardian.CheckString is cut out of the link list and the doubled
-                ' comma it leaves is collapsed, so LinkObject "3,5,7" with CheckString "5" gives
+                ' Each id in Guardian.CheckString is cut out of the link list as a whole entry and
+                ' the outer commas are trimmed, so LinkObject "3,5,7" with CheckString "5" gives
                 ' "3,7".
-                RemovedStack = Replace(RemovedStack, PartsX(i) & "", "")
-                RemovedStack = Replace(RemovedStack, ",,", ",")
+                RemovedStack = Replace("," & RemovedStack & ",", "," & PartsX(i) & ",", ",")
+                RemovedStack = RemovedStack.Trim(","c)
 
             Next
             If Microsoft.VisualBasic.Right(RemovedStack, 1) = "," Then RemovedStack = Microsoft.VisualBasic.Left(RemovedStack, Len(RemovedStack) - 1)
@@ -79,7 +79,7 @@ Partial Public Class frmMain
                     AreaFour = Split(Guardian.ObjectBase(CInt(PartsOf(i))), "|")
                     ' Objects being unlinked get "0" in field 38; the rest of the group keep the
                     ' shortened list, so in that example objects 3 and 7 both hold "3,7".
-                    Select Case Guardian.CheckString.Contains(AreaFour(0))
+                    Select Case ("," & Guardian.CheckString & ",").Contains("," & AreaFour(0) & ",")
                         Case True
                             Guardian.ObjectChange(PartsOf(i), 38, "0", True)
                         Case Else
