@@ -455,6 +455,7 @@ Partial Public Class frmMain
         ' Fills 1 px past every edge with the form's back colour so nothing of the previous paint
         ' remains.
         e.Graphics.FillRectangle(NorTheaP.Brush, -1, -1, sender.Width + 2, sender.Height + 2)
+        NorTheaP.Dispose()
         Select Case Guardian.SelectedOf
             Case -1
             Case Else
@@ -484,6 +485,7 @@ Partial Public Class frmMain
                         Dim TheaPen As New Pen(Color.FromArgb(184, 0, 40))
                         Dim TheaFo As New Font("Segoe UI", 7, FontStyle.Bold, GraphicsUnit.Point)
                         e.Graphics.DrawString(TheaTextX, TheaFo, TheaPen.Brush, 0, 2)
+                        TheaFo.Dispose() : TheaPen.Dispose()
                 End Select
         End Select
         e.Graphics.DrawLine(LineColor, 18, 17, 30, 17)
@@ -588,7 +590,9 @@ Partial Public Class frmMain
         ' The rulers follow pHOLD with a 24 px offset so their marks line up with the page.
         PRUA.Left = HLeft + 24
         PRUB.Top = HTop + 24
-        PRUA.Width -= HLeft : PRUB.Height -= HTop
+        Static LastLeft As Integer, LastTop As Integer
+        PRUA.Width -= HLeft - LastLeft : PRUB.Height -= HTop - LastTop
+        LastLeft = HLeft : LastTop = HTop
         Application.DoEvents()
         ' Focus goes back to pDRAW because WinForms sends wheel input to the focused control, and
         ' pDRAW_MouseWheel handles it.
