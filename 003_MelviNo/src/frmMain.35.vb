@@ -40,6 +40,11 @@ Partial Public Class frmMain
         ' The border is drawn last so it sits on top of the fill. Width-1 is used because
         ' DrawRectangle covers one pixel more than the size given.
         g.DrawRectangle(u, 0, 0, Obj.Width - 1, Obj.Height - 1)
+        pb.Dispose()
+        bc.Dispose()
+        b.Dispose()
+        u.Dispose()
+        fn.Dispose()
     End Sub
     Private Sub PPIM_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PPIM.Click
         On Error Resume Next
@@ -70,7 +75,9 @@ Partial Public Class frmMain
         ToolTopDraw(sender, e.Graphics, "", False)
         ' The icon is drawn after ToolTopDraw so the background fill does not cover it. The empty
         ' caption keeps the ellipsis text out of the icon's place.
-        e.Graphics.DrawImage(My.Resources.Resources.XB001A.ToBitmap, 5, 4)
+        Dim ic As Bitmap = My.Resources.Resources.XB001A.ToBitmap
+        e.Graphics.DrawImage(ic, 5, 4)
+        ic.Dispose()
     End Sub
     Private Sub PNIM_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PNIM.Paint
         On Error Resume Next
@@ -79,6 +86,7 @@ Partial Public Class frmMain
         c = New Pen(Color.FromArgb(155, 155, 155))
         ' This draws the panel's 1-pixel outline. The title bar draws its own outline separately.
         e.Graphics.DrawRectangle(c, 0, 0, sender.Width - 1, sender.Height - 1)
+        c.Dispose()
     End Sub
     Private Sub PPCL_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PPCL.Click
         On Error Resume Next
@@ -101,7 +109,9 @@ Partial Public Class frmMain
     Private Sub PPCL_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PPCL.Paint
         On Error Resume Next
         ToolTopDraw(sender, e.Graphics, "", False)
-        e.Graphics.DrawImage(My.Resources.Resources.XB001F.ToBitmap, 5, 4)
+        Dim ic As Bitmap = My.Resources.Resources.XB001F.ToBitmap
+        e.Graphics.DrawImage(ic, 5, 4)
+        ic.Dispose()
     End Sub
     Private Sub PNCL_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PNCL.Paint
         On Error Resume Next
