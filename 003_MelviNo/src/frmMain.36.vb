@@ -8,6 +8,7 @@ Partial Public Class frmMain
         ' Width and height are reduced by one because DrawRectangle covers one pixel beyond its
         ' size. Without this the right and bottom edges would fall outside the control.
         e.Graphics.DrawRectangle(pe, 0, 0, sender.Width - 1, sender.Height - 1)
+        pe.Dispose()
     End Sub
 
     Private Sub PPSD_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PPSD.Click
@@ -66,6 +67,7 @@ Partial Public Class frmMain
         Dim pe As Pen = New Pen(Color.FromArgb(155, 155, 155))
         ' The same 1-pixel inset keeps the whole border visible.
         e.Graphics.DrawRectangle(pe, 0, 0, sender.Width - 1, sender.Height - 1)
+        pe.Dispose()
     End Sub
 
     Private Sub PTCA_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PTCA.MouseDown
@@ -429,7 +431,7 @@ Partial Public Class frmMain
                 Select Case GB
                     Case Is < 1 : GR = GR + 25 : GG = GG + 25 : GB = GB + 25
                 End Select
-                hColor = New Pen(Color.FromArgb(hColor.Color.A, CC.Color.R, CC.Color.G, CC.Color.B), hColor.Width)
+                hColor = New Pen(Color.FromArgb(hColor.Color.A, Math.Min(GR, 255), Math.Min(GG, 255), Math.Min(GB, 255)), hColor.Width)
         End Select
         Select Case CODY(8)
             Case "True"
