@@ -117,7 +117,7 @@ Partial Public Class frmMain
             ' Copies alpha as well as RGB. For a swatch showing Color.Red this gives ARGB
             ' 255,255,0,0, and the result is an unnamed Color even when the swatch used a named
             ' one. The width is PencilSize at this moment.
-            aColor = New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize)
+            ReplacePen(aColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
             ' The slot shows the pen's colour, so what is displayed matches what is stored.
             sender.BackColor = aColor.Color
             UpdateOf(ByVal_.FillColorsTo)
@@ -149,7 +149,7 @@ Partial Public Class frmMain
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
                 ' Each slot writes only its own pen field: bColor here, through nColor for slot
                 ' 13.
-                bColor = New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize)
+                ReplacePen(bColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = bColor.Color
                 UpdateOf(ByVal_.FillColorsTo)
         End Select
@@ -169,7 +169,7 @@ Partial Public Class frmMain
                 ColorIndex = 2
                 sender.DragDrop()
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
-                cColor = New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize)
+                ReplacePen(cColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = cColor.Color
                 UpdateOf(ByVal_.FillColorsTo)
 
@@ -190,7 +190,7 @@ Partial Public Class frmMain
                 ColorIndex = 3
                 sender.DragDrop()
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
-                dColor = New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize)
+                ReplacePen(dColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = dColor.Color
                 UpdateOf(ByVal_.FillColorsTo)
 
@@ -211,7 +211,7 @@ Partial Public Class frmMain
                 ColorIndex = 4
                 sender.DragDrop()
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
-                eColor = New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize)
+                ReplacePen(eColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = eColor.Color
                 UpdateOf(ByVal_.FillColorsTo)
 
@@ -232,7 +232,7 @@ Partial Public Class frmMain
                 ColorIndex = 5
                 sender.DragDrop()
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
-                fColor = New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize)
+                ReplacePen(fColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = fColor.Color
                 UpdateOf(ByVal_.FillColorsTo)
 
@@ -253,7 +253,7 @@ Partial Public Class frmMain
                 ColorIndex = 6
                 sender.DragDrop()
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
-                gColor = New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize)
+                ReplacePen(gColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = gColor.Color
                 UpdateOf(ByVal_.FillColorsTo)
 
@@ -274,7 +274,7 @@ Partial Public Class frmMain
                 ColorIndex = 7
                 sender.DragDrop()
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
-                hColor = New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize)
+                ReplacePen(hColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = hColor.Color
                 UpdateOf(ByVal_.FillColorsTo)
 
@@ -295,7 +295,7 @@ Partial Public Class frmMain
                 ColorIndex = 8
                 sender.DragDrop()
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
-                iColor = New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize)
+                ReplacePen(iColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = iColor.Color
                 UpdateOf(ByVal_.FillColorsTo)
 
@@ -316,7 +316,7 @@ Partial Public Class frmMain
                 ColorIndex = 9
                 sender.DragDrop()
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
-                jColor = New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize)
+                ReplacePen(jColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = jColor.Color
                 UpdateOf(ByVal_.FillColorsTo)
 
@@ -339,7 +339,7 @@ Partial Public Class frmMain
                 ColorIndex = 10
                 sender.DragDrop()
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
-                kColor = New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize)
+                ReplacePen(kColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = kColor.Color
                 UpdateOf(ByVal_.FillColorsTo)
 
@@ -360,7 +360,7 @@ Partial Public Class frmMain
                 ColorIndex = 11
                 sender.DragDrop()
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
-                lColor = New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize)
+                ReplacePen(lColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = lColor.Color
                 UpdateOf(ByVal_.FillColorsTo)
 
@@ -381,7 +381,7 @@ Partial Public Class frmMain
                 ColorIndex = 12
                 sender.DragDrop()
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
-                mColor = New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize)
+                ReplacePen(mColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = mColor.Color
                 UpdateOf(ByVal_.FillColorsTo)
 
@@ -402,7 +402,7 @@ Partial Public Class frmMain
                 ColorIndex = 13
                 sender.DragDrop()
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
-                nColor = New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize)
+                ReplacePen(nColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = nColor.Color
                 UpdateOf(ByVal_.FillColorsTo)
 
@@ -415,6 +415,11 @@ Partial Public Class frmMain
         Else
             e.Effect = DragDropEffects.None
         End If
+    End Sub
+    Private Sub ReplacePen(ByRef target As Pen, newPen As Pen)
+        Dim old As Pen = target
+        target = newPen
+        If old IsNot Nothing AndAlso old IsNot newPen Then old.Dispose()
     End Sub
 #End Region
 End Class
