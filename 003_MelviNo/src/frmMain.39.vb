@@ -20,16 +20,20 @@ Partial Public Class frmMain
         ' cleared one pixel past each edge so no old ring is left at the corners.
         Dim BorderColor As Pen = New Pen(Color.FromArgb(CInt(sender.Parent.BackColor.R), CInt(sender.Parent.BackColor.G), CInt(sender.Parent.BackColor.B)))
         e.Graphics.FillRectangle(BorderColor.Brush, -1, -1, sender.Width + 2, sender.Height + 2)
+        BorderColor.Dispose()
         BorderColor = New Pen(Color.FromArgb(CInt(sender.BackColor.R), CInt(sender.BackColor.G), CInt(sender.BackColor.B)))
         e.Graphics.FillEllipse(BorderColor.Brush, 2, 2, sender.Width - 5, sender.Height - 5)
+        BorderColor.Dispose()
         BorderColor = New Pen(Color.FromArgb(CInt(sender.Parent.BackColor.R), CInt(sender.Parent.BackColor.G), CInt(sender.Parent.BackColor.B)))
         ' Outline in the parent colour just outside the fill, separating the swatch from the outer
         ' ring.
         e.Graphics.DrawEllipse(BorderColor, 1, 1, sender.Width - 3, sender.Height - 3)
+        BorderColor.Dispose()
         Select Case CodeOf
             Case ColorIndex
                 BorderColor = New Pen(Color.FromArgb(254, 184, 10))
                 e.Graphics.DrawEllipse(BorderColor, 0, 0, sender.Width - 1, sender.Height - 1)
+                BorderColor.Dispose()
             Case Else
                 e.Graphics.DrawEllipse(LineColor, 0, 0, sender.Width - 1, sender.Height - 1)
         End Select
@@ -182,16 +186,20 @@ Partial Public Class frmMain
         Dim PicHeight As Integer = CInt(sender.Height)
 
         Dim BorderColor As Pen = New Pen(Color.FromArgb(CInt(LineColor.Color.R), CInt(LineColor.Color.G), CInt(LineColor.Color.B)), 2)
+        BorderColor.Dispose()
         Select Case IndexOf
             Case DashOfStyle
                 BorderColor = New Pen(Color.FromArgb(CInt(StyleColor.Color.R), CInt(StyleColor.Color.G), CInt(StyleColor.Color.B)), 2)
                 e.Graphics.DrawEllipse(BorderColor, 1, 1, sender.Width - 3, sender.Height - 3)
+                BorderColor.Dispose()
         End Select
 
         Dim FontLineInColerColor As Pen = New Pen(Color.FromArgb(51, 51, 51))
         Dim FontLineInFlags As TextFormatFlags = TextFormatFlags.EndEllipsis Or TextFormatFlags.HorizontalCenter Or TextFormatFlags.NoPrefix Or TextFormatFlags.VerticalCenter
         Dim FontLineInFont As Font = New Font("Arial", 8.25, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point)
         TextRenderer.DrawText(e.Graphics, CStr(IndexOf + 1), FontLineInFont, New Rectangle(1, 1, sender.Width - 1, sender.Height - 1), FontLineInColerColor.Color, FontLineInFlags)
+        FontLineInFont.Dispose()
+        FontLineInColerColor.Dispose()
     End Sub
 
     Private Sub PDRA_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PDRA.Paint
@@ -237,6 +245,7 @@ Partial Public Class frmMain
         irp = e.Y - GradientBody / 2
         isp = Math.Round(irp / GradientBody)
         itp = Math.Round(sender.Width / GradientBody)
+        If iqp >= itp Then Exit Sub
         ijq = isp * itp + iqp
         Select Case e.Button
             Case Windows.Forms.MouseButtons.Left
