@@ -81,6 +81,8 @@ Partial Public Class frmMain
                 Case Else
                     g.DrawPath(ColorOf, BackerGraph)
             End Select
+            g2b.Dispose()
+            BackerGraph.Dispose()
         End With
     End Sub
 
@@ -105,6 +107,7 @@ Partial Public Class frmMain
                 Case 1
                     ShowColorDialog(1, AdministratorSetup, sender)
                 Case Else
+                    AdministratorSetup.Dispose()
                     Select Case ThemesIndex
                         Case 1
                             AdministratorSetup = New System.Drawing.Pen(System.Drawing.Color.FromArgb(255, 26, 188, 156))
@@ -128,8 +131,10 @@ Partial Public Class frmMain
                             ThemesIndex = 1
                     End Select
             End Select
+            AdministratorSetup.Dispose()
             AdministratorSetup = New System.Drawing.Pen(System.Drawing.Color.FromArgb(OU10.BackColor.R, OU10.BackColor.G - GradientFade, OU10.BackColor.B))
             PBUI.BackColor = AdministratorSetup.Color
+            AdministratorSetup.Dispose()
             PBCP.BackColor = OU10.BackColor
             TemaSetup()
             OU10.Invalidate()
@@ -172,7 +177,9 @@ Partial Public Class frmMain
         e.Graphics.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
         Dim DrawBoard As New Pen(System.Drawing.Color.FromArgb(LineColor.Color.R, LineColor.Color.G, LineColor.Color.B), 3)
         DrawRoundEdged(e.Graphics, False, False, LineColor, 0, 0, sender.Width - 3, sender.Height - 3, 4)
+        DrawBoard.Dispose()
         DrawBoard = New Pen(System.Drawing.Color.FromArgb(Me.BackColor.R, Me.BackColor.G, Me.BackColor.B))
+        DrawBoard.Dispose()
         Select Case CodeOf
             Case 0, 3
                 Select Case LE01.Visible
