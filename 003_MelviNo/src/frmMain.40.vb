@@ -36,37 +36,47 @@ Partial Public Class frmMain
                     cy = cy + GradientBody
                     SelectedColumn = 0
             End Select
+            ObjectPen.Dispose()
             ObjectPen = New Pen(Color.FromArgb(135, 165, 0))
             Dim RectOf = New Rectangle(cx + 2, cy + 2, GradientBody - 4, GradientBody - 4)
             Select Case i
                 Case 9 To 16
+                    ObjectPen.Dispose()
                     ObjectPen = New Pen(Color.FromArgb(244, 198, 58))
             End Select
             Select Case i
                 ' This is checked after the 9 to 16 range, so the selection colour overrides the
                 ' range colour.
                 Case GradientIndex
+                    ObjectPen.Dispose()
                     ObjectPen = New Pen(Color.FromArgb(195, 53, 53), 1)
             End Select
             ' Swatch 0 shows only the plain white-to-grey fill, with no gradient effect.
             If i = 0 Then
                 MyLinearGradientBrush = New LinearGradientBrush(RectOf, Color.FromArgb(255, 255, 255), Color.FromArgb(240, 240, 240), LinearGradientMode.Vertical)
                 e.Graphics.FillEllipse(MyLinearGradientBrush, RectOf)
+                MyLinearGradientBrush.Dispose()
             Else
-                ObjectPen.Brush = Guardian.GradientBrush(cx + 3, cy + 3, GradientBody - 6, GradientBody - 6, Pens.White, ObjectPen, i, 100)
-                e.Graphics.FillEllipse(ObjectPen.Brush, cx + 3, cy + 3, GradientBody - 6, GradientBody - 6)
+                MyLinearGradientBrush = Guardian.GradientBrush(cx + 3, cy + 3, GradientBody - 6, GradientBody - 6, Pens.White, ObjectPen, i, 100)
+                e.Graphics.FillEllipse(MyLinearGradientBrush, cx + 3, cy + 3, GradientBody - 6, GradientBody - 6)
+                MyLinearGradientBrush.Dispose()
             End If
             ' A ring in the parent's background colour at inset 3 covers the fill's anti-aliased
             ' edge before the outline is drawn at inset 2.
+            ObjectPen.Dispose()
             ObjectPen = New Pen(Color.FromArgb(sender.Parent.BackColor.R, sender.Parent.BackColor.G, sender.Parent.BackColor.B))
             e.Graphics.DrawEllipse(ObjectPen, cx + 3, cy + 3, GradientBody - 6, GradientBody - 6)
             ' Rebuilt from R, G and B only, so the outline is fully opaque whatever alpha
             ' LineColor carries.
+            ObjectPen.Dispose()
             ObjectPen = New Pen(Color.FromArgb(LineColor.Color.R, LineColor.Color.G, LineColor.Color.B), 1)
             e.Graphics.DrawEllipse(ObjectPen, cx + 2, cy + 2, GradientBody - 4, GradientBody - 4)
             SelectedColumn += 1
             cx += GradientBody
         Next
+        ObjectPen.Dispose()
+        GradPen.Dispose()
+        Selection.Dispose()
     End Sub
     Private Sub pSmooth_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pSmooth.MouseDown
         On Error Resume Next
@@ -81,6 +91,7 @@ Partial Public Class frmMain
         ' This must match the column count used in pSmooth_Paint, or clicks land on the wrong
         ' swatch.
         ColumnOf = Math.Round(sender.Width / SmoothBody)
+        If XX >= ColumnOf Then Exit Sub
         Offset = YY * ColumnOf + XX
         Select Case e.Button
             Case MouseButtons.Left
@@ -117,14 +128,17 @@ Partial Public Class frmMain
                     cy = cy + SmoothBody
                     SelectedColumn = 0
             End Select
+            ObjectPen.Dispose()
             ObjectPen = New Pen(Color.FromArgb(89, 89, 89))
             Dim RectOf = New Rectangle(cx + 2, cy + 2, SmoothBody - 4, SmoothBody - 4)
             MyLinearGradientBrush = New LinearGradientBrush(RectOf, Color.FromArgb(255, 255, 255), Color.FromArgb(240, 240, 240), LinearGradientMode.Vertical)
             e.Graphics.FillEllipse(MyLinearGradientBrush, RectOf)
+            MyLinearGradientBrush.Dispose()
             ' ObjectPen is rebuilt on every pass, so only the swatch equal to SmoothIndex gets the
             ' highlight colour.
             Select Case i
                 Case SmoothIndex
+                    ObjectPen.Dispose()
                     ObjectPen = New Pen(Color.FromArgb(HighColor.Color.R, HighColor.Color.G, HighColor.Color.B), 1)
             End Select
             RectOf = New Rectangle(cx + 3, cy + 3, SmoothBody - 6, SmoothBody - 6)
@@ -132,14 +146,19 @@ Partial Public Class frmMain
             Guardian.SmoothEffect(e.Graphics, Selection, Pens.White, ObjectPen, i, 0, 0)
             ' Emptying the path keeps the next swatch's effect limited to its own ellipse.
             Selection.Reset()
+            ObjectPen.Dispose()
             ObjectPen = New Pen(Color.FromArgb(sender.Parent.BackColor.R, sender.Parent.BackColor.G, sender.Parent.BackColor.B))
             e.Graphics.DrawEllipse(ObjectPen, cx + 3, cy + 3, SmoothBody - 6, SmoothBody - 6)
+            ObjectPen.Dispose()
             ObjectPen = New Pen(Color.FromArgb(LineColor.Color.R, LineColor.Color.G, LineColor.Color.B), 1)
             e.Graphics.DrawEllipse(ObjectPen, cx + 2, cy + 2, SmoothBody - 4, SmoothBody - 4)
 
             SelectedColumn += 1
             cx += SmoothBody
         Next
+        ObjectPen.Dispose()
+        GradPen.Dispose()
+        Selection.Dispose()
     End Sub
 
     ''' <summary>
@@ -206,6 +225,7 @@ Partial Public Class frmMain
         Y = e.Y - BlendBody / 2
         YY = Math.Round(Y / BlendBody)
         ColumnOf = Math.Round(sender.Width / BlendBody)
+        If XX >= ColumnOf Then Exit Sub
         Offset = YY * ColumnOf + XX
 
         Select Case e.Button
@@ -269,20 +289,24 @@ Partial Public Class frmMain
                     cy = cy + BlendBody
                     SelectedColumn = 0
             End Select
+            ObjectPen.Dispose()
             ObjectPen = New Pen(Color.FromArgb(MekaColor.Color.R, MekaColor.Color.G, MekaColor.Color.B))
             Select Case i
                 ' Swatches 1 to 5 use a green pen; the rest keep MekaColor.
                 Case 1 To 5
+                    ObjectPen.Dispose()
                     ObjectPen = New Pen(Color.FromArgb(255, 135, 165, 0), 1)
             End Select
             Dim RectOf = New Rectangle(cx + 2, cy + 2, BlendBody - 4, BlendBody - 4)
             MyLinearGradientBrush = New LinearGradientBrush(RectOf, Color.FromArgb(255, 255, 255), Color.FromArgb(240, 240, 240), LinearGradientMode.Vertical)
             e.Graphics.FillEllipse(MyLinearGradientBrush, RectOf)
+            MyLinearGradientBrush.Dispose()
             Select Case i
                 Case BlendIndex
                     ' The selected swatch gets HighColor at alpha 200, so its segments are
                     ' slightly see-through.
                     Dim TransparentOf = 200
+                    ObjectPen.Dispose()
                     ObjectPen = New Pen(Color.FromArgb(TransparentOf, HighColor.Color.R, HighColor.Color.G, HighColor.Color.B), 1)
             End Select
             RectOf = New Rectangle(cx + 2, cy + 2, BlendBody - 4, BlendBody - 4)
@@ -299,14 +323,19 @@ Partial Public Class frmMain
                     PathDraw(e.Graphics, Selection, ObjectPen)
                     Selection.Reset()
             End Select
+            ObjectPen.Dispose()
             ObjectPen = New Pen(Color.FromArgb(sender.Parent.BackColor.R, sender.Parent.BackColor.G, sender.Parent.BackColor.B))
             e.Graphics.DrawEllipse(ObjectPen, cx + 3, cy + 3, BlendBody - 6, BlendBody - 6)
+            ObjectPen.Dispose()
             ObjectPen = New Pen(Color.FromArgb(LineColor.Color.R, LineColor.Color.G, LineColor.Color.B), 1)
             e.Graphics.DrawEllipse(ObjectPen, cx + 2, cy + 2, BlendBody - 4, BlendBody - 4)
 
             SelectedColumn += 1
             cx += BlendBody
         Next
+        ObjectPen.Dispose()
+        GradPen.Dispose()
+        Selection.Dispose()
     End Sub
     ''' <summary>
     ''' Fills the path with the pen's brush and outlines it in white. The caller's path is reset, so
