@@ -21,6 +21,7 @@ Partial Public Class frmMain
         Dim YCor As Integer = Math.Round(YAnt / EdgeBody)
         ' This is rounded like XC in pEdge_Paint, so the row width matches the painted grid.
         Dim WindowCor As Integer = Math.Round(sender.Width / EdgeBody)
+        If XCor >= WindowCor Then Exit Sub
         Dim ArrCor As Integer = YCor * WindowCor + XCor
         Select Case e.Button
             Case MouseButtons.Left
@@ -76,23 +77,29 @@ Partial Public Class frmMain
                     Y = Y + EdgeBody
                     YC = 0
             End Select
+            Pn.Dispose()
             Pn = New Pen(Color.FromArgb(MekaColor.Color.R, MekaColor.Color.G, MekaColor.Color.B))
             ' Group colours are blue for 1 to 8, green for 9 to 12 and yellow for 13 to 20. Swatch
             ' 0 gets no pies and stays a plain circle.
             Select Case i
                 Case 1 To 8
+                    Pn.Dispose()
                     Pn = New Pen(Color.FromArgb(255, 0, 132, 200), 1)
                 Case 9 To 12
+                    Pn.Dispose()
                     Pn = New Pen(Color.FromArgb(255, 135, 165, 0), 1)
                 Case 13 To 20
+                    Pn.Dispose()
                     Pn = New Pen(Color.FromArgb(255, 244, 198, 58), 1)
             End Select
             Dim Rct As New Rectangle(X + 2, Y + 2, EdgeBody - 4, EdgeBody - 4)
             Dim Bg As New Drawing2D.LinearGradientBrush(Rct, Color.FromArgb(255, 255, 255), Color.FromArgb(240, 240, 240), Drawing2D.LinearGradientMode.Vertical)
             e.Graphics.FillEllipse(Bg, Rct)
+            Bg.Dispose()
             Select Case i
                 ' The selection colour is set after the group colour, so it wins.
                 Case EdgeIndex
+                    Pn.Dispose()
                     Pn = New Pen(Color.FromArgb(200, HighColor.Color.R, HighColor.Color.G, HighColor.Color.B), 1)
             End Select
             Rct = New Rectangle(X + 2, Y + 2, EdgeBody - 4, EdgeBody - 4)
@@ -107,8 +114,10 @@ Partial Public Class frmMain
                     Pth.Reset()
             End Select
             ' A background-coloured ring just inside the LineColor outline frames each swatch.
+            Pn.Dispose()
             Pn = New Pen(Color.FromArgb(sender.Parent.BackColor.R, sender.Parent.BackColor.G, sender.Parent.BackColor.B))
             e.Graphics.DrawEllipse(Pn, X + 3, Y + 3, EdgeBody - 6, EdgeBody - 6)
+            Pn.Dispose()
             Pn = New Pen(Color.FromArgb(LineColor.Color.R, LineColor.Color.G, LineColor.Color.B), 1)
             e.Graphics.DrawEllipse(Pn, X + 2, Y + 2, EdgeBody - 4, EdgeBody - 4)
 
@@ -116,6 +125,9 @@ Partial Public Class frmMain
             YC = YC + 1
             X = X + EdgeBody
         Next
+        Pn.Dispose()
+        Pa.Dispose()
+        Pth.Dispose()
     End Sub
 
     Private Sub pGlow_MouseDown(sender As Object, e As MouseEventArgs) Handles pGlow.MouseDown
@@ -125,6 +137,7 @@ Partial Public Class frmMain
         Dim YAnt As Integer = e.Y - GlowBody / 2
         Dim YCor As Integer = Math.Round(YAnt / GlowBody)
         Dim WindowCor As Integer = Math.Round(sender.Width / GlowBody)
+        If XCor >= WindowCor Then Exit Sub
         Dim ArrCor As Integer = YCor * WindowCor + XCor
         Select Case e.Button
             Case MouseButtons.Left
@@ -169,10 +182,12 @@ Partial Public Class frmMain
                     Y = Y + GlowBody
                     YC = 0
             End Select
+            Pn.Dispose()
             Pn = New Pen(Color.FromArgb(MekaColor.Color.R, MekaColor.Color.G, MekaColor.Color.B))
             Dim Rct As New Rectangle(X + 2, Y + 2, GlowBody - 4, GlowBody - 4)
             Dim Bg As New Drawing2D.LinearGradientBrush(Rct, Color.FromArgb(255, 255, 255), Color.FromArgb(240, 240, 240), Drawing2D.LinearGradientMode.Vertical)
             e.Graphics.FillEllipse(Bg, Rct)
+            Bg.Dispose()
             Rct = New Rectangle(X + 2, Y + 2, GlowBody - 4, GlowBody - 4)
             ' GDI+ measures angles clockwise with y pointing down. Cases 1 to 4 are the right,
             ' left, bottom and top quarters, and cases 5 to 8 are the four diagonal quadrants.
@@ -209,14 +224,19 @@ Partial Public Class frmMain
             Select Case i
                 ' The selected swatch is filled with HighColor at alpha 200 instead of MekaColor.
                 Case GlowIndex
+                    Pn.Dispose()
                     Pn = New Pen(Color.FromArgb(200, HighColor.Color.R, HighColor.Color.G, HighColor.Color.B), 1)
             End Select
-            e.Graphics.FillPath(Pn.Brush, Pth)
+            Dim Br As Brush = Pn.Brush
+            e.Graphics.FillPath(Br, Pth)
+            Br.Dispose()
             e.Graphics.DrawPath(System.Drawing.Pens.White, Pth)
             Pth.Reset()
 
+            Pn.Dispose()
             Pn = New Pen(Color.FromArgb(sender.Parent.BackColor.R, sender.Parent.BackColor.G, sender.Parent.BackColor.B))
             e.Graphics.DrawEllipse(Pn, X + 3, Y + 3, GlowBody - 6, GlowBody - 6)
+            Pn.Dispose()
             Pn = New Pen(Color.FromArgb(LineColor.Color.R, LineColor.Color.G, LineColor.Color.B), 1)
             e.Graphics.DrawEllipse(Pn, X + 2, Y + 2, GlowBody - 4, GlowBody - 4)
 
@@ -224,6 +244,9 @@ Partial Public Class frmMain
             YC = YC + 1
             X = X + GlowBody
         Next
+        Pn.Dispose()
+        Pa.Dispose()
+        Pth.Dispose()
     End Sub
 
     Private Sub LCGL_TextChanged(sender As Object, e As EventArgs) Handles LCGL.TextChanged
@@ -393,6 +416,7 @@ Partial Public Class frmMain
         Dim WindowCor As Integer = Math.Round(sender.Width / HatchBody)
         ' Subtracting half a cell before rounding maps a click to the cell it lies in. With
         ' HatchBody 30, X = 40 gives (40 - 15) / 30 ≈ 0.83, which is column 1.
+        If XCor >= WindowCor Then Exit Sub
         Dim ArrCor As Integer = YCor * WindowCor + XCor
         Select Case e.Button
             Case MouseButtons.Left
