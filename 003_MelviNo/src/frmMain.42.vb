@@ -45,6 +45,7 @@ Partial Public Class frmMain
             End Select
 
             ' Reset on each pass so the highlight colour chosen below affects only one swatch.
+            BorderPen.Dispose()
             BorderPen = New Pen(Color.FromArgb(MekaColor.Color.R, MekaColor.Color.G, MekaColor.Color.B))
 
             With New Rectangle(XCount + 2, YCount + 2, HatchBody - 4, HatchBody - 4)
@@ -52,11 +53,13 @@ Partial Public Class frmMain
                 Dim Z_LinearGradientBrush As New Drawing2D.LinearGradientBrush(New Rectangle(.X, .Y, .Width, .Height), Color.FromArgb(255, 255, 255), Color.FromArgb(240, 240, 240), Drawing2D.LinearGradientMode.Vertical)
 
                 e.Graphics.FillEllipse(Z_LinearGradientBrush, .X, .Y, .Width, .Height)
+                Z_LinearGradientBrush.Dispose()
 
                 Select Case i
                     ' The selected swatch is HatchIndex + 1, so HatchIndex holds the HatchStyle
                     ' value itself. Swatch 0 draws no hatch, so it never shows the highlight.
                     Case Is = HatchIndex + 1
+                        BorderPen.Dispose()
                         BorderPen = New Pen(Color.FromArgb(200, HighColor.Color.R, HighColor.Color.G, HighColor.Color.B), 1)
                 End Select
 
@@ -69,16 +72,19 @@ Partial Public Class frmMain
                     Dim Z_hatchBrush As New Drawing2D.HatchBrush(i - 1, Z_Pen.Color, BorderPen.Color)
 
                     e.Graphics.FillEllipse(Z_hatchBrush, XCount + 3, YCount + 3, HatchBody - 6, HatchBody - 6)
+                    Z_hatchBrush.Dispose()
 
                 End If
 
                 ' Drawing order is the gradient, then the hatch inset one more pixel, then a
                 ' parent-coloured ring over the hatch edge, then the LineColor outline at the
                 ' outer edge.
+                BorderPen.Dispose()
                 BorderPen = New Pen(Color.FromArgb(sender.Parent.BackColor.R, sender.Parent.BackColor.G, sender.Parent.BackColor.B))
 
                 e.Graphics.DrawEllipse(BorderPen, XCount + 3, YCount + 3, HatchBody - 6, HatchBody - 6)
 
+                BorderPen.Dispose()
                 BorderPen = New Pen(Color.FromArgb(LineColor.Color.R, LineColor.Color.G, LineColor.Color.B), 1)
 
                 e.Graphics.DrawEllipse(BorderPen, XCount + 2, YCount + 2, HatchBody - 4, HatchBody - 4)
@@ -96,6 +102,9 @@ Partial Public Class frmMain
             End Select
 
         Next
+
+        BorderPen.Dispose()
+        Z_Pen.Dispose()
 
 
     End Sub
@@ -115,6 +124,7 @@ Partial Public Class frmMain
 
         ' Must match ColCount in pShadow_Paint so that the index lines up with the drawn grid.
         Dim IndexWidth As Integer = Math.Round(sender.Width / ShadowBody)
+        If IX >= IndexWidth Then Exit Sub
         Dim Shift As Integer
 
         ' Row-major cell index: with 4 cells per row, a click in row 1, column 2 gives 1 * 4 + 2 =
@@ -173,6 +183,7 @@ Partial Public Class frmMain
                     RowCount = 0
             End Select
 
+            BorderPen.Dispose()
             BorderPen = New Pen(Color.FromArgb(MekaColor.Color.R, MekaColor.Color.G, MekaColor.Color.B))
 
             With New Rectangle(XCount + 2, YCount + 2, ShadowBody - 4, ShadowBody - 4)
@@ -180,6 +191,7 @@ Partial Public Class frmMain
                 Dim Z_LinearGradientBrush As New Drawing2D.LinearGradientBrush(New Rectangle(.X, .Y, .Width, .Height), Color.FromArgb(255, 255, 255), Color.FromArgb(240, 240, 240), Drawing2D.LinearGradientMode.Vertical)
 
                 e.Graphics.FillEllipse(Z_LinearGradientBrush, .X, .Y, .Width, .Height)
+                Z_LinearGradientBrush.Dispose()
 
                 ' Because y grows downward, pie angles run clockwise from the positive x-axis.
                 ' Cell 1 points right, 2 left, 3 down, 4 up, 5 lower right, 6 lower left, 7 upper
@@ -211,19 +223,24 @@ Partial Public Class frmMain
                     ' Unlike the hatch grid, ShadowIndex is the cell number itself, with no
                     ' offset.
                     Case Is = ShadowIndex
+                        BorderPen.Dispose()
                         BorderPen = New Pen(Color.FromArgb(200, HighColor.Color.R, HighColor.Color.G, HighColor.Color.B), 1)
                 End Select
 
-                e.Graphics.FillPath(BorderPen.Brush, myPath)
+                Dim FillBrush As Brush = BorderPen.Brush
+                e.Graphics.FillPath(FillBrush, myPath)
+                FillBrush.Dispose()
                 e.Graphics.DrawPath(Pens.White, myPath)
 
                 ' The path is cleared after every cell so each fill draws only that cell's shape.
                 myPath.Reset()
 
+                BorderPen.Dispose()
                 BorderPen = New Pen(Color.FromArgb(sender.Parent.BackColor.R, sender.Parent.BackColor.G, sender.Parent.BackColor.B))
 
                 e.Graphics.DrawEllipse(BorderPen, XCount + 3, YCount + 3, ShadowBody - 6, ShadowBody - 6)
 
+                BorderPen.Dispose()
                 BorderPen = New Pen(Color.FromArgb(LineColor.Color.R, LineColor.Color.G, LineColor.Color.B), 1)
 
                 e.Graphics.DrawEllipse(BorderPen, XCount + 2, YCount + 2, ShadowBody - 4, ShadowBody - 4)
@@ -234,6 +251,10 @@ Partial Public Class frmMain
             XCount += ShadowBody
 
         Next
+
+        myPath.Dispose()
+        BorderPen.Dispose()
+        EndPen.Dispose()
     End Sub
 
     Private Sub pS01_MouseDown(sender As Object, e As MouseEventArgs) Handles pS01.MouseDown
