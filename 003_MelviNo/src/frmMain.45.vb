@@ -387,6 +387,7 @@ Partial Public Class frmMain
 
                 NewPen.Dispose()
                 GrCN.Dispose()
+                GrB.Dispose()
                 BitmapOf.Dispose()
 
             Case Else
@@ -438,6 +439,7 @@ Partial Public Class frmMain
             ' with no dot yields the whole name.
             DestName = DestName.Substring(DestName.LastIndexOf(".") + 1).ToLower()
 
+            Err.Clear()
             Select Case DestName
 
                 Case "bmp"
@@ -465,8 +467,12 @@ Partial Public Class frmMain
 
             End Select
 
-            ' The name is remembered even when no format matched.
-            ScreenFileName = SaveLoad.FileName
+            ' The name is remembered even when no format matched, but not when saving fails.
+            If Err.Number <> 0 Then
+                MessageBox.Show(Err.Description)
+            Else
+                ScreenFileName = SaveLoad.FileName
+            End If
         End If
 
         SaveLoad = Nothing
