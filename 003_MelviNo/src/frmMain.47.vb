@@ -77,7 +77,7 @@ Deb:
             Else
                 ' Pads the menu text with dots to 30 characters before the keys, so "Save" gets 26
                 ' dots.
-                txPut = ASplit(0) + StrDup(30 - Len(ASplit(0)), ".") + ItemText
+                txPut = ASplit(0) + StrDup(Math.Max(0, 30 - Len(ASplit(0))), ".") + ItemText
             End If
             MsgText = MsgText + txPut + vbNewLine
         Next
@@ -146,6 +146,7 @@ Deb:
             For Each foundFile As String In Directory.GetFiles(foundDir, "*.wmf", SearchOption.AllDirectories)
                 Select Case Microsoft.VisualBasic.Right(UCase(foundFile), 4)
                     Case UCase(".wmf")
+                        Err.Clear()
                         DirCount = Path.GetFileName(foundFile)
                         DirCount = Microsoft.VisualBasic.Left(DirCount, Len(DirCount) - 4)
                         Dim pProfile As Bitmap = New Bitmap(foundFile)
@@ -171,7 +172,7 @@ Deb:
                         pProfile2.Save(X, ImageFormat.Png)
                         pProfile2.Dispose()
                         pProfile.Dispose()
-                        If File.Exists(foundFile) = True Then
+                        If Err.Number = 0 AndAlso File.Exists(foundFile) = True Then
                             File.Delete(foundFile)
                         End If
                 End Select
