@@ -119,7 +119,9 @@ Partial Public Class frmMain
         On Error Resume Next
 
         ' The icon is painted at (5, 5) over the image on every paint.
-        e.Graphics.DrawImage(My.Resources.XI08R.ToBitmap(), 5, 5)
+        Dim Ico As Bitmap = My.Resources.XI08R.ToBitmap()
+        e.Graphics.DrawImage(Ico, 5, 5)
+        Ico.Dispose()
 
     End Sub
     Private Sub PZOOM_PreviewKeyDown(ByVal sender As Object, ByVal e As PreviewKeyDownEventArgs) Handles PZOOM.PreviewKeyDown
@@ -338,6 +340,9 @@ Partial Public Class frmMain
 
         End If
 
+        g.Dispose()
+        If ZoomGraphics IsNot Nothing Then ZoomGraphics.Dispose()
+        If ZoomImage IsNot Nothing Then ZoomImage.Dispose()
         ZoomImage = DrawnCanvas
 
         ' This Graphics stays bound to ZoomImage and is scaled, so page coordinates drawn through
@@ -403,6 +408,7 @@ Partial Public Class frmMain
                             DrawnCanvas = New Bitmap(W, _
                             H)
                             g = Graphics.FromImage(DrawnCanvas)
+                            g.Dispose()
                             g = Graphics.FromImage(DrawnCanvas)
 
                             Dim rBitmap As New Rectangle(0, 0, _
@@ -416,8 +422,11 @@ Partial Public Class frmMain
 
                             g.DrawImage(ZoomImage, rBitmap, Target, _
                             GraphicsUnit.Pixel)
+                            g.Dispose()
 
+                            Dim OldImage As Image = PZOOM.Image
                             PZOOM.Image = DrawnCanvas
+                            If OldImage IsNot Nothing Then OldImage.Dispose()
 
                     End Select
             End Select
