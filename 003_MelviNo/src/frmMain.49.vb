@@ -13,27 +13,47 @@ Partial Public Class frmMain
         e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
         e.Graphics.TextRenderingHint = TextRenderingHint.ClearTypeGridFit
         Dim p As Integer
-        e.Graphics.DrawImage(My.Resources.XB001H.ToBitmap, sender.Width - 25, 8)
+        Dim xIco As Icon = My.Resources.XB001H
+        Dim xBmp As Bitmap = xIco.ToBitmap
+        e.Graphics.DrawImage(xBmp, sender.Width - 25, 8)
+        xBmp.Dispose()
+        xIco.Dispose()
         ' Assigning the result to an Integer rounds it. The two icons sit 12 px either side of
         ' this centre, 15 px above the bottom edge.
         p = sender.Width / 2
-        e.Graphics.DrawImage(My.Resources.XI04D.ToBitmap, p - 12, sender.Height - 15)
-        e.Graphics.DrawImage(My.Resources.XI03D.ToBitmap, p + 12, sender.Height - 15)
+        xIco = My.Resources.XI04D
+        xBmp = xIco.ToBitmap
+        e.Graphics.DrawImage(xBmp, p - 12, sender.Height - 15)
+        xBmp.Dispose()
+        xIco.Dispose()
+        xIco = My.Resources.XI03D
+        xBmp = xIco.ToBitmap
+        e.Graphics.DrawImage(xBmp, p + 12, sender.Height - 15)
+        xBmp.Dispose()
+        xIco.Dispose()
         Dim xP As New Pen(Color.FromArgb(84, 156, 0))
         Dim xF As Font
         Dim xFlag As TextFormatFlags
         xF = New Font("Segoe UI", 12, FontStyle.Regular, GraphicsUnit.Point)
         xFlag = TextFormatFlags.EndEllipsis Or TextFormatFlags.NoPrefix
-        e.Graphics.DrawString(mLang.I10380A, xF, xP.Brush, 5, 2)
+        Dim xB As Brush = xP.Brush
+        e.Graphics.DrawString(mLang.I10380A, xF, xB, 5, 2)
+        xB.Dispose()
+        xP.Dispose()
+        xF.Dispose()
         xP = New Pen(Color.FromArgb(79, 129, 189))
         xF = New Font("Segoe UI", 9, FontStyle.Underline, GraphicsUnit.Point)
         ' The heading line is 20 px high at y 28. The body below starts at y 48 and gets Height -
         ' 70, so it ends 22 px above the bottom, clear of the icons.
         TextRenderer.DrawText(e.Graphics, ToolTipTag, xF, New Rectangle(15, 28, CInt(sender.Width - 20), 20), xP.Color, xFlag)
         xFlag = TextFormatFlags.EndEllipsis Or TextFormatFlags.NoPrefix Or TextFormatFlags.WordBreak
+        xP.Dispose()
+        xF.Dispose()
         xP = New Pen(Color.FromArgb(80, 80, 80))
         xF = New Font("Segoe UI", 9, FontStyle.Regular, GraphicsUnit.Point)
         TextRenderer.DrawText(e.Graphics, ToolTipText, xF, New Rectangle(15, 48, sender.Width - 20, sender.Height - 70), xP.Color, xFlag)
+        xP.Dispose()
+        xF.Dispose()
     End Sub
 
     Public Sub ToolTipShowHide()
