@@ -54,6 +54,7 @@ Partial Public Class frmMain
                 ' do not carry over.
                 ResetShapeToolStripMenuItem.Enabled = False
                 ExportSelectedToolStripMenuItem.Enabled = False
+                CopyObjectToolStripMenuItem.Enabled = False
 
 
                 CutShapesToolStripMenuItem.Enabled = False
@@ -382,7 +383,9 @@ Partial Public Class frmMain
         ' extends 1 pixel past every edge so no border line is left unfilled.
         Dim GradientBrush As Drawing2D.LinearGradientBrush = New Drawing2D.LinearGradientBrush(xRect, Color.FromArgb(255, Obj.BackColor.R - 0, Obj.BackColor.G - 0, Obj.BackColor.B - 0), Color.FromArgb(255, Obj.BackColor.R + 0, Obj.BackColor.G + 0, Obj.BackColor.B + 0), 90.0F)
         e.Graphics.FillRectangle(GradientBrush, xRect)
+        GradientBrush.Dispose()
         Dim xClip As New Pen(Color.FromArgb(55, 255, 255, 255))
+        xClip.Dispose()
         xRect = New Rectangle(0, 0, Obj.Width, CInt(Obj.Height / 2))
 
         ' With no tabs, only the background is painted.
@@ -395,6 +398,8 @@ Partial Public Class frmMain
         Next
         Dim GP2 As New Pen(Color.FromArgb(11, 11, 11))
         e.Graphics.FillPath(GP2.Brush, gP)
+        GP2.Dispose()
+        gP.Dispose()
     End Sub
     Private Sub TabGlow(ByVal GraphicsOf As System.Drawing.Graphics, ByVal xOf As Integer, ByVal StringOf As String)
         On Error Resume Next
@@ -414,6 +419,10 @@ Partial Public Class frmMain
         Dim CX As Color() = {Color.Transparent}
         GL.CenterColor = GFX2.Color
         GL.SurroundColors = CX
+        GL.Dispose()
+        GFX2.Dispose()
+        GP.Dispose()
+        xFont.Dispose()
     End Sub
     Private Sub TabDraw(ByVal Obj As Object, ByVal e As System.Windows.Forms.PaintEventArgs, ByVal xOf As Integer, ByVal yOf As Integer, ByVal TitleOf As String, ByVal IndexOf As Integer)
         On Error Resume Next
@@ -431,6 +440,7 @@ Partial Public Class frmMain
         Select Case IndexOf
             Case = TabSelected
             Case Else
+                xFuzz.Dispose()
                 xFuzz = New Pen(Color.FromArgb(255, 255, 255))
         End Select
         ' NoPrefix shows "&" literally instead of as a mnemonic. EndEllipsis cuts long titles to
@@ -439,6 +449,8 @@ Partial Public Class frmMain
         Dim xFont As New Font("Segoe UI", 8, FontStyle.Regular, GraphicsUnit.Point)
         ' The text box is shifted 2 pixels right and 2 pixels up, and its height is TabHeight - 3.
         Windows.Forms.TextRenderer.DrawText(e.Graphics, TitleOf, xFont, New Rectangle(xOf + 2, yOf - 2, x, y - 8), xFuzz.Color, sString)
+        xFont.Dispose()
+        xFuzz.Dispose()
     End Sub
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         On Error Resume Next
