@@ -31,8 +31,8 @@ Partial Public Class frmMain
         ' Balloon mode has to stay off for OwnerDraw below to take effect, because Windows Forms
         ' does not owner-draw balloon tips.
         BlockTip.IsBalloon = False
-        BlockTip.AutomaticDelay = -1
-        BlockTip.AutoPopDelay = -1
+        BlockTip.AutomaticDelay = 0
+        BlockTip.AutoPopDelay = Short.MaxValue
         BlockTip.UseFading = True
         BlockTip.UseAnimation = True
         ' With OwnerDraw on, BlockTip raises its Draw event and each tip is painted by the handler
