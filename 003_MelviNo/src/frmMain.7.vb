@@ -201,7 +201,7 @@ Partial Public Class frmMain
         ' example, a width of 1000 puts InfoC at 615, InfoD at 715, InfoE at 849 and InfoF at 949.
         g.DrawString(InfoA_Block, fontObj, fontBrush.Brush, 50, HT)
         Dim ImgBrush As New Pen(Color.FromArgb(255, 255, 255, 255))
-        Dim ImgDraw As New Bitmap(My.Resources.LO03X.ToBitmap) : Call Guardian.ImageAdjustColor(ImgDraw, ImgBrush, True)
+        Dim ImgDraw As Bitmap = IconBitmap(My.Resources.LO03X) : Call Guardian.ImageAdjustColor(ImgDraw, ImgBrush, True)
         g.DrawImage(ImgDraw, 134, HT)
         g.DrawString(InfoB_Block, fontObj, fontBrush.Brush, 150, HT)
         g.DrawString(PISC.Text, fontObj, fontBrush.Brush, 250, HT)
@@ -216,15 +216,30 @@ Partial Public Class frmMain
                 End If
                 g.DrawString(InfoH_Block, fontObj, fontBrush.Brush, Obj.Width - 501, HT)
         End Select
-        ImgDraw = New Bitmap(My.Resources.LO02X.ToBitmap) : Call Guardian.ImageAdjustColor(ImgDraw, ImgBrush, True)
+        ImgDraw.Dispose()
+        ImgDraw = IconBitmap(My.Resources.LO02X) : Call Guardian.ImageAdjustColor(ImgDraw, ImgBrush, True)
         g.DrawImage(ImgDraw, Obj.Width - 401, HT)
         g.DrawString(InfoC_Block, fontObj, fontBrush.Brush, Obj.Width - 385, HT)
-        ImgDraw = New Bitmap(My.Resources.LO01X.ToBitmap) : Call Guardian.ImageAdjustColor(ImgDraw, ImgBrush, True)
+        ImgDraw.Dispose()
+        ImgDraw = IconBitmap(My.Resources.LO01X) : Call Guardian.ImageAdjustColor(ImgDraw, ImgBrush, True)
         g.DrawImage(ImgDraw, Obj.Width - 301, HT)
         g.DrawString(InfoD_Block, fontObj, fontBrush.Brush, Obj.Width - 285, HT)
         g.DrawString(InfoE_Block, fontObj, fontBrush.Brush, Obj.Width - 151, HT)
         g.DrawString(InfoF_Block, fontObj, fontBrush.Brush, Obj.Width - 51, HT)
+        ImgDraw.Dispose()
+        ImgBrush.Dispose()
+        fontObj.Dispose()
+        fontBrush.Dispose()
+        BrushColor.Dispose()
     End Sub
+
+    Private Function IconBitmap(ByVal Ico As Icon) As Bitmap
+        Using Ico
+            Using Src As Bitmap = Ico.ToBitmap
+                Return New Bitmap(Src)
+            End Using
+        End Using
+    End Function
 
     Private Sub PBUI_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PBUI.Click
         On Error Resume Next
@@ -263,6 +278,7 @@ Partial Public Class frmMain
         Call DrawMenuLines(sender, e.Graphics, PM1E)
         Call DrawMenuLines(sender, e.Graphics, PM1F)
         Call DrawMenuLines(sender, e.Graphics, PM1G)
+        paintBrush.Dispose()
     End Sub
 
     Private Sub PM2B_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PM2B.Paint
@@ -273,6 +289,7 @@ Partial Public Class frmMain
         Call DrawMenuLines(sender, e.Graphics, PM2C)
         Call DrawMenuLines(sender, e.Graphics, PM2F)
         Call DrawMenuLines(sender, e.Graphics, PM2G)
+        paintBrush.Dispose()
     End Sub
 
     Private Sub PM3B_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PM3B.Paint
@@ -284,6 +301,7 @@ Partial Public Class frmMain
         Call DrawMenuLines(sender, e.Graphics, PM3D)
         Call DrawMenuLines(sender, e.Graphics, PM3G)
         Call DrawMenuLines(sender, e.Graphics, PM3H)
+        paintBrush.Dispose()
     End Sub
 
     Private Sub PM4B_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PM4B.Paint
@@ -295,5 +313,6 @@ Partial Public Class frmMain
         Call DrawMenuLines(sender, e.Graphics, PM4F)
         Call DrawMenuLines(sender, e.Graphics, PM4G)
         Call DrawMenuLines(sender, e.Graphics, PM4H)
+        paintBrush.Dispose()
     End Sub
 End Class
