@@ -10,6 +10,7 @@ Partial Public Class frmMain
     Private Sub PM5B_Paint(sender As Object, e As PaintEventArgs) Handles PM5B.Paint
         On Error Resume Next
         Dim mCol2 As New Pen(Color.FromArgb(sender.BackColor.R - 10, sender.BackColor.G - 10, sender.BackColor.B - 10))
+        mCol2.Dispose()
         DrawMenuLines(sender, e.Graphics, PM5D)
         DrawMenuLines(sender, e.Graphics, PM5E)
         DrawMenuLines(sender, e.Graphics, PM5F)
@@ -21,6 +22,7 @@ Partial Public Class frmMain
     Private Sub PM6B_Paint(sender As Object, e As PaintEventArgs) Handles PM6B.Paint
         On Error Resume Next
         Dim mCol2 As New Pen(Color.FromArgb(sender.BackColor.R - 10, sender.BackColor.G - 10, sender.BackColor.B - 10))
+        mCol2.Dispose()
         DrawMenuLines(sender, e.Graphics, PM6C)
         DrawMenuLines(sender, e.Graphics, PM6E)
         DrawMenuLines(sender, e.Graphics, PM6F)
@@ -30,6 +32,7 @@ Partial Public Class frmMain
     Private Sub PM7B_Paint(sender As Object, e As PaintEventArgs) Handles PM7B.Paint
         On Error Resume Next
         Dim mCol2 As New Pen(Color.FromArgb(sender.BackColor.R - 10, sender.BackColor.G - 10, sender.BackColor.B - 10))
+        mCol2.Dispose()
 
     End Sub
 
@@ -50,10 +53,15 @@ Partial Public Class frmMain
         ' Obj and ObjOf are late bound, so Left, Width and Height are looked up at run time on
         ' whatever control is passed.
         g.FillRectangle(mCol.Brush, ObjOf.Left + ObjOf.Width + 6, 5, 3, Obj.Height - 16)
+        Dim mOld As Pen = mCol
         mCol = New Pen(Color.FromArgb(60, LineColor.Color.R + SPI_SETDESKWALLPAPER, LineColor.Color.G + SPI_SETDESKWALLPAPER, LineColor.Color.B + SPI_SETDESKWALLPAPER))
+        If mOld IsNot mCol Then mOld.Dispose()
         g.DrawLine(mCol, ObjOf.Left + ObjOf.Width + 8, 5, ObjOf.Left + ObjOf.Width + 8, Obj.Height - 12)
+        mOld = mCol
         mCol = New Pen(Color.FromArgb(150, LineColor.Color.R + SPI_SETDESKWALLPAPER, LineColor.Color.G + SPI_SETDESKWALLPAPER, LineColor.Color.B + SPI_SETDESKWALLPAPER))
+        If mOld IsNot mCol Then mOld.Dispose()
         g.DrawLine(mCol, ObjOf.Left + ObjOf.Width + 8, 7, ObjOf.Left + ObjOf.Width + 8, Obj.Height - 15)
+        mCol.Dispose()
     End Sub
     ''' <summary>
     ''' Lays out the headings LE03 to LE11 and opens option panel PVA1 to PVA8 under heading LE03 to
