@@ -44,6 +44,9 @@ Partial Public Class frmMain
 
         End Select
         g.DrawLine(LineColor, 0, Obj.Height - 1, Obj.Width - 1, Obj.Height - 1)
+        PencBorder.Dispose()
+        penText.Dispose()
+        DrawFont.Dispose()
     End Sub
 
     ''' <summary>
@@ -123,8 +126,13 @@ Partial Public Class frmMain
                 MyPath.AddLines(MyPoints)
                 Dim PencBorder2 As New Pen(Color.FromArgb(220, 220, 220))
                 g.DrawIcon(My.Resources.XI03D, 5, 4)
+                PencBorder2.Dispose()
+                MyPath.Dispose()
         End Select
 
+        PencBorder.Dispose()
+        penText.Dispose()
+        DrawFont.Dispose()
     End Sub
 
     Private Sub LE01_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles LE01.Paint
