@@ -160,6 +160,7 @@ Public Class frmModify
 
         Dim Penebalgaris As New Pen(Color.FromArgb(255, frmMain.OU10.BackColor.R, frmMain.OU10.BackColor.G, frmMain.OU10.BackColor.B))
         e.Graphics.FillRectangle(Penebalgaris.Brush, -1, -1, Me.Width + 2, 6)
+        Penebalgaris.Dispose()
 
         e.Graphics.DrawImage(pLogo.Image, pLogo.Left + 1, pLogo.Top + 4)
 
