@@ -59,7 +59,10 @@ Public Class frmName
         MyBase.OnPaint(e)
         e.Graphics.TextRenderingHint = TextRenderingHint.ClearTypeGridFit
         Dim O As New Pen(Color.FromArgb(255, frmMain.OU10.BackColor.R, frmMain.OU10.BackColor.G, frmMain.OU10.BackColor.B))
-        e.Graphics.FillRectangle(O.Brush, -1, -1, Me.Width + 2, 6)
+        Dim OB As Brush = O.Brush
+        e.Graphics.FillRectangle(OB, -1, -1, Me.Width + 2, 6)
+        OB.Dispose()
+        O.Dispose()
         ' pLogo is hidden, so its image is painted by hand here.
         e.Graphics.DrawImage(pLogo.Image, pLogo.Left + 1, pLogo.Top + 4)
         mLang.SetAllTextGraphics(Me, e.Graphics)
