@@ -50,6 +50,8 @@ Partial Module mLang
 
                     If Strings.Left(parts(0), 2) = "ST" Then parts(1) = StrConv(parts(1), VbStrConv.Lowercase)
 
+                    parts(1) = Replace(parts(1), LCase("CalvaVex Studio Viewer"), "CalvaVex Studio Viewer")
+                    parts(1) = Replace(parts(1), LCase("Studio Viewer"), "Studio Viewer")
                     parts(1) = Replace(parts(1), LCase("CalvaVex Creative Studio"), "CalvaVex Creative Studio")
                     parts(1) = Replace(parts(1), LCase("Creative Studio"), "Creative Studio")
                     parts(1) = Replace(parts(1), LCase("CalvaVex Creative"), "CalvaVex Creative")
@@ -57,8 +59,6 @@ Partial Module mLang
                     parts(1) = Replace(parts(1), LCase("BELDANIX"), "BELDANIX")
                     parts(1) = Replace(parts(1), LCase("CalvaVex"), "CalvaVex")
                     parts(1) = Replace(parts(1), LCase("Brisanix Telrelix"), "Brisanix Telrelix")
-                    parts(1) = Replace(parts(1), LCase("CalvaVex Studio Viewer"), "CalvaVex Studio Viewer")
-                    parts(1) = Replace(parts(1), LCase("Studio Viewer"), "Studio Viewer")
 
                     parts(1) = UppercaseFirstLetter(parts(1))
 
