@@ -55,6 +55,7 @@ Partial Public Class frmMain
         Dim RegionPath As GraphicsPath = Guardian.PathBase
         Dim RegionOf As New Region(RegionPath)
         RegionVisible = RegionOf.IsVisible(CSng(xOf), CSng(yOf))
+        RegionOf.Dispose()
         If RegionVisible Then
             RegionFound = True
         End If
