@@ -64,6 +64,25 @@ Public Class TemplatesTests
     End Sub
 
     <Fact>
+    Public Sub TemplatesWithABrokenThumbnailLeaveTheOthersWithTheirOwnPictures()
+        Dim PathOf As String = Folder()
+        ' Two of them, so that in any file order a broken one can come before a good one.
+        WriteTemplate(PathOf, "Broken A", "Document<Value>XD4</Value>Version<Value>1.0.28</Value>ThumbnailImage<Value>not a picture</Value>")
+        WriteTemplate(PathOf, "Broken B", "Document<Value>XD4</Value>Version<Value>1.0.28</Value>ThumbnailImage<Value>not a picture</Value>")
+        WriteTemplate(PathOf, "Wide", "Document<Value>XD4</Value>Version<Value>1.0.28</Value>ThumbnailImage<Value>" & Picture(40, 10) & "</Value>")
+        WriteTemplate(PathOf, "Tall", "Document<Value>XD4</Value>Version<Value>1.0.28</Value>ThumbnailImage<Value>" & Picture(10, 40) & "</Value>")
+
+        MelviNo.Guardian.TemplatesFiles(PathOf)
+        MelviNo.Guardian.TemplatesSearch("", False)
+
+        Assert.Equal({"Tall", "Wide"}, Names().OrderBy(Function(N) N).ToArray())
+        For i As Integer = 1 To MelviNo.Guardian.TemplatesEngine.Count
+            Dim EntryOf() As String = Split(CStr(MelviNo.Guardian.TemplatesEngine(i)), "|")
+            Assert.Equal(New Size(CInt(EntryOf(2)), CInt(EntryOf(3))), CType(MelviNo.Guardian.TemplatesLayout(i), Image).Size)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub AnEmptyProjectTemplateHeadsItsFolder()
         Dim PathOf As String = Folder()
         Template(PathOf, "Alpha")
