@@ -20,6 +20,28 @@ Public Class StudioUseTests
     End Function
 
     <Fact>
+    Public Sub ACalendarBackColourPastedAfterTransparencyIsKeptAndPlainTextChangesNothing()
+        Dim OldBack As Pen = MelviNo.Guardian.CalendarBackColor, OldTransparent As Boolean = MelviNo.Guardian.CalendarTransparent
+        Try
+            Using Dialog As New MelviNo.frmCalendar
+                Dialog.MakeTransparentToolStripMenuItem.Checked = False
+                Dialog.MakeTransparentToolStripMenuItem.PerformClick()
+                ' The colour menu opened from the back colour box (the fifth).
+                Dialog.GetType().GetField("ColorIndexOf", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(Dialog, 4)
+                System.Windows.Forms.Clipboard.SetText("10, 20, 30")
+                Dialog.PasteColorToolStripMenuItem.PerformClick()
+                Assert.Equal(Color.FromArgb(255, 10, 20, 30).ToArgb(), MelviNo.Guardian.CalendarBackColor.Color.ToArgb())
+                System.Windows.Forms.Clipboard.SetText("Calendar")
+                Dialog.PasteColorToolStripMenuItem.PerformClick()
+                Assert.Equal(Color.FromArgb(255, 10, 20, 30).ToArgb(), MelviNo.Guardian.CalendarBackColor.Color.ToArgb())
+            End Using
+        Finally
+            MelviNo.Guardian.CalendarBackColor = OldBack
+            MelviNo.Guardian.CalendarTransparent = OldTransparent
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AnOpenedProjectShowsItsBackgroundOnThePage()
         Dim FileName As String = ProjectWithBackground(Color.FromArgb(255, 200, 30, 40))
         Try
