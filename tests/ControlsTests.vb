@@ -77,6 +77,22 @@ Public Class ControlsTests
     End Sub
 
     <Fact>
+    Public Sub CharacterGridShorterThanItsPanelStaysPutOnDown()
+        ' The 256 characters fill 13 rows of 25 px, less than the 354 px high panel, so Down
+        ' (ScrollDelta 2) has nothing to scroll.
+        Using Chars As New MelviNo.frmChars
+            Dim Flags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+            GetType(MelviNo.frmChars).GetMethod("UpdatePanel", Flags).Invoke(Chars, {255})
+            Dim Grid As Windows.Forms.Control = Chars.Controls("PAEN").Controls("PTEM")
+            Assert.True(Grid.Height < Chars.Controls("PAEN").Height)
+            For n As Integer = 1 To 3
+                GetType(MelviNo.frmChars).GetMethod("ScrollDelta", Flags).Invoke(Chars, {2})
+            Next
+            Assert.Equal(0, Grid.Top)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub VariantSavedAndOpenedAgainIsTheSame()
         Dim FileName As String = Path.Combine(Path.GetTempPath(), "controls-test.efcs")
         Dim Red As String = Record("r", 2, 1300, 28, "Red", 45, "1,255,220,40,40")
