@@ -159,6 +159,34 @@ Public Class StudioFaultsTests
     End Sub
 
     <Fact>
+    Public Sub PointsPastedIntoAFreehandWithoutPointsBecomeItsStroke()
+        Dim F As MelviNo.frmMain = AddFreehand()
+        ' "0" is the stroke of a drawing with no points yet; a point copied before is pasted in.
+        F.DrawingMouseString = "0"
+        F.DrawingCopyString = "30,40,30,40#"
+        F.DrawingPointPaste()
+        Assert.Equal("30,40,30,40", Record(MelviNo.Guardian.ObjectBase.Count - 1)(12))
+        MelviNo.Guardian.SelectedOf = -1
+        MelviNo.Guardian.ChangesOf = False
+    End Sub
+
+    <Fact>
+    Public Sub UndoAfterAlignAllToGridPutsTheShapesBack()
+        Dim F As MelviNo.frmMain = Studio
+        MelviNo.Guardian.UndoNew()
+        F.InsertNewText()
+        Dim Index As Integer = MelviNo.Guardian.ObjectBase.Count - 1
+        MelviNo.Guardian.ObjectChange(Index, 3, "13", False)
+        MelviNo.Guardian.ObjectChange(Index, 4, "22", False)
+        MelviNo.Guardian.SelectedOf = -1
+        F.AlignmentAllToGridToolStripMenuItem.PerformClick()
+        Assert.NotEqual("13", Record(Index)(3))
+        MelviNo.Guardian.UndoCreate()
+        Assert.Equal({"13", "22"}, {Record(Index)(3), Record(Index)(4)})
+        MelviNo.Guardian.ChangesOf = False
+    End Sub
+
+    <Fact>
     Public Sub AFreehandStrokeStaysWhereItWasDrawn()
         Dim F As MelviNo.frmMain = AddFreehand()
         ' Pressed at (100,100), dragged through (150,100) and released at (200,150) on the board.
