@@ -56,6 +56,38 @@ Public Class StudioStateTests
     End Sub
 
     <Fact>
+    Public Sub CropSelectedAreaOfAPictureShownSmallerTakesTheWholeArea()
+        Dim F As MelviNo.frmMain = Global.MelviNo.My.MyProject.Forms.frmMain
+        Dim Picture As String
+        ' Stored at 200 x 160 and shown at 100 x 80: red left half, blue right half.
+        Using Bmp As New Bitmap(200, 160), Stream As New MemoryStream
+            Using g As Graphics = Graphics.FromImage(Bmp)
+                g.Clear(Color.Red)
+                g.FillRectangle(Brushes.Blue, 100, 0, 100, 160)
+            End Using
+            Bmp.Save(Stream, Imaging.ImageFormat.Png)
+            Picture = Convert.ToBase64String(Stream.ToArray())
+        End Using
+        F.AddNewImage(Picture, 100, 80)
+        Dim Index As Integer = MelviNo.Guardian.ObjectBase.Count - 1
+        Try
+            ' The area from 20 to 69 across the shown picture crosses its middle at 50.
+            Dim Placed() As String = Split(CStr(MelviNo.Guardian.ObjectBase(Index)), "|")
+            F.CompareIndex = Index
+            MelviNo.Guardian.RectangleOf = New Rectangle(CInt(Placed(3)) + 20, CInt(Placed(4)) + 20, 49, 29)
+            F.CropImageArea()
+            Dim Record() As String = Split(CStr(MelviNo.Guardian.ObjectBase(Index)), "|")
+            Using Cropped As Bitmap = CType(MelviNo.Guardian.ImageSetStream(Record(70), 0, 0, False), Bitmap)
+                Assert.Equal({Color.Red.ToArgb(), Color.Blue.ToArgb()}, {Cropped.GetPixel(10, 15).ToArgb(), Cropped.GetPixel(40, 15).ToArgb()})
+            End Using
+        Finally
+            F.StateOf = 0
+            MelviNo.Guardian.SelectedOf = -1
+            MelviNo.Guardian.ObjectBase.RemoveAt(Index)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PageContentPastesOntoAnotherPageButNotOntoItsOwn()
         Dim F As MelviNo.frmMain = Global.MelviNo.My.MyProject.Forms.frmMain
         F.InsertNewText()
