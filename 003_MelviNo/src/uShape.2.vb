@@ -105,8 +105,8 @@ Partial Public Class uShape
         HelpInterface = ActiveOf
         BlockTip.Active = ActiveOf
         BlockTip.IsBalloon = False
-        BlockTip.AutomaticDelay = -1
-        BlockTip.AutoPopDelay = -1
+        BlockTip.AutomaticDelay = 0
+        BlockTip.AutoPopDelay = Short.MaxValue
         BlockTip.UseFading = True
         BlockTip.UseAnimation = True
         ' With OwnerDraw on, the text is painted by BlockTip_Draw instead of the default renderer.
