@@ -76,8 +76,8 @@ Public Class frmRegistered
         HelpInterface = ActiveOf
         BlockTip.Active = ActiveOf
         BlockTip.IsBalloon = False
-        BlockTip.AutomaticDelay = -1
-        BlockTip.AutoPopDelay = -1
+        BlockTip.AutomaticDelay = 0
+        BlockTip.AutoPopDelay = Short.MaxValue
         BlockTip.UseFading = True
         BlockTip.UseAnimation = True
         BlockTip.OwnerDraw = True
