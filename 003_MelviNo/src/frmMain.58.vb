@@ -1189,9 +1189,9 @@ Partial Public Class frmMain
         g.FillRectangle(Shadow.Brush, pDRAW.Left + 3, pDRAW.Top + 3, pDRAW.Width, pDRAW.Height)
         g.DrawRectangle(LineColor, pDRAW.Left - 1, pDRAW.Top - 1, pDRAW.Width + 1, pDRAW.Height + 1)
         Dim Grip As New Pen(Color.FromArgb(LineColor.Color.R, LineColor.Color.G, LineColor.Color.B))
-        g.FillRectangle(Grip.Brush, pDRAW.Left + pDRAW.Width + 2, CInt(pDRAW.Height / 2) + 2, 8, 8)
+        g.FillRectangle(Grip.Brush, pDRAW.Left + pDRAW.Width + 2, pDRAW.Top + CInt(pDRAW.Height / 2) + 2, 8, 8)
         g.FillRectangle(Grip.Brush, pDRAW.Left + pDRAW.Width + 2, pDRAW.Top + pDRAW.Height + 2, 8, 8)
-        g.FillRectangle(Grip.Brush, CInt(pDRAW.Width / 2) + 2, pDRAW.Height + 2, 8, 8)
+        g.FillRectangle(Grip.Brush, pDRAW.Left + CInt(pDRAW.Width / 2) + 2, pDRAW.Top + pDRAW.Height + 2, 8, 8)
     End Sub
 
 #End Region
