@@ -228,6 +228,35 @@ Public Class StudioCoreTests
     End Sub
 
     <Fact>
+    Public Sub CutThenPasteOnASelectedShapeBringsTheShapeBackOnce()
+        Dim Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+        ' The list the window's Load makes for cut shapes.
+        Dim CutList As FieldInfo = GetType(MelviNo.frmMain).GetField("CutShapesBase", Hidden)
+        If CutList.GetValue(Studio) Is Nothing Then CutList.SetValue(Studio, New Collection)
+        MelviNo.Guardian.ObjectBase.Clear()
+        NewLabel("cut")
+        NewLabel("target")
+        SelectOnly(0)
+        MelviNo.Guardian.DoNotAskDelete = True
+        Try
+            GetType(MelviNo.frmMain).GetMethod("CutShapesToolStripMenuItem_Click", Hidden).Invoke(Studio, {Nothing, EventArgs.Empty})
+        Finally
+            MelviNo.Guardian.DoNotAskDelete = False
+        End Try
+        Assert.Equal("target", Record(0)(28))
+
+        ' Pasted while the other shape is selected, at a ruler point on the page.
+        SelectOnly(0)
+        Studio.xRuler = 20 : Studio.yRuler = 15
+        GetType(MelviNo.frmMain).GetMethod("PasteShapesToolStripMenuItem_Click", Hidden).Invoke(Studio, {Nothing, EventArgs.Empty})
+
+        Assert.Equal(2, MelviNo.Guardian.ObjectBase.Count)
+        Dim Pasted As String() = Record(0)
+        Assert.Equal({"cut", "20", "15"}, {Pasted(28), Pasted(3), Pasted(4)})
+        MelviNo.Guardian.ChangesOf = False
+    End Sub
+
+    <Fact>
     Public Sub DeleteRemovesTheSelectedShapeOnly()
         Dim First As Integer = NewLabel("goes")
         Dim Second As Integer = NewLabel("stays")
