@@ -120,6 +120,32 @@ Public Class StudioFaultsTests
     End Sub
 
     <Fact>
+    Public Sub CloneColorsGivesTheDarkSlotItsDarkerTint()
+        Dim F As MelviNo.frmMain = Studio
+        Dim Settings As String = F.CloneSettings, Slot As Pen = F.hColor
+        F.InsertNewText()
+        MelviNo.Guardian.SelectedOf = MelviNo.Guardian.ObjectBase.Count - 1
+        ' Only slot 7 takes the clone, which makes it 25 darker on every channel.
+        F.CloneSettings = "False,False,False,False,False,False,False,True,False,False,False,False,False,False"
+        F.hColor = New Pen(Color.FromArgb(255, 0, 0, 0), 2)
+        Dim Clone As MethodInfo = GetType(MelviNo.frmMain).GetMethod("ColorClone", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Try
+            F.LCOR.Text = "100" : F.LCOG.Text = "120" : F.LCOB.Text = "140"
+            Clone.Invoke(F, Nothing)
+            Assert.Equal({255, 75, 95, 115}, {CInt(F.hColor.Color.A), CInt(F.hColor.Color.R), CInt(F.hColor.Color.G), CInt(F.hColor.Color.B)})
+            ' Pure red has no darker step on green and blue; the slot still takes it.
+            F.LCOR.Text = "255" : F.LCOG.Text = "0" : F.LCOB.Text = "0"
+            Clone.Invoke(F, Nothing)
+            Assert.Equal(255, CInt(F.hColor.Color.R))
+        Finally
+            F.CloneSettings = Settings
+            F.hColor = Slot
+            MelviNo.Guardian.SelectedOf = -1
+            MelviNo.Guardian.ChangesOf = False
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ObjectsMadeInOneGoHaveTheirOwnIds()
         Dim First As Integer = MelviNo.Guardian.ObjectBase.Count
         Using Columns As New MelviNo.frmColumn
