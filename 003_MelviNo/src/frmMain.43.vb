@@ -21,6 +21,7 @@ Partial Public Class frmMain
         Dim cy As Integer = e.Y - (PenSizeBody / 2)
         Dim yeMouse As Integer = Math.Round(cy / PenSizeBody)
         Dim l As Integer = Math.Round(sender.Width / PenSizeBody)
+        If xeMouse >= l Then Exit Sub
         Dim SelectedIndex As Integer = (yeMouse * l) + xeMouse
 
         Select Case e.Button
@@ -419,6 +420,7 @@ Partial Public Class frmMain
         Dim cy As Integer = e.Y - (PaletteBody / 2)
         Dim yeMouse As Integer = Math.Round(cy / PaletteBody)
         Dim l As Integer = Math.Round(sender.Width / PaletteBody)
+        If xeMouse >= l Then Exit Sub
         Dim SelectedIndex As Integer = (yeMouse * l) + xeMouse
         Select Case e.Button
             Case Windows.Forms.MouseButtons.Left
