@@ -109,7 +109,8 @@ Public Class StudioFaultsTests
     <Fact>
     Public Sub FirstEdgePickOnAnEdgelessShapeHolds()
         Dim F As MelviNo.frmMain = Studio
-        ' The swatch size the window's Load gives the edge picker.
+        ' The swatch size the window's Load gives the edge picker, and the width its panel gets.
+        F.pEdge.Width = 149
         GetType(MelviNo.frmMain).GetField("EdgeBody", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(F, 30)
         MelviNo.Guardian.SelectedOf = -1
         F.EdgeStyle = 0
@@ -142,6 +143,29 @@ Public Class StudioFaultsTests
             F.hColor = Slot
             MelviNo.Guardian.SelectedOf = -1
             MelviNo.Guardian.ChangesOf = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub APressRightOfTheLastSwatchOfARowPicksNothing()
+        Dim F As MelviNo.frmMain = Studio
+        Dim Press As MethodInfo = GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic)
+        GetType(MelviNo.frmMain).GetField("SmoothBody", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(F, 30)
+        GetType(MelviNo.frmMain).GetField("EdgeBody", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(F, 30)
+        Dim Widths() As Integer = {F.pSmooth.Width, F.pEdge.Width}
+        MelviNo.Guardian.SelectedOf = -1
+        F.SmoothStyle = 1
+        F.EdgeStyle = 1
+        Try
+            ' 100 px hold three 30 px swatches a row; a press at x 95 is in the strip right of them.
+            F.pSmooth.Width = 100
+            F.pEdge.Width = 100
+            Press.Invoke(F.pSmooth, {New MouseEventArgs(MouseButtons.Left, 1, 95, 10, 0)})
+            Press.Invoke(F.pEdge, {New MouseEventArgs(MouseButtons.Left, 1, 95, 10, 0)})
+            Assert.Equal({1, 1}, {F.SmoothStyle, F.EdgeStyle})
+        Finally
+            F.pSmooth.Width = Widths(0)
+            F.pEdge.Width = Widths(1)
         End Try
     End Sub
 
