@@ -282,8 +282,8 @@ Public Class frmNag
         With BlockTip
             .Active = ActiveOf
             .IsBalloon = False
-            .AutomaticDelay = -1
-            .AutoPopDelay = -1
+            .AutomaticDelay = 0
+            .AutoPopDelay = Short.MaxValue
             .UseFading = True
             .UseAnimation = True
             .OwnerDraw = True

@@ -15,7 +15,7 @@ Partial Public Class frmText
         HelpInterface = ActiveOf
         BlockTip.Active = ActiveOf
         BlockTip.IsBalloon = False
-        BlockTip.AutomaticDelay = -1
+        BlockTip.AutomaticDelay = 0
         ' Each tip stays up for 5000 ms, which is 5 seconds.
         BlockTip.AutoPopDelay = 1000 * 5
         BlockTip.UseFading = True

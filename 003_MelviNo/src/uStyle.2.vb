@@ -123,8 +123,8 @@ Partial Public Class uStyle
 
         BlockTip.Active = ActiveOf
         BlockTip.IsBalloon = False
-        BlockTip.AutomaticDelay = -1
-        BlockTip.AutoPopDelay = -1
+        BlockTip.AutomaticDelay = 0
+        BlockTip.AutoPopDelay = Short.MaxValue
         BlockTip.UseFading = True
         BlockTip.UseAnimation = True
         ' OwnerDraw makes BlockTip raise Draw, which BlockTip_Draw hands to TopTipDraw.

@@ -93,8 +93,8 @@ Partial Public Class uView
                 HelpInterface = ActiveOf
                 BlockTip.Active = ActiveOf
                 BlockTip.IsBalloon = False
-                BlockTip.AutomaticDelay = -1
-                BlockTip.AutoPopDelay = -1
+                BlockTip.AutomaticDelay = 0
+                BlockTip.AutoPopDelay = Short.MaxValue
                 BlockTip.UseFading = True
                 BlockTip.UseAnimation = True
                 BlockTip.OwnerDraw = True
