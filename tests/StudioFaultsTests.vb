@@ -109,7 +109,8 @@ Public Class StudioFaultsTests
     <Fact>
     Public Sub FirstEdgePickOnAnEdgelessShapeHolds()
         Dim F As MelviNo.frmMain = Studio
-        ' The swatch size the window's Load gives the edge picker.
+        ' The swatch size the window's Load gives the edge picker, and the width its panel gets.
+        F.pEdge.Width = 149
         GetType(MelviNo.frmMain).GetField("EdgeBody", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(F, 30)
         MelviNo.Guardian.SelectedOf = -1
         F.EdgeStyle = 0
@@ -117,6 +118,55 @@ Public Class StudioFaultsTests
         ' A press on the second swatch picks edge 1 and gives the edge width 1.
         GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(F.pEdge, {New MouseEventArgs(MouseButtons.Left, 1, 40, 10, 0)})
         Assert.Equal({1, 1}, {F.EdgeStyle, F.EdgeWidth})
+    End Sub
+
+    <Fact>
+    Public Sub CloneColorsGivesTheDarkSlotItsDarkerTint()
+        Dim F As MelviNo.frmMain = Studio
+        Dim Settings As String = F.CloneSettings, Slot As Pen = F.hColor
+        F.InsertNewText()
+        MelviNo.Guardian.SelectedOf = MelviNo.Guardian.ObjectBase.Count - 1
+        ' Only slot 7 takes the clone, which makes it 25 darker on every channel.
+        F.CloneSettings = "False,False,False,False,False,False,False,True,False,False,False,False,False,False"
+        F.hColor = New Pen(Color.FromArgb(255, 0, 0, 0), 2)
+        Dim Clone As MethodInfo = GetType(MelviNo.frmMain).GetMethod("ColorClone", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Try
+            F.LCOR.Text = "100" : F.LCOG.Text = "120" : F.LCOB.Text = "140"
+            Clone.Invoke(F, Nothing)
+            Assert.Equal({255, 75, 95, 115}, {CInt(F.hColor.Color.A), CInt(F.hColor.Color.R), CInt(F.hColor.Color.G), CInt(F.hColor.Color.B)})
+            ' Pure red has no darker step on green and blue; the slot still takes it.
+            F.LCOR.Text = "255" : F.LCOG.Text = "0" : F.LCOB.Text = "0"
+            Clone.Invoke(F, Nothing)
+            Assert.Equal(255, CInt(F.hColor.Color.R))
+        Finally
+            F.CloneSettings = Settings
+            F.hColor = Slot
+            MelviNo.Guardian.SelectedOf = -1
+            MelviNo.Guardian.ChangesOf = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub APressRightOfTheLastSwatchOfARowPicksNothing()
+        Dim F As MelviNo.frmMain = Studio
+        Dim Press As MethodInfo = GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic)
+        GetType(MelviNo.frmMain).GetField("SmoothBody", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(F, 30)
+        GetType(MelviNo.frmMain).GetField("EdgeBody", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(F, 30)
+        Dim Widths() As Integer = {F.pSmooth.Width, F.pEdge.Width}
+        MelviNo.Guardian.SelectedOf = -1
+        F.SmoothStyle = 1
+        F.EdgeStyle = 1
+        Try
+            ' 100 px hold three 30 px swatches a row; a press at x 95 is in the strip right of them.
+            F.pSmooth.Width = 100
+            F.pEdge.Width = 100
+            Press.Invoke(F.pSmooth, {New MouseEventArgs(MouseButtons.Left, 1, 95, 10, 0)})
+            Press.Invoke(F.pEdge, {New MouseEventArgs(MouseButtons.Left, 1, 95, 10, 0)})
+            Assert.Equal({1, 1}, {F.SmoothStyle, F.EdgeStyle})
+        Finally
+            F.pSmooth.Width = Widths(0)
+            F.pEdge.Width = Widths(1)
+        End Try
     End Sub
 
     <Fact>
@@ -155,6 +205,34 @@ Public Class StudioFaultsTests
         AddFreehand()
         Assert.Equal({"700", MelviNo.Guardian.ObjectBase.Count.ToString()}, {Record(MelviNo.Guardian.ObjectBase.Count - 1)(2), MelviNo.Guardian.PointBase.Count.ToString()})
         MelviNo.Guardian.SelectedOf = -1
+        MelviNo.Guardian.ChangesOf = False
+    End Sub
+
+    <Fact>
+    Public Sub PointsPastedIntoAFreehandWithoutPointsBecomeItsStroke()
+        Dim F As MelviNo.frmMain = AddFreehand()
+        ' "0" is the stroke of a drawing with no points yet; a point copied before is pasted in.
+        F.DrawingMouseString = "0"
+        F.DrawingCopyString = "30,40,30,40#"
+        F.DrawingPointPaste()
+        Assert.Equal("30,40,30,40", Record(MelviNo.Guardian.ObjectBase.Count - 1)(12))
+        MelviNo.Guardian.SelectedOf = -1
+        MelviNo.Guardian.ChangesOf = False
+    End Sub
+
+    <Fact>
+    Public Sub UndoAfterAlignAllToGridPutsTheShapesBack()
+        Dim F As MelviNo.frmMain = Studio
+        MelviNo.Guardian.UndoNew()
+        F.InsertNewText()
+        Dim Index As Integer = MelviNo.Guardian.ObjectBase.Count - 1
+        MelviNo.Guardian.ObjectChange(Index, 3, "13", False)
+        MelviNo.Guardian.ObjectChange(Index, 4, "22", False)
+        MelviNo.Guardian.SelectedOf = -1
+        F.AlignmentAllToGridToolStripMenuItem.PerformClick()
+        Assert.NotEqual("13", Record(Index)(3))
+        MelviNo.Guardian.UndoCreate()
+        Assert.Equal({"13", "22"}, {Record(Index)(3), Record(Index)(4)})
         MelviNo.Guardian.ChangesOf = False
     End Sub
 
