@@ -10,6 +10,15 @@ Public Class StudioStateTests
         GetType(Control).GetMethod(Handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ControlOf, {New MouseEventArgs(MouseButtons.Left, 1, X, Y, 0)})
     End Sub
 
+    ' Adds the bitmap as a picture shown at 100 x 80 and gives its index.
+    Private Shared Function AddPicture(Bmp As Bitmap) As Integer
+        Using Stream As New MemoryStream
+            Bmp.Save(Stream, Imaging.ImageFormat.Png)
+            Global.MelviNo.My.MyProject.Forms.frmMain.AddNewImage(Convert.ToBase64String(Stream.ToArray()), 100, 80)
+        End Using
+        Return MelviNo.Guardian.ObjectBase.Count - 1
+    End Function
+
     <Fact>
     Public Sub APaletteColourOnAPageNotVisitedBeforeColoursThatPage()
         Dim F As MelviNo.frmMain = Global.MelviNo.My.MyProject.Forms.frmMain
@@ -27,13 +36,10 @@ Public Class StudioStateTests
     <Fact>
     Public Sub CropSelectedAreaCropsThePictureSelectedBeforeTheAreaWasDrawn()
         Dim F As MelviNo.frmMain = Global.MelviNo.My.MyProject.Forms.frmMain
-        Dim Picture As String
-        Using Bmp As New Bitmap(100, 80), Stream As New MemoryStream
-            Bmp.Save(Stream, Imaging.ImageFormat.Png)
-            Picture = Convert.ToBase64String(Stream.ToArray())
+        Dim Index As Integer
+        Using Bmp As New Bitmap(100, 80)
+            Index = AddPicture(Bmp)
         End Using
-        F.AddNewImage(Picture, 100, 80)
-        Dim Index As Integer = MelviNo.Guardian.ObjectBase.Count - 1
         Try
             MelviNo.Guardian.SelectedOf = Index
             ' The area tool, then an area dragged from (20, 20) to (70, 50) on the board, which
@@ -58,18 +64,15 @@ Public Class StudioStateTests
     <Fact>
     Public Sub CropSelectedAreaOfAPictureShownSmallerTakesTheWholeArea()
         Dim F As MelviNo.frmMain = Global.MelviNo.My.MyProject.Forms.frmMain
-        Dim Picture As String
+        Dim Index As Integer
         ' Stored at 200 x 160 and shown at 100 x 80: red left half, blue right half.
-        Using Bmp As New Bitmap(200, 160), Stream As New MemoryStream
+        Using Bmp As New Bitmap(200, 160)
             Using g As Graphics = Graphics.FromImage(Bmp)
                 g.Clear(Color.Red)
                 g.FillRectangle(Brushes.Blue, 100, 0, 100, 160)
             End Using
-            Bmp.Save(Stream, Imaging.ImageFormat.Png)
-            Picture = Convert.ToBase64String(Stream.ToArray())
+            Index = AddPicture(Bmp)
         End Using
-        F.AddNewImage(Picture, 100, 80)
-        Dim Index As Integer = MelviNo.Guardian.ObjectBase.Count - 1
         Try
             ' The area from 20 to 69 across the shown picture crosses its middle at 50.
             Dim Placed() As String = Split(CStr(MelviNo.Guardian.ObjectBase(Index)), "|")

@@ -610,6 +610,13 @@ ZD0129: ' End Function
     End Function
 
     ''' <summary>
+    ''' True when both names lead to the same file, whatever the separators or letter case.
+    ''' </summary>
+    Private Function SameFile(ByVal FileA As String, ByVal FileB As String) As Boolean
+        Return LCase(IO.Path.GetFullPath(Replace(FileA, "\", "/"))) = LCase(IO.Path.GetFullPath(Replace(FileB, "\", "/")))
+    End Function
+
+    ''' <summary>
     ''' InputDirectory "None" means no folder has been chosen yet, so the dialog starts on the
     ''' desktop. The list reloads only after OK.
     ''' </summary>
@@ -888,7 +895,7 @@ ZD0129: ' End Function
                             ' it. After the copy, the viewer refers to the new file.
                             Case "xd4"
                                 ' Copy
-                                If LCase(IO.Path.GetFullPath(Replace(Me.ProjectFileName, "\", "/"))) <> LCase(IO.Path.GetFullPath(Replace(SaveFileDialog1.FileName, "\", "/"))) Then IO.File.Copy(Me.ProjectFileName, SaveFileDialog1.FileName, True)
+                                If Not SameFile(Me.ProjectFileName, SaveFileDialog1.FileName) Then IO.File.Copy(Me.ProjectFileName, SaveFileDialog1.FileName, True)
                                 ProjectFileName = SaveFileDialog1.FileName
                         End Select
 
@@ -965,7 +972,7 @@ ZD0129: ' End Function
                 Select Case Vendor1
                     Case "exe"
                         ' Copy, overwriting a confirmed target, but not onto this file itself
-                        If LCase(IO.Path.GetFullPath(Replace(SaveFile, "\", "/"))) <> LCase(IO.Path.GetFullPath(Replace(.FileName, "\", "/"))) Then IO.File.Copy(SaveFile, .FileName, True)
+                        If Not SameFile(SaveFile, .FileName) Then IO.File.Copy(SaveFile, .FileName, True)
                 End Select
 
                 System.Windows.Forms.Application.DoEvents()

@@ -911,9 +911,9 @@ Partial Module Guardian
             ' The folder path already ends in a backslash, so the doubled separator in SF is
             ' collapsed to one.
             Dim SN As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Beldanix\Creative Studio\"
-            SN = Left(SN, 2) & Replace(Mid(SN, 3), "\\", "\")
+            SN = CollapsePath(SN)
             Dim SF As String = SN & "\Settings.txt"
-            SF = Left(SF, 2) & Replace(Mid(SF, 3), "\\", "\")
+            SF = CollapsePath(SF)
 
             ' The wizard timer starts only on the first run. That means no settings file exists,
             ' the templates panel is hidden, and the wizard is neither flagged nor visible.

@@ -27,7 +27,7 @@ Partial Module Guardian
 
         Dim dir$ = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Beldanix\Creative Studio\"
         ' Collapses doubled separators in the path.
-        dir$ = Left(dir$, 2) & Replace(Mid(dir$, 3), "\\", "\")
+        dir$ = CollapsePath(dir$)
         ' The settings folder is created if missing, even though this sub only reads from it.
         If Not Directory.Exists(dir$) Then
             Directory.CreateDirectory(dir$)
@@ -39,7 +39,7 @@ Partial Module Guardian
         Dim SetFile As String = dir$ & "\Settings.txt"
         ' The folder ends in "\" and the name starts with "\". For example, "...\Creative
         ' Studio\\Settings.txt" becomes "...\Creative Studio\Settings.txt".
-        SetFile = Left(SetFile, 2) & Replace(Mid(SetFile, 3), "\\", "\")
+        SetFile = CollapsePath(SetFile)
 
         Dim Content As String
         ' Kend is True, so this case runs when the settings file exists.

@@ -5,6 +5,14 @@ Partial Module Guardian
 
 #Region "Settings Layer"
     ''' <summary>
+    ''' Collapses doubled backslashes in a path, keeping the leading \\ of a data folder on a
+    ''' network share.
+    ''' </summary>
+    Public Function CollapsePath(ByVal PathOf As String) As String
+        Return Left(PathOf, 2) & Replace(Mid(PathOf, 3), "\\", "\")
+    End Function
+
+    ''' <summary>
     ''' Writes every preference to Settings.txt under the user's application data folder, replacing
     ''' the previous file. Each entry is one line, the key followed directly by
     ''' &lt;Value&gt;...&lt;/Value&gt;. Values are written without escaping, so a value containing a
@@ -18,14 +26,14 @@ Partial Module Guardian
         Dim DataPath As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Beldanix\Creative Studio\"
         ' The folder path is built with a trailing separator. This collapses any doubled backslash
         ' where the base folder path already ends with one.
-        DataPath = Left(DataPath, 2) & Replace(Mid(DataPath, 3), "\\", "\")
+        DataPath = CollapsePath(DataPath)
         ' The folder is created only when it is missing, so later saves reuse it.
         If Directory.Exists(DataPath) = True Then Else Directory.CreateDirectory(DataPath)
         Dim DataFile As String = Path.GetTempPath & "\" & "XZB1V2.dat"
         ' DataPath already ends with "\", so this join gives "...\\Settings.txt", which the next
         ' line reduces to a single separator.
         Dim SettingsFile As String = DataPath & "\" & "Settings.txt"
-        SettingsFile = Left(SettingsFile, 2) & Replace(Mid(SettingsFile, 3), "\\", "\")
+        SettingsFile = CollapsePath(SettingsFile)
         Dim XML As String = ""
 
         ' The file starts with a blank line and then the [Settings] section header, before any

@@ -248,7 +248,7 @@ Partial Public Class frmMain
             Case Is = True
             Case Else
                 WallFolder = Path.Combine(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Beldanix", "Creative Studio")
-                WallFolder = Microsoft.VisualBasic.Left(WallFolder, 2) & Replace(Mid(WallFolder, 3), "\\", "\") : Select Case Directory.Exists(WallFolder)
+                WallFolder = CollapsePath(WallFolder) : Select Case Directory.Exists(WallFolder)
                     Case Is = True
                     Case Else : Directory.CreateDirectory(WallFolder)
                 End Select
