@@ -132,7 +132,9 @@ Public Class frmPaper
         ' Alpha is forced to 255 so the strip is always opaque, whatever the source colour.
         Dim Pn As New Pen(Color.FromArgb(255, frmMain.OU10.BackColor.R, frmMain.OU10.BackColor.G, frmMain.OU10.BackColor.B))
         ' This is a 6-pixel band along the top, drawn one pixel past each side.
-        e.Graphics.FillRectangle(Pn.Brush, -1, -1, Me.Width + 2, 6)
+        Dim Br As Brush = Pn.Brush
+        e.Graphics.FillRectangle(Br, -1, -1, Me.Width + 2, 6)
+        Br.Dispose() : Pn.Dispose()
         ' pLogo itself is hidden, so its image is drawn here instead.
         e.Graphics.DrawImage(pLogo.Image, pLogo.Left + 1, pLogo.Top + 4)
         mLang.SetAllTextGraphics(Me, e.Graphics)
@@ -242,15 +244,16 @@ Public Class frmPaper
     Private Sub NewPaper()
         On Error Resume Next
         ' The bounds apply to the text in the chosen unit. For example, "-3" becomes "10" and
-        ' "7200" becomes "5000". Val of an empty box is 0, which passes unchanged.
-        Select Case Val(LOTC.Text)
-            Case Is < 0
+        ' "7200" becomes "5000". Val of an empty box is 0, which also becomes "10". A decimal comma
+        ' is read as a point, as CalculateSize does, so "0,5" stays.
+        Select Case Val(Replace(LOTC.Text, ",", "."))
+            Case Is <= 0
                 LOTC.Text = "10"
             Case Is > 5000
                 LOTC.Text = "5000"
         End Select
-        Select Case Val(LOTD.Text)
-            Case Is < 0
+        Select Case Val(Replace(LOTD.Text, ",", "."))
+            Case Is <= 0
                 LOTD.Text = "10"
             Case Is > 5000
                 LOTD.Text = "5000"
@@ -722,7 +725,10 @@ DW54:
     Private Sub PSCL_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles PSCL.Paint
         On Error Resume Next
         ' The icon is drawn 4 pixels down to sit level with COEG.
-        e.Graphics.DrawImage(My.Resources.XI13R.ToBitmap, 0, 4)
+        Dim Ic As Icon = My.Resources.XI13R
+        Dim Bm As Bitmap = Ic.ToBitmap
+        e.Graphics.DrawImage(Bm, 0, 4)
+        Bm.Dispose() : Ic.Dispose()
     End Sub
     '=========================================================================================
     Private Sub cAutoFind_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles cAutoFind.CheckedChanged
