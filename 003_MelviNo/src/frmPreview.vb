@@ -56,6 +56,7 @@ Public Class frmPreview
         ' Paints a 6 px strip in frmMain.OU10's back color at full alpha. The -1 and +2 let the
         ' strip run past both side edges.
         e.Graphics.FillRectangle(PEN.Brush, -1, -1, Me.Width + 2, 6)
+        PEN.Dispose()
     End Sub
     Private Sub frmPreview_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         On Error Resume Next
@@ -287,6 +288,7 @@ Public Class frmPreview
             If XISave.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' The extension is the text after the last dot, lowercased, so "Card.PNG" gives
                 ' "png". "jpeg" and "tiff" are accepted and share the indexes of jpg and tif.
+                Err.Clear()
                 Dim XIExtend As String = XISave.FileName : XIExtend = XIExtend.Substring(XIExtend.LastIndexOf(".") + 1) : XIExtend = XIExtend.ToLower
                 Select Case XIExtend
                     Case "bmp" : ImageFilter = 1 : XIImg.Save(XISave.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
@@ -298,12 +300,18 @@ Public Class frmPreview
                     Case "emf" : ImageFilter = 7 : XIImg.Save(XISave.FileName, System.Drawing.Imaging.ImageFormat.Emf)
                     Case "exif" : ImageFilter = 8 : XIImg.Save(XISave.FileName, System.Drawing.Imaging.ImageFormat.Exif)
                 End Select
-                ' The chosen path is remembered and seeds the next save dialog.
-                ImageFileName = .FileName
+                ' After a successful save the chosen path is remembered and seeds the next save dialog.
+                If Err.Number <> 0 Then
+                    MsgBox(Err.Description, MsgBoxStyle.Exclamation, Guardian.ApplicationTitle)
+                Else
+                    ImageFileName = .FileName
+                End If
             End If
 
             '* *** Save image as
+            XIGfx.Dispose() : XIImg.Dispose()
         End With
+        XISave.Dispose()
     End Sub
     Private Sub PSLA_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PSLA.MouseDown
         On Error Resume Next
@@ -339,6 +347,7 @@ Public Class frmPreview
         Dim PenA As New Pen(Color.FromArgb(155, 155, 155)), PenB As New Pen(Color.FromArgb(61, 61, 61))
         Dim Font As New Font("Segoe UI", 8.25, FontStyle.Bold, GraphicsUnit.Point)
         e.Graphics.DrawString(TitleOf, Font, PenB.Brush, 7, 7)
+        PenA.Dispose() : PenB.Dispose() : Font.Dispose()
     End Sub
     Private Sub StartSlideshowToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles StartSlideshowToolStripMenuItem.Click
         ' In the slideshow each template shows for 2000 ms. Each tick moves forward one template
@@ -469,6 +478,7 @@ Public Class frmPreview
                 Guardian.DrawWatermark(XIGfx, XIImg.Width, XIImg.Height, Guardian.WatermarkCode)
             End If
             If XISave.ShowDialog = Windows.Forms.DialogResult.OK Then
+                Err.Clear()
                 Dim XIExtend As String = XISave.FileName : XIExtend = XIExtend.Substring(XIExtend.LastIndexOf(".") + 1) : XIExtend = XIExtend.ToLower
                 Select Case XIExtend
                     Case "bmp" : ImageFilter = 1 : XIImg.Save(XISave.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
@@ -480,7 +490,11 @@ Public Class frmPreview
                     Case "emf" : ImageFilter = 7 : XIImg.Save(XISave.FileName, System.Drawing.Imaging.ImageFormat.Emf)
                     Case "exif" : ImageFilter = 8 : XIImg.Save(XISave.FileName, System.Drawing.Imaging.ImageFormat.Exif)
                 End Select
-                ImageFileName = .FileName
+                If Err.Number <> 0 Then
+                    MsgBox(Err.Description, MsgBoxStyle.Exclamation, Guardian.ApplicationTitle)
+                Else
+                    ImageFileName = .FileName
+                End If
             End If
 
             '* *** Save image as
