@@ -49,6 +49,7 @@ Or ControlStyles.DoubleBuffer, True)
         e.Graphics.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
         Dim pn As New Pen(Color.FromArgb(255, frmMain.OU10.BackColor.R, frmMain.OU10.BackColor.G, frmMain.OU10.BackColor.B))
         e.Graphics.FillRectangle(pn.Brush, -1, -1, Width + 2, 6)
+        pn.Dispose()
         e.Graphics.DrawImage(pLogo.Image, pLogo.Left + 1, pLogo.Top + 4)
         SetAllTextGraphics(Me, e.Graphics)
     End Sub
@@ -144,7 +145,13 @@ Or ControlStyles.DoubleBuffer, True)
         Select Case AK
             Case 0
                 ' RenameFile takes a bare name, so the file stays in its directory.
+                Err.Clear()
                 My.Computer.FileSystem.RenameFile(FileName, fngk)
+                If Err.Number <> 0 Then
+                    MsgBox(Err.Description, vbExclamation, Guardian.ApplicationTitle)
+                    Err.Clear()
+                    Exit Sub
+                End If
                 frmMain.UTemplates1.UpdateContents(False)
                 ' The title and tray text change only when the renamed file is the one open in the
                 ' main window.
