@@ -275,7 +275,10 @@ Partial Public Class frmText
 
         ' The band starts at -1 and is Width + 2 wide so no unpainted pixel is left at either
         ' edge. It is 6 px high.
-        e.Graphics.FillRectangle(NP.Brush, -1, -1, Me.Width + 2, 6)
+        Dim NB As Brush = NP.Brush
+        e.Graphics.FillRectangle(NB, -1, -1, Me.Width + 2, 6)
+        NB.Dispose()
+        NP.Dispose()
 
         Dim NP2 As New Pen(Color.FromArgb(frmMain.LineColor.Color.R, frmMain.LineColor.Color.G, frmMain.LineColor.Color.B))
         ' This horizontal divider sits 10 px above the text box.
@@ -291,6 +294,7 @@ Partial Public Class frmText
         ' This line takes its top and height from PTSE and PTAF, so it lines up with the PTSE
         ' divider.
         e.Graphics.DrawLine(NP2, PTDC.Left + PTDC.Width + 9, PTSE.Top + 0, PTDC.Left + PTDC.Width + 9, PTSE.Top + PTAF.Height)
+        NP2.Dispose()
 
     End Sub
 End Class
