@@ -219,9 +219,11 @@ Partial Public Class frmText
                             fs.Close()
                         End Using
 
-                        ' Every CR LF pair is removed, so the lines join with no separator. "one"
-                        ' CR LF "two" becomes "onetwo", while a lone LF or CR is kept.
-                        Txto = Replace(Txto, vbNewLine, "")
+                        ' Every CR LF pair becomes a lone LF, the separator the RichTextBox uses. "one"
+                        ' CR LF "two" becomes "one" LF "two", while a lone LF or CR is kept. SaveToFile
+                        ' writes each line break as CR LF LF, which is read back as one LF too.
+                        Txto = Replace(Txto, vbNewLine & vbLf, vbLf)
+                        Txto = Replace(Txto, vbNewLine, vbLf)
                         ' Setting Text raises TextChanged, so loaded text reaches the canvas
                         ' through the same debounce as typing.
                         TXOB.Text = Txto
