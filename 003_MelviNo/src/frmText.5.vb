@@ -57,16 +57,19 @@ Partial Public Class frmText
             ' Starts from the current colour, so a value FromArgb rejects, such as one outside 0
             ' to 255, leaves the colour unchanged.
             Dim ArrRGB As New Pen(Color.FromArgb(TCOA.BackColor.A, TCOA.BackColor.R, TCOA.BackColor.G, TCOA.BackColor.B))
+            Dim ArrPen As Pen = ArrRGB
             If ArrB = "" Then
                 ArrRGB = New Pen(Color.FromArgb(255, ArrData(0), ArrData(1), ArrData(2)))
             Else
                 ArrRGB = New Pen(Color.FromArgb(ArrData(0), ArrData(1), ArrData(2), ArrData(3)))
             End If
+            If ArrRGB IsNot ArrPen Then ArrPen.Dispose()
             TCOA.BackColor = ArrRGB.Color
             UndoPoint()
             ' The data is "PenSizeIndex,A,R,G,B". ColorIndex 3, 4 and 5 write fields 48, 49 and
             ' 50, and any other index writes field 48.
             Dim NewData As String = frmMain.PenSizeIndex & "," & ArrRGB.Color.A & "," & ArrRGB.Color.R & "," & ArrRGB.Color.G & "," & ArrRGB.Color.B
+            ArrRGB.Dispose()
             Select Case frmMain.ColorIndex
                 Case 3 : ObjectChange(SelectedOf, 48, NewData, True)
                 Case 4 : ObjectChange(SelectedOf, 49, NewData, True)
@@ -494,6 +497,7 @@ Line01:
         Dim Mg As Graphics = Graphics.FromImage(Mb)
         Dim Mf As Font = New Font(TextName, TextSize, TextStyle, GraphicsUnit.Point)
         Dim SM As SizeF = Mg.MeasureString(TextString, Mf)
+        Mf.Dispose() : Mg.Dispose() : Mb.Dispose()
         Return SM.Width & "|" & SM.Height
     End Function
 #End Region
