@@ -90,6 +90,7 @@ Public Class frmTextMap
         ' Draws a 6 px strip across the top in frmMain.OU10's back color. The -1 and +2 reach past
         ' both edges.
         e.Graphics.FillRectangle(BackColorLine.Brush, -1, -1, Me.Width + 2, 6)
+        BackColorLine.Dispose()
     End Sub
 
 
@@ -340,19 +341,26 @@ Public Class frmTextMap
 
                     Dim BodyIndexColor As Drawing.Pen = New Drawing.Pen(Color.FromArgb(248, 248, 248))
 
+                    BodyIndexColor.Dispose()
                     BodyIndexColor = New Drawing.Pen(Color.FromArgb(150, 150, 150))
                     ' Draws an outline only, because FillOf is False, inset by 1 px with a corner
                     ' box of 8.
                     DrawRoundEdged(e.Graphics, False, False, BodyIndexColor, sLeft + 1, [sTop] + 1, BodyWidth - 2, BodyHeight - 2, 8)
+                    BodyIndexColor.Dispose()
 
                 Case Else
 
+                    LineColor.Dispose()
                     LineColor = New Drawing.Pen(Color.FromArgb(frmMain.LineColor.Color.R, frmMain.LineColor.Color.G, frmMain.LineColor.Color.B))
             End Select
+
+            ShadowColor2.Dispose()
+            LineColor.Dispose()
 
             sLeft += BodyWidth + BodyPlus
             ii += 1
         Next
+        ShadowColor.Dispose()
 
     End Sub
 
@@ -773,7 +781,9 @@ bPRoNone:
 
 
         Dim FileNumber As String = FreeFile()
+        Err.Clear()
         FileOpen(FileNumber, FileName, OpenMode.Input)
+        If Err.Number <> 0 Then Exit Sub
         ' Each line reads Key<Value>data</Value>. The key is matched case-insensitively, a
         ' repeated key keeps its last value, and blank lines are skipped.
         Do Until (EOF(FileNumber))
@@ -894,6 +904,7 @@ bPRoNone:
             ic += 1
         Next
 
+        g.Dispose()
         PlugInImages.Add(bmp, FileName)
     End Sub
 
@@ -1008,6 +1019,10 @@ bPRoNone:
 
         Dim width As Integer = CInt(grSize.Width)
         Dim height As Integer = CInt(grSize.Height)
+
+        grFX.Dispose()
+        fnt.Dispose()
+        picBox.Dispose()
 
         Return CStr(grSize.Width & "|" & grSize.Height)
     End Function
