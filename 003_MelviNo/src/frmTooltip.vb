@@ -43,7 +43,10 @@ Public Class frmTooltip
         e.Graphics.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
         ' Alpha is forced to 255 so the 6-pixel top band is always opaque.
         Dim cp As New Drawing.Pen(Drawing.Color.FromArgb(255, frmMain.OU10.BackColor.R, frmMain.OU10.BackColor.G, frmMain.OU10.BackColor.B))
-        e.Graphics.FillRectangle(cp.Brush, -1, -1, Me.Width + 2, 6)
+        Dim cb As Drawing.Brush = cp.Brush
+        e.Graphics.FillRectangle(cb, -1, -1, Me.Width + 2, 6)
+        cb.Dispose()
+        cp.Dispose()
 
     End Sub
 
