@@ -99,7 +99,10 @@ Public Class frmWatermark
 
         Dim TmPen As Pen = New Pen(Color.FromArgb(255, frmMain.OU10.BackColor.R, frmMain.OU10.BackColor.G, frmMain.OU10.BackColor.B))
         ' A 6 px strip in the main form's colour. Starting at -1 with width + 2 covers both edges.
-        e.Graphics.FillRectangle(TmPen.Brush, -1, -1, Me.Width + 2, 6)
+        Dim TmBrush As Brush = TmPen.Brush
+        e.Graphics.FillRectangle(TmBrush, -1, -1, Me.Width + 2, 6)
+        TmBrush.Dispose()
+        TmPen.Dispose()
 
         e.Graphics.DrawImage(pLogo.Image, pLogo.Left + 1, pLogo.Top + 4)
 
@@ -122,11 +125,18 @@ Public Class frmWatermark
         ' For the 21 px swatch: background fill, then a 16x16 colour disc at (2,2), an 18x18 ring
         ' at (1,1), and a 20x20 outline at (0,0).
         Dim TmPen As Pen = New Pen(Color.FromArgb(sender.Parent.BackColor.R, sender.Parent.BackColor.G, sender.Parent.BackColor.B))
-        e.Graphics.FillRectangle(TmPen.Brush, -1, -1, sender.Width + 2, sender.Height + 2)
+        Dim TmBrush As Brush = TmPen.Brush
+        e.Graphics.FillRectangle(TmBrush, -1, -1, sender.Width + 2, sender.Height + 2)
+        TmBrush.Dispose()
+        TmPen.Dispose()
         TmPen = New Pen(Color.FromArgb(sender.BackColor.R, sender.BackColor.G, sender.BackColor.B))
-        e.Graphics.FillEllipse(TmPen.Brush, 2, 2, sender.Width - 5, sender.Height - 5)
+        TmBrush = TmPen.Brush
+        e.Graphics.FillEllipse(TmBrush, 2, 2, sender.Width - 5, sender.Height - 5)
+        TmBrush.Dispose()
+        TmPen.Dispose()
         TmPen = New Pen(Color.FromArgb(sender.Parent.BackColor.R, sender.Parent.BackColor.G, sender.Parent.BackColor.B))
         e.Graphics.DrawEllipse(TmPen, 1, 1, sender.Width - 3, sender.Height - 3)
+        TmPen.Dispose()
         Select Case CodeOf
             Case ColorIndex
                 ' Do not need any color stuff over here!
