@@ -263,7 +263,7 @@ Partial Module Guardian
     '  Open
     '------------------------------------------------------------------------
     Private MultiplyOpenWorking As Boolean = False
-    Private CompareFile As String = ""
+    Public CompareFile As String = ""
 
     '------------------------------------------------------------------------
     '  Printing

@@ -123,6 +123,7 @@ Public Class frmWizard
         ' The strip starts at -1 and is two pixels wider than the form, so no edge pixel is left
         ' unpainted.
         e.Graphics.FillRectangle(ColorOf.Brush, -1, -1, Width + 2, 6)
+        ColorOf.Dispose()
         e.Graphics.DrawImage(pLogo.Image, pLogo.Left + 1, pLogo.Top + 4)
         mLang.SetAllTextGraphics(Me, e.Graphics)
     End Sub
@@ -312,6 +313,7 @@ Public Class frmWizard
             Dim Filename As String = Info(1)
             Dim Image As New Bitmap(Filename)
             Dim PSD_Image As New Bitmap(Image, BodyWidth - 10, BodyHeight - 10)
+            Image.Dispose()
             '###
             PSD_Image.MakeTransparent()
             ' Thumbnails are scaled to 130 x 130, so IMX = IMY = (140 - 130) / 2 = 5. The image is
@@ -325,6 +327,7 @@ Public Class frmWizard
                     YY = YY + BodyHeight
             End Select
             e.Graphics.DrawImage(PSD_Image, XX + IMX + 1, YY + IMY - 12)
+            PSD_Image.Dispose()
             '###########################################################################################
             '###[CAPTION]###
             Dim Title = Name
@@ -358,9 +361,13 @@ Public Class frmWizard
                     Dim ColorBodyLight As New Pen(Color.FromArgb(248, 248, 248))
                     Dim ColorBodyDark As New Pen(Color.FromArgb(150, 150, 150))
                     DrawRoundEdged(e.Graphics, False, False, ColorBodyDark, XX + 1, YY + 1, BodyWidth - 2, BodyHeight - 2, 8)
+                    ColorBodyLight.Dispose()
+                    ColorBodyDark.Dispose()
                 Case Else
                     Dim ColorBodyLine As New Pen(Color.FromArgb(frmMain.LineColor.Color.R, frmMain.LineColor.Color.G, frmMain.LineColor.Color.B))
+                    ColorBodyLine.Dispose()
             End Select
+            ColorOf.Dispose()
             XX = XX + (BodyWidth + BodyPlus)
             Counter = Counter + 1
         Next
@@ -431,12 +438,14 @@ Public Class frmWizard
                     Case True
                         Dim BGP As New LinearGradientBrush(rectBack, Color.FromArgb(ColorOf.Color.R, ColorOf.Color.G, ColorOf.Color.B), Color.FromArgb(ColorOf.Color.R - 10, ColorOf.Color.G - 10, ColorOf.Color.B - 10), LinearGradientMode.Vertical)
                         g.FillPath(BGP, XP)
+                        BGP.Dispose()
                     Case Else
                         g.FillPath(ColorOf.Brush, XP)
                 End Select
             Case Else
                 g.DrawPath(ColorOf, XP)
         End Select
+        XP.Dispose()
     End Sub
     Private Sub UpdatePanel(ByVal TotalOf As Integer)
         On Error Resume Next
@@ -525,11 +534,6 @@ Public Class frmWizard
     '###
     Private Sub ScrollDelta(ByVal DeltaOf As Integer)
         On Error Resume Next
-        '### SCAN DEVICE ###
-        Select Case My.Computer.Mouse.WheelExists
-            Case False
-                Exit Sub
-        End Select
         '###
         Select Case DeltaOf
             Case 1
@@ -548,7 +552,7 @@ Public Class frmWizard
                 Dim LowerPoint As Integer = PTEM.Height + PTEM.Top
                 '###[FILTER]###
                 Select Case LowerPoint
-                    Case Is < PAEN.Height
+                    Case Is <= PAEN.Height
                     Case Else
                         PTEM.Top -= BodyHeight
                 End Select
@@ -616,7 +620,6 @@ Public Class frmWizard
                         Select Case LocationBase.Count
                             Case 1
                                 LocationIndex = 0
-                                Exit Sub
                         End Select
                 End Select
                 'Locate File
@@ -626,6 +629,9 @@ Public Class frmWizard
                     Case True
                         CommandFileName = Filename
                         OpenLibrary(CommandFileName, True, False)
+                        ' OpenLibrary sets CompareFile only once the file is read; else it has told
+                        ' why, and the wizard stays open.
+                        If CompareFile <> Filename Then Exit Sub
                         'Close Wizard
                         frmMain.PNTM.Visible = False
                         Me.Close()
