@@ -45,6 +45,7 @@ Partial Module mLang
                 Application.DoEvents()
             End If
         End With
+        dlgloader.Dispose()
 
         ' A timer already running is left alone, not restarted.
         If frmMain.TmRelease.Enabled = False Then
