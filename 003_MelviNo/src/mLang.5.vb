@@ -115,7 +115,7 @@ Partial Module mLang
         Dim strContents As String
 
         Using sr As FileStream = New FileStream(FileName, FileMode.Open, FileAccess.Read, FileShare.Read, 4096, FileOptions.None)
-            Using mylog As StreamReader = New StreamReader(sr, System.Text.Encoding.UTF7)
+            Using mylog As StreamReader = New StreamReader(sr, System.Text.Encoding.Default)
                 sr.Seek(0, SeekOrigin.Begin)
                 strContents = mylog.ReadToEnd
                 mylog.Close()
@@ -420,9 +420,8 @@ NextX:
 
         On Error Resume Next
 
-        ' One path serves every box. Each DrawRoundedRectangle call appends another closed
-        ' figure to it, so each FillPath covers every box added so far, not just the current
-        ' one.
+        ' One path serves every box. It is reset before each DrawRoundedRectangle call, so
+        ' each FillPath covers only the current box.
         Dim drawhandleRCT As New System.Drawing.Drawing2D.GraphicsPath
 
         For Each ControlOf As Control In FormOf.Controls
@@ -441,6 +440,7 @@ NextX:
                 ' The frame reaches 5 px past the box on the left, top and right but only 2 px
                 ' below it. For a box at (20, 40) sized 100 x 20 the frame is (15, 35) sized
                 ' 110 x 27.
+                drawhandleRCT.Reset()
                 DrawRoundedRectangle(drawhandleRCT, GraphicsOf, TextBoxOf.Left - 5, TextBoxOf.Top - 5, TextBoxOf.Width + 10, TextBoxOf.Height + 7, RadiusOf)
                 GraphicsOf.FillPath(DrawColorOf.Brush, drawhandleRCT)
 
@@ -450,6 +450,8 @@ NextX:
                 ' outline. Rich text boxes get a fill but no border.
                 drawLine = New Pen(Color.FromArgb(100, TextBoxOf.ForeColor.R, TextBoxOf.ForeColor.G, TextBoxOf.ForeColor.B))
                 GraphicsOf.DrawPath(drawLine, drawhandleRCT)
+                drawLine.Dispose()
+                DrawColorOf.Dispose()
 
             End If
 
@@ -461,14 +463,17 @@ NextX:
                 Dim DrawColorOf As New Pen(Color.FromArgb(255, TextBoxOf.BackColor.R, TextBoxOf.BackColor.G, TextBoxOf.BackColor.B))
                 GraphicsOf.SmoothingMode = SmoothingMode.HighQuality
                 GraphicsOf.CompositingQuality = CompositingQuality.HighQuality
+                drawhandleRCT.Reset()
                 DrawRoundedRectangle(drawhandleRCT, GraphicsOf, TextBoxOf.Left - 5, TextBoxOf.Top - 5, TextBoxOf.Width + 10, TextBoxOf.Height + 7, RadiusOf)
                 GraphicsOf.FillPath(DrawColorOf.Brush, drawhandleRCT)
+                DrawColorOf.Dispose()
 
             End If
 
         Next
 
 
+        drawhandleRCT.Dispose()
     End Sub
     ''' <summary>
     ''' PathOf is a reference, so the figure is added to the caller's path. The caller fills or
