@@ -19,7 +19,10 @@ Public Class pLabel
         On Error Resume Next
         e.Graphics.SmoothingMode = SmoothingMode.HighQuality
         Dim BackColor As New System.Drawing.Pen(System.Drawing.Color.FromArgb(CInt(Me.BackColor.R), CInt(Me.BackColor.G), CInt(Me.BackColor.B)))
-        e.Graphics.FillRectangle(BackColor.Brush, 0, 0, Me.Width, Me.Height)
+        Dim BackBrush As System.Drawing.Brush = BackColor.Brush
+        e.Graphics.FillRectangle(BackBrush, 0, 0, Me.Width, Me.Height)
+        BackBrush.Dispose()
+        BackColor.Dispose()
         Dim MyAlignment As TextFormatFlags = TextFormatFlags.EndEllipsis Or TextFormatFlags.HorizontalCenter Or TextFormatFlags.NoPrefix Or TextFormatFlags.WordBreak
         ' 1 centres and 2 right-aligns. 0 and any other value keep the centred flags set above.
         Select Case AlignOf
@@ -92,7 +95,7 @@ Public Class pLabel
                     Select Case AlphaOf
                         ' Near the top, snap to fully faded so AlphaOf lands exactly on 255, the
                         ' value that stops the timer.
-                        Case Is > 249
+                        Case Is > 225
                             TitleColor = New System.Drawing.Pen(System.Drawing.Color.FromArgb(0, CInt(TitleColor.Color.R), CInt(TitleColor.Color.G), CInt(TitleColor.Color.B)))
                             FadeColor = New System.Drawing.Pen(System.Drawing.Color.FromArgb(255, CInt(FadeColor.Color.R), CInt(FadeColor.Color.G), CInt(FadeColor.Color.B)))
                             AlphaOf = 255
