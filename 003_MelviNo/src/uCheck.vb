@@ -26,7 +26,6 @@ Public Class uCheck
         ' flickering on redraw.
         Me.SetStyle(ControlStyles.DoubleBuffer Or ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint, True)
         Me.UpdateStyles()
-        AlignStyleOf = 0
     End Sub
 
     Private Sub uCheck_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
@@ -63,10 +62,7 @@ Public Class uCheck
         e.Graphics.DrawEllipse(LineColor, 0, 0, Usize, Usize)
         Select Case Checked
             Case True
-                TitleColor = CheckHi
                 e.Graphics.FillEllipse(CheckHi.Brush, 2, 2, Usize - 4, Usize - 4)
-            Case Else
-                TitleColor = New System.Drawing.Pen(System.Drawing.Color.FromArgb(51, 51, 51))
         End Select
         ' 0 is left, 1 centre, 2 right. Any other code keeps the flags from the previous paint.
         Select Case AlignStyleOf
@@ -78,6 +74,8 @@ Public Class uCheck
                 TitleFlags = TextFormatFlags.EndEllipsis Or TextFormatFlags.NoPrefix Or TextFormatFlags.Right Or TextFormatFlags.VerticalCenter
         End Select
         System.Windows.Forms.TextRenderer.DrawText(e.Graphics, TitleOf, TitleFont, New Rectangle(13, -1, Me.Width - 15, Me.Height - 0), TitleColor.Color, TitleFlags)
+        LineColor.Dispose()
+        CheckHi.Dispose()
 
     End Sub
 
