@@ -57,6 +57,7 @@ Public Class uScroll
         ' Leaves 100 px of travel, matching the 0..100 px offset from LocationUpdate, plus the 11
         ' px thumb.
         Me.Width = 100 + PSCR.Width + 1
+        PHOL.Width = Me.Width - 2
 
 
         PSGR.BackColor = PHOL.BackColor
@@ -160,6 +161,7 @@ Public Class uScroll
                         End If
 
                         PSCR.Left = ValueUS
+                        PSGR.Invalidate()
                         FOCU.Focus()
                 End Select
 
@@ -204,9 +206,9 @@ L0:
 
         Select Case ScrollMax
             Case Is < 100
-                ' For a maximum of 100 to 9999, the scale works out to max / 1000, so the maximum
+                ' For a maximum below 10000, the scale works out to max / 1000, so the maximum
                 ' maps to 100 px. A maximum of 10000 or more is left unscaled.
-                MaximumOf = MaximumOf * 10 / 1000
+                MaximumOf = MaximumOf / 1000
             Case Is < 1000
                 MaximumOf = MaximumOf / 1000
             Case Is < 10000
@@ -403,12 +405,15 @@ L0:
         Select Case ShowRange
             Case ShowTheRange
 
+                myPen.Dispose()
                 myPen = New Pen(Color.FromArgb(163, 21, 21))
                 Dim txtFlags As TextFormatFlags = TextFormatFlags.EndEllipsis Or TextFormatFlags.HorizontalCenter _
                                                 Or TextFormatFlags.NoPrefix
                 Dim Segoe As New Font("Segoe UI", 7.25, FontStyle.Bold, GraphicsUnit.Point)
                 ' Shows the raw value, without subtracting ScrollRange.
                 TextRenderer.DrawText(e.Graphics, ScrollLocation, Segoe, New Rectangle(0, 1, sender.Width, sender.Height), myPen.Color, txtFlags)
+                Segoe.Dispose()
+                myPen.Dispose()
 
         End Select
 
