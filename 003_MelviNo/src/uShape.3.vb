@@ -9,6 +9,7 @@ Partial Public Class uShape
         Select Case e.Button
             Case MouseButtons.Left
                 If LocationBase.Count <> 0 Then
+                    BodyIndex = -1
                     Dim counter As Integer = 0
                     For Each CollectionOf In LocationBase
                         CollectionText = Split(CollectionOf, "|")
@@ -130,9 +131,9 @@ nextOf:
         Dim CollectionText() As String, MaxRowIndex As Boolean = True
         On Error Resume Next
         e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
-        ' Columns per row. Math.Round rounds halves to even, so width 203 with body 40 gives 5,
+        ' Columns per row. Only whole cells count, so width 203 with body 40 gives 5,
         ' and width 100 with body 40 gives 2.
-        Dim posX As Integer = 0, PosY As Integer = 0, MaxRow As Integer = Math.Round(sender.Width / ComposingBody)
+        Dim posX As Integer = 0, PosY As Integer = 0, MaxRow As Integer = Math.Floor(sender.Width / ComposingBody)
         Dim RowOf As Integer = 0
         Dim PenOf As New Pen(Color.FromArgb(sender.BackColor.R, sender.BackColor.G, sender.BackColor.B))
         Dim PenEx As New Pen(Color.FromArgb(235, 235, 235), 1.0F)
@@ -167,6 +168,8 @@ nextOf:
             RowOf += 1
             posX += ComposingBody
         Next
+        PenOf.Dispose()
+        PenEx.Dispose()
     End Sub
     Private Sub NavigateIndex(NextOf As Boolean)
         Dim BooleanValue As Boolean = True
@@ -202,7 +205,7 @@ nextOf:
                 End Select
         End Select
 indexOfSkip:
-        BodyIndex = ComposingIndex
+        BodyIndex = ComposingIndex - 1
         ItemClick(ComposingIndex, mLang.I10240A)
         PTEM.Invalidate()
     End Sub
@@ -233,13 +236,13 @@ indexOfSkip:
                 Select Case GradientOf
                     Case BooleanValue
                         ' Shades from the pen colour at the top to 10 darker per channel at the
-                        ' bottom. A channel below 10 makes FromArgb throw, and Resume Next then
-                        ' skips the fill as well.
+                        ' bottom, and a channel below 10 stops at 0.
                         Dim brush As New System.Drawing.Drawing2D.LinearGradientBrush(re, _
                                                         Color.FromArgb(CInt(ColorOf.Color.R), CInt(ColorOf.Color.G), CInt(ColorOf.Color.B)), _
-                                                        Color.FromArgb(ColorOf.Color.R - 10, ColorOf.Color.G - 10, ColorOf.Color.B - 10), _
+                                                        Color.FromArgb(Math.Max(0, ColorOf.Color.R - 10), Math.Max(0, ColorOf.Color.G - 10), Math.Max(0, ColorOf.Color.B - 10)), _
                                                         Drawing2D.LinearGradientMode.Vertical)
                         g.FillPath(brush, gp)
+                        brush.Dispose()
                     Case Else
                         g.FillPath(ColorOf.Brush, gp)
                 End Select
@@ -247,6 +250,7 @@ indexOfSkip:
                 ' Without fill, only the outline is drawn and GradientOf is ignored.
                 g.DrawPath(ColorOf, gp)
         End Select
+        gp.Dispose()
     End Sub
     Private Sub UpdatePanel(ByVal TotalOf As Integer)
         On Error Resume Next
@@ -316,9 +320,8 @@ indexOfSkip:
     Private Sub ScrollDelta(ByVal DeltaOf As Integer)
         Dim WheelSupport As Boolean = True
         On Error Resume Next
-        ' Without a wheel this returns at once, so the keys and the held arrow buttons do not
-        ' scroll either.
-        Select Case My.Computer.Mouse.WheelExists
+        ' The keys and the held arrow buttons scroll with or without a wheel.
+        Select Case WheelSupport
             Case WheelSupport
             Case Else
                 Exit Sub
