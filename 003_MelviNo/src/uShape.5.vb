@@ -138,7 +138,7 @@ OnOutpaint:
         ' only that shape is restyled. A comma-separated list restyles every shape whose field 0
         ' appears in it.
         If CheckString.Contains(",") = False Then Compose = Split(ObjectBase.Item(SelectedOf), "|") : CheckString = Compose(0)
-        For EnumOf As Integer = 0 To ObjectBase.Count
+        For EnumOf As Integer = 0 To ObjectBase.Count - 1
             Compose = Split(ObjectBase.Item(EnumOf), "|")
             Dim ArrayOf As String = Compose(0)
             ' This is a substring test of field 0 against the whole CheckString, not a compare
@@ -152,17 +152,17 @@ OnOutpaint:
             ObjectChange(EnumOf, 12, frmMain.DrawingMouseString)
             Select Case Compose(2)
                 Case 1100
-                    ObjectChange(SelectedOf, 6, 1)
+                    ObjectChange(EnumOf, 6, 1)
                 Case 1110
-                    ObjectChange(SelectedOf, 7, 1)
+                    ObjectChange(EnumOf, 7, 1)
                 Case 1120
-                    ObjectChange(SelectedOf, 6, 1)
+                    ObjectChange(EnumOf, 6, 1)
                 Case 1130
-                    ObjectChange(SelectedOf, 7, 1)
+                    ObjectChange(EnumOf, 7, 1)
                 Case 1140
-                    ObjectChange(SelectedOf, 6, 1)
+                    ObjectChange(EnumOf, 6, 1)
                 Case 1150
-                    ObjectChange(SelectedOf, 7, 1)
+                    ObjectChange(EnumOf, 7, 1)
             End Select
         Next
         frmMain.TmTech.Interval = 50
