@@ -369,7 +369,7 @@ nSelect:
             Case Is < 0
                 BodyIndex = 0
 
-            Case Is > nCount
+            Case Is > nCount - 1
                 BodyIndex = 0
 
         End Select
@@ -477,14 +477,18 @@ nSelect:
                                                   New Point(ArrowLeft, PointOf + 2)}
 
                     ArrowPath.AddLines(ArrowPoints)
-                    e.Graphics.FillPath(ArrowColor.Brush, ArrowPath)
+                    Using ArrowBrush As Brush = ArrowColor.Brush
+                        e.Graphics.FillPath(ArrowBrush, ArrowPath)
+                    End Using
 
+                    TextColor.Dispose()
                     TextColor = New Pen(Color.FromArgb(255, 255, 255))
                     ' Selected text is white and shifted right so it sits on the arrow.
                     TextPadding = 20
 
                 Case Else
 
+                    TextColor.Dispose()
                     TextColor = New Pen(Color.FromArgb(90, 90, 90))
 
             End Select
@@ -503,6 +507,11 @@ nSelect:
             nIndexOf += 1
 
         Next
+
+        TextColor.Dispose()
+        ArrowColor.Dispose()
+        ArrowPath.Dispose()
+        FontOf.Dispose()
 
     End Sub
 
