@@ -175,9 +175,10 @@ Partial Public Class uStyle
 
                 frmMain.PNSS.BringToFront()
                 frmMain.PNSN.BringToFront()
-                ' Only VariantIndex is cleared before the hit test. A click outside every tile
-                ' leaves BodyIndex at its previous value, and that tile is selected again below.
+                ' VariantIndex and BodyIndex are cleared before the hit test. A click outside every
+                ' tile leaves BodyIndex at -1, so no tile is selected below.
                 VariantIndex = -1
+                BodyIndex = -1
 
                 If LocationBase.Count = 0 Then
 
