@@ -46,7 +46,7 @@ Partial Public Class uStyle
         ' This local counter shadows the field and counts tiles from 0; it is compared with
         ' BodyIndex to pick the highlighted tile.
         Dim VariantIndex As Integer = 0
-        Dim NewPreview As New Bitmap(55, 55)
+        Dim NewPreview As Bitmap = Nothing
 
         For Each ObjectOf As String In VariantBase
             PIECE = Split(ObjectOf, Chr(124))
@@ -61,7 +61,7 @@ Partial Public Class uStyle
             DrawRoundEdged(e.Graphics, True, False, Pens.White, MyColumnLeft + 1, MyTextureTop + 1, BodyWidth - 2, BodyHeight - 2, 6)
             Select Case VariantIndex
                 Case BodyIndex
-                    LineStroke = New Pen(Color.FromArgb(254, 184, 10))
+                    LineStroke.Dispose() : LineStroke = New Pen(Color.FromArgb(254, 184, 10))
             End Select
             ' BodyWidth sets the mode. 28 draws a colour swatch from the record's colour fields;
             ' 40 draws the stored preview image.
@@ -103,6 +103,7 @@ Partial Public Class uStyle
                     End Select
                     ' The swatch is inset 3 pixels, with a second pen at alpha 100.
                     Guardian.DrawColorLayout(sender, e.Graphics, New Pen(Color.FromArgb(FillColorOf.Color.A, FillColorOf.Color.R, FillColorOf.Color.G, FillColorOf.Color.B)), New Pen(Color.FromArgb(100, FillColorOf.Color.R, FillColorOf.Color.G, FillColorOf.Color.B)), MyColumnLeft + 3, MyTextureTop + 3, BodyWidth - 6, BodyHeight - 6, True)
+                    FillColorOf.Dispose()
                 Case 40
                     ' VariantImages is a Collection, so its index is 1-based.
                     NewPreview = VariantImages(VariantIndex + 1)
@@ -110,6 +111,7 @@ Partial Public Class uStyle
             End Select
             ' The outline is drawn after the swatch or image so it stays on top.
             DrawRoundEdged(e.Graphics, False, False, LineStroke, MyColumnLeft + 1, MyTextureTop + 1, BodyWidth - 2, BodyHeight - 2, 6)
+            LineStroke.Dispose()
             ' The number label is drawn only in the 56-pixel-high layout.
             Select Case BodyHeight
                 Case 56
@@ -118,6 +120,7 @@ Partial Public Class uStyle
             MyColumnLeft += (BodyWidth + MyPadding)
             VariantIndex += 1
         Next
+        MyControlColor.Dispose() : MyTextureItemStroke.Dispose() : MyTextureFont.Dispose()
     End Sub
     Private Sub ItemName()
         On Error Resume Next
@@ -177,7 +180,7 @@ Partial Public Class uStyle
         ' Field 38 lists linked names. Matching uses Contains, so any name that is a substring of
         ' the list also matches.
         Dim ItemClicked As String = PIECE(38)
-        For i As Integer = 0 To Guardian.ObjectBase.Count
+        For i As Integer = 0 To Guardian.ObjectBase.Count - 1
             PIECE = Split(Guardian.ObjectBase(i), "|")
             Dim CoordOf As String = PIECE(6)
             Dim FillOf As String = PIECE(7)
@@ -197,8 +200,8 @@ Partial Public Class uStyle
                                 ' recoloured with the preset's field 45 colour.
                                 Case "1100", "1110", "1120", "1130", "1140", "1150", "1700", "9000"
                                 Case "8000"
-                                    PIECE = Split(VariantBase(VariantIndex + 1), "|")
-                                    Dim ColorOf As New Pen(Guardian.ToColor(PIECE(45)).Color, 1)
+                                    Dim PresetPiece() As String = Split(VariantBase(VariantIndex + 1), "|")
+                                    Dim ColorOf As New Pen(Guardian.ToColor(PresetPiece(45)).Color, 1)
                                     ImageToColor(ColorOf, i, ColorOf.Color.A, False)
                                 Case Else
                                     Select Case CheckTextureTool()
@@ -209,7 +212,7 @@ Partial Public Class uStyle
             End Select
             ' Objects named in CheckString get the preset. An object can pass both this check and
             ' the link check above.
-            Dim AlreadyDuplicated As Boolean = Guardian.CheckString.Contains([NameOf])
+            Dim AlreadyDuplicated As Boolean = Array.IndexOf(Split(Guardian.CheckString, ","), [NameOf]) <> -1
             Select Case AlreadyDuplicated : Case True
                     VariantObject(i, VariantKey, UseSheetsForTextToolStripMenuItem.Checked, KeepShapeStyleToolStripMenuItem.Checked, KeepPenSizeToolStripMenuItem.Checked)
                     Dim IsChatter As String = PIECE(68)
@@ -285,8 +288,9 @@ Partial Public Class uStyle
                             Case Is < 2 : Exit Sub
                         End Select
                         [NameOf] = PIECE(0)
-                        ImageOf = New Bitmap(Guardian.ImageSetStream(PIECE(70), 0, 0, False))
-                        Select Case AlterSize : Case Is = True : ImageOf = New Bitmap(Guardian.ImageSetStream(PIECE(70), PIECE(6), PIECE(7), False))
+                        ' ImageSetStream returns a new Bitmap, so it is used directly and disposed below.
+                        ImageOf = Guardian.ImageSetStream(PIECE(70), 0, 0, False)
+                        Select Case AlterSize : Case Is = True : ImageOf.Dispose() : ImageOf = Guardian.ImageSetStream(PIECE(70), PIECE(6), PIECE(7), False)
                         End Select
                         Bitmap32 = New Cratic.Technology.Bitmap32(ImageOf)
                         Bitmap32.AdjustBrightness(-1)
@@ -294,6 +298,7 @@ Partial Public Class uStyle
                         ' about 0.502.
                         Bitmap32.AdjustColors(ColorOf.Color.R / 255, ColorOf.Color.G / 255, ColorOf.Color.B / 255)
                         ImageBelow = Guardian.ImageGetString(ImageOf, Guardian.ImageFormatOf)
+                        ImageOf.Dispose()
                         ' An old image stored under this name is removed first, so the add below
                         ' does not clash on the same name.
                         Select Case Guardian.ImageBase.Contains([NameOf]) : Case Is = True : Guardian.ImageBase.Remove([NameOf])
@@ -333,10 +338,12 @@ Partial Public Class uStyle
                         ' at the bottom.
                         Gradient = New LinearGradientBrush(r, Color.FromArgb(ColorOf.Color.R, ColorOf.Color.G, ColorOf.Color.B), Color.FromArgb(ColorOf.Color.R - 10, ColorOf.Color.G - 10, ColorOf.Color.B - 10), LinearGradientMode.Vertical)
                         g.FillPath(Gradient, gp)
+                        Gradient.Dispose()
                     Case Else : g.FillPath(ColorOf.Brush, gp)
                 End Select
             Case Else : g.DrawPath(ColorOf, gp)
         End Select
+        gp.Dispose()
     End Sub
     Public Sub UpdatePanel(ByVal TotalOf As Integer)
         On Error Resume Next
@@ -344,8 +351,8 @@ Partial Public Class uStyle
         PTEM.Left = 0
         PTEM.Top = 0
         PTEM.Width = PAEN.Width + 3
-        ' This is the tiles per row used to size the height. For example, 203 / 28 rounds to 7.
-        Dim Reposition As Integer = Math.Round(PTEM.Width / BodyWidth)
+        ' This is the tiles per row used to size the height. For example, 203 / 28 rounds down to 7.
+        Dim Reposition As Integer = Math.Floor(PTEM.Width / BodyWidth)
         Dim Reindex As Integer = 0
         For i As Integer = 0 To TotalOf
             ' Height grows by one row each time i mod Reposition is 1, with two extra rows added.
