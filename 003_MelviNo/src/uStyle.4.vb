@@ -584,6 +584,7 @@ Partial Public Class uStyle
                 ' path.
                 LoadStyle(StyleFile, VariantMenu, True) : Application.DoEvents()
             End If
+            .Dispose()
         End With
         ' The timer is given a 500 ms interval only when it is not already running. A running
         ' timer keeps its current interval.
