@@ -162,7 +162,7 @@ Partial Public Class uView
                         ' 22, so y = 50 gives (50 - 11) / 22 ≈ 1.77, which rounds to row 2. Rows
                         ' are laid out at index × 22, the same spacing DrawLinks uses.
                         Dim lOK As Integer = (e.Y - BodyHeight / 2)
-                        Dim lVl As Integer = Math.Round(lOK / BodyHeight)
+                        Dim lVl As Integer = Math.Floor(lOK / BodyHeight + 0.5)
 
                         ' Row -1 and rows past the last object are ignored, so a click in the
                         ' empty space below the list leaves BodyIndex at its previous value.
@@ -513,6 +513,7 @@ Partial Public Class uView
                                     Color.FromArgb(Math.Max(0, ColorOf.Color.R - 10), Math.Max(0, ColorOf.Color.G - 10), Math.Max(0, ColorOf.Color.B - 10)),
                                     Drawing2D.LinearGradientMode.Vertical)
                         g.FillPath(d1, d)
+                        d1.Dispose()
 
                     Case Else
 
@@ -525,6 +526,8 @@ Partial Public Class uView
                 g.DrawPath(ColorOf, d)
 
         End Select
+
+        d.Dispose()
 
     End Sub
     ''' <summary>
@@ -877,6 +880,8 @@ Partial Public Class uView
 
             Case 0
 
+                pw.Dispose()
+                ps.Dispose()
                 Exit Sub
 
         End Select
@@ -885,6 +890,8 @@ Partial Public Class uView
 
             Case -1
 
+                pw.Dispose()
+                ps.Dispose()
                 Exit Sub
 
         End Select
@@ -901,6 +908,7 @@ Partial Public Class uView
 
             Case "1700"
 
+                pF.Dispose()
                 pF = New Pen(ToColor(pD(Fx.LineColor)).Color, ToColor(pD(Fx.LineColor)).Width)
 
         End Select
@@ -910,6 +918,9 @@ Partial Public Class uView
         g.FillEllipse(pF.Brush, 0, 0, 14, 14)
         g.DrawEllipse(pw, 1, 1, 12, 12)
         g.DrawEllipse(frmMain.LineColor, 0, 0, 14, 14)
+        pF.Dispose()
+        pw.Dispose()
+        ps.Dispose()
 
     End Sub
     ''' <summary>
@@ -941,13 +952,17 @@ Partial Public Class uView
 
             pD = Split(_o, "|")
 
-            Select Case sI.Contains(pD(Fx.ID))
+            Select Case Array.IndexOf(Split(sI, ","), pD(Fx.ID)) >= 0
 
                 Case True
 
                     Dim bY As Integer = yO * BodyHeight
 
-                    g.DrawImage(My.Resources.XI06R.ToBitmap, Column04 + 7, bY + 7, 10, 10)
+                    Dim xI As Icon = My.Resources.XI06R
+                    Dim xB As Bitmap = xI.ToBitmap
+                    g.DrawImage(xB, Column04 + 7, bY + 7, 10, 10)
+                    xB.Dispose()
+                    xI.Dispose()
 
                 Case False
 
