@@ -828,10 +828,10 @@ Partial Public Class Fusion
                     RadDark = 90
 
                     ' The corner radius is a fixed 90 pixels, not a share of the box. When 90 is
-                    ' more than half the width or half the height, it becomes hPos / 2, rounded to
-                    ' an integer. A 300 by 100 box gives a radius of 50, so the ends become full
-                    ' semicircles. A 400 by 300 box keeps 90.
-                    If RadDark > wPos / 2 OrElse RadDark > hPos / 2 Then RadDark = hPos / 2
+                    ' more than half the width or half the height, it becomes half the smaller
+                    ' side, rounded to an integer. A 300 by 100 box gives a radius of 50, so the
+                    ' ends become full semicircles. A 400 by 300 box keeps 90.
+                    If RadDark > wPos / 2 OrElse RadDark > hPos / 2 Then RadDark = Math.Min(wPos, hPos) / 2
 
                     ' The corners are added clockwise, starting top-left with the 180 to 270
                     ' degree arc. The path joins each arc to the next with the straight edges, and
