@@ -249,4 +249,29 @@ Public Class StudioFaultsTests
         MelviNo.Guardian.ChangesOf = False
     End Sub
 
+    <Fact>
+    Public Sub APageOfNoWidthGetsTheLeastWidthAndHalfAnInchWithACommaStaysHalfAnInch()
+        Dim F As MelviNo.frmMain = Studio
+        Dim OldSize As Size = F.pDRAW.Size
+        Try
+            Using Paper As MelviNo.frmPaper = Global.MelviNo.My.MyProject.Forms.frmPaper
+                Paper.Show()
+                Paper.COPW.SelectedIndex = 0
+                Paper.LOTC.Text = "0" : Paper.LOTD.Text = "300"
+                Paper.bAccept.PerformClick()
+                Assert.Equal(New Size(10, 300), F.pDRAW.Size)
+                ' In inches, written with a decimal comma as the dialog writes sizes under such a culture.
+                Paper.COPW.SelectedIndex = 3
+                Paper.LOTC.Text = "0,5" : Paper.LOTD.Text = "3"
+                Paper.bAccept.PerformClick()
+                Assert.Equal(New Size(50, 300), F.pDRAW.Size)
+            End Using
+        Finally
+            MelviNo.Guardian.EdgeSet("Blank") : F.CHDE.Checked = False
+            F.pDRAW.Size = OldSize
+            MelviNo.Guardian.CreateWorld(F.pDRAW, True)
+            MelviNo.Guardian.ChangesOf = False
+        End Try
+    End Sub
+
 End Class

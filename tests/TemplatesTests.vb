@@ -161,4 +161,25 @@ Public Class TemplatesTests
         Assert.NotEqual("", MelviNo.Guardian.PreviewImageOf)
     End Sub
 
+    <Fact>
+    Public Sub ARenameThatFailsSaysSoAndKeepsTheOpenFileName()
+        Dim PathOf As String = Folder()
+        Dim FileName As String = Template(PathOf, "Card")
+        Dim OldName As String = MelviNo.Guardian.CommandFileName
+        Try
+            MelviNo.Guardian.CommandFileName = FileName
+            Using Dialog As New MelviNo.frmRename With {.FileName = FileName}
+                Dialog.Show()
+                ' The name cleaner keeps a "/" between two words, and no file name can hold it.
+                Dialog.TXNLF.Text = "Card 1/2"
+                Assert.Equal(1, StudioCoreTests.AnsweringDialogs(Sub() Dialog.bRename.PerformClick()))
+            End Using
+            Assert.Equal(FileName, MelviNo.Guardian.CommandFileName)
+            Assert.True(File.Exists(FileName))
+        Finally
+            MelviNo.Guardian.CommandFileName = OldName
+            Directory.Delete(PathOf, True)
+        End Try
+    End Sub
+
 End Class
