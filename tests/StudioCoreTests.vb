@@ -318,4 +318,26 @@ Public Class StudioCoreTests
         Assert.Contains("/Image", Head)
     End Sub
 
+    <Fact>
+    Public Sub TheTextWindowOpensATextFileLineByLineAndReadsItsOwnSaveBack()
+        Dim FileName As String = Path.Combine(Path.GetTempPath(), "text-" & Guid.NewGuid().ToString("N") & ".txt")
+        Dim SavedName As String = Path.Combine(Path.GetTempPath(), "text-" & Guid.NewGuid().ToString("N") & ".txt")
+        File.WriteAllText(FileName, "one" & vbCrLf & "two")
+        Try
+            Using F As New MelviNo.frmText
+                Assert.True(AnsweringFileDialog(FileName, Sub() F.OpenFileToolStripMenuItem.PerformClick()))
+                Assert.Equal({"one", "two"}, F.TXOB.Lines)
+
+                ' Saved with Save As and opened again, the lines stay as they were.
+                Assert.True(AnsweringFileDialog(SavedName, Sub() F.SaveAsToolStripMenuItem.PerformClick()))
+                F.TXOB.Text = ""
+                Assert.True(AnsweringFileDialog(SavedName, Sub() F.OpenFileToolStripMenuItem.PerformClick()))
+                Assert.Equal({"one", "two"}, F.TXOB.Lines)
+            End Using
+        Finally
+            File.Delete(FileName)
+            File.Delete(SavedName)
+        End Try
+    End Sub
+
 End Class
