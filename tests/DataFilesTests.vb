@@ -21,13 +21,13 @@ Public Class DataFilesTests
     ' Runs Action with a data folder that the build copied beside the tests also where the studio
     ' looks for it, in its start-up folder (here the test host's); after, takes it away and puts
     ' back the page, its edge, its file name and the language file.
-    Private Shared Sub Shipped(Folder As String, Action As Action)
+    Private Shared Sub Shipped(Folder As String, Action As Action, Optional Files As String = "*")
         Dim Top As String = Path.Combine(Application.StartupPath, Folder.Split("/"c)(0))
         Dim Made As Boolean = Not Directory.Exists(Top)
         Dim Target As String = Path.Combine(Application.StartupPath, Folder)
         Dim Copies As New List(Of String)
         Directory.CreateDirectory(Target)
-        For Each FileOf As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Folder))
+        For Each FileOf As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Folder), Files)
             Copies.Add(Path.Combine(Target, Path.GetFileName(FileOf)))
             File.Copy(FileOf, Copies.Last(), True)
         Next
@@ -84,6 +84,71 @@ Public Class DataFilesTests
 
                 Assert.EndsWith("WZ06 Empty Project.xd4", MelviNo.Guardian.CommandFileName)
                 Assert.Equal(New Size(830, 1175), Studio.pDRAW.Size)
+            End Sub)
+    End Sub
+
+    ' With a single template in the folder, pressing its tile and Ok opens it.
+    <Fact>
+    Public Sub TheWizardOpensItsOnlyTemplate()
+        Shipped("Templates/Wizard",
+            Sub()
+                MelviNo.Guardian.CommandFileName = ""
+                Using Wizard As MelviNo.frmWizard = Global.MelviNo.My.MyProject.Forms.frmWizard
+                    Wizard.Show()
+                    Dim Cells As Collection = Hidden(Of Collection)(Wizard, "LocationBase")
+                    Assert.Equal(1, Cells.Count)
+                    Dim Cell() As String = Split(CStr(Cells(1)), "|")
+                    GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Wizard.PTEM, {New MouseEventArgs(MouseButtons.Left, 1, CInt(Cell(0)) + 10, CInt(Cell(1)) + 10, 0)})
+                    Wizard.bAccept.PerformClick()
+                End Using
+
+                Assert.EndsWith("WZ06 Empty Project.xd4", MelviNo.Guardian.CommandFileName)
+            End Sub, "WZ06*")
+    End Sub
+
+    ' The Down key scrolls the nine shipped tiles no further than the last row, which stays in view:
+    ' in the wizard as laid out here and with its panel at the designer's size.
+    <Fact>
+    Public Sub TheWizardScrollsDownToItsLastTemplate()
+        Shipped("Templates/Wizard",
+            Sub()
+                Using Wizard As MelviNo.frmWizard = Global.MelviNo.My.MyProject.Forms.frmWizard
+                    Wizard.Show()
+                    For Each Size As Size In {Wizard.PAEN.Size, New Size(571, 280)}
+                        Wizard.PAEN.Size = Size
+                        Wizard.WizardSearch()
+                        For i As Integer = 1 To 5
+                            GetType(Control).GetMethod("OnPreviewKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Wizard.PTEM, {New PreviewKeyDownEventArgs(Keys.Down)})
+                        Next
+                        Dim Cells As Collection = Hidden(Of Collection)(Wizard, "LocationBase")
+                        Dim Last() As String = Split(CStr(Cells(Cells.Count)), "|")
+                        Assert.True(Wizard.PTEM.Top < 0)
+                        Assert.InRange(CInt(Last(1)) + Wizard.PTEM.Top, 0, Size.Height - CInt(Last(3)))
+                    Next
+                End Using
+            End Sub)
+    End Sub
+
+    ' Tooltips are saved and read back unchanged, also with a "+" or a letter outside ASCII.
+    <Fact>
+    Public Sub SavedTooltipsReadBackUnchanged()
+        Shipped("Help/html/eng",
+            Sub()
+                Dim Tips As String() = {"Ctrl+C copies the shape.", "Größe"}
+                Dim Old As String() = MelviNo.mLang.ToolTipBase.Cast(Of String)().ToArray()
+                Try
+                    MelviNo.mLang.LanguagesFile = "English.txt"
+                    MelviNo.mLang.ToolTipBase.Clear()
+                    For Each Tip As String In Tips : MelviNo.mLang.ToolTipBase.Add(Tip) : Next
+                    MelviNo.mLang.TooltipSave()
+                    MelviNo.mLang.ToolTipBase.Clear()
+                    GetType(MelviNo.mLang).GetMethod("TooltipLoad", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, Nothing)
+
+                    Assert.Equal(Tips, MelviNo.mLang.ToolTipBase.Cast(Of String)())
+                Finally
+                    MelviNo.mLang.ToolTipBase.Clear()
+                    For Each Tip As String In Old : MelviNo.mLang.ToolTipBase.Add(Tip) : Next
+                End Try
             End Sub)
     End Sub
 
