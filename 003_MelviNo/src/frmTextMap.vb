@@ -608,16 +608,6 @@ bPRoNone:
     Private Sub ScrollDelta(DeltaOf As Integer)
         On Error Resume Next
 
-        Dim mWheel As Boolean = True
-        ' Without a mouse wheel, the arrow keys and the arrow pictures do not scroll either.
-        Select Case My.Computer.Mouse.WheelExists
-            Case mWheel
-
-            Case Else
-
-                Exit Sub
-        End Select
-
         Select Case DeltaOf
             Case 1
 
