@@ -587,16 +587,6 @@ wereNextOf:
 
         On Error Resume Next
 
-        ' Scrolls only when a mouse wheel is reported, which also governs the arrow keys and the
-        ' scroll buttons.
-        Select Case My.Computer.Mouse.WheelExists
-            Case True
-
-            Case Else
-                Exit Sub
-
-        End Select
-
         ' 1 scrolls up one row, 2 scrolls down one row, any other value only requests focus again.
         Select Case DeltaOf
             Case 1
