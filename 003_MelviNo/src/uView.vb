@@ -699,14 +699,14 @@ Partial Public Class uView
 
     End Sub
     ''' <summary>
-    ''' Nothing moves when the system reports no mouse wheel, and that holds for arrow keys, page
-    ''' keys and the scroll buttons as well. Direction 1 moves toward the top and 2 toward the end.
-    ''' Any other value only starts the focus timer.
+    ''' Arrow keys, page keys and the scroll buttons scroll with or without a mouse wheel.
+    ''' Direction 1 moves toward the top and 2 toward the end. Any other value only starts the
+    ''' focus timer.
     ''' </summary>
     Private Sub ScrollDelta(ByVal DeltaOf As Integer)
         On Error Resume Next
 
-        Select Case My.Computer.Mouse.WheelExists
+        Select Case True
 
             Case True
 
