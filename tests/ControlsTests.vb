@@ -127,4 +127,41 @@ Public Class ControlsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub CheckBoxKeepsTheAlignmentSetBeforeItLoads()
+        ' frmMain sets AlignCode 1 on its check boxes before their handles exist.
+        Using Check As New MelviNo.uCheck
+            Check.AlignCode = 1
+            Check.CreateControl()
+            Assert.Equal(1, Check.AlignCode)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ScrollBelowAHundredPutsItsMaximumAtTheEndOfTheTrack()
+        ' The thumb travels 100 px from 0 to the maximum, as it does for a maximum of 100 or more.
+        Using Scroll As New MelviNo.uScroll
+            Dim Thumb As Windows.Forms.Control = Scroll.Controls("PHOL").Controls("PSCR")
+            Scroll.ScrollMaximum(50, 0)
+            Scroll.ScrollSet = 50
+            Assert.Equal(100, Thumb.Left)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SideviewWhoseListGotShorterSelectsTheFirstRow()
+        ' The last of four rows was selected; the list is filled again with three and the key
+        ' asked for is gone.
+        Using Side As New MelviNo.uSideview
+            For Each Row As String In {"A|a|1", "B|b|2", "C|c|3", "D|d|4"}
+                Side.MenuTextArray.Add(Row)
+            Next
+            Side.SetItemIndex(4)
+            Assert.Equal(3, Side.BodyIndex)
+            Side.MenuTextArray.RemoveAt(3)
+            Side.SetItemIndex(4)
+            Assert.Equal(0, Side.BodyIndex)
+        End Using
+    End Sub
+
 End Class
