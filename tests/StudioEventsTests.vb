@@ -129,4 +129,27 @@ Public Class StudioEventsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub APressOnTheTopEdgeOfARowInTheObjectListSelectsThatRow()
+        ' Rows are 22 px high, so y = 22 is the first pixel of the second row.
+        Dim Saved() As Object = MelviNo.Guardian.ObjectBase.ToArray(), SavedSelected As Integer = MelviNo.Guardian.SelectedOf
+        Try
+            MelviNo.Guardian.ObjectBase.Clear()
+            For Each Key As String In {"#A1", "#B2", "#C3"}
+                Dim FieldOf(70) As String
+                For i As Integer = 0 To 70 : FieldOf(i) = "0" : Next
+                FieldOf(0) = Key : FieldOf(2) = "1300" : FieldOf(6) = "100" : FieldOf(7) = "50" : FieldOf(39) = "True"
+                MelviNo.Guardian.ObjectBase.Add(Join(FieldOf, "|"))
+            Next
+            MelviNo.Guardian.SelectedOf = -1
+            Dim List As Control = Studio.UView1.Controls.Find("PTEM", True)(0)
+            GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(List, {New MouseEventArgs(MouseButtons.Left, 1, 60, 22, 0)})
+            Assert.Equal(1, MelviNo.Guardian.SelectedOf)
+        Finally
+            MelviNo.Guardian.ObjectBase.Clear()
+            MelviNo.Guardian.ObjectBase.AddRange(Saved)
+            MelviNo.Guardian.SelectedOf = SavedSelected
+        End Try
+    End Sub
+
 End Class
