@@ -175,7 +175,7 @@ Partial Public Class uStyle
         VariantIndex = BodyIndex
         ' With no comma in CheckString, it is set to the selected object's name, so the selection
         ' pass below still matches that object.
-        If Guardian.CheckString.Contains(",") = True Then Else : PIECE = Split(Guardian.ObjectBase(Guardian.SelectedOf), "|") : Guardian.CheckString = PIECE(0)
+        If Guardian.CheckString.Contains(",") = False Then PIECE = Split(Guardian.ObjectBase(Guardian.SelectedOf), "|") : Guardian.CheckString = PIECE(0)
         PIECE = Split(Guardian.ObjectBase(Guardian.SelectedOf), "|")
         ' Field 38 lists linked names. Matching uses Contains, so any name that is a substring of
         ' the list also matches.
