@@ -194,4 +194,14 @@ Public Class ControlsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub StyleGridIsTallEnoughForItsLastRow()
+        ' A 75 px grid holds two 28 px tiles a row, so 18 presets take 9 rows.
+        Using Style As New MelviNo.uStyle
+            For n As Integer = 1 To 18 : Style.VariantAdd(Record("v" & n, 2, 1300, 45, "1,255,220,40,40"), -1) : Next
+            Style.Width = 102
+            Assert.True(Style.Controls("PAEN").Controls("PTEM").Height >= 9 * 28)
+        End Using
+    End Sub
+
 End Class

@@ -274,4 +274,44 @@ Public Class StudioFaultsTests
         End Try
     End Sub
 
+    ' A shape record of 71 fields with the given id and colour field 45.
+    Private Shared Function Shape(Id As String, Colour As String) As String
+        Dim R(70) As String
+        For i As Integer = 0 To 70 : R(i) = "0" : Next
+        R(0) = Id : R(2) = "1300" : R(45) = Colour
+        Return Join(R, "|")
+    End Function
+
+    <Fact>
+    Public Sub APresetGoesToTheSelectedShapesOnly()
+        Dim Red As String = "1,255,220,40,40", Black As String = "1,255,0,0,0"
+        Dim Selection As String = MelviNo.Guardian.CheckString, Colour As Color = Studio.PCOX.BackColor
+        MelviNo.Guardian.ObjectBase.Clear()
+        For Each Id As String In {"ab", "b", "cd"} : MelviNo.Guardian.ObjectBase.Add(Shape(Id, Black)) : Next
+        Using Style As New MelviNo.uStyle
+            Dim Grid As Control = Style.Controls("PAEN").Controls("PTEM")
+            Dim Press As MethodInfo = GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic)
+            Try
+                Style.VariantAdd(Shape("p", Red), -1)
+                Style.UpdatePanel(Style.VariantBase.Count)
+                ' "ab" and "cd" are selected; "b", a part of "ab", is not.
+                MelviNo.Guardian.SelectedOf = 0
+                MelviNo.Guardian.CheckString = "ab,cd"
+                Press.Invoke(Grid, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+                Assert.Equal({Red, Black, Red}, {Record(0)(45), Record(1)(45), Record(2)(45)})
+                ' Then "b" alone is selected and the press lands beside the only tile.
+                MelviNo.Guardian.SelectedOf = 1
+                MelviNo.Guardian.CheckString = "b"
+                Press.Invoke(Grid, {New MouseEventArgs(MouseButtons.Left, 1, 100, 5, 0)})
+                Assert.Equal(Black, Record(1)(45))
+            Finally
+                MelviNo.Guardian.SelectedOf = -1
+                MelviNo.Guardian.CheckString = Selection
+                MelviNo.Guardian.ChangesOf = False
+                ' The press gives the main colour box the preset's colour.
+                Studio.PCOX.BackColor = Colour
+            End Try
+        End Using
+    End Sub
+
 End Class
