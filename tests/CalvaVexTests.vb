@@ -88,4 +88,19 @@ Public Class CalvaVexTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub RoundedBox1280StaysInsideANarrowTallBox()
+        ' 60 wide and 200 high: the corner radius must not go past half the width.
+        Using PathOf As New GraphicsPath
+            Dim Shapes As New CalvaVex.Fusion
+            Shapes.ShapesUniverse(1325, PathOf, 10, 20, 60, 200, "1280,0,0,0,0,2,2,0,0")
+            Dim Bounds As RectangleF = PathOf.GetBounds()
+            Assert.True(PathOf.PointCount > 0)
+            Assert.InRange(Bounds.Left, 9.0F, 71.0F)
+            Assert.InRange(Bounds.Right, 9.0F, 71.0F)
+            Assert.InRange(Bounds.Top, 19.0F, 221.0F)
+            Assert.InRange(Bounds.Bottom, 19.0F, 221.0F)
+        End Using
+    End Sub
+
 End Class
