@@ -411,10 +411,6 @@ Partial Public Class uStyle
     End Sub
     Private Sub ScrollDelta(ByVal DeltaOf As Integer)
         On Error Resume Next
-        ' Without a mouse wheel, both keyboard and button scrolling do nothing.
-        Select Case My.Computer.Mouse.WheelExists : Case False
-                Exit Sub
-        End Select
         ' 1 scrolls up and 2 scrolls down, five rows per step.
         Select Case DeltaOf
             Case 1
