@@ -272,7 +272,9 @@ Partial Public Class frmText
                 Dim S_Shape As String = ""
                 Dim S_Text As String = ""
                 Dim F_In As String = FreeFile()
+                Err.Clear()
                 FileOpen(F_In, FileName, OpenMode.Input)
+                If Err.Number <> 0 Then GoTo Line01
                 ' Each line has the form Key<Value>value</Value>. Keys match without regard to
                 ' case, and a later Shape or Text line replaces an earlier one.
                 Do While Not EOF(F_In)
