@@ -152,4 +152,36 @@ Public Class DataFilesTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub TheTextEffectSearchGoesPastAPlugInItCannotOpen()
+        ' A text effect held open by another program cannot be read: the search lists it without a
+        ' picture and returns, and adding it as design text adds nothing and returns. If either never
+        ' returns, the test host is stopped after 20 s.
+        Dim Top As String = Path.Combine(Application.StartupPath, "Plug-ins")
+        Dim Made As Boolean = Not Directory.Exists(Top)
+        Dim Held As String = Path.Combine(Top, "Text", "Held.texef")
+        Directory.CreateDirectory(Path.GetDirectoryName(Held))
+        Dim Returned As Boolean = False
+        Dim Watchdog As New Threading.Thread(Sub()
+                                                 Threading.Thread.Sleep(20000)
+                                                 If Not Returned Then Environment.FailFast("The text effect search did not return")
+                                             End Sub) With {.IsBackground = True}
+        Try
+            Using Lock As New FileStream(Held, FileMode.Create, FileAccess.ReadWrite, FileShare.None),
+                  TextMap As MelviNo.frmTextMap = Global.MelviNo.My.MyProject.Forms.frmTextMap,
+                  Text As MelviNo.frmText = Global.MelviNo.My.MyProject.Forms.frmText
+                Dim Count As Integer = MelviNo.Guardian.ObjectBase.Count
+                Watchdog.Start()
+                TextMap.PlugInsSearch()
+                Text.TXOB.Text = "AB"
+                GetType(MelviNo.frmText).GetMethod("DesignTextAdd", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Text, {Held})
+                Returned = True
+                Assert.Equal(1, Hidden(Of Collection)(TextMap, "PlugInBase").Count)
+                Assert.Equal(Count, MelviNo.Guardian.ObjectBase.Count)
+            End Using
+        Finally
+            If Made Then Directory.Delete(Top, True) Else File.Delete(Held)
+        End Try
+    End Sub
+
 End Class
