@@ -127,4 +127,81 @@ Public Class ControlsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub CheckBoxKeepsTheAlignmentSetBeforeItLoads()
+        ' frmMain sets AlignCode 1 on its check boxes before their handles exist.
+        Using Check As New MelviNo.uCheck
+            Check.AlignCode = 1
+            Check.CreateControl()
+            Assert.Equal(1, Check.AlignCode)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ScrollBelowAHundredPutsItsMaximumAtTheEndOfTheTrack()
+        ' The thumb travels 100 px from 0 to the maximum, as it does for a maximum of 100 or more.
+        Using Scroll As New MelviNo.uScroll
+            Dim Thumb As Windows.Forms.Control = Scroll.Controls("PHOL").Controls("PSCR")
+            Scroll.ScrollMaximum(50, 0)
+            Scroll.ScrollSet = 50
+            Assert.Equal(100, Thumb.Left)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SideviewWhoseListGotShorterSelectsTheFirstRow()
+        ' The last of four rows was selected; the list is filled again with three and the key
+        ' asked for is gone.
+        Using Side As New MelviNo.uSideview
+            For Each Row As String In {"A|a|1", "B|b|2", "C|c|3", "D|d|4"}
+                Side.MenuTextArray.Add(Row)
+            Next
+            Side.SetItemIndex(4)
+            Assert.Equal(3, Side.BodyIndex)
+            Side.MenuTextArray.RemoveAt(3)
+            Side.SetItemIndex(4)
+            Assert.Equal(0, Side.BodyIndex)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ACatalogueClickRestylesTheChosenShapesWithoutSquashingTheSelectedOne()
+        ' A rectangle 50 high is selected and a horizontal line (1110, 1 high) chosen with it.
+        ' Clicking a catalogue shape restyles both; the line's height of 1 stays with the line.
+        Dim Saved() As Object = MelviNo.Guardian.ObjectBase.ToArray()
+        Dim SavedSelected As Integer = MelviNo.Guardian.SelectedOf, SavedCheck As String = MelviNo.Guardian.CheckString
+        Try
+            MelviNo.Guardian.ObjectBase.Clear()
+            MelviNo.Guardian.ObjectBase.Add(Record("#R1", 2, 1300, 6, 100, 7, 50, 10, "1030,0,0,0,0,0,0,0,0"))
+            MelviNo.Guardian.ObjectBase.Add(Record("#L2", 2, 1110, 6, 100, 7, 1, 10, "1030,0,0,0,0,0,0,0,0"))
+            MelviNo.Guardian.SelectedOf = 0
+            MelviNo.Guardian.CheckString = "#R1,#L2"
+            Using Shapes As New MelviNo.uShape
+                Shapes.ComposingSetup(1)
+                Shapes.ComposingSet(Record("c", 2, 1300, 10, "1190,0,0,0,0,0,0,0,0"))
+                GetType(MelviNo.uShape).GetMethod("ItemClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Shapes, {Shapes.ComposingIndex, "x"})
+            End Using
+            Dim Rectangle() As String = Split(CStr(MelviNo.Guardian.ObjectBase(0)), "|")
+            Dim Line() As String = Split(CStr(MelviNo.Guardian.ObjectBase(1)), "|")
+            Assert.Equal({"1300", "1190", "50"}, {Rectangle(2), Split(Rectangle(10), ",")(0), Rectangle(7)})
+            Assert.Equal({"1300", "1190", "1"}, {Line(2), Split(Line(10), ",")(0), Line(7)})
+        Finally
+            Global.MelviNo.My.MyProject.Forms.frmMain.TmTech.Enabled = False
+            MelviNo.Guardian.ObjectBase.Clear()
+            MelviNo.Guardian.ObjectBase.AddRange(Saved)
+            MelviNo.Guardian.SelectedOf = SavedSelected
+            MelviNo.Guardian.CheckString = SavedCheck
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StyleGridIsTallEnoughForItsLastRow()
+        ' A 75 px grid holds two 28 px tiles a row, so 18 presets take 9 rows.
+        Using Style As New MelviNo.uStyle
+            For n As Integer = 1 To 18 : Style.VariantAdd(Record("v" & n, 2, 1300, 45, "1,255,220,40,40"), -1) : Next
+            Style.Width = 102
+            Assert.True(Style.Controls("PAEN").Controls("PTEM").Height >= 9 * 28)
+        End Using
+    End Sub
+
 End Class
