@@ -318,15 +318,7 @@ indexOfSkip:
         TmScroll.Enabled = True
     End Sub
     Private Sub ScrollDelta(ByVal DeltaOf As Integer)
-        Dim WheelSupport As Boolean = True
         On Error Resume Next
-        ' The keys and the held arrow buttons scroll with or without a wheel.
-        Select Case WheelSupport
-            Case WheelSupport
-            Case Else
-                Exit Sub
-        End Select
-
         Select Case DeltaOf
             Case 1
                 ' Up: a Top of 0 or above 1 is pinned at 0, and a negative Top moves down one row.
