@@ -1,9 +1,5 @@
 Imports System.Drawing.Text
 Imports System.Runtime.InteropServices
-Imports namespace_AcrylicPanel
-Imports namespace_AlphaBlend
-Imports namespace_Laser
-Imports namespace_WepPic
 Imports Fusion = CalvaVex.Fusion
 
 Partial Module Guardian

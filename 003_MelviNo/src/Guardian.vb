@@ -14,14 +14,11 @@ Imports System.Math
 Imports System.Windows.Forms
 Imports System.Globalization
 Imports Microsoft.Win32
-Imports GrafS.Presentation
 Imports GrafS
 Imports CalvaVex
-Imports CalvaVex.Layout
 Imports Cratic
 Imports <xmlns:ns="Cratic.xsd">
 Imports System.Windows.Forms.Form
-Imports CalvaVex.Presentation
 
 Partial Module Guardian
 

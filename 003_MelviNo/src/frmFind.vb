@@ -1,7 +1,6 @@
 Option Strict On
 #Region "frmFind"
 
-Imports GrafQ_Ultimate_Promotional_Code_Generator
 Imports System.Drawing
 Imports System.Drawing.Text
 Imports System.Windows.Forms

@@ -1,5 +1,4 @@
 Imports Cratic
-Imports GrafS.MathS
 Partial Public Class frmImage
     Inherits MetroFramework.Forms.MetroForm
 

@@ -1,8 +1,5 @@
-Imports CalvaVex.LIBRARY
-Imports CalvaVex.MENUS
 Imports Microsoft.Win32
 Imports System.Drawing.Imaging
-Imports CalvaVex.PROCESSING
 Imports System.Drawing.Text
 Imports System.Drawing.Drawing2D
 

@@ -6,7 +6,6 @@ Imports System.ComponentModel
 Imports System.Text.RegularExpressions.Regex
 
 Imports System.Security.Permissions
-Imports MelviNo.Effects
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmImage

@@ -16,7 +16,6 @@ Imports MetroFramework
 Imports System.Drawing.Text
 Imports System.Drawing.Drawing2D.GraphicsPath
 Imports System.Drawing.Printing.PrintDocument
-Imports GrafQ
 
 
 Partial Public Class frmMain

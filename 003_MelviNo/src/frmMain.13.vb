@@ -1,9 +1,6 @@
 Imports System.ComponentModel
 Imports System.Runtime.InteropServices
 Imports System.Threading
-Imports GrafCraticS
-Imports GrafSC = GrafCraticS.Calculus
-Imports GrafQC = GrafQL.ClassArchitecture
 
 Partial Public Class frmMain
     Inherits MetroFramework.Forms.MetroForm

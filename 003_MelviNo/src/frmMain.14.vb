@@ -3,7 +3,6 @@ Imports System.Runtime.InteropServices
 Imports System.IO
 Imports System.IO.File
 Imports System.Drawing.Drawing2D
-Imports com.xrtb
 Imports System.Security.Permissions
 Imports System.Drawing.Text
 Imports MetroFramework

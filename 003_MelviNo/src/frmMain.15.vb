@@ -1,4 +1,3 @@
-Imports Cratic.Atom
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
 Imports System.Drawing.Text

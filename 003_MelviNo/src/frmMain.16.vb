@@ -4,8 +4,6 @@ Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
 Imports MetroFramework
 Imports WIA
-Imports MelviNo.CalvaVex
-Imports MelviNo.GrafQ
 
 Partial Public Class frmMain
     Inherits MetroFramework.Forms.MetroForm

@@ -5,7 +5,6 @@ Imports System.Drawing.Text
 Imports System.Math
 Imports System.Threading
 Imports CalvaVex
-Imports Cratic.Shift
 Imports MetroFramework
 
 Partial Public Class frmMain

@@ -5,11 +5,9 @@ Imports System.Drawing.Imaging
 Imports System.Drawing.Graphics
 Imports System.Drawing.Drawing2D
 Imports System.Math
-Imports CalvaVex.Effects
 Imports System.Drawing.Printing
 Imports System.Text
 Imports Cratic
-Imports CalvaVex.Drawing.Filling.Seed_Fill_Algorithm
 Imports Microsoft.VisualBasic.FileIO.FileSystem
 Imports Microsoft.Win32
 Imports System.Drawing.Text
@@ -20,7 +18,6 @@ Imports Imaging = System.Drawing.Imaging
 Imports Bitmap = System.Drawing.Bitmap
 Imports IO = System.IO
 Imports System.Text.Encoding
-Imports CalvaVex.Effects.FastBitmap
 
 Partial Public Class frmMain
     Inherits MetroFramework.Forms.MetroForm

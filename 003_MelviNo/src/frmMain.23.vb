@@ -8,8 +8,6 @@ Imports System.Linq
 Imports MetroFramework
 Imports Microsoft.Win32
 Imports System.IO
-Imports System.IO.Packaging
-Imports Cratic.Drawing
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
 Imports System.Drawing.Printing

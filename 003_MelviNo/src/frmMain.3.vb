@@ -1,10 +1,7 @@
 Imports System.Drawing.Imaging
 Imports System.IO
 Imports MetroFramework
-Imports MetroFramework.Components
-Imports MetroFramework.Drawing
 Imports MetroFramework.Forms
-Imports MetroFramework.Controls
 Imports System.Drawing.Drawing2D
 Partial Public Class frmMain
     Inherits MetroForm

@@ -4,7 +4,6 @@ Imports System.Math
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
 Imports WIA
-Imports GrafQ
 Imports CalvaVex
 Imports Cratic
 

@@ -2,19 +2,6 @@ Imports System.Threading
 Imports Microsoft.Win32
 Imports System.Drawing.Printing
 Imports iTextSharp.text.pdf
-Imports GrafQ
-Imports MelviNo.GrafQ.mDXF
-Imports MelviNo.GrafS.Registry
-Imports MelviNo.GrafS.sXML
-Imports MelviNo.GrafS.nCAM
-Imports MelviNo.CalvaVex
-Imports MelviNo.CalvaVex.sDraw
-Imports MelviNo.CalvaVex.sDXF
-Imports MelviNo.CalvaVex.sMath
-Imports MelviNo.CalvaVex.sMedia
-Imports MelviNo.CalvaVex.sObjects
-Imports MelviNo.CalvaVex.sText
-Imports MelviNo.CalvaVex.sTools
 Partial Public Class frmMain
     Inherits MetroFramework.Forms.MetroForm
 

@@ -3,7 +3,6 @@ Imports System.Drawing.Printing
 Imports MetroFramework
 Imports Microsoft.Win32
 Imports System.Runtime.InteropServices
-Imports SolsaLin.Cratic
 Imports iTextSharp.text.pdf
 Imports iTextSharp.text
 Partial Public Class frmMain

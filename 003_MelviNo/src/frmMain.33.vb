@@ -4,15 +4,10 @@ Imports System.Runtime.Serialization.Formatters.Binary
 Imports System.Data.OleDb
 Imports System.Threading
 Imports System.Runtime.InteropServices
-Imports MetroFramework.Components
 Imports System.Drawing.Text
 Imports System.Drawing.Printing
 Imports System.Security.Permissions
-Imports System.ComponentModel.Composition.Hosting
-Imports System.ComponentModel.Composition
 Imports Microsoft.Win32
-Imports GrafQ.Actegories
-Imports GrafQ.MultiCommand
 Imports System.Xml.XPath
 Partial Public Class frmMain
     Inherits MetroFramework.Forms.MetroForm

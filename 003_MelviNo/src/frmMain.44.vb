@@ -3,10 +3,7 @@ Imports System.Drawing.Drawing2D
 Imports WIA
 Imports System.Drawing.Printing
 Imports System.Math
-Imports GrafS.Core
-Imports CalvaVex.Core
 Imports System.Threading
-Imports GrafQ.Core
 
 Partial Public Class frmMain
     Inherits MetroFramework.Forms.MetroForm

@@ -3,11 +3,9 @@ Imports System.Drawing
 Imports System.Drawing.Imaging
 Imports System.Drawing.Drawing2D
 Imports System.Math
-Imports MelviNo.CalvaVex
 Imports System.Windows.Forms
 Imports System.ComponentModel
 Imports WIA
-Imports GrafQ = MelviNo.GrafQ
 
 Partial Public Class frmMain
     Inherits MetroFramework.Forms.MetroForm

@@ -2,11 +2,9 @@ Imports System
 Imports System.Drawing.Drawing2D
 Imports System.Threading
 Imports System.Windows.Forms
-Imports System.Windows.Forms.DataVisualization.Charting
 Imports MetroFramework
 Imports System.Drawing.Printing
 Imports CalvaVex
-Imports GrafQ
 Imports System.Data.OleDb
 Imports System.Drawing.Imaging
 

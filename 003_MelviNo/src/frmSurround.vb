@@ -2,12 +2,10 @@ Imports System.Collections.ObjectModel
 Imports System.Runtime.InteropServices
 Imports System.Net.Mail
 Imports System.Media
-Imports CalvaVex.UI
 Imports System.IO.File
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
 Imports GrafS
-Imports GrafQ
 Imports System.Security.Cryptography
 
 Public Class frmSurround

@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports MelviNo.Basic
 
 Partial Module mLang
 

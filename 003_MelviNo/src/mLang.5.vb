@@ -1,7 +1,6 @@
 Imports System.Drawing.Drawing2D
 Imports System.IO
 Imports System.Text
-Imports Cratic.Security
 Partial Module mLang
 
     ''' <summary>

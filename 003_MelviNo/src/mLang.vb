@@ -1,4 +1,3 @@
-Imports MelviNo.NewMethods
 
 Partial Module mLang
     ''' <summary>

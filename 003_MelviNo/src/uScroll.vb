@@ -1,5 +1,4 @@
 Imports System.Drawing.Drawing2D
-Imports MetroFramework.Controls
 
 Public Class uScroll
 

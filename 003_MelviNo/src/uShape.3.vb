@@ -1,4 +1,3 @@
-Imports MelviNo.Cratic
 Partial Public Class uShape
     Inherits System.Windows.Forms.UserControl
 

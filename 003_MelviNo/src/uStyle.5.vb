@@ -1,8 +1,4 @@
-Imports CalvaVex.FAST_Functions
 Imports System.IO
-Imports Scripting
-Imports CalvaVex.Studio_Functions
-Imports CalvaVex.Acceleration_Functions
 Imports Cratic.Technology
 
 Partial Public Class uStyle

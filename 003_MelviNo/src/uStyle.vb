@@ -1,8 +1,4 @@
-Imports Cratic.My.Resources
 Imports System.ComponentModel
-Imports Cratic.UI
-Imports GrafS.GDIp
-Imports GrafS.Graphics
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class uStyle : Inherits System.Windows.Forms.UserControl
 
