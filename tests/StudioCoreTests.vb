@@ -313,9 +313,9 @@ Public Class StudioCoreTests
     Public Sub PdfExportWritesThePagesIntoAPdfFile()
         Dim FileName As String = Path.Combine(Path.GetTempPath(), "studio-" & Guid.NewGuid().ToString("N") & ".pdf")
         GetType(MelviNo.frmMain).GetMethod("PortableDocumentFormat", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Studio, New Object() {FileName})
-        Dim Head As String = System.Text.Encoding.ASCII.GetString(File.ReadAllBytes(FileName))
-        Assert.StartsWith("%PDF", Head)
-        Assert.Contains("/Image", Head)
+        Dim Written As String = System.Text.Encoding.ASCII.GetString(File.ReadAllBytes(FileName))
+        Assert.StartsWith("%PDF", Written)
+        Assert.Contains("/Image", Written)
     End Sub
 
     <Fact>
