@@ -1,5 +1,5 @@
 Public Class UndoSystem
-    Dim UndoFeels As Boolean = False
+    Dim UndoBusy As Boolean = False
     Public UndoArrayList As ArrayList
     Dim SeekPoint As Long = 0
     Dim ReadBase As New Collection
@@ -10,10 +10,10 @@ Public Class UndoSystem
         On Error Resume Next
         Dim LocalStr As String
         Dim Count As Integer
-        ' UndoFeels blocks re-entry while a snapshot or an undo is in progress.
-        Select Case UndoFeels
+        ' UndoBusy blocks re-entry while a snapshot or an undo is in progress.
+        Select Case UndoBusy
             Case True : Exit Sub
-            Case False : UndoFeels = True
+            Case False : UndoBusy = True
         End Select
         LocalStr = "<UNITEM>"
         Count = UndoArrayList.Count
@@ -44,7 +44,7 @@ Public Class UndoSystem
                 ' Collection indexes start at 1.
                 UndoIndex += 1
         End Select
-        UndoFeels = False
+        UndoBusy = False
     End Sub
     Sub UndoCreate()
         On Error Resume Next
@@ -56,25 +56,25 @@ Public Class UndoSystem
         Dim ExtractArray() As String
         Count = ReadBase.Count
         Select Case Count
-            Case 0 : UndoFeels = False : Exit Sub
+            Case 0 : UndoBusy = False : Exit Sub
             Case Else
         End Select
         Select Case UndoIndex
             Case Is < 0 : UndoIndex = 0
         End Select
         Select Case UndoIndex
-            Case 0 : UndoFeels = False : Exit Sub
+            Case 0 : UndoBusy = False : Exit Sub
             Case Else
         End Select
-        Select Case UndoFeels
+        Select Case UndoBusy
             Case True : Exit Sub
-            Case False : UndoFeels = True
+            Case False : UndoBusy = True
         End Select
         ' The newest snapshot is read first.
         Temp = ReadBase(UndoIndex)
         Select Case Temp
             Case ""
-                UndoFeels = False
+                UndoBusy = False
                 Exit Sub
         End Select
         Cursor.Current = Cursors.WaitCursor
@@ -87,8 +87,8 @@ Public Class UndoSystem
                 Temp = Right(Temp, Len(Temp) - Len("<UNITEM>"))
                 ' Width and height default to the current canvas, so a snapshot with no PSD entry
                 ' causes no resize.
-                Dim BajselW As Integer = frmMain.pDRAW.Width
-                Dim BajselH As Integer = frmMain.pDRAW.Height
+                Dim RestoreWidth As Integer = frmMain.pDRAW.Width
+                Dim RestoreHeight As Integer = frmMain.pDRAW.Height
                 UndoArrayList.Clear()
                 ' The text after the last "</Value>" is empty and skipped; each other piece looks
                 ' like "<Value>PSD,800,600", and index 1 after the split on "<Value>" gives
@@ -110,70 +110,70 @@ Public Class UndoSystem
                             End Select
                             Select Case Left(ItemText, 4)
                                 Case "PSD,"
-                                    Dim plasDIM() As String = Split(ItemText, ",")
-                                    BajselW = plasDIM(1)
-                                    BajselH = plasDIM(2)
+                                    Dim ItemParts() As String = Split(ItemText, ",")
+                                    RestoreWidth = ItemParts(1)
+                                    RestoreHeight = ItemParts(2)
                                 Case "BC1,"
                                     ' Only the colour of the page shown now is restored; stored
                                     ' colours of other pages are ignored. Alpha is always 255.
                                     Select Case frmMain.PageIndex
                                         Case 0
-                                            Dim plasDIM() As String = Split(ItemText, ",")
+                                            Dim ItemParts() As String = Split(ItemText, ",")
                                             BackColorPage1.Dispose()
-                                            BackColorPage1 = New Pen(Color.FromArgb(255, plasDIM(1), plasDIM(2), plasDIM(3)))
+                                            BackColorPage1 = New Pen(Color.FromArgb(255, ItemParts(1), ItemParts(2), ItemParts(3)))
                                     End Select
                                 Case "BC2,"
                                     Select Case frmMain.PageIndex
                                         Case 1
-                                            Dim plasDIM() As String = Split(ItemText, ",")
+                                            Dim ItemParts() As String = Split(ItemText, ",")
                                             BackColorPage2.Dispose()
-                                            BackColorPage2 = New Pen(Color.FromArgb(255, plasDIM(1), plasDIM(2), plasDIM(3)))
+                                            BackColorPage2 = New Pen(Color.FromArgb(255, ItemParts(1), ItemParts(2), ItemParts(3)))
                                     End Select
                                 Case "BC3,"
                                     Select Case frmMain.PageIndex
                                         Case 2
-                                            Dim plasDIM() As String = Split(ItemText, ",")
+                                            Dim ItemParts() As String = Split(ItemText, ",")
                                             BackColorPage3.Dispose()
-                                            BackColorPage3 = New Pen(Color.FromArgb(255, plasDIM(1), plasDIM(2), plasDIM(3)))
+                                            BackColorPage3 = New Pen(Color.FromArgb(255, ItemParts(1), ItemParts(2), ItemParts(3)))
                                     End Select
                                 Case "BC4,"
                                     Select Case frmMain.PageIndex
                                         Case 3
-                                            Dim plasDIM() As String = Split(ItemText, ",")
+                                            Dim ItemParts() As String = Split(ItemText, ",")
                                             BackColorPage4.Dispose()
-                                            BackColorPage4 = New Pen(Color.FromArgb(255, plasDIM(1), plasDIM(2), plasDIM(3)))
+                                            BackColorPage4 = New Pen(Color.FromArgb(255, ItemParts(1), ItemParts(2), ItemParts(3)))
                                     End Select
                                 Case "BC5,"
                                     Select Case frmMain.PageIndex
                                         Case 4
-                                            Dim plasDIM() As String = Split(ItemText, ",")
+                                            Dim ItemParts() As String = Split(ItemText, ",")
                                             BackColorPage5.Dispose()
-                                            BackColorPage5 = New Pen(Color.FromArgb(255, plasDIM(1), plasDIM(2), plasDIM(3)))
+                                            BackColorPage5 = New Pen(Color.FromArgb(255, ItemParts(1), ItemParts(2), ItemParts(3)))
                                     End Select
                                 Case "BC6,"
                                     Select Case frmMain.PageIndex
                                         Case 5
-                                            Dim plasDIM() As String = Split(ItemText, ",")
+                                            Dim ItemParts() As String = Split(ItemText, ",")
                                             BackColorPage6.Dispose()
-                                            BackColorPage6 = New Pen(Color.FromArgb(255, plasDIM(1), plasDIM(2), plasDIM(3)))
+                                            BackColorPage6 = New Pen(Color.FromArgb(255, ItemParts(1), ItemParts(2), ItemParts(3)))
                                     End Select
                             End Select
                     End Select
                 Next
                 Dim sizeChange As Boolean = False
-                Select Case BajselW
+                Select Case RestoreWidth
                     Case frmMain.pDRAW.Width
                     Case Else : sizeChange = True
                 End Select
-                Select Case BajselH
+                Select Case RestoreHeight
                     Case frmMain.pDRAW.Height
                     Case Else : sizeChange = True
                 End Select
                 ' PaperUpdate runs only when the restored size differs.
                 Select Case sizeChange
                     Case True
-                        frmMain.pDRAW.Width = BajselW
-                        frmMain.pDRAW.Height = BajselH
+                        frmMain.pDRAW.Width = RestoreWidth
+                        frmMain.pDRAW.Height = RestoreHeight
                         frmMain.PaperUpdate()
                 End Select
                 ' The snapshot is removed only after it has been applied, and the decrement keeps
@@ -184,7 +184,7 @@ Public Class UndoSystem
                 UpdateChanges(20)
             End If
         End If
-        UndoFeels = False
+        UndoBusy = False
         Cursor.Current = Cursors.Default
     End Sub
 End Class
