@@ -43,7 +43,7 @@ AhHell:
         '----SCANN IMAGE
         '----------------------------------------------------------------------
         On Error GoTo AhHell
-        Dim Dicrti As String
+        Dim DateFolder As String
         Dim filename As String
 
         Cursor.Current = Cursors.WaitCursor
@@ -60,10 +60,10 @@ AhHell:
                         ScanDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyPictures)
                 End Select
 
-                Dicrti = FixString(Now.Year) & "-" & FixString(Now.Month) & "-" & Now.Day
+                DateFolder = FixString(Now.Year) & "-" & FixString(Now.Month) & "-" & Now.Day
                 ' Month, hour, minute and second are padded to two digits; the day is not, so the
                 ' folder name reads like "YYYY-MM-D" on single-digit days.
-                ScanDirectory = System.IO.Path.Combine(ScanDirectory, Dicrti)
+                ScanDirectory = System.IO.Path.Combine(ScanDirectory, DateFolder)
                 ' ScanDirectory keeps the dated folder after this call, so a second Scann on the
                 ' same instance nests another dated folder inside the first one.
                 ScanDirectory = Replace(ScanDirectory, "\\", "\")
@@ -71,7 +71,7 @@ AhHell:
                 If IO.Directory.Exists(ScanDirectory) = False Then IO.Directory.CreateDirectory(ScanDirectory)
 
                 filename = FixString(Now.Hour) & "-" & FixString(Now.Minute) & "-" & FixString(Now.Second) & "_" & ScanCount
-                ScanFileName = System.IO.Path.Combine(ScanDirectory, Dicrti & " " & filename)
+                ScanFileName = System.IO.Path.Combine(ScanDirectory, DateFolder & " " & filename)
                 ScanFileName = Replace(ScanFileName, "\\", "\")
 
                 '----SCANN---------------------------------------------
@@ -179,10 +179,10 @@ AhHell:
                             ObjectChange(SelectedOf, 4, CStr(9), False)
 
                             CheckBase.Clear()
-                            Dim IkOf = Split(ObjectBase.Item(SelectedOf), "|")
+                            Dim FieldsOf = Split(ObjectBase.Item(SelectedOf), "|")
                             ' CheckBase is keyed by the first pipe-separated field of the selected
                             ' object.
-                            CheckBase.Add(IkOf(0), SelectedOf)
+                            CheckBase.Add(FieldsOf(0), SelectedOf)
 
                             '--------------------------------------------
                             frmMain.TmTech.Interval = 100
