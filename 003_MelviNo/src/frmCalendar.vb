@@ -364,9 +364,9 @@ Public Class frmCalendar
             ' Bitmap built from a file keeps that file open until it is disposed, and the delete
             ' would fail.
             Dim mBitmap2 As Bitmap = New Bitmap(IMGDAT.Width, IMGDAT.Height)
-            Dim KSOF = Graphics.FromImage(mBitmap2)
-            KSOF.DrawImage(IMGDAT, 0, 0, IMGDAT.Width, IMGDAT.Height)
-            KSOF.Dispose()
+            Dim GraphicsOf = Graphics.FromImage(mBitmap2)
+            GraphicsOf.DrawImage(IMGDAT, 0, 0, IMGDAT.Width, IMGDAT.Height)
+            GraphicsOf.Dispose()
             IMGDAT.Dispose()
             Dim oldImage As Image = ImageOf
             ImageOf = mBitmap2
@@ -393,16 +393,16 @@ Public Class frmCalendar
             ' fitted again by height, with a 20 px margin each time.
             Case Is > sender.Width
                 w = sender.Width - 20
-                Dim h2 As Integer = Guardian.PercentOf(w, ImageOf.Width)
-                Dim w2 As Integer = (ImageOf.Height / 100 * h2)
-                h = w2
+                Dim Percent As Integer = Guardian.PercentOf(w, ImageOf.Width)
+                Dim FitHeight As Integer = (ImageOf.Height / 100 * Percent)
+                h = FitHeight
         End Select
         Select Case h
             Case Is > sender.Height
                 h = sender.Height - 20
-                Dim w2 As Integer = Guardian.PercentOf(h, ImageOf.Height)
-                Dim h2 As Integer = (ImageOf.Width / 100 * w2)
-                w = h2
+                Dim Percent As Integer = Guardian.PercentOf(h, ImageOf.Height)
+                Dim FitWidth As Integer = (ImageOf.Width / 100 * Percent)
+                w = FitWidth
         End Select
 
         Dim X As Integer = (sender.Width - w) / 2
