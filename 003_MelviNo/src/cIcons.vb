@@ -46,7 +46,7 @@ Public Class cIcons
                 Writer.Write(CUShort(1))
                 Writer.Write(CUShort(1))
                 Writer.Write(EntryOf, 0, 12)
-                Writer.Write(CInt(22))
+                Writer.Write(22)
                 Writer.Write(Data, OffsetOf, SizeOf)
                 Writer.Flush()
                 OneIcon.Position = 0
