@@ -102,8 +102,7 @@ Public Class UndoSystem
                             ExtractArray = Split(LocalStr, "<Value>")
 
                             Dim ItemText As String = ExtractArray(1)
-                            Dim ItemLead As String = Left(ItemText, 1)
-                            Select Case ItemLead
+                            Select Case Left(ItemText, 1)
                                 ' Only entries starting with "#" go back into the item list.
                                 Case "#"
                                     UndoArrayList.Add(ItemText)

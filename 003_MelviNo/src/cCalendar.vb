@@ -157,8 +157,7 @@ Public Class cCalendar
                             ' number and back. Single digits get a leading space so one- and
                             ' two-digit days line up.
                             DayText = DayText + 1.0#
-                            Dim DayDigits As Integer = Len(DayText)
-                            If DayDigits = 1 Then DayText = " " & DayText
+                            If Len(DayText) = 1 Then DayText = " " & DayText
                             ' The cell with today's day number takes this branch. Blocks are drawn
                             ' only in the Case Else branch below, so this cell is drawn as text
                             ' only.

@@ -345,11 +345,9 @@ Public Class frmCalendar
 
         On Error Resume Next
 
-        Dim mDate As Date = Date.Now
-        Dim mMonth As Integer = mDate.Month
         ' Every refresh resets the month to the current one. The preview always shows today's
         ' month, whatever month was last added.
-        Guardian.CalendarMonthMumber = mMonth
+        Guardian.CalendarMonthMumber = Date.Now.Month
         'Calendar Add Light
         Guardian.CalendarAdd(False, Guardian.SelectedOf)
         'Controls Aktualisiun

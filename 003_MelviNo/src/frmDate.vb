@@ -62,8 +62,7 @@ Public Class frmDate
         Dim fDate As Date = New Date
         ' Only the first day of a range selection is inserted.
         fDate = Me.MCAL.SelectionStart
-        Dim sDate As String = fDate.ToShortDateString
-        frmText.TXOB.SelectedText = sDate
+        frmText.TXOB.SelectedText = fDate.ToShortDateString
         Me.Close()
     End Sub
 End Class
