@@ -175,8 +175,8 @@ AhHell:
                         Case -1
 
                         Case Else
-                            ObjectChange(SelectedOf, 3, CStr(9), False)
-                            ObjectChange(SelectedOf, 4, CStr(9), False)
+                            ObjectChange(SelectedOf, IndexOf.PositionX, CStr(9), False)
+                            ObjectChange(SelectedOf, IndexOf.PositionY, CStr(9), False)
 
                             CheckBase.Clear()
                             Dim FieldsOf = Split(ObjectBase.Item(SelectedOf), "|")
