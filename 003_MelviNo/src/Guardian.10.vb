@@ -164,9 +164,9 @@ Partial Module Guardian
         Dim RoundOf As Integer = 6
 
         Dim ctrol As TextBox = frmMain.pDRAW.Controls(s(0))
-        Dim CT01A As Pen = New Pen(Color.FromArgb(ctrol.BackColor.A, ctrol.BackColor.R, ctrol.BackColor.G, ctrol.BackColor.B))
-        Dim CT01B As Pen = New Pen(ToColor(s(47)).Color, ToColor(s(47)).Width)
-        Dim CT01C As Pen = New Pen(Color.FromArgb(ctrol.ForeColor.A, ctrol.ForeColor.R, ctrol.ForeColor.G, ctrol.ForeColor.B))
+        Dim BackPen As Pen = New Pen(Color.FromArgb(ctrol.BackColor.A, ctrol.BackColor.R, ctrol.BackColor.G, ctrol.BackColor.B))
+        Dim BorderPen As Pen = New Pen(ToColor(s(47)).Color, ToColor(s(47)).Width)
+        Dim ForePen As Pen = New Pen(Color.FromArgb(ctrol.ForeColor.A, ctrol.ForeColor.R, ctrol.ForeColor.G, ctrol.ForeColor.B))
 
         Dim frnt As Font = New Font(ctrol.Font.Name, ctrol.Font.Size, ctrol.Font.Style, GraphicsUnit.Point)
 
@@ -174,18 +174,18 @@ Partial Module Guardian
         Select Case DontPrintZeroValues
             Case True
                 Select Case ctrol.Text
-                    Case "" : CT01A.Dispose() : CT01B.Dispose() : CT01C.Dispose() : frnt.Dispose() : Exit Sub
-                    Case "p * 0" : CT01A.Dispose() : CT01B.Dispose() : CT01C.Dispose() : frnt.Dispose() : Exit Sub
+                    Case "" : BackPen.Dispose() : BorderPen.Dispose() : ForePen.Dispose() : frnt.Dispose() : Exit Sub
+                    Case "p * 0" : BackPen.Dispose() : BorderPen.Dispose() : ForePen.Dispose() : frnt.Dispose() : Exit Sub
                 End Select
         End Select
 
         Dim rBMP As Rectangle = New Rectangle(ctrol.Left - 0, ctrol.Top - 3, ctrol.Width + 5, ctrol.Height + 1)
         ' Alpha 0 means no background. The fill is drawn before the text and the border after it,
         ' so the border stays on top.
-        If CT01A.Color.A Then
+        If BackPen.Color.A Then
             Select Case frmMain.DrawRoundedCornersToolStripMenuItem.Checked
-                Case False : GraphicsOf.FillRectangle(CT01A.Brush, rBMP)
-                Case True : DrawRoundRectangle(GraphicsOf, True, False, CT01A, rBMP.X, rBMP.Y, rBMP.Width, rBMP.Height, RoundOf)
+                Case False : GraphicsOf.FillRectangle(BackPen.Brush, rBMP)
+                Case True : DrawRoundRectangle(GraphicsOf, True, False, BackPen, rBMP.X, rBMP.Y, rBMP.Width, rBMP.Height, RoundOf)
             End Select
         End If
 
@@ -210,17 +210,17 @@ Partial Module Guardian
                 rONE = New Rectangle(ctrol.Left + 2, ctrol.Top - 2, ctrol.Width - 5, ctrol.Height)
                 sformOne.Alignment = StringAlignment.Center
         End Select
-        GraphicsOf.DrawString(SE, frnt, CT01C.Brush, rONE, sformOne)
+        GraphicsOf.DrawString(SE, frnt, ForePen.Brush, rONE, sformOne)
 
-        If CT01B.Color.A Then
+        If BorderPen.Color.A Then
             Select Case frmMain.DrawRoundedCornersToolStripMenuItem.Checked
                 Case False
-                    GraphicsOf.DrawRectangle(CT01B, rBMP)
+                    GraphicsOf.DrawRectangle(BorderPen, rBMP)
                 Case True
-                    DrawRoundRectangle(GraphicsOf, False, False, CT01B, rBMP.X, rBMP.Y, rBMP.Width, rBMP.Height, RoundOf)
+                    DrawRoundRectangle(GraphicsOf, False, False, BorderPen, rBMP.X, rBMP.Y, rBMP.Width, rBMP.Height, RoundOf)
             End Select
         End If
-        CT01A.Dispose() : CT01B.Dispose() : CT01C.Dispose() : frnt.Dispose() : sformOne.Dispose()
+        BackPen.Dispose() : BorderPen.Dispose() : ForePen.Dispose() : frnt.Dispose() : sformOne.Dispose()
     End Sub
 
     Private Sub DrawControlCheckBox(GraphicsOf As Graphics, StringOf As String)
@@ -229,17 +229,17 @@ Partial Module Guardian
         Dim RoundOf As Integer = 4
 
         Dim ctrol As CheckBox = frmMain.pDRAW.Controls(s(0))
-        Dim CT01A As Pen = New Pen(Color.FromArgb(ctrol.BackColor.A, ctrol.BackColor.R, ctrol.BackColor.G, ctrol.BackColor.B), 1)
-        Dim CT01B As Pen = New Pen(ToColor(s(47)).Color, ToColor(s(47)).Width)
-        Dim CT01C As Pen = New Pen(Color.FromArgb(ctrol.ForeColor.A, ctrol.ForeColor.R, ctrol.ForeColor.G, ctrol.ForeColor.B), 1)
+        Dim BackPen As Pen = New Pen(Color.FromArgb(ctrol.BackColor.A, ctrol.BackColor.R, ctrol.BackColor.G, ctrol.BackColor.B), 1)
+        Dim BorderPen As Pen = New Pen(ToColor(s(47)).Color, ToColor(s(47)).Width)
+        Dim ForePen As Pen = New Pen(Color.FromArgb(ctrol.ForeColor.A, ctrol.ForeColor.R, ctrol.ForeColor.G, ctrol.ForeColor.B), 1)
 
         Dim frnt As Font = New Font(ctrol.Font.Name, ctrol.Font.Size, ctrol.Font.Style, GraphicsUnit.Point)
 
         ' The box is always 12 by 13 pixels, whatever the control size. The check image is drawn
         ' last so it covers the border.
         Dim rBMP As Rectangle = New Rectangle(ctrol.Left - 2, ctrol.Top + 1, 12, 13)
-        If CT01A.Color.A Then
-            DrawRoundRectangle(GraphicsOf, True, False, CT01A, rBMP.X, rBMP.Y, rBMP.Width, rBMP.Height, RoundOf)
+        If BackPen.Color.A Then
+            DrawRoundRectangle(GraphicsOf, True, False, BackPen, rBMP.X, rBMP.Y, rBMP.Width, rBMP.Height, RoundOf)
         End If
 
         Dim SE As String = MathStrings(ctrol.Text, s(15))
@@ -250,10 +250,10 @@ Partial Module Guardian
             Case ContentAlignment.TopLeft : sformOne.FormatFlags = StringFormatFlags.DirectionRightToLeft : SE = FixStrings(SE)
         End Select
         Dim rONE As RectangleF = New Rectangle(ctrol.Left + 14, ctrol.Top - 2, ctrol.Width - 15, ctrol.Height)
-        GraphicsOf.DrawString(SE, frnt, CT01C.Brush, rONE, sformOne)
+        GraphicsOf.DrawString(SE, frnt, ForePen.Brush, rONE, sformOne)
 
-        If CT01B.Color.A Then
-            DrawRoundRectangle(GraphicsOf, False, False, CT01B, rBMP.X, rBMP.Y, rBMP.Width, rBMP.Height, RoundOf)
+        If BorderPen.Color.A Then
+            DrawRoundRectangle(GraphicsOf, False, False, BorderPen, rBMP.X, rBMP.Y, rBMP.Width, rBMP.Height, RoundOf)
         End If
         Select Case ctrol.Checked
             Case True

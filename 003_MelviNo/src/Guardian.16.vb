@@ -20,19 +20,19 @@ Partial Module Guardian
             Case "1"
                 DrawObject(GraphicsOf, aOf, True, False)
             Case Else
-                Dim Jtems() As String
+                Dim Items() As String
                 Dim ObjImage As Bitmap
                 Dim ObjPath As String, ObjOf As String
                 Dim ObjFormat As Drawing.Imaging.ImageFormat
 
                 ObjPath = LogoImage
                 ObjImage = New Bitmap(ImageSetStream(ObjPath, 32, 32, False))
-                Jtems = Split(aOf, "|")
+                Items = Split(aOf, "|")
                 ' aOf is "|"-separated: fields 3 and 4 give the position, and a field 11 of "-20"
                 ' turns the logo 180 degrees.
-                Dim aX As Integer = Jtems(3)
-                Dim aY As Integer = Jtems(4)
-                ObjOf = Jtems(11)
+                Dim aX As Integer = Items(3)
+                Dim aY As Integer = Items(4)
+                ObjOf = Items(11)
                 Select Case ObjOf
                     Case "-20"
                         ObjImage.RotateFlip(RotateFlipType.Rotate180FlipNone)

@@ -73,8 +73,8 @@ Partial Module Guardian
             Dim ValueTemp() As String
             ' This comparison is case-sensitive, so only a lowercase "ico" extension goes through
             ' the icon branch.
-            Dim Funk As String = Right(FileName, 3)
-            Select Case Funk
+            Dim Extension As String = Right(FileName, 3)
+            Select Case Extension
                 Case "ico"
                     Dim icoReader As New cIcons(FileName)
                     bmp.Dispose()
@@ -213,9 +213,9 @@ Partial Module Guardian
     Public Function ImageSetStream(StreamString As String, wOf As Integer, hOf As Integer, Optional TransparentOf As Boolean = False) As Image
         ' On any failure the function returns Nothing.
         On Error GoTo Err_
-        Dim faka() As Byte = Convert.FromBase64String(StreamString)
-        Using ms As New MemoryStream(faka, 0, faka.Length)
-            ms.Write(faka, 0, faka.Length)
+        Dim ImageBytes() As Byte = Convert.FromBase64String(StreamString)
+        Using ms As New MemoryStream(ImageBytes, 0, ImageBytes.Length)
+            ms.Write(ImageBytes, 0, ImageBytes.Length)
             Dim tmpImg As Image = Image.FromStream(ms, True)
             ' A wOf of 0 keeps the stored size. Otherwise the image is resized to wOf x hOf, and
             ' hOf is only read in that case.
