@@ -662,7 +662,7 @@ Partial Module Guardian
                 Select Case PathCode
                     Case 0
                     Case Else
-                        Dim SymetricPath As New Font(SubjectOf, SizeOf, StyleOf, GraphicsUnit.Point)
+                        Dim MyFont As New Font(SubjectOf, SizeOf, StyleOf, GraphicsUnit.Point)
                         Dim TextAngle As Integer
                         Dim TextScaleVertical As Integer
                         Dim AngularDraw As New Fusion
@@ -676,19 +676,19 @@ Partial Module Guardian
                         Select Case FormatOf
                             Case 2
                                 AngularDraw.DrawString(GraphicsOf, TextOf,
-                                                                SymetricPath, xColor.FontColor.Brush,
+                                                                MyFont, xColor.FontColor.Brush,
                                                                 Fusion.TextPathAlign.HorizontalRight,
                                                                 RetrivedPath, TextScaleVertical, TextAngle,
                                                                 PathOf)
                             Case 3
                                 AngularDraw.DrawString(GraphicsOf, TextOf,
-                                                                SymetricPath, xColor.FontColor.Brush,
+                                                                MyFont, xColor.FontColor.Brush,
                                                                 Fusion.TextPathAlign.HorizontalCenter,
                                                                 RetrivedPath, TextScaleVertical, TextAngle,
                                                                 PathOf)
                             Case Else
                                 AngularDraw.DrawString(GraphicsOf, TextOf,
-                                                                SymetricPath, xColor.FontColor.Brush,
+                                                                MyFont, xColor.FontColor.Brush,
                                                                 Fusion.TextPathAlign.HorizontalLeft,
                                                                 RetrivedPath, TextScaleVertical, TextAngle,
                                                                 PathOf)

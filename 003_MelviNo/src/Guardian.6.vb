@@ -256,32 +256,32 @@ ApplyLines:
                     End Select
 
                     Dim ArrayObjects() As String = Split(StringOf, ",")
-                    Dim StaticX As Integer = Val(ArrayObjects(0))
-                    Dim StaticY As Integer = Val(ArrayObjects(2))
+                    Dim X1 As Integer = Val(ArrayObjects(0))
+                    Dim X2 As Integer = Val(ArrayObjects(2))
 
-                    Dim MoveX As Integer = Val(ArrayObjects(1))
-                    Dim MoveY As Integer = Val(ArrayObjects(3))
+                    Dim Y1 As Integer = Val(ArrayObjects(1))
+                    Dim Y2 As Integer = Val(ArrayObjects(3))
 
                     ' ToX becomes the least of fields 0 and 2 of every point, and ToY the least of
                     ' fields 1 and 3. Both start at 9999.
-                    Select Case StaticX
+                    Select Case X1
                         Case Is < ToX
-                            ToX = StaticX
+                            ToX = X1
                     End Select
 
-                    Select Case StaticY
+                    Select Case X2
                         Case Is < ToX
-                            ToX = StaticY
+                            ToX = X2
                     End Select
 
-                    Select Case MoveX
+                    Select Case Y1
                         Case Is < ToY
-                            ToY = MoveX
+                            ToY = Y1
                     End Select
 
-                    Select Case MoveY
+                    Select Case Y2
                         Case Is < ToY
-                            ToY = MoveY
+                            ToY = Y2
                     End Select
                 Next
 
@@ -298,15 +298,15 @@ ApplyLines:
                     End Select
 
                     Dim ArrayObjects() As String = Split(StringOf, ",")
-                    Dim StaticX As Integer = Val(ArrayObjects(0)) - endX
-                    Dim StaticY As Integer = Val(ArrayObjects(2)) - endX
+                    Dim X1 As Integer = Val(ArrayObjects(0)) - endX
+                    Dim X2 As Integer = Val(ArrayObjects(2)) - endX
 
-                    Dim MoveX As Integer = Val(ArrayObjects(1)) - endY
-                    Dim MoveY As Integer = Val(ArrayObjects(3)) - endY
+                    Dim Y1 As Integer = Val(ArrayObjects(1)) - endY
+                    Dim Y2 As Integer = Val(ArrayObjects(3)) - endY
 
                     ' Fields are written back in their original order, 0 to 3, with a trailing
                     ' "#".
-                    Builder &= StaticX & "," & MoveX & "," & StaticY & "," & MoveY & "#"
+                    Builder &= X1 & "," & Y1 & "," & X2 & "," & Y2 & "#"
                 Next
         End Select
 

@@ -630,7 +630,7 @@ Leading:
         ' Code 1300 replaces 8000, so the image-only routines no longer treat this object as an
         ' image.
         Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.CodeOf, 1300)
-        Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.LineColor, RoutineCommand(1030))
+        Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.Figure, RoutineCommand(1030))
         Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.ImageOf, "0")
         Guardian.ChangesOf = True
         ' Disabling first restarts the 50 ms countdown even when TmTech is already running.
