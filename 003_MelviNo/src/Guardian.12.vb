@@ -480,7 +480,7 @@ Partial Module Guardian
         PreviewPath.Dispose()
         PreviewPath = CType(PathOf.Clone, GraphicsPath)
         Dim Penner As New System.Drawing.Pen(System.Drawing.Color.FromArgb(ShadowColor.Color.A, ShadowColor.Color.R, _
-                                           ShadowColor.Color.G, ShadowColor.Color.B), CType(ShadowColor.Width, Single))
+                                           ShadowColor.Color.G, ShadowColor.Color.B), ShadowColor.Width)
         Penner.Alignment = Drawing2D.PenAlignment.Center
         Penner.LineJoin = Drawing2D.LineJoin.Round
 

@@ -341,7 +341,7 @@ Partial Module Guardian
 
         Cursor.Current = Cursors.WaitCursor
 
-        Dim ImageCount As Integer = CInt((ImageSource.Width * ImageSource.Height))
+        Dim ImageCount As Integer = ImageSource.Width * ImageSource.Height
         Dim ImageLine As Integer = 0
 
         Dim X As Integer = TextureDistance

@@ -48,7 +48,7 @@ Partial Module Guardian
         XML &= "WindowPosition<Value>" & CStr(frmMain.WindowsSizing) & "</Value>" & vbCrLf
         XML &= "ToolTipIndex<Value>" & CStr(ToolTipIndex) & "</Value>" & vbCrLf
         XML &= "WizardShow<Value>" & CStr(WizardShow) & "</Value>" & vbCrLf
-        XML &= "UpdateDeniedFunction<Value>" & CStr(UpdateDeniedFunction) & "</Value>" & vbCrLf
+        XML &= "UpdateDeniedFunction<Value>" & UpdateDeniedFunction & "</Value>" & vbCrLf
         ' Colours are stored as A,R,G,B. For example, opaque white is "255,255,255,255".
         XML &= "ClipartImageColor<Value>" & CStr(ClipartImageColor.Color.A) & "," & CStr(ClipartImageColor.Color.R) & "," & CStr(ClipartImageColor.Color.G) & "," & CStr(ClipartImageColor.Color.B) & "</Value>" & vbCrLf
         XML &= "ClipartCategoryIndex<Value>" & CStr(ClipartCategoryIndex) & "</Value>" & vbCrLf
@@ -56,7 +56,7 @@ Partial Module Guardian
         XML &= "ClipartCategorySizeWidth<Value>" & CStr(ClipartCategorySizeWidth) & "</Value>" & vbCrLf
         XML &= "ClipartCategorySizeHeight<Value>" & CStr(ClipartCategorySizeHeight) & "</Value>" & vbCrLf
         XML &= "ColumnSettings<Value>" & frmMain.ColumnSettings & "</Value>" & vbCrLf
-        XML &= "DesignTextFileName<Value>" & CStr(DesignTextFileName) & "</Value>" & vbCrLf
+        XML &= "DesignTextFileName<Value>" & DesignTextFileName & "</Value>" & vbCrLf
         XML &= "ScanOutputDirectory<Value>" & ScanOutputDirectory & "</Value>" & vbCrLf
         XML &= "ScanOutputCount<Value>" & CStr(ScanOutputCount) & "</Value>" & vbCrLf
         XML &= "ColorDialogHeight<Value>" & CStr(frmMain.PNSS.Height) & "</Value>" & vbCrLf
@@ -75,8 +75,8 @@ Partial Module Guardian
         XML &= "AccountCount<Value>" & CStr(AccountCount) & "</Value>" & vbCrLf
 
         XML &= "MenuSystemCode<Value>" & CStr(frmMain.MenuSystemCode) & "</Value>" & vbCrLf
-        XML &= "LastInputfile<Value>" & CStr(CommandFileName) & "</Value>" & vbCrLf
-        XML &= "LanguagesFile<Value>" & CStr(mLang.LanguagesFile) & "</Value>" & vbCrLf
+        XML &= "LastInputfile<Value>" & CommandFileName & "</Value>" & vbCrLf
+        XML &= "LanguagesFile<Value>" & mLang.LanguagesFile & "</Value>" & vbCrLf
         XML &= "LanguagesAuto<Value>" & CStr(mLang.LanguagesAuto) & "</Value>" & vbCrLf
         XML &= "HelpInterface<Value>" & CStr(ShowHelpInterface) & "</Value>" & vbCrLf
         XML &= "AutoCheckUpdates<Value>" & CStr(AutoCheckForUpdates) & "</Value>" & vbCrLf

@@ -14,12 +14,12 @@ Partial Module Guardian
         ValueSplit = Split(TextOf, "|")
         ' Mode comes from field 2 before the loop. Field 28 keeps its first character only when
         ' Mode is "1700" and is emptied otherwise.
-        Dim Mode As String = ValueSplit(2).ToString
+        Dim Mode As String = ValueSplit(2)
 
         ValueSplit = Split(TextOf, "|")
         For x = 0 To UBound(ValueSplit)
             Dim ValueChange As String
-            ValueChange = ValueSplit(x).ToString
+            ValueChange = ValueSplit(x)
             Select Case x
                 Case = 3
                     ValueChange = xOf

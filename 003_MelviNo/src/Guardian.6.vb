@@ -95,7 +95,7 @@ Partial Module Guardian
                                     Dim RectangleOf As New Rectangle(Math.Min(OldW, wOf), Math.Min(OldH, hOf), Math.Abs(OldW - wOf), Math.Abs(OldH - hOf))
                                     ' Field 6 becomes wOf minus field 3, never below 10. Example:
                                     ' field 3 of 100 with wOf 250 gives 150, and wOf 105 gives 10.
-                                    SubOf = CInt(wOf - OldW)
+                                    SubOf = wOf - OldW
 
                                     Select Case CInt(SubOf)
                                         Case Is < 10
@@ -106,7 +106,7 @@ Partial Module Guardian
                             Select Case CodeOf
                                 Case 0, 2
                                     Dim RectangleOf As New Rectangle(Math.Min(OldW, wOf), Math.Min(OldH, hOf), Math.Abs(OldW - wOf), Math.Abs(OldH - hOf))
-                                    SubOf = CInt(hOf - OldH)
+                                    SubOf = hOf - OldH
 
                                     Select Case CInt(SubOf)
                                         Case Is < 10
