@@ -61,10 +61,8 @@ Partial Module Guardian
         Return icoImage
     End Function
     Public Sub LoadAsImage(FileName As String)
-        Dim iReturn As Boolean
         On Error Resume Next
-        iReturn = File.Exists(FileName)
-        If iReturn = True Then
+        If File.Exists(FileName) = True Then
             OpenLibrary(FileName, False, True)
             Dim bmp As New Bitmap(FileName)
             Dim imgW As Integer = bmp.Width
@@ -89,8 +87,7 @@ Partial Module Guardian
                     ' The largest icon frame is written out as a PNG to a fixed temp file, and
                     ' FileName is pointed at it. Later steps then load the PNG and never the .ico.
                     Dim fT As String = Path.Combine(Path.GetTempPath, "XCDGFT.dat")
-                    Dim fExist As Boolean = File.Exists(fT)
-                    If fExist = True Then
+                    If File.Exists(fT) = True Then
                         File.Delete(fT)
                     End If
                     bmp.Save(fT, Drawing.Imaging.ImageFormat.Png)

@@ -11,12 +11,10 @@ Partial Module Guardian
         ' passed in.
         On Error Resume Next
         Dim GuidesArray() As String
-        Dim StringOr As String
-        StringOr = StringOf
         ' VB string comparison treats Nothing as equal to "", so both an empty and a Nothing
         ' record are returned here unchanged. Without this check, Split would give a one-element
         ' array and index 28 would be out of range.
-        If StringOr = "" Then
+        If StringOf = "" Then
             Return StringOf
         End If
 

@@ -9,9 +9,7 @@ Partial Module Guardian
         ' Return and hands back StringOf as last assigned.
         On Error Resume Next
         Dim o() As String
-        Dim TestNr As String
-        TestNr = StringOf
-        Select Case TestNr
+        Select Case StringOf
             ' An empty record is returned as is without being split. Any other text, even one with
             ' no "|" at all, goes on to the field lookup.
             Case ""

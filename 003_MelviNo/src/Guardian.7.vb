@@ -233,8 +233,7 @@ JumpNext:
         ' PAGE PASTE PAGE CONTENT
         '~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~
         StreamPath = Replace(StreamPath, "\\", "\")
-        Dim CheckPath As Boolean = File.Exists(StreamPath)
-        Select Case CheckPath
+        Select Case File.Exists(StreamPath)
             Case PathFileY
             Case Else
                 Exit Sub
@@ -414,8 +413,7 @@ JumpNext:
     Sub TempFileDelete()
         On Error Resume Next
         Const PathFileY As Boolean = True
-        Dim CheckPath As Boolean = File.Exists(ApplicationTempFile)
-        Select Case CheckPath
+        Select Case File.Exists(ApplicationTempFile)
             Case PathFileY
                 File.Delete(ApplicationTempFile)
             Case Else
