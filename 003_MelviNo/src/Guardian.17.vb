@@ -240,7 +240,7 @@ Partial Module Guardian
 
                 ChangesOf = True
 
-                Call UpdateChanges(20)
+                Call UpdateChanges(Require.ObjectModify)
 
         End Select
 

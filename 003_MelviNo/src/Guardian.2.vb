@@ -178,7 +178,7 @@ Partial Module Guardian
                 If CheckCode = True Then
 
                     ' UpdateOf False defers UpdateChanges to the single call after the loop.
-                    ObjectChange(SteadOf, 38, NewStringOfOptions, False)
+                    ObjectChange(SteadOf, ObjectProperty.Stack, NewStringOfOptions, False)
 
                 End If
 
@@ -259,7 +259,7 @@ Partial Module Guardian
         SelectedOf = ObjectBase.Count - 1
 
         'Update Changes
-        UpdateChanges(20)
+        UpdateChanges(Require.ObjectModify)
 
         'Draw Data
         frmMain.TmTech.Interval = 50
@@ -634,7 +634,7 @@ Partial Module Guardian
 
                     'form
                     FormControlsHandle(NewString, False)
-                    UpdateChanges(20)
+                    UpdateChanges(Require.ObjectModify)
 
                 End If
 
@@ -665,7 +665,7 @@ Partial Module Guardian
                         Select Case UpdateOf
 
                             Case True
-                                UpdateChanges(20)
+                                UpdateChanges(Require.ObjectModify)
 
                         End Select
 
@@ -731,7 +731,7 @@ Partial Module Guardian
                     Select Case UpdateOf
 
                         Case True
-                            UpdateChanges(20)
+                            UpdateChanges(Require.ObjectModify)
 
                     End Select
 

@@ -501,7 +501,7 @@ Partial Module Guardian
                     Case Else
 
                         ObjectBase.Add(StringOf)
-                        UpdateChanges(20)
+                        UpdateChanges(Require.ObjectModify)
 
                 End Select
 
@@ -597,7 +597,7 @@ Partial Module Guardian
         ThumbnailImageOf = "" : PreviewImageOf = "" : PreviewInsideOf = ""
 
         frmMain.OU10.Invalidate()
-        UpdateChanges(20)
+        UpdateChanges(Require.ObjectModify)
         ' ChangesOf is set last, so a fresh drawing always ends up marked unchanged, whatever
         ' UpdateChanges did before it.
         ChangesOf = False
@@ -621,7 +621,7 @@ Partial Module Guardian
         BackgroundH = 0
         CreateWorld(frmMain.pDRAW, True)
         ObjectBase.Clear()
-        UpdateChanges(20)
+        UpdateChanges(Require.ObjectModify)
 
     End Sub
 
@@ -648,7 +648,7 @@ Partial Module Guardian
                 ' selection is still cleared below.
                 ObjectBase.RemoveAt(SelectedOf)
                 SelectedOf = -1
-                UpdateChanges(20)
+                UpdateChanges(Require.ObjectModify)
 
             Case Else
 
@@ -695,7 +695,7 @@ Partial Module Guardian
                 ' Indices shift after removal, so the selection is cleared rather than left
                 ' pointing at a different shape.
                 SelectedOf = -1
-                UpdateChanges(20)
+                UpdateChanges(Require.ObjectModify)
 
         End Select
 
