@@ -157,7 +157,7 @@ Partial Public Class frmMain
         If IO.File.Exists(SettingsFile) = True Then
 
             ' Create Settings
-            Dim AL As String(), Vendor1 As String(), vendor2 As String(), ContentsString As String
+            Dim AL As String(), Data As String(), SubData As String(), ContentsString As String
 
             ' Read Settings
             Using fs As New IO.FileStream(SettingsFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read, 4096, IO.FileOptions.None)
@@ -186,18 +186,18 @@ Partial Public Class frmMain
                 ' Each
                 For i As Long = 0 To UBound(AL)
                     ' Each line is Key<Value>data</Value>. A line without "<Value>" sets nothing.
-                    Vendor1 = Split(AL(i), "</Value>")
-                    vendor2 = Split(Vendor1(0), "<Value>")
+                    Data = Split(AL(i), "</Value>")
+                    SubData = Split(Data(0), "<Value>")
 
                     ' Select
-                    Select Case LCase(vendor2(0))
+                    Select Case LCase(SubData(0))
                         Case LCase("LanguagesFile")
-                            Me.LanguagesFile = vendor2(1)
+                            Me.LanguagesFile = SubData(1)
                         Case LCase("LanguagesAuto")
                             ' The text is converted to Boolean, so it should read True or False.
-                            Me.LanguagesAuto = vendor2(1)
+                            Me.LanguagesAuto = SubData(1)
                         Case LCase("LastInputfile")
-                            Me.LastInputfile = vendor2(1)
+                            Me.LastInputfile = SubData(1)
                     End Select
                 Next i
             Else
@@ -409,7 +409,7 @@ Partial Public Class frmMain
             If (Contents <> "") Then
 
                 ' Create Settings
-                Dim AL As String(), Vendor1 As String()
+                Dim AL As String(), SubData As String()
 
                 ' Split
                 AL = Split(Contents, "</Value>")
@@ -418,13 +418,13 @@ Partial Public Class frmMain
                 For i As Long = 0 To UBound(AL)
                     ' Each piece is Key<Value>data. Keys match case-insensitively. The piece after
                     ' the last "</Value>" matches no key, so it is skipped.
-                    Vendor1 = Split(AL(i), "<Value>")
+                    SubData = Split(AL(i), "<Value>")
 
                     ' Select
-                    Select Case LCase(Vendor1(0))
+                    Select Case LCase(SubData(0))
                         Case LCase("Document")
                             ' Is xd4
-                            Select Case Vendor1(1)
+                            Select Case SubData(1)
                                 Case Me.DocumentType
                                     ' Document is valid
                                 Case Else
@@ -437,24 +437,24 @@ Partial Public Class frmMain
                             ' Version and date
                         Case LCase("CreatedBy")
                             ' Date created
-                            Select Case Vendor1(1)
+                            Select Case SubData(1)
                                 Case ""
                                     ' Required
                             End Select
                         Case LCase("ThumbnailImage")
                             ' Thumbnail Image
-                            Select Case Len(Vendor1(1))
+                            Select Case Len(SubData(1))
                                 Case Is > 2
                                     ' Set image
                             End Select
                         Case LCase("PreviewImage")
                             ' Preview Image
-                            Select Case Len(Vendor1(1))
+                            Select Case Len(SubData(1))
                                 ' A preview of two characters or fewer is ignored, and then the
                                 ' previous image stays shown.
                                 Case Is > 2
                                     ' Set image
-                                    Dim SetImage As Image = Me.ImageSetStream(Vendor1(1), 0, 0)
+                                    Dim SetImage As Image = Me.ImageSetStream(SubData(1), 0, 0)
                                     Dim NewBitmap As New Bitmap(SetImage)
                                     SetImage.Dispose()
                                     If ImageOf IsNot Nothing Then ImageOf.Dispose()
@@ -462,7 +462,7 @@ Partial Public Class frmMain
                             End Select
                         Case LCase("PreviewInside")
                             ' Thumbnail Image size
-                            Select Case Len(Vendor1(1))
+                            Select Case Len(SubData(1))
                                 Case Is > 2
 
                             End Select
@@ -496,7 +496,7 @@ Partial Public Class frmMain
     ''' </summary>
     Public Function ImageSetStream(ByVal StreamString As String, ByVal wOf As Integer, ByVal hOf As Integer, Optional ByVal TransparentOf As Boolean = False) As Image
 
-        On Error Goto ZD0129
+        On Error Goto EndOfFunction
 
         ' Image
         Dim imagebase As Byte() = System.Convert.FromBase64String(StreamString)
@@ -533,7 +533,7 @@ Partial Public Class frmMain
             GSI.Dispose()
             MS.Dispose()
         End Using
-ZD0129: ' End Function
+EndOfFunction: ' End Function
     End Function
 
 #End Region
@@ -702,13 +702,13 @@ ZD0129: ' End Function
                 ProjectFileName = OpenFileDialog1.FileName
 
                 ' File
-                Dim Vendor1 As String = OpenFileDialog1.FileName
+                Dim Extension As String = OpenFileDialog1.FileName
                 ' The extension is compared case-insensitively. Only "xd4" is opened, though
                 ' ProjectFileName is already set to the chosen file.
-                Vendor1 = Vendor1.Substring(Vendor1.LastIndexOf(".") + 1).ToLower
+                Extension = Extension.Substring(Extension.LastIndexOf(".") + 1).ToLower
 
                 ' Select File
-                Select Case Vendor1
+                Select Case Extension
 
                     Case "xd4"
                         ' Start it
@@ -742,9 +742,9 @@ ZD0129: ' End Function
         With Me
 
             ' File
-            Dim Aa3 As String() = Split(InputBase.Item(lstFiles.SelectedIndex), "-(FILEOF)-")
+            Dim NameAndPath As String() = Split(InputBase.Item(lstFiles.SelectedIndex), "-(FILEOF)-")
             ' The full path is the second piece, so the marker must never occur in a file name.
-            Me.OpenLibrary(Aa3(1))
+            Me.OpenLibrary(NameAndPath(1))
 
             ' Invalidate
             .PIMAGE.Invalidate()
@@ -785,10 +785,10 @@ ZD0129: ' End Function
 
         ' Loop through the ArrayList.
         For Each P As String In Me.InputBase
-            Dim Aa2 As String() = Split(P, "-(FILEOF)-")
+            Dim NameAndPath As String() = Split(P, "-(FILEOF)-")
 
             ' Add
-            Me.lstFiles.Items.Add(Aa2(0))
+            Me.lstFiles.Items.Add(NameAndPath(0))
         Next
 
     End Sub
@@ -885,11 +885,11 @@ ZD0129: ' End Function
                         Application.DoEvents()
 
                         ' File
-                        Dim Vendor1 As String = SaveFileDialog1.FileName
-                        Vendor1 = Vendor1.Substring(Vendor1.LastIndexOf(".") + 1).ToLower
+                        Dim Extension As String = SaveFileDialog1.FileName
+                        Extension = Extension.Substring(Extension.LastIndexOf(".") + 1).ToLower
 
                         ' Select File
-                        Select Case Vendor1
+                        Select Case Extension
                             ' File.Copy overwrites an existing target, which the dialog has
                             ' confirmed; the project is not copied onto itself, which would empty
                             ' it. After the copy, the viewer refers to the new file.
@@ -965,11 +965,11 @@ ZD0129: ' End Function
                 Application.DoEvents()
 
                 ' File
-                Dim Vendor1 As String = SaveFileDialog1.FileName
-                Vendor1 = Vendor1.Substring(Vendor1.LastIndexOf(".") + 1).ToLower
+                Dim Extension As String = SaveFileDialog1.FileName
+                Extension = Extension.Substring(Extension.LastIndexOf(".") + 1).ToLower
 
                 ' Select File
-                Select Case Vendor1
+                Select Case Extension
                     Case "exe"
                         ' Copy, overwriting a confirmed target, but not onto this file itself
                         If Not SameFile(SaveFile, .FileName) Then IO.File.Copy(SaveFile, .FileName, True)
@@ -994,8 +994,8 @@ ZD0129: ' End Function
         Filename = Replace(Filename, "\\", "\")
         If IO.File.Exists(Filename) = False Then Exit Sub
         ' Not True
-        Dim Vendor1 As Integer = MsgBox(Me.ST1090A, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "CalvaVex Studio Viewer...")
-        If Vendor1 <> vbYes Then Exit Sub
+        Dim AnswerOf As Integer = MsgBox(Me.ST1090A, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "CalvaVex Studio Viewer...")
+        If AnswerOf <> vbYes Then Exit Sub
         ' Else
         IO.File.Delete(Filename)
 
