@@ -19,16 +19,16 @@ Partial Public Class Fusion
         Try
 
             Dim a As Integer
-            Dim b As Integer
-            ' Split always returns at least one element, so c(0) exists. Fields 5 and 6 need at
+            Dim command As Integer
+            ' Split always returns at least one element, so part(0) exists. Fields 5 and 6 need at
             ' least seven fields. With fewer, the exception comes before StartFigure and the path
             ' is left unchanged.
-            Dim c As String() = Split(CommandOf, ",")
+            Dim part As String() = Split(CommandOf, ",")
             ' CInt converts the text with VB rules. Non-numeric text throws InvalidCastException,
             ' and a fraction such as "2.5" rounds to even, giving 2.
-            b = CInt(c(0))
-            Dim m As Integer = CInt(c(5))
-            Dim n As Integer = CInt(c(6))
+            command = CInt(part(0))
+            Dim m As Integer = CInt(part(5))
+            Dim n As Integer = CInt(part(6))
             ' m and n are only ever divisors of wOf or hOf. Clamping them to 2 keeps them nonzero
             ' and caps wOf / m and hOf / n at half the box. Points offset by them therefore never
             ' cross the centre. For example, wOf = 100 with m = 0 gives 50.
@@ -42,8 +42,8 @@ Partial Public Class Fusion
             ' 3.5 becomes 4). Parts that meet can therefore differ by one unit from the exact
             ' fractions. Only Case Else uses this rectangle as built here; other cases overwrite
             ' it.
-            Dim x As New Rectangle(CInt(xOf), CInt(yOf), CInt(wOf), CInt(hOf))
-            Select Case b
+            Dim rect As New Rectangle(CInt(xOf), CInt(yOf), CInt(wOf), CInt(hOf))
+            Select Case command
                 Case 1000
                     ' Two ellipses, each a third of the box, sit in the top-left and bottom-left
                     ' corners. The polyline passes through the centre twice and reaches out to
@@ -52,10 +52,10 @@ Partial Public Class Fusion
                     ' inside the lower ellipse.
                     Dim w As Single = wOf / 3.0F
                     Dim h As Single = hOf / 3.0F
-                    x = New Rectangle(CInt(xOf), CInt(yOf), CInt(w), CInt(h))
-                    PathOf.AddEllipse(x)
-                    x = New Rectangle(CInt(xOf), CInt(yOf + hOf - h), CInt(w), CInt(h))
-                    PathOf.AddEllipse(x)
+                    rect = New Rectangle(CInt(xOf), CInt(yOf), CInt(w), CInt(h))
+                    PathOf.AddEllipse(rect)
+                    rect = New Rectangle(CInt(xOf), CInt(yOf + hOf - h), CInt(w), CInt(h))
+                    PathOf.AddEllipse(rect)
                     Dim p(5) As Point
                     p(0) = New Point(CInt(xOf + wOf / 2.0F), CInt(yOf + hOf / 2.0F))
                     p(1) = New Point(CInt(xOf + w), CInt(yOf + hOf - h / 1.2))
@@ -259,8 +259,8 @@ Partial Public Class Fusion
                     p(0) = New Point(CInt(xOf + wOf - w), CInt(yOf + hOf - h + h / 3.0F))
                     p(1) = New Point(CInt(xOf + wOf - w), CInt(yOf))
                     PathOf.AddLines(p)
-                    x = New Rectangle(CInt(xOf + wOf - w - w1), CInt(yOf + hOf - h), CInt(w1), CInt(h2))
-                    PathOf.AddEllipse(x)
+                    rect = New Rectangle(CInt(xOf + wOf - w - w1), CInt(yOf + hOf - h), CInt(w1), CInt(h2))
+                    PathOf.AddEllipse(rect)
                 Case 1310
                     Dim w As Single = wOf / 4.0F
                     Dim w1 As Single = wOf / 2.0F
@@ -276,8 +276,8 @@ Partial Public Class Fusion
                     p(2) = New Point(CInt(xOf + wOf), CInt(yOf))
                     p(3) = New Point(CInt(xOf + wOf - w), CInt(yOf))
                     PathOf.AddClosedCurve(p)
-                    x = New Rectangle(CInt(xOf + wOf - w - w1), CInt(yOf + hOf - h), CInt(w1), CInt(h2))
-                    PathOf.AddEllipse(x)
+                    rect = New Rectangle(CInt(xOf + wOf - w - w1), CInt(yOf + hOf - h), CInt(w1), CInt(h2))
+                    PathOf.AddEllipse(rect)
                 Case 1320
                     ' Two stems, at a third of the width and at the right edge, joined by a beam a
                     ' fixed 2 units below yOf at any scale. Each ellipse is wOf / 3 wide, so the
@@ -296,10 +296,10 @@ Partial Public Class Fusion
                     p(4) = New Point(CInt(xOf + wOf), CInt(yOf + 2))
                     p(5) = New Point(CInt(xOf + w), CInt(yOf + 2))
                     PathOf.AddClosedCurve(p)
-                    x = New Rectangle(CInt(xOf), CInt(yOf + hOf - h), CInt(w1), CInt(h2))
-                    PathOf.AddEllipse(x)
-                    x = New Rectangle(CInt(xOf + wOf - w1), CInt(yOf + hOf - h), CInt(w1), CInt(h2))
-                    PathOf.AddEllipse(x)
+                    rect = New Rectangle(CInt(xOf), CInt(yOf + hOf - h), CInt(w1), CInt(h2))
+                    PathOf.AddEllipse(rect)
+                    rect = New Rectangle(CInt(xOf + wOf - w1), CInt(yOf + hOf - h), CInt(w1), CInt(h2))
+                    PathOf.AddEllipse(rect)
                 Case 1400
                     ' Leaf outline: p(0) is the stalk end at the bottom centre and p(4) is the tip
                     ' at the top-right corner. w1 sets how far the side points sit in from the
@@ -860,7 +860,7 @@ Partial Public Class Fusion
                     ' figure around the rounded box x.
                     PathOf.AddLine(xOf, yOf, xOf + wOf, yOf + hOf)
                     PathOf.AddLine(xOf, yOf + hOf, xOf + wOf, yOf)
-                    PathOf.AddRectangle(x)
+                    PathOf.AddRectangle(rect)
             End Select
             ' Closes the current figure back to its first point. For point lists that already end
             ' on their start point, this adds no visible segment.
