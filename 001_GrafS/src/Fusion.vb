@@ -171,28 +171,28 @@ Public Class Fusion
                     Case True
                         AR = Split(ReedOf, "<" & "!--")
                         AR = Split(AR(1), "--" & ">")
-                        Dim Comma As String = AR(0)
-                        Comma = Replace(Comma, Chr(34), "")
-                        Comma = Replace(Comma, vbTab, " ")
-                        Comma = Replace(Comma, vbNewLine, " ")
-                        Comma = Replace(Comma, "Generator:", "")
-                        Comma = Replace(Comma, "  ", " ")
+                        Dim CommentOf As String = AR(0)
+                        CommentOf = Replace(CommentOf, Chr(34), "")
+                        CommentOf = Replace(CommentOf, vbTab, " ")
+                        CommentOf = Replace(CommentOf, vbNewLine, " ")
+                        CommentOf = Replace(CommentOf, "Generator:", "")
+                        CommentOf = Replace(CommentOf, "  ", " ")
 
-                        Select Case Left(Comma, 1)
+                        Select Case Left(CommentOf, 1)
                             Case " "
-                                Comma = Right(Comma, Len(Comma) - 1)
+                                CommentOf = Right(CommentOf, Len(CommentOf) - 1)
                         End Select
 
-                        Select Case Right(Comma, 1)
+                        Select Case Right(CommentOf, 1)
                             Case " "
-                                Comma = Left(Comma, Len(Comma) - 1)
+                                CommentOf = Left(CommentOf, Len(CommentOf) - 1)
                         End Select
 
                         ' An empty comment leaves GeneratorOf unchanged.
-                        Select Case Comma
+                        Select Case CommentOf
                             Case ""
                             Case Else
-                                GeneratorOf = Comma
+                                GeneratorOf = CommentOf
                         End Select
                 End Select
         End Select
