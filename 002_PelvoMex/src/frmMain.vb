@@ -470,10 +470,9 @@ Partial Public Class frmMain
                 Next i
 
                 ' Info
-                Dim Filelist = My.Computer.FileSystem.GetFileInfo(FileName)
                 ' The title shows the file name and size, e.g. a 2048-byte file gives "name.xd4 (2
                 ' KB)".
-                Me.StructureSize = Me.ConvertBytes(Filelist.Length)
+                Me.StructureSize = Me.ConvertBytes(My.Computer.FileSystem.GetFileInfo(FileName).Length)
                 Dim GetName As String = IO.Path.GetFileName(FileName)
                 GetName = Strings.Left(GetName, Len(GetName) - 0)
                 Me.Text = GetName & " (" & Me.StructureSize & ")"
