@@ -1,5 +1,4 @@
 Imports System.Drawing
-Imports System.Windows.Forms
 Imports System.Drawing.Printing
 Imports System.Drawing.Imaging
 Imports System.Drawing.Drawing2D

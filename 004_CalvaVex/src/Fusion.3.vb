@@ -1,7 +1,6 @@
 Imports System.Drawing
 Imports System.Drawing.Imaging
 Imports System.Drawing.Drawing2D
-Imports System.Windows.Forms
 Imports System.Drawing.Text
 
 

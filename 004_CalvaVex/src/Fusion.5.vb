@@ -7,7 +7,6 @@ Imports System.Object
 Imports System.Math
 Imports System.Drawing.Drawing2D
 Imports System.Drawing
-Imports PrintCls
 Imports System.Timers
 
 Partial Public Class Fusion

@@ -4,8 +4,6 @@ Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
 Imports System.Drawing.Text
 Imports System.Runtime.InteropServices
-Imports CalvaVex.Draw
-Imports CalvaVex.Gfx
 Imports CalvaVex.Fusion
 #End Region
 
