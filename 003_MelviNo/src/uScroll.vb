@@ -184,9 +184,7 @@ L0:
                 ScrollLocation = ValueUS
                 ' If ScrollPointOf is 0, the division gives infinity or NaN and CInt throws. The
                 ' Catch then leaves the thumb where it was.
-                Dim ResultUS As Single = ScrollLocation / ScrollPointOf / 10
-
-                PSCR.Left = CInt(ResultUS)
+                PSCR.Left = CInt(ScrollLocation / ScrollPointOf / 10)
                 PSGR.Invalidate()
             Catch ex As Exception
             End Try

@@ -358,8 +358,7 @@ Finishing:
                 frmMain.TextString = StringOf
                 frmMain.StateOf = 1700
                 frmMain.TextAutoMeasure = True
-                Dim StringIdentity As String = GenerateIdentity()
-                frmMain.SetSettings(True, StringIdentity, frmMain.StateOf, 10, 10, 310, 30)
+                frmMain.SetSettings(True, GenerateIdentity(), frmMain.StateOf, 10, 10, 310, 30)
                 SelectedOf = ObjectBase.Count - 1
                 ObjectChange(SelectedOf, 28, StringOf, True)
                 ObjectChange(SelectedOf, 34, frmMain.TextAutoMeasure, True)
@@ -378,8 +377,7 @@ Finishing:
                         frmMain.TextString = StringOf
                         frmMain.StateOf = 1700
                         frmMain.TextAutoMeasure = True
-                        Dim StringIdentity As String = GenerateIdentity()
-                        frmMain.SetSettings(True, StringIdentity, frmMain.StateOf, 10, 10, 310, 30)
+                        frmMain.SetSettings(True, GenerateIdentity(), frmMain.StateOf, 10, 10, 310, 30)
                         SelectedOf = ObjectBase.Count - 1
                         frmMain.StateOf = 0
                         frmMain.GraphicsUpdate()
@@ -392,30 +390,26 @@ Finishing:
         On Error Resume Next
         Dim MonthNameOf As String = GetMonthName(Date.Now.Month)
         ' The day is not zero-padded, so the fifth reads 5, not 05.
-        Dim Composer As String = Date.Now.Day & " " & MonthNameOf & " " & Date.Now.Year & ""
-        AddOfDate(Composer)
+        AddOfDate(Date.Now.Day & " " & MonthNameOf & " " & Date.Now.Year & "")
     End Sub
 
     Private Sub SN02ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SN02ToolStripMenuItem.Click
         On Error Resume Next
         Dim MonthNameOf As String = GetMonthName(Date.Now.Month)
         ' The order is month name, day with a trailing period, then year.
-        Dim Composer As String = MonthNameOf & " " & Date.Now.Day & ". " & Date.Now.Year & ""
-        AddOfDate(Composer)
+        AddOfDate(MonthNameOf & " " & Date.Now.Day & ". " & Date.Now.Year & "")
     End Sub
 
     Private Sub SN03ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SN03ToolStripMenuItem.Click
         On Error Resume Next
         Dim MonthNameOf As String = GetMonthName(Date.Now.Month)
         ' The year comes first and the day is unpadded.
-        Dim Composer As String = Date.Now.Year & " " & MonthNameOf & " " & Date.Now.Day & ""
-        AddOfDate(Composer)
+        AddOfDate(Date.Now.Year & " " & MonthNameOf & " " & Date.Now.Day & "")
     End Sub
 
     Private Sub SN04ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SN04ToolStripMenuItem.Click
         On Error Resume Next
-        Dim Composer As String = mLang.I10240A
-        AddOfDate(Composer)
+        AddOfDate(mLang.I10240A)
     End Sub
 
     Private Sub SN05ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SN05ToolStripMenuItem.Click

@@ -163,12 +163,8 @@ Partial Public Class uStyle
 
     Private Sub PTEM_MouseDown(sender As Object, e As MouseEventArgs) Handles PTEM.MouseDown
         On Error Resume Next
-        Dim lng As MouseButtons
 
-
-        lng = e.Button
-
-        Select Case lng
+        Select Case e.Button
 
             Case Is = MouseButtons.Left
 

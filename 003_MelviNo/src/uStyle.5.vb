@@ -296,8 +296,7 @@ Partial Public Class uStyle
         End Select
         ' Field positions must match the indexes read above, because readers of this string split
         ' it by position.
-        Dim VariantCodes As String = DataA & "|" & DataB & "|" & DataC & "|" & DataD & "|" & DataE & "|" & DataF & "|" & DataG & "|" & DataH & "|" & DataI & "|" & DataJ & "|" & DataK & "|" & DataL & "|" & DataM & "|" & DataN & "|" & DataO & "|" & DataP & "|" & DataQ & "|" & DataR & "|" & DataS & "|" & DataT & "|" & DataU & "|" & DataV & "|" & DataW & "|" & DataX & "|" & DataY & "|" & DataZ & "|" & DataAA & "|" & DataAB & "|" & DataAC & "|" & DataAD & "|" & DataAE & "|" & DataAF & "|" & DataAG & "|" & DataAH & "|" & DataAI & "|" & DataAJ & "|" & DataAK & "|" & DataAL & "|" & DataAM & "|" & DataAN & "|" & DataAO & "|" & DataAP & "|" & DataAQ & "|" & DataAR & "|" & DataAS & "|" & DataAT & "|" & DataAU & "|" & DataAV & "|" & DataAW & "|" & DataAX & "|" & DataAY & "|" & DataAZ & "|" & DataBA & "|" & DataBB & "|" & DataBC & "|" & DataBD & "|" & DataBE & "|" & DataBF & "|" & DataBG & "|" & DataBH & "|" & DataBI & "|" & DataBJ & "|" & DataBK & "|" & DataBL & "|" & DataBM & "|" & DataBN & "|" & DataBO & "|" & DataBP & "|" & DataBQ & "|" & DataBR & "|" & DataBS
-        Return VariantCodes
+        Return DataA & "|" & DataB & "|" & DataC & "|" & DataD & "|" & DataE & "|" & DataF & "|" & DataG & "|" & DataH & "|" & DataI & "|" & DataJ & "|" & DataK & "|" & DataL & "|" & DataM & "|" & DataN & "|" & DataO & "|" & DataP & "|" & DataQ & "|" & DataR & "|" & DataS & "|" & DataT & "|" & DataU & "|" & DataV & "|" & DataW & "|" & DataX & "|" & DataY & "|" & DataZ & "|" & DataAA & "|" & DataAB & "|" & DataAC & "|" & DataAD & "|" & DataAE & "|" & DataAF & "|" & DataAG & "|" & DataAH & "|" & DataAI & "|" & DataAJ & "|" & DataAK & "|" & DataAL & "|" & DataAM & "|" & DataAN & "|" & DataAO & "|" & DataAP & "|" & DataAQ & "|" & DataAR & "|" & DataAS & "|" & DataAT & "|" & DataAU & "|" & DataAV & "|" & DataAW & "|" & DataAX & "|" & DataAY & "|" & DataAZ & "|" & DataBA & "|" & DataBB & "|" & DataBC & "|" & DataBD & "|" & DataBE & "|" & DataBF & "|" & DataBG & "|" & DataBH & "|" & DataBI & "|" & DataBJ & "|" & DataBK & "|" & DataBL & "|" & DataBM & "|" & DataBN & "|" & DataBO & "|" & DataBP & "|" & DataBQ & "|" & DataBR & "|" & DataBS
     End Function
     ''' <summary>
     ''' Part 1 always comes from the original, and parts 2 to 4 come from the source. Part 0 comes
@@ -316,8 +315,7 @@ Partial Public Class uStyle
             Case Else
                 ColorStyle = OpaqueCodes
         End Select
-        Dim SourceCodes As String = ColorStyle & "," & PenSizeCodes & "," & CorruptCodes.ElementAt(2) & "," & CorruptCodes.ElementAt(3) & "," & CorruptCodes.ElementAt(4)
-        Return SourceCodes
+        Return ColorStyle & "," & PenSizeCodes & "," & CorruptCodes.ElementAt(2) & "," & CorruptCodes.ElementAt(3) & "," & CorruptCodes.ElementAt(4)
     End Function
 
 
@@ -339,8 +337,7 @@ Partial Public Class uStyle
         ' This runs even with nothing selected, so the menu check marks and TextureCodeIndex
         ' change regardless.
         TextureCodeOf(0)
-        Dim SelIndex As Integer = Guardian.SelectedOf
-        If SelIndex = -1 Then Exit Sub
+        If Guardian.SelectedOf = -1 Then Exit Sub
         ' Fields 64 and 65 of the selected object are cleared to "0".
         Guardian.ObjectChange(Guardian.SelectedOf, 64, "0", True)
         Guardian.ObjectChange(Guardian.SelectedOf, 65, "0", True)
@@ -450,8 +447,7 @@ Partial Public Class uStyle
         End Select
         If VariantBase.Count = 0 Then Exit Sub
         If Guardian.ObjectBase.Count = 0 Then Exit Sub
-        Dim SelIndex As Integer = Guardian.SelectedOf
-        If SelIndex = -1 Then Exit Sub
+        If Guardian.SelectedOf = -1 Then Exit Sub
         Select Case CheckTextureTool()
             Case False
                 Exit Sub
@@ -526,15 +522,13 @@ Partial Public Class uStyle
         ' The temp file is removed first so that the insert below only ever reads the image saved
         ' now.
         Dim FileSTR As String = Path.Combine(Path.GetTempPath, "XCDGFT.dat")
-        Dim FileEX As Boolean = File.Exists(FileSTR)
         ' A True Boolean compares equal to -1 in VB, so this test passes when the file exists.
-        If FileEX = -1 Then
+        If File.Exists(FileSTR) = -1 Then
             File.Delete(FileSTR)
         End If
 
         CoreImage.Save(FileSTR)
-        Dim FileXD As Boolean = File.Exists(FileSTR)
-        If FileXD = -1 Then
+        If File.Exists(FileSTR) = -1 Then
             ' The texture is inserted only if the save produced the file.
             frmMain.TextureInsert(FileSTR, False, 1)
         End If
