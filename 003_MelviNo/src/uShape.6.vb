@@ -191,7 +191,7 @@ Partial Public Class uShape
                     Case "", "Error" : Return ""
                 End Select
                 Dim RecordSplit() As String = Split(RecordOf, "|")
-                RecordSplit(10) = CStr(frmMain.RoutineCommand(FigureOf))
+                RecordSplit(10) = frmMain.RoutineCommand(FigureOf)
                 RecordSplit(12) = "0"
                 RecordSplit(13) = "0"
                 StructureOf = CStr(LayoutLocationChange(Join(RecordSplit, "|"), wMax - wOf, hMax - hOf, wOf * 2, hOf * 2))
