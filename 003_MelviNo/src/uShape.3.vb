@@ -3,7 +3,7 @@ Partial Public Class uShape
 
 #Region "Handles"
     Private Sub PTEM_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PTEM.MouseDown
-        Dim CollectionText() As String, ItemIndex As Boolean = True
+        Dim CollectionText() As String, BooleanValue As Boolean = True
         On Error Resume Next
         Select Case e.Button
             Case MouseButtons.Left
@@ -44,7 +44,7 @@ Partial Public Class uShape
                     ComposingIndex = BodyIndex + 1
                     ItemClick(ComposingIndex, mLang.I10240A)
                     Select Case SP01ToolStripMenuItem.Checked
-                        Case ItemIndex
+                        Case BooleanValue
                             Select Case ComposingIndex
                                 Case 1
                                     frmMain.ArrowCursorsState()
@@ -127,7 +127,7 @@ nextOf:
         sender.Focus()
     End Sub
     Private Sub PTEM_Paint(ByVal sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles PTEM.Paint
-        Dim CollectionText() As String, MaxRowIndex As Boolean = True
+        Dim CollectionText() As String, BooleanValue As Boolean = True
         On Error Resume Next
         e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
         ' Columns per row. Only whole cells count, so width 203 with body 40 gives 5,
@@ -149,7 +149,7 @@ nextOf:
                     RowOf = 0
             End Select
             Select Case SP01ToolStripMenuItem.Checked
-                Case MaxRowIndex
+                Case BooleanValue
                     ' When the menu item is checked, the first two items get their own index as
                     ' the last argument. Every other case gets -1.
                     Select Case Counter

@@ -126,7 +126,7 @@ OnOutpaint:
         End If
         ' SelectedOf is put back from this copy at Restoring, on both the restyle path and the
         ' skipped-type path.
-        Dim enumValue As Integer = SelectedOf
+        Dim KeepIndex As Integer = SelectedOf
         Compose = Split(ObjectBase.Item(SelectedOf), "|")
         Select Case Compose(2)
             ' Shapes of types 700, 8000, 9000 and 9001 are never restyled. The jump also skips
@@ -168,7 +168,7 @@ OnOutpaint:
         frmMain.TmTech.Interval = 50
         frmMain.TmTech.Enabled = True
 Restoring:
-        SelectedOf = enumValue
+        SelectedOf = KeepIndex
 Finishing:
         ChangesOf = True
         frmMain.PIMG.Invalidate()
@@ -184,61 +184,61 @@ Finishing:
         If ObjectBase.Count = 0 Then Exit Sub
         Dim Code As String
         Dim Compose As String()
-        Dim ItmArgm As String
+        Dim FieldNumber As String
         Select Case SelectedOf
             Case -1
                 Exit Sub
             Case Else
                 Code = ""
-                ItmArgm = "0"
+                FieldNumber = "0"
                 Compose = Split(ObjectBase.Item(SelectedOf), "|")
                 ' Fields 0 to 7 are skipped. Every later field becomes one line; for example,
                 ' field 9 holding 5 gives Dim A09 As String = "5".
                 For EnumOf As Integer = 0 To UBound(Compose)
-                    ItmArgm = EnumOf
+                    FieldNumber = EnumOf
                     ' Single-digit indexes are padded so the names run A08, A09, A10.
-                    If Len(ItmArgm) = 1 Then ItmArgm = "0" & EnumOf
+                    If Len(FieldNumber) = 1 Then FieldNumber = "0" & EnumOf
                     Dim Composite As String = Compose(EnumOf)
                     Select Case EnumOf
                         Case 0, 1, 2, 3, 4, 5, 6, 7 'Step
                             Continue For
                         Case 10
-                            Dim Sub2Composed As String() = Split(Composite, ",")
+                            Dim FigureCodes As String() = Split(Composite, ",")
                             ' Element 0 of field 10 becomes the ShapeOf prefix and element 2
                             ' becomes a fixed 4. Elements past index 8 are dropped, giving ShapeOf
                             ' & ",e1,4,e3,e4,e5,e6,e7,e8".
-                            Code = Code & "Dim A" & ItmArgm & " As String = ShapeOf & " & Chr(34) & "," & Sub2Composed(1) & "," & 4 & "," & Sub2Composed(3) & "," & Sub2Composed(4) & "," & Sub2Composed(5) & "," & Sub2Composed(6) & "," & Sub2Composed(7) & "," & Sub2Composed(8) & Chr(34) & vbCrLf
+                            Code = Code & "Dim A" & FieldNumber & " As String = ShapeOf & " & Chr(34) & "," & FigureCodes(1) & "," & 4 & "," & FigureCodes(3) & "," & FigureCodes(4) & "," & FigureCodes(5) & "," & FigureCodes(6) & "," & FigureCodes(7) & "," & FigureCodes(8) & Chr(34) & vbCrLf
                             Continue For
                         ' Fields 11, 20, 25, 27, 28, 29 and 34 are written with fixed values
                         ' whatever the shape holds. Field 27 becomes the unquoted expression hOf -
                         ' 2.
                         Case 11
-                            Code = Code & "Dim A" & ItmArgm & " As String = " & Chr(34) & "180" & Chr(34) & vbCrLf
+                            Code = Code & "Dim A" & FieldNumber & " As String = " & Chr(34) & "180" & Chr(34) & vbCrLf
                             Continue For
                         Case 20
-                            Code = Code & "Dim A" & ItmArgm & " As String = " & Chr(34) & "3" & Chr(34) & vbCrLf
+                            Code = Code & "Dim A" & FieldNumber & " As String = " & Chr(34) & "3" & Chr(34) & vbCrLf
                             Continue For
                         Case 25
-                            Code = Code & "Dim A" & ItmArgm & " As String = " & Chr(34) & "Arial" & Chr(34) & vbCrLf
+                            Code = Code & "Dim A" & FieldNumber & " As String = " & Chr(34) & "Arial" & Chr(34) & vbCrLf
                             Continue For
                         Case 27
-                            Code = Code & "Dim A" & ItmArgm & " As String = hOf - 2" & vbCrLf
+                            Code = Code & "Dim A" & FieldNumber & " As String = hOf - 2" & vbCrLf
                             Continue For
                         Case 28
-                            Code = Code & "Dim A" & ItmArgm & " As String = " & Chr(34) & "A" & Chr(34) & vbCrLf
+                            Code = Code & "Dim A" & FieldNumber & " As String = " & Chr(34) & "A" & Chr(34) & vbCrLf
                             Continue For
                         Case 29
-                            Code = Code & "Dim A" & ItmArgm & " As String = " & Chr(34) & "3" & Chr(34) & vbCrLf
+                            Code = Code & "Dim A" & FieldNumber & " As String = " & Chr(34) & "3" & Chr(34) & vbCrLf
                             Continue For
                         Case 34
-                            Code = Code & "Dim A" & ItmArgm & " As String = " & Chr(34) & "True" & Chr(34) & vbCrLf
+                            Code = Code & "Dim A" & FieldNumber & " As String = " & Chr(34) & "True" & Chr(34) & vbCrLf
                             Continue For
                         ' Case 26 has no body, so field 26 falls through to the generic line with
                         ' its stored value.
                         Case 26
                         Case Else
                     End Select
-                    Code = Code & "Dim A" & ItmArgm & " As String = " & Chr(34) & Composite & Chr(34) & vbCrLf
+                    Code = Code & "Dim A" & FieldNumber & " As String = " & Chr(34) & Composite & Chr(34) & vbCrLf
                 Next
         End Select
         ' The clipboard is only replaced here. With an empty ObjectBase or no selection it is left
