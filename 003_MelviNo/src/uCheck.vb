@@ -53,16 +53,16 @@ Public Class uCheck
 
         ' Ring spans 0..11 px. The dot is inset 2 px, giving a 7 px disc. The caption starts at x
         ' 13, just past the ring.
-        Dim Usize As Integer = 11
+        Dim RingSize As Integer = 11
 
         ' The ring is 40 darker per channel than frmMain.LineColor, so 120,130,140 becomes
         ' 80,90,100. If any channel is below 40, FromArgb raises and the ring is not drawn.
         Dim LineColor As System.Drawing.Pen = New System.Drawing.Pen(System.Drawing.Color.FromArgb(CInt(frmMain.LineColor.Color.R) - 40, CInt(frmMain.LineColor.Color.G) - 40, CInt(frmMain.LineColor.Color.B) - 40))
         Dim CheckHi As System.Drawing.Pen = New System.Drawing.Pen(System.Drawing.Color.FromArgb(51, 51, 51))
-        e.Graphics.DrawEllipse(LineColor, 0, 0, Usize, Usize)
+        e.Graphics.DrawEllipse(LineColor, 0, 0, RingSize, RingSize)
         Select Case Checked
             Case True
-                e.Graphics.FillEllipse(CheckHi.Brush, 2, 2, Usize - 4, Usize - 4)
+                e.Graphics.FillEllipse(CheckHi.Brush, 2, 2, RingSize - 4, RingSize - 4)
         End Select
         ' 0 is left, 1 centre, 2 right. Any other code keeps the flags from the previous paint.
         Select Case AlignStyleOf

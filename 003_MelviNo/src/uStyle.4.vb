@@ -303,7 +303,7 @@ Partial Public Class uStyle
         ' Any failing line is skipped and the next one runs, so a bad file or index never reaches
         ' the caller as an error.
         On Error Resume Next
-        Dim VariantFilesss As String, HelpBodyIndex As Integer
+        Dim StylePath As String, HelpBodyIndex As Integer
 
         ' The current selection is kept in HelpBodyIndex and cleared to -1, which the other
         ' handlers treat as nothing selected.
@@ -417,13 +417,13 @@ Partial Public Class uStyle
 
         ' A short name is resolved under Plug-ins\Effects in the startup folder. With LongFileName
         ' True, StyleFile is already a full path and is used as it stands.
-        VariantFilesss = Application.StartupPath & "\Plug-ins\Effects\" & StyleFile
-        If LongFileName = True Then VariantFilesss = StyleFile
+        StylePath = Application.StartupPath & "\Plug-ins\Effects\" & StyleFile
+        If LongFileName = True Then StylePath = StyleFile
 
         ' On a missing file VariantFile and the loaded list stay as they were, and BodyIndex stays
         ' at -1.
-        If File.Exists(VariantFilesss) = False Then Exit Sub
-        VariantFile = VariantFilesss
+        If File.Exists(StylePath) = False Then Exit Sub
+        VariantFile = StylePath
         VariantOpen(VariantFile)
 
         ' BodyWidth is 28 in the compact view and 40 in the style view, as StyleView sets it. Any
@@ -613,7 +613,7 @@ Partial Public Class uStyle
     ''' BackcolorUpdate. An empty list or IndexOf -1 (no selection) changes nothing.
     ''' </summary>
     Private Sub VariantColor(IndexOf As Integer)
-        Dim VariantPath() As String
+        Dim VariantFields() As String
         Dim VariantPens As Pen
         On Error Resume Next
         If VariantBase.Count = 0 Then Exit Sub
@@ -623,8 +623,8 @@ Partial Public Class uStyle
 
         ' Each record is a "|"-separated string, and field 45 holds the colour. A record with
         ' fewer than 46 fields raises an error that On Error Resume Next skips past.
-        VariantPath = Split(CStr(VariantBase(IndexOf + 1)), "|")
-        VariantPens = New Pen(ToColor(VariantPath(45)).Color, ToColor(VariantPath(45)).Width)
+        VariantFields = Split(CStr(VariantBase(IndexOf + 1)), "|")
+        VariantPens = New Pen(ToColor(VariantFields(45)).Color, ToColor(VariantFields(45)).Width)
         ' The colour is rebuilt fully opaque with the default pen width of 1, so the width read
         ' from field 45 is dropped. For example, ARGB (128, 200, 50, 10) becomes (255, 200, 50,
         ' 10).

@@ -11,7 +11,7 @@ Partial Public Class uStyle
         ' always keeps 71 fields.
         On Error Resume Next
         Dim OriginalCodes As String() = Split(OriginalOf, "|")
-        Dim CorruptCodes As String() = Split(SourceOf, "|")
+        Dim SourceCodes As String() = Split(SourceOf, "|")
         Dim DCodes As String()
         Dim DataA As String = OriginalCodes.ElementAt(0)
         Dim DataB As String = OriginalCodes.ElementAt(1)
@@ -31,7 +31,7 @@ Partial Public Class uStyle
         Dim DataP As String = OriginalCodes.ElementAt(15)
         Dim DataQ As String = OriginalCodes.ElementAt(16)
         Dim DataR As String = OriginalCodes.ElementAt(17)
-        Dim DataS As String = CorruptCodes.ElementAt(18)
+        Dim DataS As String = SourceCodes.ElementAt(18)
         Dim DataT As String = OriginalCodes.ElementAt(19)
         Dim DataU As String = OriginalCodes.ElementAt(20)
         Dim DataV As String = OriginalCodes.ElementAt(21)
@@ -58,24 +58,24 @@ Partial Public Class uStyle
         Dim DataAQ As String = OriginalCodes.ElementAt(42)
         Dim DataAR As String = OriginalCodes.ElementAt(43)
         Dim DataAS As String = OriginalCodes.ElementAt(44)
-        Dim DataAT As String = CorruptCodes.ElementAt(45)
-        Dim DataAU As String = CorruptCodes.ElementAt(46)
-        Dim DataAV As String = CorruptCodes.ElementAt(47)
-        Dim DataAW As String = CorruptCodes.ElementAt(48)
-        Dim DataAX As String = CorruptCodes.ElementAt(49)
-        Dim DataAY As String = CorruptCodes.ElementAt(50)
-        Dim DataAZ As String = CorruptCodes.ElementAt(51)
-        Dim DataBA As String = CorruptCodes.ElementAt(52)
-        Dim DataBB As String = CorruptCodes.ElementAt(53)
-        Dim DataBC As String = CorruptCodes.ElementAt(54)
-        Dim DataBD As String = CorruptCodes.ElementAt(55)
-        Dim DataBE As String = CorruptCodes.ElementAt(56)
-        Dim DataBF As String = CorruptCodes.ElementAt(57)
-        Dim DataBG As String = CorruptCodes.ElementAt(58)
-        Dim DataBH As String = CorruptCodes.ElementAt(59)
-        Dim DataBI As String = CorruptCodes.ElementAt(60)
+        Dim DataAT As String = SourceCodes.ElementAt(45)
+        Dim DataAU As String = SourceCodes.ElementAt(46)
+        Dim DataAV As String = SourceCodes.ElementAt(47)
+        Dim DataAW As String = SourceCodes.ElementAt(48)
+        Dim DataAX As String = SourceCodes.ElementAt(49)
+        Dim DataAY As String = SourceCodes.ElementAt(50)
+        Dim DataAZ As String = SourceCodes.ElementAt(51)
+        Dim DataBA As String = SourceCodes.ElementAt(52)
+        Dim DataBB As String = SourceCodes.ElementAt(53)
+        Dim DataBC As String = SourceCodes.ElementAt(54)
+        Dim DataBD As String = SourceCodes.ElementAt(55)
+        Dim DataBE As String = SourceCodes.ElementAt(56)
+        Dim DataBF As String = SourceCodes.ElementAt(57)
+        Dim DataBG As String = SourceCodes.ElementAt(58)
+        Dim DataBH As String = SourceCodes.ElementAt(59)
+        Dim DataBI As String = SourceCodes.ElementAt(60)
         Dim DataBJ As String = OriginalCodes.ElementAt(61)
-        Dim DataBK As String = CorruptCodes.ElementAt(62)
+        Dim DataBK As String = SourceCodes.ElementAt(62)
         Dim DataBL As String = OriginalCodes.ElementAt(63)
         Dim DataBM As String = OriginalCodes.ElementAt(64)
         Dim DataBN As String = OriginalCodes.ElementAt(65)
@@ -100,7 +100,7 @@ Partial Public Class uStyle
                     ' example, original "1,3,0,0,0" with source "1,8,10,20,30" gives
                     ' "1,3,10,20,30". Only five parts are kept, and any extra parts are dropped.
                     Dim CodeAB As String = DCodes.ElementAt(0) & "," & DCodes.ElementAt(1)
-                    DCodes = Split(CorruptCodes.ElementAt(CountIndex), ",")
+                    DCodes = Split(SourceCodes.ElementAt(CountIndex), ",")
                     Dim CodeA As String = CodeAB & "," & DCodes.ElementAt(2) & "," & DCodes.ElementAt(3) & "," & DCodes.ElementAt(4)
                     Select Case CountIndex
                         Case 45
@@ -140,7 +140,7 @@ Partial Public Class uStyle
                 ' rebuilt value has exactly 18 parts.
                 DCodes = Split(OriginalCodes.ElementAt(18), ",")
                 Dim StyleA As String = DCodes.ElementAt(13)
-                DCodes = Split(CorruptCodes.ElementAt(18), ",")
+                DCodes = Split(SourceCodes.ElementAt(18), ",")
                 Dim CodeS As String = DCodes.ElementAt(0) & "," & DCodes.ElementAt(1) & "," & DCodes.ElementAt(2) & "," & DCodes.ElementAt(3) & "," & DCodes.ElementAt(4) & "," & DCodes.ElementAt(5) & "," & DCodes.ElementAt(6) & "," & DCodes.ElementAt(7) & "," & DCodes.ElementAt(8) & "," & DCodes.ElementAt(9) & "," & DCodes.ElementAt(10) & "," & DCodes.ElementAt(11) & "," & DCodes.ElementAt(12) & "," & StyleA & "," & DCodes.ElementAt(14) & "," & DCodes.ElementAt(15) & "," & DCodes.ElementAt(16) & "," & DCodes.ElementAt(17)
                 ' When field 2 of the original is "700", part 8 of field 18 is forced to 2 and
                 ' part 3 of field 40 is forced to 1. CodeS must be built before DCodes is reused
@@ -162,7 +162,7 @@ Partial Public Class uStyle
                             End If
                             DCodes = Split(OriginalCodes.ElementAt(CountIndex), ",")
                             Dim CodeH As String = DCodes.ElementAt(0)
-                            DCodes = Split(CorruptCodes.ElementAt(CountIndex), ",")
+                            DCodes = Split(SourceCodes.ElementAt(CountIndex), ",")
                             Dim CodeA As String = CodeH & "," & DCodes.ElementAt(1) & "," & DCodes.ElementAt(2) & "," & DCodes.ElementAt(3) & "," & DCodes.ElementAt(4)
                             Select Case CountIndex
                                 Case 45
@@ -308,14 +308,14 @@ Partial Public Class uStyle
         Dim OriginalCodes As String() = Split(OriginalString, ",")
         Dim OpaqueCodes As String = OriginalCodes.ElementAt(0)
         Dim PenSizeCodes As String = OriginalCodes.ElementAt(1)
-        Dim CorruptCodes As String() = Split(SourceString, ",")
-        Dim ColorStyle As String = CorruptCodes.ElementAt(0)
+        Dim SourceCodes As String() = Split(SourceString, ",")
+        Dim ColorStyle As String = SourceCodes.ElementAt(0)
         Select Case OpaqueCodes
             Case "1"
             Case Else
                 ColorStyle = OpaqueCodes
         End Select
-        Return ColorStyle & "," & PenSizeCodes & "," & CorruptCodes.ElementAt(2) & "," & CorruptCodes.ElementAt(3) & "," & CorruptCodes.ElementAt(4)
+        Return ColorStyle & "," & PenSizeCodes & "," & SourceCodes.ElementAt(2) & "," & SourceCodes.ElementAt(3) & "," & SourceCodes.ElementAt(4)
     End Function
 
 
@@ -413,28 +413,28 @@ Partial Public Class uStyle
     ''' </summary>
     Private Function CheckTextureTool()
         On Error Resume Next
-        Dim BoolFETI As Boolean = False
+        Dim TextureChecked As Boolean = False
         Select Case CircleTextureToolStripMenuItem.Checked
             Case True
-                BoolFETI = True
+                TextureChecked = True
         End Select
         Select Case SquareTextureToolStripMenuItem.Checked
             Case True
-                BoolFETI = True
+                TextureChecked = True
         End Select
         Select Case StripeTextureToolStripMenuItem.Checked
             Case True
-                BoolFETI = True
+                TextureChecked = True
         End Select
         Select Case HeartTextureToolStripMenuItem.Checked
             Case True
-                BoolFETI = True
+                TextureChecked = True
         End Select
         Select Case StarTextureToolStripMenuItem.Checked
             Case True
-                BoolFETI = True
+                TextureChecked = True
         End Select
-        Return BoolFETI
+        Return TextureChecked
     End Function
     
 
@@ -508,11 +508,11 @@ Partial Public Class uStyle
         Guardian.TextureCodeIndex = 999
 
         Dim StreamIn As New Bitmap(DilOpen.FileName)
-        Dim CoEff As New Bitmap32(StreamIn)
-        CoEff.AdjustBrightness(-1)
+        Dim ImageAdjust As New Bitmap32(StreamIn)
+        ImageAdjust.AdjustBrightness(-1)
         ' The colour components are scaled into the 0 to 1 range. For example, R = 128 gives about
         ' 0.502.
-        CoEff.AdjustColors(Guardian.TextureObjectColor.Color.R / 255, Guardian.TextureObjectColor.Color.G / 255, Guardian.TextureObjectColor.Color.B / 255)
+        ImageAdjust.AdjustColors(Guardian.TextureObjectColor.Color.R / 255, Guardian.TextureObjectColor.Color.G / 255, Guardian.TextureObjectColor.Color.B / 255)
 
         ' The canvas is 200 pixels larger than the object in each direction. For example, 300x150
         ' gives 500x350.
