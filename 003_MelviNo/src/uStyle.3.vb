@@ -175,16 +175,16 @@ Partial Public Class uStyle
         VariantIndex = BodyIndex
         ' With no comma in CheckString, it is set to the selected object's name, so the selection
         ' pass below still matches that object.
-        If Guardian.CheckString.Contains(",") = False Then PIECE = Split(Guardian.ObjectBase(Guardian.SelectedOf), "|") : Guardian.CheckString = PIECE(0)
+        If Guardian.CheckString.Contains(",") = False Then PIECE = Split(Guardian.ObjectBase(Guardian.SelectedOf), "|") : Guardian.CheckString = PIECE(Guardian.ObjectProperty.Key)
         PIECE = Split(Guardian.ObjectBase(Guardian.SelectedOf), "|")
         ' Field 38 lists linked names. Matching uses Contains, so any name that is a substring of
         ' the list also matches.
-        Dim ItemClicked As String = PIECE(38)
+        Dim ItemClicked As String = PIECE(Guardian.ObjectProperty.Stack)
         For i As Integer = 0 To Guardian.ObjectBase.Count - 1
             PIECE = Split(Guardian.ObjectBase(i), "|")
             Dim CoordOf As String = PIECE(6)
             Dim FillOf As String = PIECE(7)
-            Dim [NameOf] As String = PIECE(0)
+            Dim [NameOf] As String = PIECE(Guardian.ObjectProperty.Key)
             ' With the menu option checked, every object named in the selected object's link list
             ' gets the preset as well.
             Select Case ColorAllLinksToolStripMenuItem.Checked : Case True
@@ -194,7 +194,7 @@ Partial Public Class uStyle
                             Dim IsChatter As String = PIECE(68)
                             Select Case IsChatter : Case "0"
                             End Select
-                            Dim CombineOf As String = PIECE(2)
+                            Dim CombineOf As String = PIECE(Guardian.IndexOf.CodeOf)
                             Select Case CombineOf
                                 ' These kinds only get VariantObject. Kind 8000 is an image and is
                                 ' recoloured with the preset's field 45 colour.
@@ -218,7 +218,7 @@ Partial Public Class uStyle
                     Dim IsChatter As String = PIECE(68)
                     Select Case IsChatter : Case "0"
                     End Select
-                    Dim CombineOf As String = PIECE(2)
+                    Dim CombineOf As String = PIECE(Guardian.IndexOf.CodeOf)
                     Select Case CombineOf
                         Case "1100", "1110", "1120", "1130", "1140", "1150", "1700", "9000"
                         Case "8000"
@@ -280,17 +280,17 @@ Partial Public Class uStyle
         Dim ImageBelow As String
         Select Case IndexOf : Case Is <> -1
                 PIECE = Split(Guardian.ObjectBase(IndexOf), "|")
-                Select Case PIECE(2)
+                Select Case PIECE(Guardian.IndexOf.CodeOf)
                     Case "8000"
                         ' Image data shorter than two characters is treated as missing, and the
                         ' object is left alone.
-                        Select Case Len(PIECE(70))
+                        Select Case Len(PIECE(Guardian.Anchor.Image))
                             Case Is < 2 : Exit Sub
                         End Select
-                        [NameOf] = PIECE(0)
+                        [NameOf] = PIECE(Guardian.ObjectProperty.Key)
                         ' ImageSetStream returns a new Bitmap, so it is used directly and disposed below.
-                        ImageOf = Guardian.ImageSetStream(PIECE(70), 0, 0, False)
-                        Select Case AlterSize : Case Is = True : ImageOf.Dispose() : ImageOf = Guardian.ImageSetStream(PIECE(70), PIECE(6), PIECE(7), False)
+                        ImageOf = Guardian.ImageSetStream(PIECE(Guardian.Anchor.Image), 0, 0, False)
+                        Select Case AlterSize : Case Is = True : ImageOf.Dispose() : ImageOf = Guardian.ImageSetStream(PIECE(Guardian.Anchor.Image), PIECE(Guardian.IndexOf.WidthX), PIECE(Guardian.IndexOf.WidthY), False)
                         End Select
                         Bitmap32 = New Cratic.Technology.Bitmap32(ImageOf)
                         Bitmap32.AdjustBrightness(-1)

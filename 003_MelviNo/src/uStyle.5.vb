@@ -468,9 +468,9 @@ Partial Public Class uStyle
         Dim DCodes As String() = Split(Guardian.ObjectBase(SelIndex), "|")
         ' Fields 6 and 7 of the object record are its width and height, and field 2 is its type
         ' code.
-        Dim ObW As Integer = DCodes.ElementAt(6)
-        Dim ObH As Integer = DCodes.ElementAt(7)
-        Dim ObCode As String = DCodes.ElementAt(2)
+        Dim ObW As Integer = DCodes.ElementAt(Guardian.IndexOf.WidthX)
+        Dim ObH As Integer = DCodes.ElementAt(Guardian.IndexOf.WidthY)
+        Dim ObCode As String = DCodes.ElementAt(Guardian.IndexOf.CodeOf)
         ' Objects with these type codes never get an image texture.
         Select Case ObCode
             Case "1100"
