@@ -416,13 +416,13 @@ Partial Public Class frmImage
 
         ' Fields are separated by "|". Field 70 is used first and field 65 is the fallback. When
         ' both are "0" the image is left unchanged.
-        Dim frmObjectBase() As String = Split(Guardian.ObjectBase(Guardian.SelectedOf), "|")
-        Dim ObjectStyle As String = frmObjectBase(6)
-        Dim UncategorizedCode As String = frmObjectBase(7)
-        Dim StreamCode As String = frmObjectBase(70)
+        Dim ObjectFields() As String = Split(Guardian.ObjectBase(Guardian.SelectedOf), "|")
+        Dim ObjectWidth As String = ObjectFields(6)
+        Dim ObjectHeight As String = ObjectFields(7)
+        Dim StreamCode As String = ObjectFields(70)
         Select Case StreamCode
             Case "0"
-                StreamCode = frmObjectBase(65)
+                StreamCode = ObjectFields(65)
 
                 Select Case StreamCode
                     Case "0"

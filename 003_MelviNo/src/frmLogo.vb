@@ -131,52 +131,52 @@ Public Class frmLogo
 
     Private Sub bFont_Click(sender As System.Object, e As System.EventArgs) Handles bFont.Click
         On Error Resume Next
-        Dim OldFonx As New Font(LogoTextName, LogoTextSize, LogoTextStyle, GraphicsUnit.Point)
-        Dim ColorWhiteColor As New Pen(Color.FromArgb(11, 11, 11))
-        ColorWhiteColor.Color = LogoTextColor.Color
-        Dim QQ As New FontDialog
-        QQ.MinSize = 6
-        QQ.MaxSize = 800
-        QQ.AllowVectorFonts = True
-        QQ.AllowVerticalFonts = False
-        QQ.Color = LogoTextColor.Color
-        QQ.Font = OldFonx
-        QQ.ShowColor = True
-        QQ.ShowApply = True
-        QQ.ShowEffects = True
-        QQ.ShowHelp = False
-        If QQ.ShowDialog <> System.Windows.Forms.DialogResult.OK Then
+        Dim OldFont As New Font(LogoTextName, LogoTextSize, LogoTextStyle, GraphicsUnit.Point)
+        Dim OldColor As New Pen(Color.FromArgb(11, 11, 11))
+        OldColor.Color = LogoTextColor.Color
+        Dim FontChooser As New FontDialog
+        FontChooser.MinSize = 6
+        FontChooser.MaxSize = 800
+        FontChooser.AllowVectorFonts = True
+        FontChooser.AllowVerticalFonts = False
+        FontChooser.Color = LogoTextColor.Color
+        FontChooser.Font = OldFont
+        FontChooser.ShowColor = True
+        FontChooser.ShowApply = True
+        FontChooser.ShowEffects = True
+        FontChooser.ShowHelp = False
+        If FontChooser.ShowDialog <> System.Windows.Forms.DialogResult.OK Then
             ' Do nothing.
         Else
-            LogoTextName = QQ.Font.Name
-            LogoTextSize = QQ.Font.Size
-            LogoTextStyle = QQ.Font.Style
+            LogoTextName = FontChooser.Font.Name
+            LogoTextSize = FontChooser.Font.Size
+            LogoTextStyle = FontChooser.Font.Style
             Dim DifColor As Boolean = True
             ' Only R, G and B are compared, so a dialog color with the same RGB keeps the stored
             ' color and its alpha.
-            Select Case ColorWhiteColor.Color.R
-                Case QQ.Color.R
-                    Select Case ColorWhiteColor.Color.G
-                        Case QQ.Color.G
-                            Select Case ColorWhiteColor.Color.B
-                                Case QQ.Color.B
+            Select Case OldColor.Color.R
+                Case FontChooser.Color.R
+                    Select Case OldColor.Color.G
+                        Case FontChooser.Color.G
+                            Select Case OldColor.Color.B
+                                Case FontChooser.Color.B
                                     DifColor = False
                             End Select
                     End Select
             End Select
             If DifColor = False Then
             Else
-                LogoTextColor.Color = QQ.Color
+                LogoTextColor.Color = FontChooser.Color
             End If
             ' Same format as GetLogoInfo, e.g. "Arial  12 pt".
-            Label1.Text = QQ.Font.Name & "  " & QQ.Font.Size & " pt"
+            Label1.Text = FontChooser.Font.Name & "  " & FontChooser.Font.Size & " pt"
             ChangesOf = True
             frmMain.TmTech.Interval = 10
             frmMain.TmTech.Enabled = True
         End If
-        QQ.Dispose()
-        ColorWhiteColor.Dispose()
-        OldFonx.Dispose()
+        FontChooser.Dispose()
+        OldColor.Dispose()
+        OldFont.Dispose()
     End Sub
 
     Private Sub bAccept_Click(sender As Object, e As System.EventArgs) Handles bAccept.Click

@@ -158,9 +158,9 @@ Public Class frmModify
         MyBase.OnPaint(e)
         e.Graphics.TextRenderingHint = System.Drawing.Text.TextRenderingHint.ClearTypeGridFit
 
-        Dim Penebalgaris As New Pen(Color.FromArgb(255, frmMain.OU10.BackColor.R, frmMain.OU10.BackColor.G, frmMain.OU10.BackColor.B))
-        e.Graphics.FillRectangle(Penebalgaris.Brush, -1, -1, Me.Width + 2, 6)
-        Penebalgaris.Dispose()
+        Dim BandPen As New Pen(Color.FromArgb(255, frmMain.OU10.BackColor.R, frmMain.OU10.BackColor.G, frmMain.OU10.BackColor.B))
+        e.Graphics.FillRectangle(BandPen.Brush, -1, -1, Me.Width + 2, 6)
+        BandPen.Dispose()
 
         e.Graphics.DrawImage(pLogo.Image, pLogo.Left + 1, pLogo.Top + 4)
 

@@ -20,12 +20,12 @@ Or ControlStyles.DoubleBuffer, True)
         bRename.Text = KL0020C
         bClose.Text = KL0030C
         CloseToolStripMenuItem.Text = KL0030C
-        Dim TXBL As String = IO.Path.GetFileName(FileName)
+        Dim BaseName As String = IO.Path.GetFileName(FileName)
         ' Drops the last four characters, expected to be the ".xd4" extension, so "Logo.xd4" shows
         ' as "Logo". With a name under four characters Left raises an error, which is skipped, and
         ' the full name stays.
-        TXBL = Strings.Left(TXBL, Len(TXBL) - 4)
-        TXNLF.Text = TXBL
+        BaseName = Strings.Left(BaseName, Len(BaseName) - 4)
+        TXNLF.Text = BaseName
         TXNLF.SelectionLength = 0
         TXNLF.SelectionStart = Len(TXNLF.Text)
         TXNLF.Focus()
@@ -117,24 +117,24 @@ Or ControlStyles.DoubleBuffer, True)
         ' double it.
         pa = Replace(pa, "\\", "\")
         Dim cfile As String = pa & SystemCleanFile(TXNLF.Text) & ".xd4"
-        Dim fngk As String = SystemCleanFile(TXNLF.Text) & ".xd4"
-        Dim AK As Integer = 0
+        Dim NewFileName As String = SystemCleanFile(TXNLF.Text) & ".xd4"
+        Dim NameState As Integer = 0
 
         ' The new name is the same as the current file, so nothing is renamed, but the dialog
         ' still closes.
         Select Case FileName
-            Case pa & fngk
-                AK = 1
+            Case pa & NewFileName
+                NameState = 1
             Case Else
                 ' GetFiles returns full paths built from pa, so they can be compared directly with
-                ' pa & fngk.
+                ' pa & NewFileName.
                 Dim s() As String = IO.Directory.GetFiles(pa, "*.xd4", IO.SearchOption.TopDirectoryOnly)
                 For Each element In s
                     Select Case Strings.Right(UCase(element), 4)
                         Case UCase(".xd4")
                             Select Case element
-                                Case pa & fngk
-                                    AK = 2
+                                Case pa & NewFileName
+                                    NameState = 2
                                     Exit For
                                 Case Else
                             End Select
@@ -142,11 +142,11 @@ Or ControlStyles.DoubleBuffer, True)
                     End Select
                 Next
         End Select
-        Select Case AK
+        Select Case NameState
             Case 0
                 ' RenameFile takes a bare name, so the file stays in its directory.
                 Err.Clear()
-                My.Computer.FileSystem.RenameFile(FileName, fngk)
+                My.Computer.FileSystem.RenameFile(FileName, NewFileName)
                 If Err.Number <> 0 Then
                     MsgBox(Err.Description, vbExclamation, Guardian.ApplicationTitle)
                     Err.Clear()
@@ -158,11 +158,11 @@ Or ControlStyles.DoubleBuffer, True)
                 Select Case Guardian.CommandFileName
                     Case FileName
                         Guardian.CommandFileName = cfile
-                        Dim kmn1 As String = IO.Path.GetFileName(Guardian.CommandFileName)
-                        kmn1 = Strings.Left(kmn1, Len(kmn1) - 0)
-                        Guardian.CommandFilePare = kmn1
+                        Dim ShortName As String = IO.Path.GetFileName(Guardian.CommandFileName)
+                        ShortName = Strings.Left(ShortName, Len(ShortName) - 0)
+                        Guardian.CommandFilePare = ShortName
                         frmMain.OU10.Invalidate()
-                        Dim s As String = "CalvaVex Creative Studio" & vbNewLine & "dbase: " & kmn1 & "..."
+                        Dim s As String = "CalvaVex Creative Studio" & vbNewLine & "dbase: " & ShortName & "..."
                         frmMain.Text = s
                         frmMain.TrayIcon.Text = s
                     Case Else

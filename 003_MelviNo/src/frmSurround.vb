@@ -328,11 +328,11 @@ Public Class frmSurround
 
         On Error Resume Next
 
-        Dim SOB As String
+        Dim ColorText As String
         ' Written as "A, R, G, B", a form that PasteColor accepts back.
-        SOB = Me.PSUC.BackColor.A & ", " & Me.PSUC.BackColor.R & ", " & Me.PSUC.BackColor.G & ", " & Me.PSUC.BackColor.B
+        ColorText = Me.PSUC.BackColor.A & ", " & Me.PSUC.BackColor.R & ", " & Me.PSUC.BackColor.G & ", " & Me.PSUC.BackColor.B
         My.Computer.Clipboard.Clear()
-        My.Computer.Clipboard.SetText(SOB)
+        My.Computer.Clipboard.SetText(ColorText)
 
     End Sub
 
@@ -345,37 +345,37 @@ Public Class frmSurround
         ' applies the result once.
         PreventSurround = True
 
-        Dim SOB As String = My.Computer.Clipboard.GetText()
-        If SOB.Contains("#") = True Then
-            SOB = Microsoft.VisualBasic.Replace(SOB, ";", "")
-            SOB = Guardian.HtmlToColor(SOB)
+        Dim ColorText As String = My.Computer.Clipboard.GetText()
+        If ColorText.Contains("#") = True Then
+            ColorText = Microsoft.VisualBasic.Replace(ColorText, ";", "")
+            ColorText = Guardian.HtmlToColor(ColorText)
         End If
 
         ' Spaces are removed and colon, semicolon and hyphen all become separators. For example,
         ' "255; 10; 20; 30" becomes "255,10,20,30".
-        SOB = Microsoft.VisualBasic.Replace(SOB, " ", "")
-        SOB = Microsoft.VisualBasic.Replace(SOB, ":", ",")
-        SOB = Microsoft.VisualBasic.Replace(SOB, ";", ",")
-        SOB = Microsoft.VisualBasic.Replace(SOB, "-", ",")
+        ColorText = Microsoft.VisualBasic.Replace(ColorText, " ", "")
+        ColorText = Microsoft.VisualBasic.Replace(ColorText, ":", ",")
+        ColorText = Microsoft.VisualBasic.Replace(ColorText, ";", ",")
+        ColorText = Microsoft.VisualBasic.Replace(ColorText, "-", ",")
 
-        Dim SPAS() As String = Split(SOB, ",")
-        Dim SUN As String = SPAS(0)
-        Dim SOA As String = SPAS(1)
-        Dim SOR As String = SPAS(2)
-        ' With only three values, this index fails. The error is skipped and SOS stays Nothing,
+        Dim ColorParts() As String = Split(ColorText, ",")
+        Dim PartA As String = ColorParts(0)
+        Dim PartR As String = ColorParts(1)
+        Dim PartG As String = ColorParts(2)
+        ' With only three values, this index fails. The error is skipped and PartB stays Nothing,
         ' which VB compares equal to "".
-        Dim SOS As String = SPAS(3)
+        Dim PartB As String = ColorParts(3)
 
         Dim PCU As New Pen(Color.FromArgb(Me.PSUC.BackColor.A, Me.PSUC.BackColor.R, Me.PSUC.BackColor.G, Me.PSUC.BackColor.B))
 
-        Select Case SOS
+        Select Case PartB
             ' Three values are read as R, G and B with alpha 255. For example, "10,20,30" gives
             ' opaque 10,20,30. Four values are A, R, G and B. The width is never changed by a
             ' paste.
             Case = ""
-                PCU = New Pen(Color.FromArgb(255, CInt(SPAS(0)), CInt(SPAS(1)), CInt(SPAS(2))))
+                PCU = New Pen(Color.FromArgb(255, CInt(ColorParts(0)), CInt(ColorParts(1)), CInt(ColorParts(2))))
             Case Else
-                PCU = New Pen(Color.FromArgb(CInt(SPAS(0)), CInt(SPAS(1)), CInt(SPAS(2)), CInt(SPAS(3))))
+                PCU = New Pen(Color.FromArgb(CInt(ColorParts(0)), CInt(ColorParts(1)), CInt(ColorParts(2)), CInt(ColorParts(3))))
         End Select
 
         Me.PSUC.BackColor = PCU.Color

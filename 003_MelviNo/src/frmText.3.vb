@@ -125,30 +125,30 @@ Partial Public Class frmText
         DatePickerToolStripMenuItem.Text = mLang.S10035B
 
 
-        Dim Zeit As String
-        Dim Monat As String
-        Dim Jahr As String
+        Dim DayOf As String
+        Dim MonthOf As String
+        Dim YearOf As String
 
-        Zeit = Date.Now.Day
-        Monat = Date.Now.Month
-        Jahr = Date.Now.Year
+        DayOf = Date.Now.Day
+        MonthOf = Date.Now.Month
+        YearOf = Date.Now.Year
 
         ' Day.ToString has one character for days 1 to 9, so those are padded: day 7 becomes "07".
-        Select Case Len(Zeit)
+        Select Case Len(DayOf)
             Case 1
-                Zeit = "0" & Zeit
+                DayOf = "0" & DayOf
         End Select
 
         ' Month 3 becomes "03" in the same way.
-        Select Case Len(Monat)
+        Select Case Len(MonthOf)
             Case 1
-                Monat = "0" & Monat
+                MonthOf = "0" & MonthOf
         End Select
 
         ' The order is day-month-year, for example "07-03-" followed by the year.
-        InsertDate04ToolStripMenuItem.Text = Zeit & "-" & Monat & "-" & Jahr
+        InsertDate04ToolStripMenuItem.Text = DayOf & "-" & MonthOf & "-" & YearOf
         ' The order is year-day-month, so the same date reads as the year followed by "-07-03".
-        InsertDate05ToolStripMenuItem.Text = Jahr & "-" & Zeit & "-" & Monat
+        InsertDate05ToolStripMenuItem.Text = YearOf & "-" & DayOf & "-" & MonthOf
 
         ' Matching the form background makes these icons blend into the form.
         PSLA.BackColor = Me.BackColor

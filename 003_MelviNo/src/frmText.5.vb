@@ -212,8 +212,8 @@ Partial Public Class frmText
     ''' </summary>
     Private Sub DesignTextOpen(FileName As String)
         On Error Resume Next
-        Dim TextWidth As String = IO.Path.GetFileName(FileName)
-        TextWidth = Strings.Left(TextWidth, Len(TextWidth) - 0)
+        Dim FileNameOnly As String = IO.Path.GetFileName(FileName)
+        FileNameOnly = Strings.Left(FileNameOnly, Len(FileNameOnly) - 0)
         Dim ReadingText As New OpenFileDialog
         With ReadingText
             .CheckFileExists = True
@@ -222,7 +222,7 @@ Partial Public Class frmText
             Select Case IO.File.Exists(FileName)
                 Case True
                     .InitialDirectory = IO.Path.GetDirectoryName(FileName)
-                    .FileName = TextWidth
+                    .FileName = FileNameOnly
                 Case Else
                     .InitialDirectory = Application.StartupPath & "\Plug-ins\Text\"
                     .FileName = ""

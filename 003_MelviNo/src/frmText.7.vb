@@ -332,10 +332,10 @@ Partial Public Class frmText
         End Select
         Dim [Property]() As String = Split(Guardian.ObjectBase(Guardian.SelectedOf), "|")
         Dim PosWidth As Integer = CInt([Property](6))
-        Dim PosHeigh As Integer = CInt([Property](7))
+        Dim PosHeight As Integer = CInt([Property](7))
         ' Fields 6 and 7 give the size, for example "120x40px - " followed by the localized
         ' caption.
-        Me.Text = CStr(PosWidth) & "x" & CStr(PosHeigh) & "px - " & mLang.TD1000A
+        Me.Text = CStr(PosWidth) & "x" & CStr(PosHeight) & "px - " & mLang.TD1000A
     End Sub
 
     Private Sub InsertDate01ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertDate01ToolStripMenuItem.Click

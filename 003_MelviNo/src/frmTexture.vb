@@ -244,13 +244,13 @@ Public Class frmTexture
         End If
 
 
-        Dim Yota1 As String, Yota2() As String, Yota3 As Bitmap, Yota4 As String
+        Dim TextOf As String, RecordFields() As String, TextureBitmap As Bitmap, TempFileName As String
 
-        Yota1 = CStr(ObjectBase(IndexOf))
-        Yota2 = Split(Yota1, "|")
-        Yota1 = Yota2(64)
+        TextOf = CStr(ObjectBase(IndexOf))
+        RecordFields = Split(TextOf, "|")
+        TextOf = RecordFields(64)
 
-        Select Case Yota1
+        Select Case TextOf
 
             Case TextureGetColorSettings()
 
@@ -260,7 +260,7 @@ Public Class frmTexture
 
         ' The bitmap is 200 px larger than the object on each side. For example, a 300 x 150
         ' object gives a 500 x 350 bitmap.
-        Yota3 = New Bitmap(wOf + 200, hOf + 200)
+        TextureBitmap = New Bitmap(wOf + 200, hOf + 200)
 
         ' Codes 1 to 5 pick the generator arguments. Code 3 passes the object height as the second
         ' size instead of TextureSizeOf. Any other code leaves the blank bitmap, which is still
@@ -269,44 +269,44 @@ Public Class frmTexture
 
             Case 1
 
-                Yota3 = TextureGenerate("1335", TextureSizeOf, TextureSizeOf, "1030", TextureRandomOf, Yota3, Nothing, 0)
+                TextureBitmap = TextureGenerate("1335", TextureSizeOf, TextureSizeOf, "1030", TextureRandomOf, TextureBitmap, Nothing, 0)
 
             Case 2
 
-                Yota3 = TextureGenerate("1300", TextureSizeOf, TextureSizeOf, "1030", TextureRandomOf, Yota3, Nothing, 0)
+                TextureBitmap = TextureGenerate("1300", TextureSizeOf, TextureSizeOf, "1030", TextureRandomOf, TextureBitmap, Nothing, 0)
 
             Case 3
 
-                Yota3 = TextureGenerate("1300", TextureSizeOf, hOf, "1030", TextureRandomOf, Yota3, Nothing, 0)
+                TextureBitmap = TextureGenerate("1300", TextureSizeOf, hOf, "1030", TextureRandomOf, TextureBitmap, Nothing, 0)
 
             Case 4
 
-                Yota3 = TextureGenerate("1325", TextureSizeOf, TextureSizeOf, "1051", TextureRandomOf, Yota3, Nothing, 0)
+                TextureBitmap = TextureGenerate("1325", TextureSizeOf, TextureSizeOf, "1051", TextureRandomOf, TextureBitmap, Nothing, 0)
 
             Case 5
 
-                Yota3 = TextureGenerate("1325", TextureSizeOf, TextureSizeOf, "1061", TextureRandomOf, Yota3, Nothing, 0)
+                TextureBitmap = TextureGenerate("1325", TextureSizeOf, TextureSizeOf, "1061", TextureRandomOf, TextureBitmap, Nothing, 0)
 
         End Select
 
         ' The same file name in the temp folder is reused on every run. It is deleted first, so
         ' the existence check after Save reflects this run.
-        Yota4 = IO.Path.Combine(IO.Path.GetTempPath, "XCDGFT.dat")
+        TempFileName = IO.Path.Combine(IO.Path.GetTempPath, "XCDGFT.dat")
 
-        If IO.File.Exists(Yota4) = True Then
+        If IO.File.Exists(TempFileName) = True Then
 
-            IO.File.Delete(Yota4)
+            IO.File.Delete(TempFileName)
 
         End If
 
-        Yota3.Save(Yota4)
+        TextureBitmap.Save(TempFileName)
 
-        If IO.File.Exists(Yota4) = False Then
+        If IO.File.Exists(TempFileName) = False Then
 
 
         Else
 
-            frmMain.TextureInsert(Yota4, False, 1)
+            frmMain.TextureInsert(TempFileName, False, 1)
 
 
         End If

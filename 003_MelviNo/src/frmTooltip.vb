@@ -62,12 +62,12 @@ Public Class frmTooltip
         If mLang.ToolTipBase.Count <> 0 Then
 
             Dim collection_new_tooltip As New Collection
-            Dim UCVTooltip As Integer = 0
+            Dim TooltipNumber As Integer = 0
             ' The counter starts at 1 to match ToolTipIndex; entries are rebuilt in order with
             ' only the current one replaced.
             For Each var_tooltip As String In mLang.ToolTipBase
-                UCVTooltip += 1
-                Select Case UCVTooltip
+                TooltipNumber += 1
+                Select Case TooltipNumber
                     Case Guardian.ToolTipIndex
                         ' Entries are stored as topic, "<Value>", then text, with line breaks
                         ' saved as "<BR>".
@@ -80,8 +80,8 @@ Public Class frmTooltip
             Next
 
             mLang.ToolTipBase.Clear()
-            For Each TLME As String In collection_new_tooltip
-                mLang.ToolTipBase.Add(TLME)
+            For Each TooltipEntry As String In collection_new_tooltip
+                mLang.ToolTipBase.Add(TooltipEntry)
             Next
 
             ' Saved first, then this form and the main window reload from the updated list.
