@@ -259,7 +259,7 @@ Partial Public Class frmText
         Dim [Property]() As String = Split(Guardian.ObjectBase(Guardian.SelectedOf), "|")
         ' The returned name is not used, because FontNameFind already applies the previous font to
         ' the shape.
-        Dim FontNameOf As String = CType(FontNameFind(CStr([Property](25)), False), String)
+        Dim FontNameOf As String = CType(FontNameFind([Property](25), False), String)
     End Sub
 
     Private Sub PSLC_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PSLC.MouseDown
@@ -270,7 +270,7 @@ Partial Public Class frmText
         End Select
         Dim [Property]() As String = Split(Guardian.ObjectBase(Guardian.SelectedOf), "|")
         ' Steps to the next installed font in collection order.
-        Dim FontNameOf As String = CType(FontNameFind(CStr([Property](25)), True), String)
+        Dim FontNameOf As String = CType(FontNameFind([Property](25), True), String)
     End Sub
 
     Private Function FontNameFind(ByVal SubjectOf As String, ByVal AsNext As Boolean) As Object
@@ -318,7 +318,7 @@ Partial Public Class frmText
         End Select
         ' Refreshes the title one second later.
         TmUpdateForm.Interval = 1000 : TmUpdateForm.Enabled = True
-        FontNameFind = CType(TextOf, Object)
+        FontNameFind = TextOf
     End Function
 
     Private Sub TmUpdateForm_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TmUpdateForm.Tick
@@ -340,7 +340,7 @@ Partial Public Class frmText
 
     Private Sub InsertDate01ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertDate01ToolStripMenuItem.Click
         On Error Resume Next
-        Dim MonthName As String = Guardian.GetMonthName(CInt(Date.Now.Month))
+        Dim MonthName As String = Guardian.GetMonthName(Date.Now.Month)
         ' Day, month name, year. The day is not zero-padded, and the text replaces the selection
         ' or goes in at the caret.
         Dim DayOf As String = CStr(Date.Now.Day) & " " & MonthName & " " & CStr(Date.Now.Year) & ""
@@ -349,7 +349,7 @@ Partial Public Class frmText
 
     Private Sub InsertDate02ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertDate02ToolStripMenuItem.Click
         On Error Resume Next
-        Dim MonthName As String = Guardian.GetMonthName(CInt(Date.Now.Month))
+        Dim MonthName As String = Guardian.GetMonthName(Date.Now.Month)
         ' Month name, day with a trailing period, then year.
         Dim DayOf As String = MonthName & " " & CStr(Date.Now.Day) & ". " & CStr(Date.Now.Year) & ""
         TXOB.SelectedText = DayOf
@@ -357,7 +357,7 @@ Partial Public Class frmText
 
     Private Sub InsertDate03ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertDate03ToolStripMenuItem.Click
         On Error Resume Next
-        Dim MonthName As String = Guardian.GetMonthName(CInt(Date.Now.Month))
+        Dim MonthName As String = Guardian.GetMonthName(Date.Now.Month)
         ' Year, month name, day.
         Dim DayOf As String = CStr(Date.Now.Year) & " " & MonthName & " " & CStr(Date.Now.Day) & ""
         TXOB.SelectedText = DayOf

@@ -129,10 +129,10 @@ Public Class frmTextMap
                         ' (X = 160) falls in two cells. The loop does not stop at a match, so the
                         ' later cell wins.
                         Select Case e.X
-                            Case x To CInt(x + w)
+                            Case x To x + w
 
                                 Select Case e.Y
-                                    Case y To CInt(y + h)
+                                    Case y To y + h
 
                                         BodyIndex = ii
                                 End Select
@@ -222,7 +222,7 @@ Public Class frmTextMap
                         iByFromTop = Replace(CStr(iByFromTop), "-", "")     'Converts negative top to positive
                         iByFromHeight = Replace(CStr(iByFromHeight), "-", "")
 
-                        Dim iByFromPLus As Integer = CInt(iByFromHeight - iByFromTop)
+                        Dim iByFromPLus As Integer = iByFromHeight - iByFromTop
 
                         ' Scrolls down only while at least iByHeightOf + 1 rows remain from the
                         ' top. With PAEN 312 and BodyHeight 100, iByHeightOf is 3, so a 600-high
@@ -1005,7 +1005,7 @@ bPRoNone:
         Dim picBox As PictureBox = New PictureBox
         Dim fnt As Font = New Font(TextName, TextSize, TextStyle, GraphicsUnit.Point)
         Dim grFX As Graphics = picBox.CreateGraphics
-        Dim grSize As SizeF = grFX.MeasureString(CStr(TextString & ""), fnt)
+        Dim grSize As SizeF = grFX.MeasureString(TextString & "", fnt)
 
         Dim width As Integer = CInt(grSize.Width)
         Dim height As Integer = CInt(grSize.Height)
@@ -1014,7 +1014,7 @@ bPRoNone:
         fnt.Dispose()
         picBox.Dispose()
 
-        Return CStr(grSize.Width & "|" & grSize.Height)
+        Return grSize.Width & "|" & grSize.Height
     End Function
 
     Private Sub CloseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CloseToolStripMenuItem.Click
