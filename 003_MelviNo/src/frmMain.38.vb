@@ -120,7 +120,7 @@ Partial Public Class frmMain
             ReplacePen(aColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
             ' The slot shows the pen's colour, so what is displayed matches what is stored.
             sender.BackColor = aColor.Color
-            UpdateOf(ByVal_.FillColorsTo)
+            UpdateOf(UpdateKind.FillColorsTo)
 
         End If
 
@@ -151,7 +151,7 @@ Partial Public Class frmMain
                 ' 13.
                 ReplacePen(bColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = bColor.Color
-                UpdateOf(ByVal_.FillColorsTo)
+                UpdateOf(UpdateKind.FillColorsTo)
         End Select
     End Sub
     Private Sub PCOB_DragEnter(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles PCOB.DragEnter
@@ -171,7 +171,7 @@ Partial Public Class frmMain
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
                 ReplacePen(cColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = cColor.Color
-                UpdateOf(ByVal_.FillColorsTo)
+                UpdateOf(UpdateKind.FillColorsTo)
 
         End Select
     End Sub
@@ -192,7 +192,7 @@ Partial Public Class frmMain
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
                 ReplacePen(dColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = dColor.Color
-                UpdateOf(ByVal_.FillColorsTo)
+                UpdateOf(UpdateKind.FillColorsTo)
 
         End Select
     End Sub
@@ -213,7 +213,7 @@ Partial Public Class frmMain
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
                 ReplacePen(eColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = eColor.Color
-                UpdateOf(ByVal_.FillColorsTo)
+                UpdateOf(UpdateKind.FillColorsTo)
 
         End Select
     End Sub
@@ -234,7 +234,7 @@ Partial Public Class frmMain
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
                 ReplacePen(fColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = fColor.Color
-                UpdateOf(ByVal_.FillColorsTo)
+                UpdateOf(UpdateKind.FillColorsTo)
 
         End Select
     End Sub
@@ -255,7 +255,7 @@ Partial Public Class frmMain
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
                 ReplacePen(gColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = gColor.Color
-                UpdateOf(ByVal_.FillColorsTo)
+                UpdateOf(UpdateKind.FillColorsTo)
 
         End Select
     End Sub
@@ -276,7 +276,7 @@ Partial Public Class frmMain
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
                 ReplacePen(hColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = hColor.Color
-                UpdateOf(ByVal_.FillColorsTo)
+                UpdateOf(UpdateKind.FillColorsTo)
 
         End Select
     End Sub
@@ -297,7 +297,7 @@ Partial Public Class frmMain
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
                 ReplacePen(iColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = iColor.Color
-                UpdateOf(ByVal_.FillColorsTo)
+                UpdateOf(UpdateKind.FillColorsTo)
 
         End Select
     End Sub
@@ -318,7 +318,7 @@ Partial Public Class frmMain
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
                 ReplacePen(jColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = jColor.Color
-                UpdateOf(ByVal_.FillColorsTo)
+                UpdateOf(UpdateKind.FillColorsTo)
 
         End Select
     End Sub
@@ -341,7 +341,7 @@ Partial Public Class frmMain
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
                 ReplacePen(kColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = kColor.Color
-                UpdateOf(ByVal_.FillColorsTo)
+                UpdateOf(UpdateKind.FillColorsTo)
 
         End Select
     End Sub
@@ -362,7 +362,7 @@ Partial Public Class frmMain
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
                 ReplacePen(lColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = lColor.Color
-                UpdateOf(ByVal_.FillColorsTo)
+                UpdateOf(UpdateKind.FillColorsTo)
 
         End Select
     End Sub
@@ -383,7 +383,7 @@ Partial Public Class frmMain
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
                 ReplacePen(mColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = mColor.Color
-                UpdateOf(ByVal_.FillColorsTo)
+                UpdateOf(UpdateKind.FillColorsTo)
 
         End Select
     End Sub
@@ -404,7 +404,7 @@ Partial Public Class frmMain
                 Dim p As PictureBox = e.Data.GetData(GetType(PictureBox))
                 ReplacePen(nColor, New Pen(Color.FromArgb(p.BackColor.A, p.BackColor.R, p.BackColor.G, p.BackColor.B), PencilSize))
                 sender.BackColor = nColor.Color
-                UpdateOf(ByVal_.FillColorsTo)
+                UpdateOf(UpdateKind.FillColorsTo)
 
         End Select
     End Sub
