@@ -229,12 +229,12 @@ Partial Public Class frmMain
 
                     Dim hTml2 As String = ""
                     Dim grx2 As New Global.CalvaVex.Fusion
-                    Dim gphUnsuitable2 As New GraphicsPath(System.Drawing.Drawing2D.FillMode.Alternate)
+                    Dim gphShape2 As New GraphicsPath(System.Drawing.Drawing2D.FillMode.Alternate)
                     ' The empty path is handed over together with the type, the box and field 10,
                     ' and its points are read back below.
-                    grx2.ShapesUniverse(cisT(2), gphUnsuitable2, cisT(3), cisT(4), cisT(6), cisT(7), cisT(10))
+                    grx2.ShapesUniverse(cisT(2), gphShape2, cisT(3), cisT(4), cisT(6), cisT(7), cisT(10))
 
-                    Dim MyPoint() As PointF = gphUnsuitable2.PathData.Points()
+                    Dim MyPoint() As PointF = gphShape2.PathData.Points()
                     For Each point As PointF In MyPoint
                         ' Coordinates end up as whole numbers. With a comma decimal separator, the
                         ' split keeps 12 of "12,7". Otherwise the converted string rounds to 13.
@@ -256,7 +256,7 @@ Partial Public Class frmMain
                     If hTml2 = "" Then
 
                     Else
-                        Dim pi As New GraphicsPathIterator(gphUnsuitable2)
+                        Dim pi As New GraphicsPathIterator(gphShape2)
                         ' Paths containing curves are not written. One message after saving
                         ' reports that any were dropped.
                         Select Case pi.HasCurve()
@@ -304,9 +304,9 @@ Partial Public Class frmMain
         On Error Resume Next
 
         Dim pathNameS As String = StringOf
-        Dim FileHas() As String = Split(pathNameS, ",")
+        Dim PenParts() As String = Split(pathNameS, ",")
 
-        Dim PenOff = New Pen(Color.FromArgb(FileHas(1), FileHas(2), FileHas(3), FileHas(4)))
+        Dim PenOff = New Pen(Color.FromArgb(PenParts(1), PenParts(2), PenParts(3), PenParts(4)))
 
         Dim theColor As String = Guardian.ColorToHtml(PenOff)
 
@@ -320,9 +320,9 @@ Partial Public Class frmMain
         On Error Resume Next
 
         Dim pathNameS As String = StringOf
-        Dim FileHas() As String = Split(pathNameS, ",")
+        Dim PenParts() As String = Split(pathNameS, ",")
 
-        Return FileHas(0)
+        Return PenParts(0)
 
     End Function
     ''' <summary>
@@ -364,7 +364,7 @@ Partial Public Class frmMain
         ' Points the HTA at its own embedded icon
         Dim _Icon As String = "<hta:application icon=" & ChrW(34) & "#" & ChrW(34) & ">"
 
-        Dim Errant As String = AFileName
+        Dim AltText As String = AFileName
 
         Dim StringBuild As String = ""
 
@@ -394,10 +394,10 @@ Partial Public Class frmMain
 
         ' Size is measured as the length of GetMemoryStream's JPEG result, the same text embedded
         ' below. Shrinking repeats until it is at most 30000.
-        Dim Topology As Long = Len(GetMemoryStream(AutoBGR, ImageFormat.Jpeg))
-        Dim SizeFactor As Long = Topology
+        Dim FirstSize As Long = Len(GetMemoryStream(AutoBGR, ImageFormat.Jpeg))
+        Dim SizeFactor As Long = FirstSize
 
-        For M As Long = 0 To Topology
+        For M As Long = 0 To FirstSize
 
             Select Case SizeFactor
                 Case Is > 30000
@@ -414,8 +414,8 @@ Partial Public Class frmMain
         G5.DrawImage(CType(AutoBGR, Image), 0, 0)
 
 
-        Dim Renderer As String = "<H1><CENTER></CENTER>" & vbNewLine & "<H1><CENTER></CENTER>" & vbNewLine &
-            "<CENTER><img alt=" & ChrW(34) & Errant & ChrW(34) & " src=" & ChrW(34) & "data:image/png;base64," & GetMemoryStream(AutoBG, ImageFormat.Jpeg) & ChrW(34) & " width=" & ChrW(34) & AutoBG.Width & ChrW(34) & " height=" & ChrW(34) & AutoBG.Height & ChrW(34) & "></CENTER>"
+        Dim ImageHtml As String = "<H1><CENTER></CENTER>" & vbNewLine & "<H1><CENTER></CENTER>" & vbNewLine &
+            "<CENTER><img alt=" & ChrW(34) & AltText & ChrW(34) & " src=" & ChrW(34) & "data:image/png;base64," & GetMemoryStream(AutoBG, ImageFormat.Jpeg) & ChrW(34) & " width=" & ChrW(34) & AutoBG.Width & ChrW(34) & " height=" & ChrW(34) & AutoBG.Height & ChrW(34) & "></CENTER>"
 
         ' <img alt="[IMAGE]" src="data:image/png;base64,[BASE64]" />
 
@@ -438,7 +438,7 @@ Partial Public Class frmMain
             vbNewLine & HTAResize
 
         Dim fText2 As String = "</HEAD>" & vbNewLine &
-            "<BODY SCROLL=" & ChrW(34) & "no" & ChrW(34) & ">" & vbNewLine & Renderer & vbNewLine & vbNewLine &
+            "<BODY SCROLL=" & ChrW(34) & "no" & ChrW(34) & ">" & vbNewLine & ImageHtml & vbNewLine & vbNewLine &
             StringBuild & vbNewLine & vbNewLine &
             CloseButton & vbNewLine & vbNewLine &
             "</BODY>" & vbNewLine &

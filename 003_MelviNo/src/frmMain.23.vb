@@ -535,9 +535,9 @@ Conti:
         Dim IA As Integer = 0
         Dim IOf As Integer = 0
         QuickSplit = Split(Guardian.ObjectBase(Guardian.SelectedOf), "|")
-        ' Despite its name, QuickSplit38 holds field 0, the selected object's id. Field 38 is
+        ' SelectedKey holds field 0, the selected object's id. Field 38 is
         ' tested on the next line.
-        Dim QuickSplit38 As String = QuickSplit(0)
+        Dim SelectedKey As String = QuickSplit(0)
         Dim Check As Boolean = QuickSplit(38).Contains(",")
         Select Case Check
             Case Is = False
@@ -554,7 +554,7 @@ Conti:
             ' Contains is a substring test. Each record is kept when its field 38 contains the
             ' selected object's id, and the selected object is kept too if its own id appears in
             ' its field 38.
-            Quick1 = QuickSplit(38).Contains(QuickSplit38)
+            Quick1 = QuickSplit(38).Contains(SelectedKey)
             Select Case Quick1
                 Case Is = False
                     GoTo Skip
@@ -692,12 +692,12 @@ Skip:
                         Exit Sub
                 End Select
                 Guardian.UndoPoint()
-                Dim IchubID As String
+                Dim SourceImageID As String
                 Dim ImageRelsID As String
-                IchubID = QuickSplit(70)
+                SourceImageID = QuickSplit(70)
                 Dim X As Integer
                 Dim Y As Integer
-                Dim B1 As Bitmap = New Bitmap(Guardian.ImageSetStream(IchubID, 0, 0, False))
+                Dim B1 As Bitmap = New Bitmap(Guardian.ImageSetStream(SourceImageID, 0, 0, False))
                 X = B1.Width
                 Y = B1.Height
                 ' The work is done on this copy, so MakeTransparent leaves B1, the bitmap read

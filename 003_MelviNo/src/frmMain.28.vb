@@ -218,10 +218,10 @@ Partial Public Class frmMain
             End Select
         Next
         mType = Split(ObjectBase(SelectedOf), "|")
-        Dim ObjectBitmap As String = mType(2)
+        Dim ObjectCode As String = mType(2)
         ' Only an object whose third "|" field is "8000" gets aColor rebuilt fully opaque at width
         ' 1 before ImageToColor.
-        Select Case ObjectBitmap
+        Select Case ObjectCode
             Case Is = "8000"
                 Dim PasteAlpha As Byte = aColor.Color.A
                 aColor = New Pen(Color.FromArgb(255, aColor.Color.R, aColor.Color.G, aColor.Color.B), 1)

@@ -554,7 +554,7 @@ Partial Public Class frmMain
             mList.Add(prnum)
         Next
 
-        Dim Vname As String, Vene() As String
+        Dim Vname As String, ItemParts() As String
 
         Dim Mcount As Integer = mList.Count
         If Mcount <> 0 Then
@@ -564,11 +564,11 @@ Partial Public Class frmMain
                 Stg = Split(item, "|")
                 Vname = Stg(0)
                 If NameInList(CheckString, Vname) = True Then
-                    Vene = Split(item, "|")
-                    Dim Oriman As String = Vene(65)
+                    ItemParts = Split(item, "|")
+                    Dim TextureKey As String = ItemParts(65)
                     ' The texture string in field 65 is also its key in TextureBase, so this drops
                     ' the stored image for that texture.
-                    TextureBase.Remove(Oriman)
+                    TextureBase.Remove(TextureKey)
                     ObjectChange(Xx, 65, TextureObject, False)
                     ObjectChange(Xx, 66, TextureCode, False)
                     ObjectChange(Xx, 70, "0", False)
@@ -718,7 +718,7 @@ Partial Public Class frmMain
             mList.Add(prnum)
         Next
 
-        Dim Vname As String, Vene() As String
+        Dim Vname As String, ItemParts() As String
         Dim tmpstr As String, bt As Bitmap, bp As Bitmap
 
         Dim Mcount As Integer = mList.Count
@@ -729,10 +729,10 @@ Partial Public Class frmMain
                 Stg = Split(item, "|")
                 Vname = Stg(0)
                 If NameInList(CheckString, Vname) = True Then
-                    Vene = Split(item, "|")
+                    ItemParts = Split(item, "|")
                     ' Field 2 holds a shape type code. Type "700" gets field 1 set to 2, and type
                     ' "1700" gets text method 4 in field 29, before the texture is applied.
-                    Select Case Vene(2)
+                    Select Case ItemParts(2)
                         Case "700"
                             ObjectChange(Xx, 1, 2, False)
                         Case "1700"

@@ -23,7 +23,7 @@ Partial Public Class frmMain
         ' writes to. uObject keeps the matching position.
         Dim aArray As New ArrayList, aValue As String
         Dim uObject As Integer, uBound As Integer
-        Dim IsProductValue As Integer, IsGoodWParam As Integer
+        Dim TextureWidth As Integer, TextureHeight As Integer
 
         ' A failing statement is skipped and the next one runs. A later step can then work with
         ' whatever a variable held before.
@@ -92,18 +92,18 @@ Partial Public Class frmMain
                             ObjectChange(uObject, 1, 2, False)
                     End Select
                     '// Up all values
-                    IsProductValue = Val(bSbT(6))
+                    TextureWidth = Val(bSbT(6))
                     ' Fields 6 and 7 give the texture size. Val returns 0 for a non-numeric field,
                     ' and no bitmap can be built with a width or height of 0.
-                    IsGoodWParam = Val(bSbT(7))
+                    TextureHeight = Val(bSbT(7))
                     '// Up all values
                     bStream = ImageGetStream(FileName, ImageFormat.Png)
                     '// Up all values
                     bBrushImage = Nothing
-                    aBitmap = New Bitmap(ImageSetStream(bStream, IsProductValue, IsGoodWParam, False))
-                    ' This Bitmap constructor scales the image to IsProductValue by IsGoodWParam
+                    aBitmap = New Bitmap(ImageSetStream(bStream, TextureWidth, TextureHeight, False))
+                    ' This Bitmap constructor scales the image to TextureWidth by TextureHeight
                     ' pixels.
-                    bBrushImage = New Bitmap(CType(aBitmap, Image), IsProductValue, IsGoodWParam)
+                    bBrushImage = New Bitmap(CType(aBitmap, Image), TextureWidth, TextureHeight)
                     '// Verify values
                     Select Case ValueCode
                         '// Resize image
@@ -115,15 +115,15 @@ Partial Public Class frmMain
                             ' smaller than the shape the rest stays clear.
                             bBrushImage.Dispose()
                             bBrushImage = Nothing
-                            bBrushImage = New Bitmap(IsProductValue, IsGoodWParam)
+                            bBrushImage = New Bitmap(TextureWidth, TextureHeight)
                             '// Draw image
                             Dim newGraph As Graphics = Graphics.FromImage(bBrushImage)
                             '// Dimensions
-                            Dim sRect As Rectangle = New Rectangle(0, 0, IsProductValue, IsGoodWParam)
+                            Dim sRect As Rectangle = New Rectangle(0, 0, TextureWidth, TextureHeight)
                             ' Source and target rectangles are equal, so pixels copy 1:1 from the
                             ' top left and anything beyond the shape size is cut off. Example: a
                             ' 400x300 picture on a 100x80 shape keeps its top-left 100x80 pixels.
-                            Dim dRect As Rectangle = New Rectangle(0, 0, IsProductValue, IsGoodWParam)
+                            Dim dRect As Rectangle = New Rectangle(0, 0, TextureWidth, TextureHeight)
                             '// Draw the image on the new graphics of the bitmap
                             newGraph.DrawImage(aBitmap, sRect, dRect, GraphicsUnit.Pixel)
                             newGraph.Dispose()
@@ -170,7 +170,7 @@ Partial Public Class frmMain
         Dim SBT() As String
         Dim bBitmap As Bitmap
         Dim PASV As String
-        Dim IsBrushFilen As String
+        Dim FileExtension As String
 
         On Error Resume Next
 
@@ -256,11 +256,11 @@ Partial Public Class frmMain
                     '// Verify values
                     If SaveFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                         '// Up all values
-                        IsBrushFilen = SaveFileDialog.FileName
+                        FileExtension = SaveFileDialog.FileName
                         '// Up all values
-                        IsBrushFilen = IsBrushFilen.Substring(IsBrushFilen.LastIndexOf(".") + 1).ToLower()
+                        FileExtension = FileExtension.Substring(FileExtension.LastIndexOf(".") + 1).ToLower()
                         '// Verify values
-                        Select Case IsBrushFilen
+                        Select Case FileExtension
                             '// Save format bmp
                             Case Is = "bmp"
                                 '// Save
@@ -511,8 +511,8 @@ Partial Public Class frmMain
                             ' shapes add their offset from the first. Example: shapes at (40,60)
                             ' and (100,90) with the ruler at (200,150) land at (200,150) and
                             ' (260,180).
-                            Dim EndOf As Integer = RMCT + Val(ArrayItems(3))
-                            Dim SizeOf As Integer = RSCT + Val(ArrayItems(4))
+                            Dim PasteX As Integer = RMCT + Val(ArrayItems(3))
+                            Dim PasteY As Integer = RSCT + Val(ArrayItems(4))
                             '// Verify values
                             Select Case uidentifycode
                                 Case Is = 1
@@ -520,8 +520,8 @@ Partial Public Class frmMain
                                     yidentifycode = Val(ArrayItems(4))
                                 '// Do action
                                 Case Else
-                                    EndOf = EndOf + (Val(ArrayItems(3)) - xidentifycode)
-                                    SizeOf = SizeOf + (Val(ArrayItems(4)) - yidentifycode)
+                                    PasteX = PasteX + (Val(ArrayItems(3)) - xidentifycode)
+                                    PasteY = PasteY + (Val(ArrayItems(4)) - yidentifycode)
                             End Select
                             '// Verify values
                             Select Case xRuler
@@ -529,8 +529,8 @@ Partial Public Class frmMain
                                     '// Verify values
                                     Select Case yRuler
                                         Case Is < pDRAW.Height
-                                            ObjectChange(cBound, 3, EndOf, False)
-                                            ObjectChange(cBound, 4, SizeOf, False)
+                                            ObjectChange(cBound, 3, PasteX, False)
+                                            ObjectChange(cBound, 4, PasteY, False)
                                     End Select
                             End Select
                             ExchangePasteBase.Add(ObjectBase.Item(cBound))

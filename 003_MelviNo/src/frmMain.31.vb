@@ -348,11 +348,11 @@ Partial Public Class frmMain
         ' case.
         SelectedOf = -1
         Dim ControlNumber As Integer = CheckBase.Count
-        Dim ControlMad As String = CheckBase.Item(ControlNumber)
+        Dim LastFoundKey As String = CheckBase.Item(ControlNumber)
         For Each stOR As String In ObjectBase
             CParts = Split(stOR, "|")
             Select Case CParts(0)
-                Case Is = ControlMad
+                Case Is = LastFoundKey
                     SelectedOf = ctr
                     Exit For
             End Select
@@ -421,11 +421,11 @@ Partial Public Class frmMain
         ctr = 0
         SelectedOf = -1
         Dim ControlNumber As Integer = CheckBase.Count
-        Dim ControlMad As String = CheckBase.Item(ControlNumber)
+        Dim LastFoundKey As String = CheckBase.Item(ControlNumber)
         For Each stOR As String In ObjectBase
             CParts = Split(stOR, "|")
             Select Case CParts(0)
-                Case Is = ControlMad
+                Case Is = LastFoundKey
                     SelectedOf = ctr
                     Exit For
             End Select

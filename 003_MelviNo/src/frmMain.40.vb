@@ -343,14 +343,14 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub PathDraw(ByVal g As Graphics, ByVal PathOf As GraphicsPath, ByVal ColorOf As Pen)
         On Error Resume Next
-        Dim MasterBit As New GraphicsPath(Drawing2D.FillMode.Alternate)
-        MasterBit = PathOf.Clone
+        Dim PathCopy As New GraphicsPath(Drawing2D.FillMode.Alternate)
+        PathCopy = PathOf.Clone
         PathOf.Reset()
         Dim Gradient As LinearGradientBrush, Area As Rectangle
-        Area = New Rectangle(MasterBit.GetBounds.X, MasterBit.GetBounds.Y, MasterBit.GetBounds.Width, MasterBit.GetBounds.Height)
+        Area = New Rectangle(PathCopy.GetBounds.X, PathCopy.GetBounds.Y, PathCopy.GetBounds.Width, PathCopy.GetBounds.Height)
         Gradient = New LinearGradientBrush(Area, Color.FromArgb(225, 225, 225), Color.FromArgb(ColorOf.Color.R, ColorOf.Color.G, ColorOf.Color.B), LinearGradientMode.Vertical)
-        g.FillPath(ColorOf.Brush, MasterBit)
-        g.DrawPath(Pens.White, MasterBit)
+        g.FillPath(ColorOf.Brush, PathCopy)
+        g.DrawPath(Pens.White, PathCopy)
     End Sub
 #End Region
 

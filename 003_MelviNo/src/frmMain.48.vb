@@ -577,7 +577,7 @@ Partial Public Class frmMain
 
         Const vBoolean As Boolean = True : On Error Resume Next
 
-        Dim Worker As Boolean = vBoolean
+        Dim WithinRange As Boolean = vBoolean
         ' The checked point is the top left of the visible area in zoomed pixels: origin plus
         ' scroll offset.
         Dim Point As New Rectangle(xZoom + ZoomHorizontal, yZoom + ZoomVertical, 1, 1)
@@ -591,18 +591,18 @@ Partial Public Class frmMain
         Select Case Point.X
             ' Out of range, the clamped value goes into the origin and the offset is cleared, so
             ' the next ZoomUpdate starts from the edge.
-            Case Is < 1 : xZoom = 1 : ZoomHorizontal = 0 : Worker = False
-            Case Is > W : xZoom = W : ZoomHorizontal = 0 : Worker = False
+            Case Is < 1 : xZoom = 1 : ZoomHorizontal = 0 : WithinRange = False
+            Case Is > W : xZoom = W : ZoomHorizontal = 0 : WithinRange = False
         End Select
 
         'Select Case
         Select Case Point.Y
-            Case Is < 1 : yZoom = 1 : ZoomVertical = 0 : Worker = False
-            Case Is > H : yZoom = H : ZoomVertical = 0 : Worker = False
+            Case Is < 1 : yZoom = 1 : ZoomVertical = 0 : WithinRange = False
+            Case Is > H : yZoom = H : ZoomVertical = 0 : WithinRange = False
         End Select
 
         'Return Value
-        Return Worker
+        Return WithinRange
 
     End Function
 
