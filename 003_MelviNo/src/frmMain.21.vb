@@ -408,10 +408,10 @@ Partial Public Class frmMain
 
         ' The preview is redrawn onto white so transparent areas become white before JPEG
         ' encoding, which keeps no alpha.
-        AutoBG = New Bitmap(CInt(AutoBGR.Width), CInt(AutoBGR.Height))
+        AutoBG = New Bitmap(AutoBGR.Width, AutoBGR.Height)
         Dim G5 As Graphics = System.Drawing.Graphics.FromImage(AutoBG)
         G5.Clear(Color.White)
-        G5.DrawImage(CType(AutoBGR, Image), 0, 0)
+        G5.DrawImage(AutoBGR, 0, 0)
 
 
         Dim ImageHtml As String = "<H1><CENTER></CENTER>" & vbNewLine & "<H1><CENTER></CENTER>" & vbNewLine &

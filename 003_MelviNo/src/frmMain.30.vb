@@ -103,7 +103,7 @@ Partial Public Class frmMain
                     aBitmap = New Bitmap(ImageSetStream(bStream, TextureWidth, TextureHeight, False))
                     ' This Bitmap constructor scales the image to TextureWidth by TextureHeight
                     ' pixels.
-                    bBrushImage = New Bitmap(CType(aBitmap, Image), TextureWidth, TextureHeight)
+                    bBrushImage = New Bitmap(aBitmap, TextureWidth, TextureHeight)
                     '// Verify values
                     Select Case ValueCode
                         '// Resize image
@@ -252,7 +252,7 @@ Partial Public Class frmMain
                     End Select
                     ' The bitmap is made before the dialog opens. Every format except PDF saves
                     ' from it; PDF receives only the file name.
-                    bBitmap = New Bitmap(CType(TextureGet(TextureObject), Image))
+                    bBitmap = New Bitmap(TextureGet(TextureObject))
                     '// Verify values
                     If SaveFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                         '// Up all values

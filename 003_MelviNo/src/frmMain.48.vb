@@ -392,8 +392,8 @@ Partial Public Class frmMain
                     Dim DrawnCanvas As Bitmap
                     Dim g As Graphics
 
-                    Dim x As Integer = CInt(xZoom)
-                    Dim y As Integer = CInt(yZoom)
+                    Dim x As Integer = xZoom
+                    Dim y As Integer = yZoom
 
                     Dim W As Integer = PZOOM.Width
                     Dim H As Integer = PZOOM.Height
