@@ -303,14 +303,11 @@ Partial Public Class frmMain
     Private Function SvgGetTheColor(ByVal StringOf As String) As String
         On Error Resume Next
 
-        Dim pathNameS As String = StringOf
-        Dim PenParts() As String = Split(pathNameS, ",")
+        Dim PenParts() As String = Split(StringOf, ",")
 
         Dim PenOff = New Pen(Color.FromArgb(PenParts(1), PenParts(2), PenParts(3), PenParts(4)))
 
-        Dim theColor As String = Guardian.ColorToHtml(PenOff)
-
-        Return theColor
+        Return Guardian.ColorToHtml(PenOff)
 
     End Function
     ''' <summary>
@@ -319,8 +316,7 @@ Partial Public Class frmMain
     Private Function SvgGetPenWidth(ByVal StringOf As String) As Integer
         On Error Resume Next
 
-        Dim pathNameS As String = StringOf
-        Dim PenParts() As String = Split(pathNameS, ",")
+        Dim PenParts() As String = Split(StringOf, ",")
 
         Return PenParts(0)
 

@@ -504,10 +504,9 @@ Partial Public Class frmMain
             If .ShowDialog = DialogResult.OK Then
                 Application.DoEvents()
 
-                Dim SO As Integer = SelectedOf
                 ' Field 64 is reset to "0" before the new texture is applied. The insert and paste
                 ' handlers do the same.
-                ObjectChange(SO, 64, "0", False)
+                ObjectChange(SelectedOf, 64, "0", False)
                 TextureFile = .FileName
                 TextureOpen(TextureFile)
                 Application.DoEvents()
@@ -618,8 +617,7 @@ Partial Public Class frmMain
             If .ShowDialog = DialogResult.OK Then
                 Application.DoEvents()
 
-                Dim SO As Integer = SelectedOf
-                ObjectChange(SO, 64, "0", False)
+                ObjectChange(SelectedOf, 64, "0", False)
                 TextureFile = .FileName
                 TextureInsert(TextureFile, True, 0)
                 Application.DoEvents()
@@ -673,8 +671,7 @@ Partial Public Class frmMain
                 img.Save(btx)
                 Select Case IO.File.Exists(btx)
                     Case True
-                        Dim SO As Integer = SelectedOf
-                        ObjectChange(SO, 64, "0", False)
+                        ObjectChange(SelectedOf, 64, "0", False)
                         TextureInsert(btx, True, 0)
                 End Select
         End Select

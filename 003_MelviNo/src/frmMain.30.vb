@@ -715,8 +715,7 @@ Partial Public Class frmMain
                         ' deletion. ObjectDelete below removes them from ObjectBase, so this copy
                         ' must come first.
                         Case True
-                            Dim CValue As String = listvalue
-                            CutShapesBase.Add(CValue)
+                            CutShapesBase.Add(listvalue)
                     End Select
                 Next
                 '// Perform user action

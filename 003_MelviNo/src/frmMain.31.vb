@@ -13,8 +13,7 @@ Partial Public Class frmMain
     Private Function MarkColorOf(ByVal StringOf As String)
         On Error Resume Next
         Dim TmParts() As String = Split(StringOf, ",")
-        Dim cOf = "1," & TmParts(1) & "," & TmParts(2) & "," & TmParts(3) & "," & TmParts(4)
-        Return cOf
+        Return "1," & TmParts(1) & "," & TmParts(2) & "," & TmParts(3) & "," & TmParts(4)
     End Function
     Private Sub DeselectToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DeselectToolStripMenuItem.Click
         On Error Resume Next
