@@ -42,10 +42,10 @@ Partial Public Class frmMain
         ' nothing changes.
         Select Case QuickSplit2
             Case Is = ""
-                MsgBox(mLang.I10480A, 64 + 0, Guardian.ApplicationTitle)
+                MsgBox(mLang.I10480A, MsgBoxStyle.Information, Guardian.ApplicationTitle)
                 Exit Sub
             Case Is = "0"
-                MsgBox(mLang.I10480A, 64 + 0, Guardian.ApplicationTitle)
+                MsgBox(mLang.I10480A, MsgBoxStyle.Information, Guardian.ApplicationTitle)
                 Exit Sub
         End Select
         ' The undo point is taken only after every check has passed, so a rejected click adds no
@@ -60,7 +60,7 @@ Partial Public Class frmMain
         UStyle1.UseSheetsForTextToolStripMenuItem.Checked = X00
         UStyle1.KeepShapeStyleToolStripMenuItem.Checked = X01
         CloneSettings = QuickSplit2
-        MsgBox(mLang.I10490A, 64 + 0, Guardian.ApplicationTitle)
+        MsgBox(mLang.I10490A, MsgBoxStyle.Information, Guardian.ApplicationTitle)
     End Sub
     '------------------------------------------------------------------------------------------------------------------------------
     Private Sub ColorSelectionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorSelectionToolStripMenuItem.Click
@@ -759,9 +759,7 @@ Skip:
                 Scann.Scann()
                 Exit Sub
             Case Else
-                ' Style 48 shows the exclamation icon. The handlers above use 64 for the
-                ' information icon.
-                MsgBox(mLang.I10670A, 48 + 0, Guardian.ApplicationTitle)
+                MsgBox(mLang.I10670A, MsgBoxStyle.Exclamation, Guardian.ApplicationTitle)
         End Select
     End Sub
     '------------------------------------------------------------------------------------------------------------------------------

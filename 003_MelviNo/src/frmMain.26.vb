@@ -171,7 +171,7 @@ Partial Public Class frmMain
         g = Graphics.FromImage(Bmp)
 
         Select Case StateOf
-            Case Is = 5
+            Case Is = Guardian.ModeOf.RulerTool
                 ' The +1 makes the crop include the rectangle's right and bottom edges. X=10 and
                 ' Width=99 copy columns 10 through 109, which is 100 pixels.
                 nx = Guardian.RectangleOf.X : ny = Guardian.RectangleOf.Y : nw = Guardian.RectangleOf.Width + 1 : nh = Guardian.RectangleOf.Height + 1

@@ -187,7 +187,7 @@ Partial Public Class frmMain
                 ' Old crop corners are zeroed so a previous selection does not carry into the new
                 ' crop state 5.
                 CropStartX = 0 : CropStartY = 0 : CropEndX = 0 : CropEndY = 0
-                StateOf = 5
+                StateOf = Guardian.ModeOf.RulerTool
                 ' The timer is started only when it is idle. A tick that is already running is
                 ' left as it is.
                 If TmTech.Enabled = True Then Exit Sub
