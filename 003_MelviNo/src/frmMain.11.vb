@@ -528,7 +528,7 @@ Partial Public Class frmMain
                                                         ' saved. Otherwise every drag event records an undo
                                                         ' point and writes field 12.
                                                         Select Case DrawingEditCode
-                                                            Case CInt(0)
+                                                            Case 0
 
                                                             Case Else
                                                                 Guardian.UndoPoint()
@@ -602,7 +602,7 @@ Partial Public Class frmMain
                                                 ' Copying needs a grabbed point, meaning
                                                 ' DrawingEditCode is not 0.
                                                 Select Case DrawingEditCode
-                                                    Case Is = CInt(0)
+                                                    Case Is = 0
                                                     Case Else
                                                         ' With Ctrl held, points gather as zero-length
                                                         ' segments "x,y,x,y#" at the clicked position. A

@@ -77,7 +77,7 @@ Partial Public Class frmMain
         If Final = "#" Then
             NewPoints = Strings.Left(NewPoints, Len(NewPoints) - 1)
         End If
-        Call Guardian.ObjectChange(CInt(Guardian.SelectedOf), 12, NewPoints, True)
+        Call Guardian.ObjectChange(Guardian.SelectedOf, 12, NewPoints, True)
         pDRAW.Invalidate()
         pDRAW.Focus()
     End Sub
@@ -142,7 +142,7 @@ Partial Public Class frmMain
         If Final = "#" Then
             NewPoints = Strings.Left(NewPoints, Len(NewPoints) - 1)
         End If
-        Call Guardian.ObjectChange(CInt(Guardian.SelectedOf), 12, NewPoints, True)
+        Call Guardian.ObjectChange(Guardian.SelectedOf, 12, NewPoints, True)
         pDRAW.Invalidate()
         pDRAW.Focus()
     End Sub
