@@ -247,8 +247,7 @@ Partial Public Class frmMain
         Dim Tag() As String = Split(Guardian.ObjectBase(CInt(DrawGeometryOf)), "|")
         Dim W As Integer = CInt(Val(Tag(6)) / 2)
         Dim H As Integer = CInt(Val(Tag(7)) / 2)
-        Dim newPoints As String = Guardian.ObjectMovePoints(DrawGeometry, 10, 10, 0, 0)
-        DrawGeometry = newPoints
+        DrawGeometry = Guardian.ObjectMovePoints(DrawGeometry, 10, 10, 0, 0)
         Dim newTarget As String = Guardian.GenerateIdentity
         Call Guardian.ObjectChange(CInt(DrawGeometryOf), 0, newTarget, False)
         ' Field 1 is set to 0 here and overwritten with DrawGeometryFill below, so only the later
