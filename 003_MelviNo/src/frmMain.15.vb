@@ -277,9 +277,7 @@ Partial Public Class frmMain
                                         Guardian.ObjectChange(Guardian.SelectedOf, 7, CStr(1), False)
                                     Case 1700
                                         Guardian.ObjectChange(Guardian.SelectedOf, 6, CStr(300), False)
-                                        ' The height field receives the numeric value of this
-                                        ' constant, 20.
-                                        Guardian.ObjectChange(Guardian.SelectedOf, 7, CStr(SPI_SETDESKWALLPAPER), False)
+                                        Guardian.ObjectChange(Guardian.SelectedOf, 7, CStr(20), False)
                                     Case 8000
                                         Guardian.ObjectChange(Guardian.SelectedOf, 6, CStr(300), False)
                                     Case 8001

@@ -414,14 +414,12 @@ Partial Public Class frmMain
         'STYLE IMAGE CONTROL
         Select Case (ImageDialogBouns.X)
             Case Is = 0
-                ' The value of SPI_SETDESKWALLPAPER is used here as a pixel offset, so changing
-                ' that constant moves both the image and mixer panels.
-                PNIM.Left = SPI_SETDESKWALLPAPER
+                PNIM.Left = 20
             Case Else
         End Select
         Select Case (ImageDialogBouns.Y)
             Case Is = 0
-                PNIM.Top = SPI_SETDESKWALLPAPER
+                PNIM.Top = 20
             Case Else
         End Select
         PNIM.BringToFront()
@@ -429,14 +427,14 @@ Partial Public Class frmMain
         'COLOR MIXER CONTROL
         Select Case (ColourDialogBouns.X)
             Case Is = 0
-                PNCL.Left = SPI_SETDESKWALLPAPER
+                PNCL.Left = 20
             Case Else
         End Select
         Select Case (ColourDialogBouns.Y)
             Case Is = 0
                 ' Needs PNIM placed first, since PNCL goes below it with the same offset as the
                 ' gap.
-                PNCL.Top = PNIM.Top + PNIM.Height + SPI_SETDESKWALLPAPER
+                PNCL.Top = PNIM.Top + PNIM.Height + 20
             Case Else
         End Select
         PNCL.BringToFront()

@@ -805,7 +805,7 @@ Partial Class frmMain
         PIAG1.Location = New Point(96, 12)
         PIAG1.Margin = New Padding(2, 3, 2, 3)
         PIAG1.Name = "PIAG1"
-        PIAG1.Size = New Size(SPI_SETDESKWALLPAPER, SPI_SETDESKWALLPAPER)
+        PIAG1.Size = New Size(20, 20)
         PIAG1.TabIndex = 2689
         PIAG1.TabStop = False
         '
@@ -962,7 +962,7 @@ Partial Class frmMain
         PictureBox20.Location = New Point(210, 12)
         PictureBox20.Margin = New Padding(2, 3, 2, 3)
         PictureBox20.Name = "PictureBox20"
-        PictureBox20.Size = New Size(SPI_SETDESKWALLPAPER, SPI_SETDESKWALLPAPER)
+        PictureBox20.Size = New Size(20, 20)
         PictureBox20.TabIndex = 2688
         PictureBox20.TabStop = False
         '
@@ -974,7 +974,7 @@ Partial Class frmMain
         PictureBox19.Location = New Point(120, 12)
         PictureBox19.Margin = New Padding(2, 3, 2, 3)
         PictureBox19.Name = "PictureBox19"
-        PictureBox19.Size = New Size(SPI_SETDESKWALLPAPER, SPI_SETDESKWALLPAPER)
+        PictureBox19.Size = New Size(20, 20)
         PictureBox19.TabIndex = 2687
         PictureBox19.TabStop = False
         '
@@ -986,7 +986,7 @@ Partial Class frmMain
         PictureBox18.Location = New Point(30, 12)
         PictureBox18.Margin = New Padding(2, 3, 2, 3)
         PictureBox18.Name = "PictureBox18"
-        PictureBox18.Size = New Size(SPI_SETDESKWALLPAPER, SPI_SETDESKWALLPAPER)
+        PictureBox18.Size = New Size(20, 20)
         PictureBox18.TabIndex = 2686
         PictureBox18.TabStop = False
         '
@@ -1068,7 +1068,7 @@ Partial Class frmMain
         LOTC.BackColor = Color.FromArgb(CType(CType(251, Byte), Integer), CType(CType(252, Byte), Integer), CType(CType(250, Byte), Integer))
         LOTC.BorderStyle = BorderStyle.None
         LOTC.ForeColor = Color.FromArgb(CType(CType(81, Byte), Integer), CType(CType(82, Byte), Integer), CType(CType(80, Byte), Integer))
-        LOTC.Location = New Point(144, SPI_SETDESKWALLPAPER)
+        LOTC.Location = New Point(144, 20)
         LOTC.Margin = New Padding(2, 3, 2, 3)
         LOTC.MaxLength = 5
         LOTC.Name = "LOTC"
@@ -1253,7 +1253,7 @@ Partial Class frmMain
         PictureBox21.Location = New Point(204, 12)
         PictureBox21.Margin = New Padding(2, 3, 2, 3)
         PictureBox21.Name = "PictureBox21"
-        PictureBox21.Size = New Size(SPI_SETDESKWALLPAPER, SPI_SETDESKWALLPAPER)
+        PictureBox21.Size = New Size(20, 20)
         PictureBox21.TabIndex = 2691
         PictureBox21.TabStop = False
         '
@@ -1265,7 +1265,7 @@ Partial Class frmMain
         PictureBox22.Location = New Point(114, 12)
         PictureBox22.Margin = New Padding(2, 3, 2, 3)
         PictureBox22.Name = "PictureBox22"
-        PictureBox22.Size = New Size(SPI_SETDESKWALLPAPER, SPI_SETDESKWALLPAPER)
+        PictureBox22.Size = New Size(20, 20)
         PictureBox22.TabIndex = 2690
         PictureBox22.TabStop = False
         '
@@ -1277,7 +1277,7 @@ Partial Class frmMain
         PictureBox23.Location = New Point(30, 12)
         PictureBox23.Margin = New Padding(2, 3, 2, 3)
         PictureBox23.Name = "PictureBox23"
-        PictureBox23.Size = New Size(SPI_SETDESKWALLPAPER, SPI_SETDESKWALLPAPER)
+        PictureBox23.Size = New Size(20, 20)
         PictureBox23.TabIndex = 2689
         PictureBox23.TabStop = False
         '
@@ -1416,6 +1416,6 @@ Partial Class frmMain
         '
         OU10.BackColor = Color.FromArgb(CType(CType(202, Byte), Integer), CType(CType(81, Byte), Integer), CType(CType(0, Byte), Integer))
         OU10.Dock = DockStyle.Top
-        OU10.Location = New Point(SPI_SETDESKWALLPAPER, 45)
+        OU10.Location = New Point(20, 45)
     End Sub
 End Class

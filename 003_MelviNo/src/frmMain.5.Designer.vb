@@ -584,7 +584,7 @@ Partial Class frmMain
         Me.MinimumSize = New System.Drawing.Size(1000, 700)
         Me.Name = "frmMain"
         Me.Opacity = 0.0R
-        Me.Padding = New System.Windows.Forms.Padding(SPI_SETDESKWALLPAPER, 45, SPI_SETDESKWALLPAPER, 10)
+        Me.Padding = New System.Windows.Forms.Padding(20, 45, 20, 10)
         Me.ShadowType = MetroFramework.Forms.MetroFormShadowType.AeroShadow
         Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Hide
         Me.Text = "CalvaVex Creative Studio v2.0.05"

@@ -54,11 +54,11 @@ Partial Public Class frmMain
         ' whatever control is passed.
         g.FillRectangle(mCol.Brush, ObjOf.Left + ObjOf.Width + 6, 5, 3, Obj.Height - 16)
         Dim mOld As Pen = mCol
-        mCol = New Pen(Color.FromArgb(60, LineColor.Color.R + SPI_SETDESKWALLPAPER, LineColor.Color.G + SPI_SETDESKWALLPAPER, LineColor.Color.B + SPI_SETDESKWALLPAPER))
+        mCol = New Pen(Color.FromArgb(60, LineColor.Color.R + 20, LineColor.Color.G + 20, LineColor.Color.B + 20))
         If mOld IsNot mCol Then mOld.Dispose()
         g.DrawLine(mCol, ObjOf.Left + ObjOf.Width + 8, 5, ObjOf.Left + ObjOf.Width + 8, Obj.Height - 12)
         mOld = mCol
-        mCol = New Pen(Color.FromArgb(150, LineColor.Color.R + SPI_SETDESKWALLPAPER, LineColor.Color.G + SPI_SETDESKWALLPAPER, LineColor.Color.B + SPI_SETDESKWALLPAPER))
+        mCol = New Pen(Color.FromArgb(150, LineColor.Color.R + 20, LineColor.Color.G + 20, LineColor.Color.B + 20))
         If mOld IsNot mCol Then mOld.Dispose()
         g.DrawLine(mCol, ObjOf.Left + ObjOf.Width + 8, 7, ObjOf.Left + ObjOf.Width + 8, Obj.Height - 15)
         mCol.Dispose()
