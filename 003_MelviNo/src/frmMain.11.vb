@@ -423,10 +423,10 @@ Partial Public Class frmMain
                                                         ' 3, 4, 6 and 7. Only the last ObjectChange, which
                                                         ' sets field 13 to "1", passes True.
                                                         tmpArr = Split(Guardian.PointBase(Guardian.SelectedOf + 1), "|")
-                                                        Guardian.ObjectChange(Guardian.SelectedOf, 3, tmpArr(0), False)
-                                                        Guardian.ObjectChange(Guardian.SelectedOf, 4, tmpArr(1), False)
-                                                        Guardian.ObjectChange(Guardian.SelectedOf, 6, tmpArr(2), False)
-                                                        Guardian.ObjectChange(Guardian.SelectedOf, 7, tmpArr(3), False)
+                                                        Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.PositionX, tmpArr(0), False)
+                                                        Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.PositionY, tmpArr(1), False)
+                                                        Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.WidthX, tmpArr(2), False)
+                                                        Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.WidthY, tmpArr(3), False)
                                                         Guardian.ObjectChange(Guardian.SelectedOf, 13, CStr(1), True)
 
                                                         CurrentGet(Guardian.SelectedOf)

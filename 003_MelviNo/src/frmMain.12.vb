@@ -249,13 +249,13 @@ Partial Public Class frmMain
         Dim H As Integer = CInt(Val(Tag(7)) / 2)
         DrawGeometry = Guardian.ObjectMovePoints(DrawGeometry, 10, 10, 0, 0)
         Dim newTarget As String = Guardian.GenerateIdentity
-        Call Guardian.ObjectChange(CInt(DrawGeometryOf), 0, newTarget, False)
+        Call Guardian.ObjectChange(CInt(DrawGeometryOf), Guardian.ObjectProperty.Key, newTarget, False)
         ' Field 1 is set to 0 here and overwritten with DrawGeometryFill below, so only the later
         ' value remains.
         Call Guardian.ObjectChange(CInt(DrawGeometryOf), 1, 0, False)
-        Call Guardian.ObjectChange(CInt(DrawGeometryOf), 2, DrawGeometryType, False)
-        Call Guardian.ObjectChange(CInt(DrawGeometryOf), 3, 10, False)
-        Call Guardian.ObjectChange(CInt(DrawGeometryOf), 4, 10, False)
+        Call Guardian.ObjectChange(CInt(DrawGeometryOf), Guardian.IndexOf.CodeOf, DrawGeometryType, False)
+        Call Guardian.ObjectChange(CInt(DrawGeometryOf), Guardian.IndexOf.PositionX, 10, False)
+        Call Guardian.ObjectChange(CInt(DrawGeometryOf), Guardian.IndexOf.PositionY, 10, False)
         Call Guardian.ObjectChange(CInt(DrawGeometryOf), 10, RoutineCommand(DrawGeometryCode), True)
         Call Guardian.ObjectChange(CInt(DrawGeometryOf), 1, DrawGeometryFill, False)
         Call Guardian.ObjectChange(CInt(DrawGeometryOf), 12, DrawGeometry, False)
@@ -266,8 +266,8 @@ Partial Public Class frmMain
         ' string index is converted to a number for the addition. They are read after the image is
         ' rebuilt on the line above.
         Tag = Split(Guardian.PointBase(DrawGeometryOf + 1), "|")
-        Call Guardian.ObjectChange(CInt(DrawGeometryOf), 6, Tag(2), False)
-        Call Guardian.ObjectChange(CInt(DrawGeometryOf), 7, Tag(3), False)
+        Call Guardian.ObjectChange(CInt(DrawGeometryOf), Guardian.IndexOf.WidthX, Tag(2), False)
+        Call Guardian.ObjectChange(CInt(DrawGeometryOf), Guardian.IndexOf.WidthY, Tag(3), False)
         ' While this timer runs, point add and remove calls return at once.
         TmTech.Interval = 50
         TmTech.Enabled = True

@@ -233,7 +233,7 @@ Partial Public Class frmMain
                     Case Else
                         Select Case UShape1.ComposingDrag
                             Case 1
-                                Guardian.ObjectChange(Guardian.SelectedOf, 2, CStr(StateOf), False)
+                                Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.CodeOf, CStr(StateOf), False)
                                 ' A checked stroke option stores 0 in field 1. An unchecked option
                                 ' stores 1.
                                 Select Case UShape1.DrawStrokeShapeToolStripMenuItem.Checked
@@ -253,35 +253,35 @@ Partial Public Class frmMain
                                     ' the height (fields 4 and 7) is then collapsed to 1.
                                     Case 1100
                                         Guardian.ObjectChange(Guardian.SelectedOf, 47, "1,255,0,0,0", False)
-                                        Guardian.ObjectChange(Guardian.SelectedOf, 3, CStr(Val(ObjectString(3)) + 25), False)
-                                        Guardian.ObjectChange(Guardian.SelectedOf, 6, CStr(1), False)
+                                        Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.PositionX, CStr(Val(ObjectString(3)) + 25), False)
+                                        Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.WidthX, CStr(1), False)
                                     Case 1110
                                         Guardian.ObjectChange(Guardian.SelectedOf, 47, "1,255,0,0,0", False)
-                                        Guardian.ObjectChange(Guardian.SelectedOf, 4, CStr(Val(ObjectString(4)) + 25), False)
-                                        Guardian.ObjectChange(Guardian.SelectedOf, 7, CStr(1), False)
+                                        Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.PositionY, CStr(Val(ObjectString(4)) + 25), False)
+                                        Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.WidthY, CStr(1), False)
                                     Case 1120
                                         Guardian.ObjectChange(Guardian.SelectedOf, 47, "1,255,0,0,0", False)
-                                        Guardian.ObjectChange(Guardian.SelectedOf, 3, CStr(Val(ObjectString(3)) + 25), False)
-                                        Guardian.ObjectChange(Guardian.SelectedOf, 6, CStr(1), False)
+                                        Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.PositionX, CStr(Val(ObjectString(3)) + 25), False)
+                                        Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.WidthX, CStr(1), False)
                                     Case 1130
                                         Guardian.ObjectChange(Guardian.SelectedOf, 47, "1,255,0,0,0", False)
-                                        Guardian.ObjectChange(Guardian.SelectedOf, 4, CStr(Val(ObjectString(4)) + 25), False)
-                                        Guardian.ObjectChange(Guardian.SelectedOf, 7, CStr(1), False)
+                                        Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.PositionY, CStr(Val(ObjectString(4)) + 25), False)
+                                        Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.WidthY, CStr(1), False)
                                     Case 1140
                                         Guardian.ObjectChange(Guardian.SelectedOf, 47, "1,255,0,0,0", False)
-                                        Guardian.ObjectChange(Guardian.SelectedOf, 3, CStr(Val(ObjectString(3)) + 25), False)
-                                        Guardian.ObjectChange(Guardian.SelectedOf, 6, CStr(1), False)
+                                        Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.PositionX, CStr(Val(ObjectString(3)) + 25), False)
+                                        Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.WidthX, CStr(1), False)
                                     Case 1150
                                         Guardian.ObjectChange(Guardian.SelectedOf, 47, "1,255,0,0,0", False)
-                                        Guardian.ObjectChange(Guardian.SelectedOf, 4, CStr(Val(ObjectString(4)) + 25), False)
-                                        Guardian.ObjectChange(Guardian.SelectedOf, 7, CStr(1), False)
+                                        Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.PositionY, CStr(Val(ObjectString(4)) + 25), False)
+                                        Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.WidthY, CStr(1), False)
                                     Case 1700
-                                        Guardian.ObjectChange(Guardian.SelectedOf, 6, CStr(300), False)
-                                        Guardian.ObjectChange(Guardian.SelectedOf, 7, CStr(20), False)
+                                        Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.WidthX, CStr(300), False)
+                                        Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.WidthY, CStr(20), False)
                                     Case 8000
-                                        Guardian.ObjectChange(Guardian.SelectedOf, 6, CStr(300), False)
+                                        Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.WidthX, CStr(300), False)
                                     Case 8001
-                                        Guardian.ObjectChange(Guardian.SelectedOf, 6, CStr(300), False)
+                                        Guardian.ObjectChange(Guardian.SelectedOf, Guardian.IndexOf.WidthX, CStr(300), False)
                                 End Select
                         End Select
                 End Select
