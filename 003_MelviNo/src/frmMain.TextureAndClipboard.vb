@@ -217,15 +217,15 @@ Partial Public Class frmMain
                     .AddExtension = True
                     .CheckFileExists = False
                     .CheckPathExists = True
-                    ' The filter order must match the TextureFilte numbers set for each extension
+                    ' The filter order must match the TextureFilter numbers set for each extension
                     ' below.
                     .Filter = "Bitmap (*.bmp)|*.bmp|Joint Photographic (*.jpg)|*.jpg|Graphics Interchange (*.gif)|*.gif|Portable Graphics (*.png)|*.png|" &
                      "Tagged Image File (*.tif)|*.tif|Windows Metafile (*.wmf)|*.wmf|Windows Enhanced Metafile (*.emf)|*.emf|Exchangeable Image (*.exif)|*.exif|" &
                      "Windows Icon File (*.ico)|*.ico|Portable Document Format (*.pdf)|*.pdf"
-                    ' TextureFilte holds the 1-based filter position from the last save (bmp 1 up
+                    ' TextureFilter holds the 1-based filter position from the last save (bmp 1 up
                     ' to ico 9), so the dialog reopens on that format. It is 0 before the first
                     ' save, and saving as PDF leaves it unchanged.
-                    .FilterIndex = TextureFilte
+                    .FilterIndex = TextureFilter
                     '// Verify values
                     Select Case System.IO.File.Exists(FileName)
                         '// True
@@ -264,57 +264,57 @@ Partial Public Class frmMain
                             '// Save format bmp
                             Case Is = "bmp"
                                 '// Save
-                                TextureFilte = 1
+                                TextureFilter = 1
                                 '// Save
                                 bBitmap.Save(SaveFileDialog.FileName, ImageFormat.Bmp)
                             '// Save format jpg
                             Case Is = "jpg", _
                                       "jpeg"
                                 '// Save
-                                TextureFilte = 2
+                                TextureFilter = 2
                                 '// Save
                                 bBitmap.Save(SaveFileDialog.FileName, ImageFormat.Jpeg)
                             '// Save format gif
                             Case Is = "gif"
                                 '// Save
-                                TextureFilte = 3
+                                TextureFilter = 3
                                 '// Save
                                 bBitmap.Save(SaveFileDialog.FileName, ImageFormat.Gif)
                             '// Save format png
                             Case Is = "png"
                                 '// Save
-                                TextureFilte = 4
+                                TextureFilter = 4
                                 '// Save
                                 bBitmap.Save(SaveFileDialog.FileName, ImageFormat.Png)
                             '// Save format tif
                             Case Is = "tif", _
                                       "tiff"
                                 '// Save
-                                TextureFilte = 5
+                                TextureFilter = 5
                                 '// Save
                                 bBitmap.Save(SaveFileDialog.FileName, ImageFormat.Tiff)
                             '// Save format wmf
                             Case Is = "wmf"
                                 '// Save
-                                TextureFilte = 6
+                                TextureFilter = 6
                                 '// Save
                                 bBitmap.Save(SaveFileDialog.FileName, ImageFormat.Wmf)
                             '// Save format emf
                             Case Is = "emf"
                                 '// Save
-                                TextureFilte = 7
+                                TextureFilter = 7
                                 '// Save
                                 bBitmap.Save(SaveFileDialog.FileName, ImageFormat.Emf)
                             '// Save format exif
                             Case Is = "exif"
                                 '// Save
-                                TextureFilte = 8
+                                TextureFilter = 8
                                 '// Save
                                 bBitmap.Save(SaveFileDialog.FileName, ImageFormat.Exif)
                             '// Save format ico
                             Case Is = "ico"
                                 '// Save
-                                TextureFilte = 9
+                                TextureFilter = 9
                                 '// Save icon
                                 IconFileSave(SaveFileDialog.FileName, bBitmap)
                             '// Save format pdf

@@ -369,7 +369,7 @@ Partial Public Class frmMain
     Private BackgroundFile As String
 
     Private TextureFile As String
-    Private TextureFilte As Integer
+    Private TextureFilter As Integer
 
 #End Region
 
@@ -480,7 +480,7 @@ Partial Public Class frmMain
     ''' The call returns nonzero on success and zero on failure.
     ''' </summary>
     Private Declare Function BitBlt Lib "gdi32.dll" (ByVal hdcDest As IntPtr, ByVal nXDest As Integer, _
-    ByVal ByValnYDest As Integer, ByVal nWidth As Integer, ByVal nHeight As Integer, ByVal hdcScr As IntPtr, _
+    ByVal nYDest As Integer, ByVal nWidth As Integer, ByVal nHeight As Integer, ByVal hdcScr As IntPtr, _
     ByVal nXSrc As Integer, ByVal NySrc As Integer, ByVal dwRop As Integer) As Long
 
 #End Region
