@@ -29,16 +29,16 @@ Partial Public Class frmMain
     Private Function GraphicsTextMeasure(ByVal TextString As String, ByVal TextName As String,
                                          ByVal TextSize As Single, ByVal TextStyle As FontStyle)
         On Error Resume Next
-        Dim GraphictTextMeasureBitmap As New Bitmap(10, 10)
-        Dim GraphicTextMeasureGraphics As Graphics = Graphics.FromImage(GraphictTextMeasureBitmap)
-        Dim GraphictTextMeasureFont As New Font(TextName, TextSize, TextStyle, GraphicsUnit.Point)
+        Dim GraphicTextMeasureBitmap As New Bitmap(10, 10)
+        Dim GraphicTextMeasureGraphics As Graphics = Graphics.FromImage(GraphicTextMeasureBitmap)
+        Dim GraphicTextMeasureFont As New Font(TextName, TextSize, TextStyle, GraphicsUnit.Point)
         With GraphicTextMeasureGraphics
             Dim GraphicTextStringChk As String
             GraphicTextStringChk = TextString
             ' MeasureString is given an empty string instead of Nothing, so a missing text still
             ' yields a size rather than an error.
             If GraphicTextStringChk Is Nothing Then GraphicTextStringChk = ""
-            Dim GraphicTextSizeF As SizeF = .MeasureString(GraphicTextStringChk, GraphictTextMeasureFont)
+            Dim GraphicTextSizeF As SizeF = .MeasureString(GraphicTextStringChk, GraphicTextMeasureFont)
             Return (CStr(Math.Truncate(GraphicTextSizeF.Width)) & "|" & CStr(Math.Truncate(GraphicTextSizeF.Height)))
         End With
     End Function

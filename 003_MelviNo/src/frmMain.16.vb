@@ -160,8 +160,8 @@ Partial Public Class frmMain
                     End If
                     ' Field 6 of a stored record is the width, because Reserved1 holds index 5.
                     ' Inserting or removing any field before it breaks this lookup.
-                    Dim ddd() As String = Split(CStr(ObjectBase(SelectedOf)), "|")
-                    Dim Percentage As Integer = PercentOf(CLng(WidthString), CLng(ddd(6)))
+                    Dim SelectedFields() As String = Split(CStr(ObjectBase(SelectedOf)), "|")
+                    Dim Percentage As Integer = PercentOf(CLng(WidthString), CLng(SelectedFields(6)))
                     Dim PercentageX As Integer = CInt(CDbl(HeightString) / 100 * Percentage)
                     HeightString = CStr(PercentageX)
                     Select Case PercentageX

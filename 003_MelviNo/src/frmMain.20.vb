@@ -12,8 +12,8 @@ Partial Public Class frmMain
         PreventMouse = True
         Dim FileOf As String = System.IO.Path.GetFileName(FileName)
         FileOf = Strings.Left(FileOf, Len(FileOf) - 0)
-        Dim FileSave As New OpenFileDialog()
-        With FileSave
+        Dim OpenDialog As New OpenFileDialog()
+        With OpenDialog
             .AutoUpgradeEnabled = True
             .CheckFileExists = True
             .CheckPathExists = True
@@ -41,45 +41,45 @@ Partial Public Class frmMain
                 ' handled before the file work starts.
                 Windows.Forms.Application.DoEvents()
 
-                Dim FormateIndex As Boolean = False
-                Dim Namesize As String = FileSave.FileName
+                Dim IsImageFormat As Boolean = False
+                Dim FileExtension As String = OpenDialog.FileName
                 ' The text after the last dot, in lower case. "Logo.Final.PNG" gives "png". A name
                 ' with no dot gives LastIndexOf -1 + 1 = 0, so the whole name is used and no case
                 ' matches.
-                Namesize = Namesize.Substring(Namesize.LastIndexOf(".") + 1).ToLower
-                Select Case Namesize
+                FileExtension = FileExtension.Substring(FileExtension.LastIndexOf(".") + 1).ToLower
+                Select Case FileExtension
                     Case "xd4"
-                        FormateIndex = False
+                        IsImageFormat = False
                     Case "bmp"
                         ImageFilter = 1
-                        FormateIndex = True
+                        IsImageFormat = True
                     Case "jpg", "jpeg"
                         ImageFilter = 2
-                        FormateIndex = True
+                        IsImageFormat = True
                     Case "gif"
                         ImageFilter = 3
-                        FormateIndex = True
+                        IsImageFormat = True
                     Case "png"
                         ImageFilter = 4
-                        FormateIndex = True
+                        IsImageFormat = True
                     Case "tif", "tiff"
                         ImageFilter = 5
-                        FormateIndex = True
+                        IsImageFormat = True
                     Case "wmf"
                         ImageFilter = 6
-                        FormateIndex = True
+                        IsImageFormat = True
                     Case "emf"
                         ImageFilter = 7
-                        FormateIndex = True
+                        IsImageFormat = True
                     Case "exif"
                         ImageFilter = 8
-                        FormateIndex = True
+                        IsImageFormat = True
                 End Select
 
                 ' Image files open as a guide image and jump past the project handling below.
-                If FormateIndex = True Then
+                If IsImageFormat = True Then
                     GuideImage(.FileName, False, -99, True)
-                    GoTo FunShiuon
+                    GoTo StartRelease
                 End If
 
                 ' In the same window, settings are saved with the new name before the library
@@ -103,7 +103,7 @@ Partial Public Class frmMain
 
         End With
 
-FunShiuon:
+StartRelease:
         ' The 500 ms release timer is started once. If it is already running, it keeps its current
         ' countdown and is not restarted.
         If TmRelease.Enabled = True Then Exit Sub
@@ -138,7 +138,7 @@ FunShiuon:
                     & "HTML Application (*.hta)|*.hta|" _
                     & "Scalable Vector Graphics (*.svg)|*.svg"
 
-            Select Case FileOtherFormmat(Guardian.CommandFileName)
+            Select Case FileOtherFormat(Guardian.CommandFileName)
                 Case True
                     ' The dialog opens on the last image format (for example, png 4 becomes index
                     ' 5) only when the current document has a non-project extension. Saving as
@@ -168,35 +168,35 @@ FunShiuon:
                 Dim ImageMaxi As System.Drawing.Bitmap = New System.Drawing.Bitmap(ImageSource, pDRAW.Width, pDRAW.Height)
                 ImageSource.Dispose()
 
-                Dim ColdFunc As Boolean = True
+                Dim ResizeNeeded As Boolean = True
 
                 ' Resizing happens only when both sizes are nonzero under Val. Text that is not
                 ' numeric gives 0, so "800" with "" keeps the canvas size.
                 Select Case Val(Guardian.PXSaveImageW)
                     Case 0
-                        ColdFunc = False
+                        ResizeNeeded = False
                 End Select
 
                 Select Case Val(Guardian.PXSaveImageH)
                     Case 0
-                        ColdFunc = False
+                        ResizeNeeded = False
                 End Select
 
-                Select Case ColdFunc
+                Select Case ResizeNeeded
                     Case True
-                        Dim ImageNus As New Bitmap(ImageMaxi)
+                        Dim ImageCopy As New Bitmap(ImageMaxi)
                         ImageMaxi.Dispose()
-                        ImageMaxi = CType(ShrinkImage(ImageNus, Guardian.PXSaveImageW, Guardian.PXSaveImageH), Bitmap)
-                        ImageNus.Dispose()
+                        ImageMaxi = CType(ShrinkImage(ImageCopy, Guardian.PXSaveImageW, Guardian.PXSaveImageH), Bitmap)
+                        ImageCopy.Dispose()
                 End Select
 
                 ' Only the DPI stored with the image changes here, not the pixel count. For
                 ' example, 1200 x 900 pixels at 300 DPI is 4 x 3 inches.
                 ImageMaxi.SetResolution(Guardian.DPISaveImageW, Guardian.DPISaveImageH)
 
-                Dim Namesize As String = FileSave.FileName
-                Namesize = Namesize.Substring(Namesize.LastIndexOf(".") + 1).ToLower
-                Select Case Namesize
+                Dim FileExtension As String = FileSave.FileName
+                FileExtension = FileExtension.Substring(FileExtension.LastIndexOf(".") + 1).ToLower
+                Select Case FileExtension
                     Case "xd4"
                         Guardian.CommandFileName = .FileName
                         Guardian.SaveLibrary(Guardian.CommandFileName, "None", True)
@@ -268,14 +268,14 @@ FunShiuon:
     ''' Returns True for every known non-project extension. It returns False for .xd4, for unknown
     ''' extensions and for an empty name.
     ''' </summary>
-    Private Function FileOtherFormmat(ByVal FileName As String)
+    Private Function FileOtherFormat(ByVal FileName As String)
         On Error Resume Next
 
         Dim Initial As Boolean = False
 
-        Dim Namesize As String = FileName
-        Namesize = Namesize.Substring(Namesize.LastIndexOf(".") + 1).ToLower
-        Select Case Namesize
+        Dim FileExtension As String = FileName
+        FileExtension = FileExtension.Substring(FileExtension.LastIndexOf(".") + 1).ToLower
+        Select Case FileExtension
             Case "xd4"
             Case "bmp"
                 Initial = True
@@ -319,8 +319,8 @@ FunShiuon:
         PreventMouse = True
         Dim FileOf As String = System.IO.Path.GetFileName(FileName)
         FileOf = Strings.Left(FileOf, Len(FileOf) - 0)
-        Dim FileSave As New OpenFileDialog()
-        With FileSave
+        Dim OpenDialog As New OpenFileDialog()
+        With OpenDialog
             .AutoUpgradeEnabled = True
             .CheckFileExists = True
             .CheckPathExists = True
@@ -348,9 +348,9 @@ FunShiuon:
                 PNTM.Visible = False
 
                 ExportFileName = .FileName
-                Dim Namesize As String = FileSave.FileName
-                Namesize = Namesize.Substring(Namesize.LastIndexOf(".") + 1).ToLower
-                Select Case Namesize
+                Dim FileExtension As String = OpenDialog.FileName
+                FileExtension = FileExtension.Substring(FileExtension.LastIndexOf(".") + 1).ToLower
+                Select Case FileExtension
                     Case "xd4"
                         'with open file as *.xd4
                         Guardian.ImportLibrary(ExportFileName)

@@ -101,40 +101,40 @@ Partial Public Class frmMain
         On Error Resume Next
         If e.Button = Windows.Forms.MouseButtons.Left Then
             PreventMouse = True
-            Dim AdministratorSetup As New System.Drawing.Pen(System.Drawing.Color.FromArgb(PBCP.BackColor.A, PBCP.BackColor.R, PBCP.BackColor.G, PBCP.BackColor.B))
+            Dim ThemePen As New System.Drawing.Pen(System.Drawing.Color.FromArgb(PBCP.BackColor.A, PBCP.BackColor.R, PBCP.BackColor.G, PBCP.BackColor.B))
             Dim SupOf As Integer = 0
             Select Case SupOf
                 Case 1
-                    ShowColorDialog(1, AdministratorSetup, sender)
+                    ShowColorDialog(1, ThemePen, sender)
                 Case Else
-                    AdministratorSetup.Dispose()
+                    ThemePen.Dispose()
                     Select Case ThemesIndex
                         Case 1
-                            AdministratorSetup = New System.Drawing.Pen(System.Drawing.Color.FromArgb(255, 26, 188, 156))
-                            OU10.BackColor = AdministratorSetup.Color
+                            ThemePen = New System.Drawing.Pen(System.Drawing.Color.FromArgb(255, 26, 188, 156))
+                            OU10.BackColor = ThemePen.Color
                             ThemesIndex = 2
                         Case 2
-                            AdministratorSetup = New System.Drawing.Pen(System.Drawing.Color.FromArgb(255, 52, 73, 94))
-                            OU10.BackColor = AdministratorSetup.Color
+                            ThemePen = New System.Drawing.Pen(System.Drawing.Color.FromArgb(255, 52, 73, 94))
+                            OU10.BackColor = ThemePen.Color
                             ThemesIndex = 3
                         Case 3
-                            AdministratorSetup = New System.Drawing.Pen(System.Drawing.Color.FromArgb(255, 55, 64, 69))
-                            OU10.BackColor = AdministratorSetup.Color
+                            ThemePen = New System.Drawing.Pen(System.Drawing.Color.FromArgb(255, 55, 64, 69))
+                            OU10.BackColor = ThemePen.Color
                             ThemesIndex = 4
                         Case 4
-                            AdministratorSetup = New System.Drawing.Pen(System.Drawing.Color.FromArgb(255, 52, 152, 219))
-                            OU10.BackColor = AdministratorSetup.Color
+                            ThemePen = New System.Drawing.Pen(System.Drawing.Color.FromArgb(255, 52, 152, 219))
+                            OU10.BackColor = ThemePen.Color
                             ThemesIndex = 5
                         Case 5
-                            AdministratorSetup = New System.Drawing.Pen(System.Drawing.Color.FromArgb(255, 202, 81, 0))
-                            OU10.BackColor = AdministratorSetup.Color
+                            ThemePen = New System.Drawing.Pen(System.Drawing.Color.FromArgb(255, 202, 81, 0))
+                            OU10.BackColor = ThemePen.Color
                             ThemesIndex = 1
                     End Select
             End Select
-            AdministratorSetup.Dispose()
-            AdministratorSetup = New System.Drawing.Pen(System.Drawing.Color.FromArgb(OU10.BackColor.R, OU10.BackColor.G - GradientFade, OU10.BackColor.B))
-            PBUI.BackColor = AdministratorSetup.Color
-            AdministratorSetup.Dispose()
+            ThemePen.Dispose()
+            ThemePen = New System.Drawing.Pen(System.Drawing.Color.FromArgb(OU10.BackColor.R, OU10.BackColor.G - GradientFade, OU10.BackColor.B))
+            PBUI.BackColor = ThemePen.Color
+            ThemePen.Dispose()
             PBCP.BackColor = OU10.BackColor
             TemaSetup()
             OU10.Invalidate()

@@ -51,21 +51,21 @@ Partial Public Class frmMain
         On Error Resume Next
         ' GetDirectoryName can return an empty string or Nothing. Both compare equal to "" in
         ' Visual Basic, so either one means there is no folder to open.
-        Dim USER As String = IO.Path.GetDirectoryName(Guardian.CommandFileName)
-        If USER = "" Then
+        Dim FolderPath As String = IO.Path.GetDirectoryName(Guardian.CommandFileName)
+        If FolderPath = "" Then
         Else
             ' A trailing backslash is added only when missing, so explorer always gets the folder
             ' ending in one.
-            Dim USEA As String = Strings.Right(USER, 1)
-            If USEA = "\" Then
+            Dim LastChar As String = Strings.Right(FolderPath, 1)
+            If LastChar = "\" Then
             Else
-                USER = USER & "\"
+                FolderPath = FolderPath & "\"
             End If
-            If IO.Directory.Exists(USER) = YN Then
-                System.Diagnostics.Process.Start("explorer.exe", USER)
+            If IO.Directory.Exists(FolderPath) = YN Then
+                System.Diagnostics.Process.Start("explorer.exe", FolderPath)
             Else
-                If IO.File.Exists(USER) = YN Then
-                    System.Diagnostics.Process.Start("explorer.exe", USER)
+                If IO.File.Exists(FolderPath) = YN Then
+                    System.Diagnostics.Process.Start("explorer.exe", FolderPath)
                 End If
             End If
         End If
