@@ -242,7 +242,7 @@ Partial Public Class frmMain
                                     Case False
                                         Guardian.ObjectChange(Guardian.SelectedOf, 1, CStr(1), False)
                                 End Select
-                                Guardian.ObjectChange(Guardian.SelectedOf, 10, CStr(RoutineCommand(FigureOf)), False)
+                                Guardian.ObjectChange(Guardian.SelectedOf, 10, RoutineCommand(FigureOf), False)
                                 ' The entry is read again after the preceding changes, so fields 3
                                 ' and 4 hold the box start written by SetSettings.
                                 Dim ObjectString() = Split(CType(Guardian.ObjectBase(Guardian.SelectedOf), String), "|")

@@ -89,7 +89,7 @@ Partial Public Class frmMain
         Dim DrawSettingsString As String = CStr(DrawingDrawSettings())
         Dim CalculateString As String = CalculateCode
         Dim CheckBoxString As String = CStr(CheckBoxCode)
-        Dim TextCommandString As String = CStr(TextCommand())
+        Dim TextCommandString As String = TextCommand()
         Dim StyleString As String = GradientStyle & "," & DashOfStyle & "," & EdgeStyle & "," & EdgeWidth & "," & FlattenStyle & "," & BlendStyle & "," & ShadowStyle & "," & ShadowWidth & "," & ShadowCode & "," & SigmaBellOf & "," & SmoothStyle & "," & SmoothCode & "," & SmoothBell & "," & AlignmentOf & "," & GlowStyle & "," & GlowValue & "," & RotateStyle & "," & "0"
         Dim ShadowsString As String = SurroundShadows
         Dim PrintString As String = CStr(VisibleInPrint)
