@@ -1,4 +1,0 @@
-Partial Public Class frmMain
-    Inherits MetroFramework.Forms.MetroForm
-
-End Class
