@@ -259,7 +259,7 @@ Partial Public Class frmMain
 
         Select Case File.Exists(WallName)
             Case Is = True
-                SystemParametersInfo(SPI_SETDESKWALLPAPER, 0, WallName, 1)
+                SystemParametersInfo(SPI_SETDESKWALLPAPER, 0, WallName, SPIF_UPDATEINIFILE)
         End Select
 
     End Sub

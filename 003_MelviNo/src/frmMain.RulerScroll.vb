@@ -623,10 +623,10 @@ Partial Public Class frmMain
                 ' Mouse capture is released first so the mouse is free for the system move that
                 ' the message below starts.
                 Obj.Capture = False
-                ' Hit-test code 2 is HTCAPTION, so the default window procedure treats this press
+                ' With the hit-test code HTCAPTION the default window procedure treats this press
                 ' as a title-bar drag and Windows moves ObjOf itself. The call returns only when
                 ' the button is released.
-                Dim m As Message = Message.Create(ObjOf.Handle, WM_NCLBUTTONDOWN, New IntPtr(2), IntPtr.Zero)
+                Dim m As Message = Message.Create(ObjOf.Handle, WM_NCLBUTTONDOWN, New IntPtr(HTCAPTION), IntPtr.Zero)
                 Me.DefWndProc(m)
                 ' These clamps run after the drag has ended, so they correct the final position
                 ' rather than limit the move. FreeMove skips them.

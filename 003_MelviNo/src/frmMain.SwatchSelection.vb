@@ -550,7 +550,7 @@ Partial Public Class frmMain
                 ' ignored rather than restarting it.
                 If TmPixel.Enabled Then Exit Sub
                 ScreenCode = 1
-                TmPixel.Interval = SPI_SETDESKWALLPAPER
+                TmPixel.Interval = 20
                 TmPixel.Enabled = True
 
         End Select
