@@ -141,10 +141,10 @@ Public Class TemplatesTests
     <Fact>
     Public Sub TheShippedTemplatesOpen()
         Dim Source As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until Directory.Exists(Path.Combine(Source, "003_MelviNo", "src", "Templates"))
+        Do Until Directory.Exists(Path.Combine(Source, "MelviNo", "src", "Templates"))
             Source = Path.GetDirectoryName(Source.TrimEnd(Path.DirectorySeparatorChar))
         Loop
-        Dim Templates As String = Path.Combine(Source, "003_MelviNo", "src", "Templates")
+        Dim Templates As String = Path.Combine(Source, "MelviNo", "src", "Templates")
         Assert.True(File.Exists(Path.Combine(Templates, "CalvaVex Creative Studio.xd4")))
         Assert.True(File.Exists(Path.Combine(Templates, "Wizard", "WZ01.png")))
 

@@ -3,7 +3,7 @@ Imports System.Reflection
 Partial Module mLang
 
     ''' <summary>
-    ''' Loads a language file of lines "KEY = text", the format the viewer (002_PelvoMex) reads,
+    ''' Loads a language file of lines "KEY = text", the format the viewer (PelvoMex) reads,
     ''' into the public text fields of mLang: the key names the field, matched without regard to
     ''' case, and unknown keys are ignored. &amp; is doubled for menus, {BR}, &lt;BR&gt; and &lt;/BR&gt;
     ''' become line breaks, ST texts are lowercased with the product names restored, and the first
