@@ -163,28 +163,12 @@ Public Class cCalendar
                             ' only.
                             Select Case Cell
                                 Case If(CalendarYear = System.DateTime.Now.Year AndAlso CalendarMonth = System.DateTime.Now.Month, System.DateTime.Now.Day + Offset, -1)
-                                    Select Case CalendarYear
-                                        Case System.DateTime.Now.Year
-                                            Select Case CalendarMonth
-                                                Case System.DateTime.Now.Month
-                                                    ' With CalendarShowToday set, today's number is
-                                                    ' drawn in CalendarDayColor and without a block,
-                                                    ' which sets it apart from the blocked dates.
-                                                    Select Case CalendarShowToday
-                                                        Case True
-                                                            Canvas.DrawString(" " & DayText, CalendarTextStyle, CalendarDayColor.Brush, CellX, CellY, TextFormat)
-                                                        Case Else
-                                                            Select Case SundayColumn
-                                                                Case True
-                                                                    Select Case SundayColumn
-                                                                        Case True : Canvas.DrawString(" " & DayText, CalendarTextStyle, CalendarDayColor.Brush, CellX, CellY, TextFormat)
-                                                                        Case Else : Exit Select
-                                                                    End Select
-                                                                Case Else : Canvas.DrawString(" " & DayText, CalendarTextStyle, CalendarDateColor.Brush, CellX, CellY, TextFormat)
-                                                            End Select
-                                                    End Select
-                                                Case Else : Canvas.DrawString(" " & DayText, CalendarTextStyle, CalendarDateColor.Brush, CellX, CellY, TextFormat)
-                                            End Select
+                                    ' With CalendarShowToday set, today's number is
+                                    ' drawn in CalendarDayColor and without a block,
+                                    ' which sets it apart from the blocked dates.
+                                    Select Case CalendarShowToday
+                                        Case True
+                                            Canvas.DrawString(" " & DayText, CalendarTextStyle, CalendarDayColor.Brush, CellX, CellY, TextFormat)
                                         Case Else
                                             Select Case SundayColumn
                                                 Case True
