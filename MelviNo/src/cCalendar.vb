@@ -52,8 +52,10 @@ Public Class cCalendar
         ' Errors are skipped statement by statement, so a failed drawing step leaves that part
         ' blank and painting continues.
         On Error Resume Next
-        Dim BitmapWidth As Integer = CalendarWidth
-        Dim BitmapHeight As Integer = CalendarHeight
+        ' The bitmap is 30 pixels wider and taller than CalendarWidth and CalendarHeight. The
+        ' fields themselves are left as set.
+        Dim BitmapWidth As Integer = CalendarWidth + 30
+        Dim BitmapHeight As Integer = CalendarHeight + 30
         Dim Picture As New Bitmap(BitmapWidth, BitmapHeight)
         Dim Canvas As Graphics = Graphics.FromImage(Picture)
         Canvas.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
@@ -297,15 +299,11 @@ Public Class cCalendar
             Case True
                 CalendarSquadBloks = False
         End Select
-        ' The 30 pixels are added to the public fields, not to a local copy, and are taken off
-        ' again after painting, so they do not carry over into later calls on the same instance.
-        CalendarWidth += 30
-        CalendarHeight += 30
+        ' CalendarPaint adds 30 pixels to the width and height for the bitmap only, so they do not
+        ' carry over into later calls on the same instance.
         CalendarYear = YearOf
         GoToMonth(MonthOf)
         Dim Painted As Bitmap = CalendarPaint()
-        CalendarWidth -= 30
-        CalendarHeight -= 30
         Dim Picture As New Bitmap(Painted)
         Painted.Dispose()
         ' White, the color CalendarPaint clears to in transparent mode, is keyed out here on a
