@@ -687,18 +687,6 @@ Public Class frmCalendar
                 Application.DoEvents()
                 ImageFileName = .FileName
 
-                Dim mBitmap As New Bitmap(ImageFileName)
-                ' Takes the text after the last dot, in lower case. Only "wmf" is rebuilt through
-                ' a Metafile.
-                Select Case ImageFileName.Substring(ImageFileName.LastIndexOf(".") + 1).ToLower()
-                    Case "wmf"
-                        Dim mMetafile As Imaging.Metafile = New Imaging.Metafile(ImageFileName)
-                        mBitmap.Dispose()
-                        mBitmap = New Bitmap(mMetafile)
-                        mMetafile.Dispose()
-                End Select
-                mBitmap.Dispose()
-
                 Guardian.CalendarImagePath = ImageFileName
 
                 ' TmUpdate is started with 100 ms only when it is not already running, so several
