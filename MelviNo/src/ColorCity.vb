@@ -84,7 +84,6 @@ Public Class ColorCity
 		' PencilB as Nothing, the brush is never built, and nothing is filled. The default gives
 		' (61,61,61).
 		Dim PencilB = New Pen(Color.FromArgb(255, ColorCityButtonBackColorOf.R + 5, ColorCityButtonBackColorOf.G + 5, ColorCityButtonBackColorOf.B + 5))
-		Dim PencilB2 = New Pen(Color.FromArgb(255, ColorCityButtonBackColorOf.R - 5, ColorCityButtonBackColorOf.G - 5, ColorCityButtonBackColorOf.B - 5))
 		Dim rect As New Rectangle(0, 0, Width_Of, Height_Of)
 		' Vertical gradient from (56,56,56) at the top to (61,61,61) at the bottom.
 		Dim lgBrush As New Drawing2D.LinearGradientBrush(rect, Pencil.Color, PencilB.Color, Drawing2D.LinearGradientMode.Vertical)
@@ -93,7 +92,6 @@ Public Class ColorCity
 		lgBrush.Dispose()
 		Pencil.Dispose()
 		PencilB.Dispose()
-		PencilB2.Dispose()
 		RoundPath.Dispose()
 		NewGraph.Dispose()
 		ButtonOf.BackgroundImage = NewImage
