@@ -389,11 +389,9 @@ Partial Module Guardian
             Dim yShear As Single = ((Val(ObjectPieces(1)) / 100) - 1)
 
             Dim ShadowMatrix As Drawing2D.Matrix = New Drawing2D.Matrix
-            Dim ShadowPath As New Drawing2D.GraphicsPath(Drawing2D.FillMode.Alternate)
-            ' The clone replaces the new path, so the shadow keeps PathOf's fill mode and not
-            ' Alternate. PathOf itself is never changed here.
-            ShadowPath.Dispose()
-            ShadowPath = CType(PathOf.Clone, Drawing2D.GraphicsPath)
+            ' The shadow is drawn from a clone of PathOf, so it keeps PathOf's fill mode. PathOf
+            ' itself is never changed here.
+            Dim ShadowPath As Drawing2D.GraphicsPath = CType(PathOf.Clone, Drawing2D.GraphicsPath)
 
             If Not FlattenValue = "0" Then
                 ShadowPath.Flatten(ShadowMatrix, (FlattenValue / 10))
@@ -476,9 +474,7 @@ Partial Module Guardian
         ' Every failing statement is skipped. If HatchBrushCode has fewer than 8 fields,
         ' GradSelect stays 0 and the shadow is plain colour.
         On Error Resume Next
-        Dim PreviewPath As New GraphicsPath(FillMode.Alternate)
-        PreviewPath.Dispose()
-        PreviewPath = CType(PathOf.Clone, GraphicsPath)
+        Dim PreviewPath As GraphicsPath = CType(PathOf.Clone, GraphicsPath)
         Dim Penner As New System.Drawing.Pen(System.Drawing.Color.FromArgb(ShadowColor.Color.A, ShadowColor.Color.R, _
                                            ShadowColor.Color.G, ShadowColor.Color.B), ShadowColor.Width)
         Penner.Alignment = Drawing2D.PenAlignment.Center

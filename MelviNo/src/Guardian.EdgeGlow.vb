@@ -24,10 +24,8 @@ Partial Module Guardian
         Dim Style As Integer = str(14)
         Dim GlowWidth As Integer = str(15)
 
-        Dim MainPath As New Drawing2D.GraphicsPath(Drawing2D.FillMode.Alternate)
         ' Works on a copy so the glow offset below never moves the caller's path.
-        MainPath.Dispose()
-        MainPath = PathOf.Clone
+        Dim MainPath As Drawing2D.GraphicsPath = PathOf.Clone
 
         Dim nPen As New Pen(Color.FromArgb(EdgeColor.Color.A, EdgeColor.Color.R, EdgeColor.Color.G, EdgeColor.Color.B), EdgeColor.Width + UserWidth)
 
@@ -384,9 +382,7 @@ Partial Module Guardian
         If CenterStyle = Nothing Then
         Else
 
-            Dim MainPath As New Drawing2D.GraphicsPath(Drawing2D.FillMode.Alternate)
-            MainPath.Dispose()
-            MainPath = PathOf.Clone
+            Dim MainPath As Drawing2D.GraphicsPath = PathOf.Clone
 
             Dim OColor As Pen = New Pen(Color.FromArgb(ColorOne.Color.A, ColorOne.Color.R, ColorOne.Color.G, ColorOne.Color.B))
             Dim TColor As Pen = New Pen(Color.FromArgb(ColorTwo.Color.A, ColorTwo.Color.R, ColorTwo.Color.G, ColorTwo.Color.B))

@@ -309,9 +309,7 @@ Partial Module Guardian
 
                 Select Case ShowPoint
                     Case True
-                        Dim PenBrush As New Pen(Color.FromArgb(0, 0, 0))
-                        PenBrush.Dispose()
-                        PenBrush = frmMain.MarkColor
+                        Dim PenBrush As Pen = frmMain.MarkColor
                         Dim Pen As New Pen(PenBrush.Color, 1)
                         Pen.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor
                         GraphicsOf.DrawLine(Pen, X, Y, X + 10, Y)
@@ -322,9 +320,7 @@ Partial Module Guardian
 
                 Select Case ShowIndex
                     Case True
-                        Dim PenBrush As New Pen(Color.FromArgb(0, 0, 0))
-                        PenBrush.Dispose()
-                        PenBrush = frmMain.MarkColor
+                        Dim PenBrush As Pen = frmMain.MarkColor
                         Dim FontRender As New Font("Segoe UI", 8, FontStyle.Bold, GraphicsUnit.Point)
                         ' The label reads "1." for the first object and sits 15 px up and left of
                         ' its anchor.
