@@ -102,12 +102,6 @@ Partial Module Guardian
 
         End Select
 
-        Dim Pen0 As New Pen(Color.FromArgb(255, 255, 255), 1.0F)
-        Dim Pen1 As New Pen(Color.FromArgb(0, 0, 0), 1.0F)
-        ' White at alpha 25 of 255 gives a faint tint inside the selection.
-        Dim GB As New Pen(Color.FromArgb(25, 255, 255, 255), 1.0F)
-        Pen1.DashStyle = Drawing2D.DashStyle.Dash
-
         Dim X1 As Integer = CropStartX
         Dim Y1 As Integer = CropStartY
         Dim X2 As Integer = CropEndX - 1
@@ -120,12 +114,18 @@ Partial Module Guardian
         WH = Replace(WH, "-", "")
 
         Select Case WW
-            Case Is < 5 : Pen0.Dispose() : Pen1.Dispose() : GB.Dispose() : Exit Sub
+            Case Is < 5 : Exit Sub
         End Select
 
         Select Case WH
-            Case Is < 5 : Pen0.Dispose() : Pen1.Dispose() : GB.Dispose() : Exit Sub
+            Case Is < 5 : Exit Sub
         End Select
+
+        Dim Pen0 As New Pen(Color.FromArgb(255, 255, 255), 1.0F)
+        Dim Pen1 As New Pen(Color.FromArgb(0, 0, 0), 1.0F)
+        ' White at alpha 25 of 255 gives a faint tint inside the selection.
+        Dim GB As New Pen(Color.FromArgb(25, 255, 255, 255), 1.0F)
+        Pen1.DashStyle = Drawing2D.DashStyle.Dash
 
         ' Normalized so a drag in any direction gives a positive size. X2 is the end minus one, so
         ' a start of 10 and an end of 4 give X = 3 and Width = 7.

@@ -164,20 +164,21 @@ Partial Module Guardian
         Dim RoundOf As Integer = 6
 
         Dim ctrol As TextBox = frmMain.pDRAW.Controls(s(0))
-        Dim BackPen As Pen = New Pen(Color.FromArgb(ctrol.BackColor.A, ctrol.BackColor.R, ctrol.BackColor.G, ctrol.BackColor.B))
-        Dim BorderPen As Pen = New Pen(ToColor(s(47)).Color, ToColor(s(47)).Width)
-        Dim ForePen As Pen = New Pen(Color.FromArgb(ctrol.ForeColor.A, ctrol.ForeColor.R, ctrol.ForeColor.G, ctrol.ForeColor.B))
-
-        Dim frnt As Font = New Font(ctrol.Font.Name, ctrol.Font.Size, ctrol.Font.Style, GraphicsUnit.Point)
 
         ' Empty text or "p * 0" skips the whole box, background and border included.
         Select Case DontPrintZeroValues
             Case True
                 Select Case ctrol.Text
-                    Case "" : BackPen.Dispose() : BorderPen.Dispose() : ForePen.Dispose() : frnt.Dispose() : Exit Sub
-                    Case "p * 0" : BackPen.Dispose() : BorderPen.Dispose() : ForePen.Dispose() : frnt.Dispose() : Exit Sub
+                    Case "" : Exit Sub
+                    Case "p * 0" : Exit Sub
                 End Select
         End Select
+
+        Dim BackPen As Pen = New Pen(Color.FromArgb(ctrol.BackColor.A, ctrol.BackColor.R, ctrol.BackColor.G, ctrol.BackColor.B))
+        Dim BorderPen As Pen = New Pen(ToColor(s(47)).Color, ToColor(s(47)).Width)
+        Dim ForePen As Pen = New Pen(Color.FromArgb(ctrol.ForeColor.A, ctrol.ForeColor.R, ctrol.ForeColor.G, ctrol.ForeColor.B))
+
+        Dim frnt As Font = New Font(ctrol.Font.Name, ctrol.Font.Size, ctrol.Font.Style, GraphicsUnit.Point)
 
         Dim rBMP As Rectangle = New Rectangle(ctrol.Left - 0, ctrol.Top - 3, ctrol.Width + 5, ctrol.Height + 1)
         ' Alpha 0 means no background. The fill is drawn before the text and the border after it,
