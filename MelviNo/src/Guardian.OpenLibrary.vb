@@ -910,8 +910,7 @@ Partial Module Guardian
 
             ' The folder path already ends in a backslash, so the doubled separator in SF is
             ' collapsed to one.
-            Dim SN As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Beldanix\Creative Studio\"
-            SN = CollapsePath(SN)
+            Dim SN As String = RecentFolder()
             Dim SF As String = SN & "\Settings.txt"
             SF = CollapsePath(SF)
 

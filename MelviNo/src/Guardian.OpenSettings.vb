@@ -25,9 +25,8 @@ Partial Module Guardian
         ' The recent files are kept next to the settings and read with them.
         RecentOpen()
 
-        Dim dir$ = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Beldanix\Creative Studio\"
-        ' Collapses doubled separators in the path.
-        dir$ = CollapsePath(dir$)
+        ' The data folder, with doubled separators collapsed.
+        Dim dir$ = RecentFolder()
         ' The settings folder is created if missing, even though this sub only reads from it.
         If Not Directory.Exists(dir$) Then
             Directory.CreateDirectory(dir$)

@@ -23,10 +23,9 @@ Partial Module Guardian
         ' A failing property read only drops that one entry. A failed file write goes to the caller.
         On Error Resume Next
         Cursor.Current = Cursors.WaitCursor
-        Dim DataPath As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Beldanix\Creative Studio\"
-        ' The folder path is built with a trailing separator. This collapses any doubled backslash
-        ' where the base folder path already ends with one.
-        DataPath = CollapsePath(DataPath)
+        ' RecentFolder gives the data folder with a trailing separator and any doubled backslash
+        ' collapsed.
+        Dim DataPath As String = RecentFolder()
         ' The folder is created only when it is missing, so later saves reuse it.
         If Directory.Exists(DataPath) = True Then Else Directory.CreateDirectory(DataPath)
         Dim DataFile As String = Path.GetTempPath & "\" & "XZB1V2.dat"
