@@ -180,7 +180,7 @@ Public Class UndoSystem
                 ReadBase.Remove(UndoIndex)
                 UndoIndex -= 1
                 CreateWorld(frmMain.pDRAW, True)
-                UpdateChanges(20)
+                UpdateChanges(Require.ObjectModify)
             End If
         End If
         UndoBusy = False
