@@ -802,8 +802,7 @@ Partial Module Guardian
                                 ' 17-digit value plus 3. Scanning continues, and the whole list is
                                 ' scanned again until no entry matches the value.
                                 CodeValue = CodeValue + CodeIndex
-                                Dim CodeBase As String = CodeValue
-                                CodeHex = "#" & Hex(CodeBase)
+                                CodeHex = "#" & Hex(CodeValue)
                                 CodeClash = True
                         End Select
                     Next
