@@ -177,9 +177,11 @@ Partial Module Guardian
 
                                     End If
 
-                                    ' Exit Sub stops reading records, and the refresh, recent-file
-                                    ' entry and title update below do not run. Any keys that came
-                                    ' before Document have already been applied.
+                                    ' Exit Sub stops reading records, and the recent-file entry,
+                                    ' title update and the rest of the load below do not run. The
+                                    ' three lines before it show the drawing surface again and
+                                    ' restore the cursor. Any keys that came before Document have
+                                    ' already been applied.
                                     frmMain.pDRAW.Visible = True
                                     frmMain.pHOLD.Invalidate()
                                     Cursor.Current = Cursors.Default
