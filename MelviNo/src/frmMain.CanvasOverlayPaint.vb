@@ -768,7 +768,7 @@ ExitThis:
             ' is Object, so Height and Width are resolved at run time.
             e.Graphics.FillRectangle(myPenBack.Brush, -5, sender.Height - 25, sender.Width + 10, 30)
 
-            TextRenderer.DrawText(e.Graphics, mLang.I10036A, fntText, New Rectangle(10, sender.Height - 22, sender.Width - SPI_SETDESKWALLPAPER, SPI_SETDESKWALLPAPER), myPenText.Color, flags)
+            TextRenderer.DrawText(e.Graphics, mLang.I10036A, fntText, New Rectangle(10, sender.Height - 22, sender.Width - 20, 20), myPenText.Color, flags)
 
             myPenText.Dispose()
             fntText.Dispose()
