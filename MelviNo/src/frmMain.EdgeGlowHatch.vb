@@ -227,11 +227,7 @@ Partial Public Class frmMain
                     Pn.Dispose()
                     Pn = New Pen(Color.FromArgb(200, HighColor.Color.R, HighColor.Color.G, HighColor.Color.B), 1)
             End Select
-            Dim Br As Brush = Pn.Brush
-            e.Graphics.FillPath(Br, Pth)
-            Br.Dispose()
-            e.Graphics.DrawPath(System.Drawing.Pens.White, Pth)
-            Pth.Reset()
+            PathDraw(e.Graphics, Pth, Pn)
 
             Pn.Dispose()
             Pn = New Pen(Color.FromArgb(sender.Parent.BackColor.R, sender.Parent.BackColor.G, sender.Parent.BackColor.B))

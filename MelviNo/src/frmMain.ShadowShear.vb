@@ -227,13 +227,9 @@ Partial Public Class frmMain
                         BorderPen = New Pen(Color.FromArgb(200, HighColor.Color.R, HighColor.Color.G, HighColor.Color.B), 1)
                 End Select
 
-                Dim FillBrush As Brush = BorderPen.Brush
-                e.Graphics.FillPath(FillBrush, myPath)
-                FillBrush.Dispose()
-                e.Graphics.DrawPath(Pens.White, myPath)
-
-                ' The path is cleared after every cell so each fill draws only that cell's shape.
-                myPath.Reset()
+                ' PathDraw clears the path after every cell so each fill draws only that cell's
+                ' shape.
+                PathDraw(e.Graphics, myPath, BorderPen)
 
                 BorderPen.Dispose()
                 BorderPen = New Pen(Color.FromArgb(sender.Parent.BackColor.R, sender.Parent.BackColor.G, sender.Parent.BackColor.B))

@@ -343,14 +343,13 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub PathDraw(ByVal g As Graphics, ByVal PathOf As GraphicsPath, ByVal ColorOf As Pen)
         On Error Resume Next
-        Dim PathCopy As New GraphicsPath(Drawing2D.FillMode.Alternate)
-        PathCopy = PathOf.Clone
+        Dim PathCopy As GraphicsPath = PathOf.Clone
         PathOf.Reset()
-        Dim Gradient As LinearGradientBrush, Area As Rectangle
-        Area = New Rectangle(PathCopy.GetBounds.X, PathCopy.GetBounds.Y, PathCopy.GetBounds.Width, PathCopy.GetBounds.Height)
-        Gradient = New LinearGradientBrush(Area, Color.FromArgb(225, 225, 225), Color.FromArgb(ColorOf.Color.R, ColorOf.Color.G, ColorOf.Color.B), LinearGradientMode.Vertical)
-        g.FillPath(ColorOf.Brush, PathCopy)
+        Dim Fill As Brush = ColorOf.Brush
+        g.FillPath(Fill, PathCopy)
+        Fill.Dispose()
         g.DrawPath(Pens.White, PathCopy)
+        PathCopy.Dispose()
     End Sub
 #End Region
 
