@@ -562,7 +562,7 @@ Partial Public Class frmMain
             For Each item As String In mList
                 Stg = Split(item, "|")
                 Vname = Stg(0)
-                If NameInList(CheckString, Vname) = True Then
+                If IdInList(CheckString, Vname) = True Then
                     ItemParts = Split(item, "|")
                     Dim TextureKey As String = ItemParts(65)
                     ' The texture string in field 65 is also its key in TextureBase, so this drops
@@ -582,12 +582,6 @@ Partial Public Class frmMain
             TmTech.Enabled = True
         End If
     End Sub
-    Private Function NameInList(ListOf As String, ShapeName As String) As Boolean
-        For Each part As String In Split(ListOf, ",")
-            If Trim(part) = ShapeName Then Return True
-        Next
-        Return False
-    End Function
     Private Sub InsertTextureImageToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles InsertTextureImageToolStripMenuItem.Click
 
         On Error Resume Next
@@ -725,7 +719,7 @@ Partial Public Class frmMain
             For Each item As String In mList
                 Stg = Split(item, "|")
                 Vname = Stg(0)
-                If NameInList(CheckString, Vname) = True Then
+                If IdInList(CheckString, Vname) = True Then
                     ItemParts = Split(item, "|")
                     ' Field 2 holds a shape type code. Type "700" gets field 1 set to 2, and type
                     ' "1700" gets text method 4 in field 29, before the texture is applied.

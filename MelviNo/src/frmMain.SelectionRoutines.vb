@@ -37,7 +37,7 @@ Partial Public Class frmMain
         ' first "|" field of each entry is the id compared against LinkObject.
         For Each Elementor In Guardian.ObjectBase
             Dim Parts() As String = Split(Elementor, "|")
-            If ("," & LinkObject & ",").Contains("," & Parts(0) & ",") = False Then
+            If Guardian.IdInList(LinkObject, Parts(0)) = False Then
 
             Else
                 ExecuteCommand = True
@@ -74,7 +74,7 @@ Partial Public Class frmMain
                     AreaFour = Split(Guardian.ObjectBase(CInt(PartsOf(i))), "|")
                     ' Objects being unlinked get "0" in field 38; the rest of the group keep the
                     ' shortened list, so in that example objects 3 and 7 both hold "3,7".
-                    Select Case ("," & Guardian.CheckString & ",").Contains("," & AreaFour(0) & ",")
+                    Select Case Guardian.IdInList(Guardian.CheckString, AreaFour(0))
                         Case True
                             Guardian.ObjectChange(PartsOf(i), 38, "0", True)
                         Case Else

@@ -100,7 +100,7 @@ Partial Public Class frmMain
                 ' 0) appears in CheckString.
                 For Each sOf As String In ObjectBase
                     Parts = Split(sOf, "|")
-                    Select Case ("," & CheckString & ",").Contains("," & Parts(0) & ",")
+                    Select Case IdInList(CheckString, Parts(0))
                         Case Is = True
                             CheckString2 = CheckString2 & ctr2 & ","
                     End Select
@@ -221,7 +221,7 @@ Partial Public Class frmMain
         For ctr2 = 0 To ObjectBase.Count - 1
 
             Dim drPARTS() As String = Split(ObjectBase(ctr2), "|")
-            Select Case ("," & CheckString & ",").Contains("," & drPARTS(0) & ",")
+            Select Case IdInList(CheckString, drPARTS(0))
                 Case Is = True
                     SelList.Add(ctr2)
             End Select

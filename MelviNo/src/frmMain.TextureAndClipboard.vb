@@ -73,7 +73,7 @@ Partial Public Class frmMain
             '// Load all values
             SBT = Split(aValue, "|")
             '// Look for value
-            Select Case Array.IndexOf(Split(CheckString, ","), SBT(0)) >= 0
+            Select Case IdInList(CheckString, SBT(0))
                 '// True
                 Case True
                     '// Load all values
@@ -710,7 +710,7 @@ Partial Public Class frmMain
                     '// Load all values
                     SBT = Split(listvalue, "|")
                     '// Look for value
-                    Select Case Array.IndexOf(Split(CheckString, ","), SBT(0)) >= 0
+                    Select Case IdInList(CheckString, SBT(0))
                         ' Records whose ID appears in the comma list are stored whole before
                         ' deletion. ObjectDelete below removes them from ObjectBase, so this copy
                         ' must come first.

@@ -212,7 +212,7 @@ Partial Public Class uStyle
             End Select
             ' Objects named in CheckString get the preset. An object can pass both this check and
             ' the link check above.
-            Dim AlreadyDuplicated As Boolean = Array.IndexOf(Split(Guardian.CheckString, ","), [NameOf]) <> -1
+            Dim AlreadyDuplicated As Boolean = Guardian.IdInList(Guardian.CheckString, [NameOf])
             Select Case AlreadyDuplicated : Case True
                     VariantObject(i, VariantKey, UseSheetsForTextToolStripMenuItem.Checked, KeepShapeStyleToolStripMenuItem.Checked, KeepPenSizeToolStripMenuItem.Checked)
                     Dim IsChatter As String = PIECE(68)

@@ -952,7 +952,7 @@ Partial Public Class uView
 
             pD = Split(_o, "|")
 
-            Select Case Array.IndexOf(Split(sI, ","), pD(Fx.ID)) >= 0
+            Select Case IdInList(sI, pD(Fx.ID))
 
                 Case True
 
