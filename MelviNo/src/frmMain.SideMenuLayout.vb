@@ -53,13 +53,9 @@ Partial Public Class frmMain
         ' Obj and ObjOf are late bound, so Left, Width and Height are looked up at run time on
         ' whatever control is passed.
         g.FillRectangle(mCol.Brush, ObjOf.Left + ObjOf.Width + 6, 5, 3, Obj.Height - 16)
-        Dim mOld As Pen = mCol
-        mCol = New Pen(Color.FromArgb(60, LineColor.Color.R + 20, LineColor.Color.G + 20, LineColor.Color.B + 20))
-        If mOld IsNot mCol Then mOld.Dispose()
+        ReplacePen(mCol, New Pen(Color.FromArgb(60, LineColor.Color.R + 20, LineColor.Color.G + 20, LineColor.Color.B + 20)))
         g.DrawLine(mCol, ObjOf.Left + ObjOf.Width + 8, 5, ObjOf.Left + ObjOf.Width + 8, Obj.Height - 12)
-        mOld = mCol
-        mCol = New Pen(Color.FromArgb(150, LineColor.Color.R + 20, LineColor.Color.G + 20, LineColor.Color.B + 20))
-        If mOld IsNot mCol Then mOld.Dispose()
+        ReplacePen(mCol, New Pen(Color.FromArgb(150, LineColor.Color.R + 20, LineColor.Color.G + 20, LineColor.Color.B + 20)))
         g.DrawLine(mCol, ObjOf.Left + ObjOf.Width + 8, 7, ObjOf.Left + ObjOf.Width + 8, Obj.Height - 15)
         mCol.Dispose()
     End Sub
