@@ -473,10 +473,15 @@ RERUN:
                             Dim textObjXres As Integer = sess(6)
                             Dim textObjYres As Integer = sess(7)
 
+                            ' If field 47 gives no pen, the disposed black pen stays in myPen: being
+                            ' black it is not swapped for grey below, and drawing with it fails, so
+                            ' no frame is drawn.
                             Dim myPen As Pen = New Pen(Color.FromArgb(0, 0, 0))
                             myPen.Dispose()
 
-                            myPen = New Pen(Guardian.ToColor(sess(47)).Color, Guardian.ToColor(sess(47)).Width)
+                            Dim FramePen As Pen = Guardian.ToColor(sess(47))
+                            myPen = New Pen(FramePen.Color, FramePen.Width)
+                            FramePen.Dispose()
 
                             ' A pen whose colour is white (R, G and B all 255, any alpha) is
                             ' replaced with grey.

@@ -9,8 +9,6 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub PM5B_Paint(sender As Object, e As PaintEventArgs) Handles PM5B.Paint
         On Error Resume Next
-        Dim mCol2 As New Pen(Color.FromArgb(sender.BackColor.R - 10, sender.BackColor.G - 10, sender.BackColor.B - 10))
-        mCol2.Dispose()
         DrawMenuLines(sender, e.Graphics, PM5D)
         DrawMenuLines(sender, e.Graphics, PM5E)
         DrawMenuLines(sender, e.Graphics, PM5F)
@@ -21,8 +19,6 @@ Partial Public Class frmMain
     End Sub
     Private Sub PM6B_Paint(sender As Object, e As PaintEventArgs) Handles PM6B.Paint
         On Error Resume Next
-        Dim mCol2 As New Pen(Color.FromArgb(sender.BackColor.R - 10, sender.BackColor.G - 10, sender.BackColor.B - 10))
-        mCol2.Dispose()
         DrawMenuLines(sender, e.Graphics, PM6C)
         DrawMenuLines(sender, e.Graphics, PM6E)
         DrawMenuLines(sender, e.Graphics, PM6F)
@@ -31,8 +27,6 @@ Partial Public Class frmMain
     End Sub
     Private Sub PM7B_Paint(sender As Object, e As PaintEventArgs) Handles PM7B.Paint
         On Error Resume Next
-        Dim mCol2 As New Pen(Color.FromArgb(sender.BackColor.R - 10, sender.BackColor.G - 10, sender.BackColor.B - 10))
-        mCol2.Dispose()
 
     End Sub
 

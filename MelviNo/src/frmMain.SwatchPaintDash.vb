@@ -185,8 +185,7 @@ Partial Public Class frmMain
         Dim PicWidth As Integer = CInt(sender.Width)
         Dim PicHeight As Integer = CInt(sender.Height)
 
-        Dim BorderColor As Pen = New Pen(Color.FromArgb(CInt(LineColor.Color.R), CInt(LineColor.Color.G), CInt(LineColor.Color.B)), 2)
-        BorderColor.Dispose()
+        Dim BorderColor As Pen
         Select Case IndexOf
             Case DashOfStyle
                 BorderColor = New Pen(Color.FromArgb(CInt(StyleColor.Color.R), CInt(StyleColor.Color.G), CInt(StyleColor.Color.B)), 2)

@@ -384,8 +384,6 @@ Partial Public Class frmMain
         Dim GradientBrush As Drawing2D.LinearGradientBrush = New Drawing2D.LinearGradientBrush(xRect, Color.FromArgb(255, Obj.BackColor.R - 0, Obj.BackColor.G - 0, Obj.BackColor.B - 0), Color.FromArgb(255, Obj.BackColor.R + 0, Obj.BackColor.G + 0, Obj.BackColor.B + 0), 90.0F)
         e.Graphics.FillRectangle(GradientBrush, xRect)
         GradientBrush.Dispose()
-        Dim xClip As New Pen(Color.FromArgb(55, 255, 255, 255))
-        xClip.Dispose()
         xRect = New Rectangle(0, 0, Obj.Width, CInt(Obj.Height / 2))
 
         ' With no tabs, only the background is painted.

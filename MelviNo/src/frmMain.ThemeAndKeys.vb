@@ -175,11 +175,7 @@ Partial Public Class frmMain
         On Error Resume Next
         e.Graphics.SmoothingMode = SmoothingMode.HighQuality
         e.Graphics.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
-        Dim DrawBoard As New Pen(System.Drawing.Color.FromArgb(LineColor.Color.R, LineColor.Color.G, LineColor.Color.B), 3)
         DrawRoundEdged(e.Graphics, False, False, LineColor, 0, 0, sender.Width - 3, sender.Height - 3, 4)
-        DrawBoard.Dispose()
-        DrawBoard = New Pen(System.Drawing.Color.FromArgb(Me.BackColor.R, Me.BackColor.G, Me.BackColor.B))
-        DrawBoard.Dispose()
         Select Case CodeOf
             Case 0, 3
                 Select Case LE01.Visible

@@ -406,8 +406,6 @@ Partial Public Class frmMain
                             DrawnCanvas = New Bitmap(W, _
                             H)
                             g = Graphics.FromImage(DrawnCanvas)
-                            g.Dispose()
-                            g = Graphics.FromImage(DrawnCanvas)
 
                             Dim rBitmap As New Rectangle(0, 0, _
                             W, H)
