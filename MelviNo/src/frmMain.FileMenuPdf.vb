@@ -639,12 +639,6 @@ NextIcon:
             ' PageMemory is called again with the index saved at the start, so the view returns to
             ' the page that was showing.
             PageMemory(CurrentListing, False)
-        Catch DocumentError As DocumentException
-            MsgBox(DocumentError.Message, MsgBoxStyle.Exclamation, ApplicationTitle)
-            PageMemory(CurrentListing, False)
-        Catch InputOutputError As IOException
-            MsgBox(InputOutputError.Message, MsgBoxStyle.Exclamation, ApplicationTitle)
-            PageMemory(CurrentListing, False)
         Catch OtherError As Exception
             MsgBox(OtherError.Message, MsgBoxStyle.Exclamation, ApplicationTitle)
             PageMemory(CurrentListing, False)
