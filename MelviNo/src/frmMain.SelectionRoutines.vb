@@ -63,7 +63,6 @@ Partial Public Class frmMain
                 RemovedStack = RemovedStack.Trim(","c)
 
             Next
-            If Microsoft.VisualBasic.Right(RemovedStack, 1) = "," Then RemovedStack = Microsoft.VisualBasic.Left(RemovedStack, Len(RemovedStack) - 1)
             ' When every linked id was selected nothing is left, so the selection itself becomes
             ' the list and each of those objects is then set to "0".
             If RemovedStack = "" Then RemovedStack = Guardian.CheckString
