@@ -184,10 +184,9 @@ StartRelease:
 
                 Select Case ResizeNeeded
                     Case True
-                        Dim ImageCopy As New Bitmap(ImageMaxi)
-                        ImageMaxi.Dispose()
-                        ImageMaxi = CType(ShrinkImage(ImageCopy, Guardian.PXSaveImageW, Guardian.PXSaveImageH), Bitmap)
-                        ImageCopy.Dispose()
+                        Dim ImageFull As Bitmap = ImageMaxi
+                        ImageMaxi = CType(ShrinkImage(ImageFull, Guardian.PXSaveImageW, Guardian.PXSaveImageH), Bitmap)
+                        ImageFull.Dispose()
                 End Select
 
                 ' Only the DPI stored with the image changes here, not the pixel count. For
