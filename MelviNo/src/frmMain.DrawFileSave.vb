@@ -164,10 +164,9 @@ Partial Public Class frmMain
 
                                 Dim fNameDesc As String
 
-                                fNameDesc = System.IO.Path.GetFileName(GeometryFileName)
-                                ' Drops the extension: "notes.txt" gives "notes", and
-                                ' "house.efdrw" gives "house".
-                                fNameDesc = System.IO.Path.GetFileNameWithoutExtension(fNameDesc)
+                                ' The file name without folder or extension: "notes.txt" gives
+                                ' "notes", and "house.efdrw" gives "house".
+                                fNameDesc = System.IO.Path.GetFileNameWithoutExtension(GeometryFileName)
 
                                 ' Calcula o valor do ponto
                                 ' de movimentação da geometria
@@ -191,8 +190,7 @@ Partial Public Class frmMain
                                         NewArrayPoints = Split(NewLineMsg(10), ",")
                                         Dim fNameDesc As String
 
-                                        fNameDesc = System.IO.Path.GetFileName(GeometryFileName)
-                                        fNameDesc = System.IO.Path.GetFileNameWithoutExtension(fNameDesc)
+                                        fNameDesc = System.IO.Path.GetFileNameWithoutExtension(GeometryFileName)
 
                                         NewMovePoints = ""
                                         NewDescriptionShape = fNameDesc & "|" & NewLineMsg(1) & "|" & NewLineMsg(2) & "|" & NewArrayPoints(0) & "|" & NewLineMsg(14)
@@ -214,8 +212,7 @@ Partial Public Class frmMain
 
                                         Dim fNameDesc As String
 
-                                        fNameDesc = System.IO.Path.GetFileName(GeometryFileName)
-                                        fNameDesc = System.IO.Path.GetFileNameWithoutExtension(fNameDesc)
+                                        fNameDesc = System.IO.Path.GetFileNameWithoutExtension(GeometryFileName)
 
                                         ' Calcula o valor do ponto
                                         ' de movimentação da geometria
