@@ -569,7 +569,7 @@ Partial Public Class frmMain
                 Guardian.RemoveDuplicates(Guardian.Page04Base)
                 Guardian.RemoveDuplicates(Guardian.Page05Base)
 
-                Guardian.UpdateChanges(20)
+                Guardian.UpdateChanges(Require.ObjectModify)
 
         End Select
 

@@ -190,7 +190,7 @@ Partial Public Class frmMain
         Next
 
         ChangesOf = True
-        UpdateChanges(20)
+        UpdateChanges(Require.ObjectModify)
 
         Cursor.Current = Cursors.Default
     End Sub
