@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class ControlsTests
 
-    Private Shared Function Record(Key As String, ByVal ParamArray Fields() As Object) As String
+    Friend Shared Function Record(Key As String, ByVal ParamArray Fields() As Object) As String
         ' A record of 71 "0" fields; Fields gives pairs of field index and value.
         Dim R(70) As String
         For i As Integer = 0 To 70 : R(i) = "0" : Next

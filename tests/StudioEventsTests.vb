@@ -136,10 +136,7 @@ Public Class StudioEventsTests
         Try
             MelviNo.Guardian.ObjectBase.Clear()
             For Each Key As String In {"#A1", "#B2", "#C3"}
-                Dim FieldOf(70) As String
-                For i As Integer = 0 To 70 : FieldOf(i) = "0" : Next
-                FieldOf(0) = Key : FieldOf(2) = "1300" : FieldOf(6) = "100" : FieldOf(7) = "50" : FieldOf(39) = "True"
-                MelviNo.Guardian.ObjectBase.Add(Join(FieldOf, "|"))
+                MelviNo.Guardian.ObjectBase.Add(ControlsTests.Record(Key, 2, "1300", 6, "100", 7, "50", 39, "True"))
             Next
             MelviNo.Guardian.SelectedOf = -1
             Dim List As Control = Studio.UView1.Controls.Find("PTEM", True)(0)

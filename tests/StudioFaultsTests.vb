@@ -276,10 +276,7 @@ Public Class StudioFaultsTests
 
     ' A shape record of 71 fields with the given id and colour field 45.
     Private Shared Function Shape(Id As String, Colour As String) As String
-        Dim R(70) As String
-        For i As Integer = 0 To 70 : R(i) = "0" : Next
-        R(0) = Id : R(2) = "1300" : R(45) = Colour
-        Return Join(R, "|")
+        Return ControlsTests.Record(Id, 2, "1300", 45, Colour)
     End Function
 
     <Fact>
