@@ -4,16 +4,16 @@ Imports System.Linq
 
 Public Class CalvaVexTests
 
-    Private Shared Function PointsOf(CodeOf As Integer, CommandOf As String) As String
+    Private Shared Function PointsOf(CodeOf As Integer, CommandOf As String, Optional Width As Integer = 160, Optional Height As Integer = 120) As String
         Using PathOf As New GraphicsPath
             Dim Shapes As New CalvaVex.Fusion
-            Shapes.ShapesUniverse(CodeOf, PathOf, 10, 20, 160, 120, CommandOf)
+            Shapes.ShapesUniverse(CodeOf, PathOf, 10, 20, Width, Height, CommandOf)
             Dim Bounds As RectangleF = PathOf.GetBounds()
             Assert.True(PathOf.PointCount > 0, CodeOf & " " & CommandOf & " added nothing")
-            Assert.InRange(Bounds.Left, 9.0F, 171.0F)
-            Assert.InRange(Bounds.Right, 9.0F, 171.0F)
-            Assert.InRange(Bounds.Top, 19.0F, 141.0F)
-            Assert.InRange(Bounds.Bottom, 19.0F, 141.0F)
+            Assert.InRange(Bounds.Left, 9.0F, 11.0F + Width)
+            Assert.InRange(Bounds.Right, 9.0F, 11.0F + Width)
+            Assert.InRange(Bounds.Top, 19.0F, 21.0F + Height)
+            Assert.InRange(Bounds.Bottom, 19.0F, 21.0F + Height)
             Return String.Join(" ", PathOf.PathPoints.Select(Function(p) CInt(p.X) & "," & CInt(p.Y)))
         End Using
     End Function
@@ -91,16 +91,7 @@ Public Class CalvaVexTests
     <Fact>
     Public Sub RoundedBox1280StaysInsideANarrowTallBox()
         ' 60 wide and 200 high: the corner radius must not go past half the width.
-        Using PathOf As New GraphicsPath
-            Dim Shapes As New CalvaVex.Fusion
-            Shapes.ShapesUniverse(1325, PathOf, 10, 20, 60, 200, "1280,0,0,0,0,2,2,0,0")
-            Dim Bounds As RectangleF = PathOf.GetBounds()
-            Assert.True(PathOf.PointCount > 0)
-            Assert.InRange(Bounds.Left, 9.0F, 71.0F)
-            Assert.InRange(Bounds.Right, 9.0F, 71.0F)
-            Assert.InRange(Bounds.Top, 19.0F, 221.0F)
-            Assert.InRange(Bounds.Bottom, 19.0F, 221.0F)
-        End Using
+        PointsOf(1325, "1280,0,0,0,0,2,2,0,0", 60, 200)
     End Sub
 
 End Class
