@@ -68,6 +68,14 @@ Public Class DataFilesTests
             End Sub)
     End Sub
 
+    ' Presses the wizard's tile in the given cell of its layout, 10 px in from the cell's corner,
+    ' then Ok.
+    Private Shared Sub PressTileAndOk(Wizard As MelviNo.frmWizard, Index As Integer)
+        Dim Cell() As String = Split(CStr(Hidden(Of Collection)(Wizard, "LocationBase")(Index)), "|")
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Wizard.PTEM, {New MouseEventArgs(MouseButtons.Left, 1, CInt(Cell(0)) + 10, CInt(Cell(1)) + 10, 0)})
+        Wizard.bAccept.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub TheWizardOpensTheTemplateOfTheChosenTile()
         Shipped("Templates/Wizard",
@@ -77,9 +85,7 @@ Public Class DataFilesTests
                     ' The "A4 Vertical" tile (WZ06), pressed where the wizard laid it out, then Ok.
                     Dim Tiles As Collection = Hidden(Of Collection)(Wizard, "WizardBase")
                     Dim Index As Integer = Enumerable.Range(1, Tiles.Count).First(Function(i) Split(CStr(Tiles(i)), "|")(0) = "WZ06")
-                    Dim Cell() As String = Split(CStr(Hidden(Of Collection)(Wizard, "LocationBase")(Index)), "|")
-                    GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Wizard.PTEM, {New MouseEventArgs(MouseButtons.Left, 1, CInt(Cell(0)) + 10, CInt(Cell(1)) + 10, 0)})
-                    Wizard.bAccept.PerformClick()
+                    PressTileAndOk(Wizard, Index)
                 End Using
 
                 Assert.EndsWith("WZ06 Empty Project.xd4", MelviNo.Guardian.CommandFileName)
@@ -97,9 +103,7 @@ Public Class DataFilesTests
                     Wizard.Show()
                     Dim Cells As Collection = Hidden(Of Collection)(Wizard, "LocationBase")
                     Assert.Equal(1, Cells.Count)
-                    Dim Cell() As String = Split(CStr(Cells(1)), "|")
-                    GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Wizard.PTEM, {New MouseEventArgs(MouseButtons.Left, 1, CInt(Cell(0)) + 10, CInt(Cell(1)) + 10, 0)})
-                    Wizard.bAccept.PerformClick()
+                    PressTileAndOk(Wizard, 1)
                 End Using
 
                 Assert.EndsWith("WZ06 Empty Project.xd4", MelviNo.Guardian.CommandFileName)
