@@ -72,7 +72,7 @@ Public Class DataFilesTests
     ' then Ok.
     Private Shared Sub PressTileAndOk(Wizard As MelviNo.frmWizard, Index As Integer)
         Dim Cell() As String = Split(CStr(Hidden(Of Collection)(Wizard, "LocationBase")(Index)), "|")
-        GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Wizard.PTEM, {New MouseEventArgs(MouseButtons.Left, 1, CInt(Cell(0)) + 10, CInt(Cell(1)) + 10, 0)})
+        StudioEventsTests.LeftPress(Wizard.PTEM, CInt(Cell(0)) + 10, CInt(Cell(1)) + 10)
         Wizard.bAccept.PerformClick()
     End Sub
 

@@ -24,8 +24,8 @@ Public Class StudioEventsTests
         Return Condition()
     End Function
 
-    Private Shared Sub LeftPress(ControlOf As Control)
-        GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ControlOf, {New MouseEventArgs(MouseButtons.Left, 1, 4, 4, 0)})
+    Friend Shared Sub LeftPress(ControlOf As Control, Optional X As Integer = 4, Optional Y As Integer = 4)
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ControlOf, {New MouseEventArgs(MouseButtons.Left, 1, X, Y, 0)})
     End Sub
 
     Private Shared Function Record(Index As Integer) As String()
@@ -140,7 +140,7 @@ Public Class StudioEventsTests
             Next
             MelviNo.Guardian.SelectedOf = -1
             Dim List As Control = Studio.UView1.Controls.Find("PTEM", True)(0)
-            GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(List, {New MouseEventArgs(MouseButtons.Left, 1, 60, 22, 0)})
+            LeftPress(List, 60, 22)
             Assert.Equal(1, MelviNo.Guardian.SelectedOf)
         Finally
             MelviNo.Guardian.ObjectBase.Clear()

@@ -149,7 +149,6 @@ Public Class StudioFaultsTests
     <Fact>
     Public Sub APressRightOfTheLastSwatchOfARowPicksNothing()
         Dim F As MelviNo.frmMain = Studio
-        Dim Press As MethodInfo = GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic)
         GetType(MelviNo.frmMain).GetField("SmoothBody", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(F, 30)
         GetType(MelviNo.frmMain).GetField("EdgeBody", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(F, 30)
         Dim Widths() As Integer = {F.pSmooth.Width, F.pEdge.Width}
@@ -160,8 +159,8 @@ Public Class StudioFaultsTests
             ' 100 px hold three 30 px swatches a row; a press at x 95 is in the strip right of them.
             F.pSmooth.Width = 100
             F.pEdge.Width = 100
-            Press.Invoke(F.pSmooth, {New MouseEventArgs(MouseButtons.Left, 1, 95, 10, 0)})
-            Press.Invoke(F.pEdge, {New MouseEventArgs(MouseButtons.Left, 1, 95, 10, 0)})
+            StudioEventsTests.LeftPress(F.pSmooth, 95, 10)
+            StudioEventsTests.LeftPress(F.pEdge, 95, 10)
             Assert.Equal({1, 1}, {F.SmoothStyle, F.EdgeStyle})
         Finally
             F.pSmooth.Width = Widths(0)
@@ -287,19 +286,18 @@ Public Class StudioFaultsTests
         For Each Id As String In {"ab", "b", "cd"} : MelviNo.Guardian.ObjectBase.Add(Shape(Id, Black)) : Next
         Using Style As New MelviNo.uStyle
             Dim Grid As Control = Style.Controls("PAEN").Controls("PTEM")
-            Dim Press As MethodInfo = GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic)
             Try
                 Style.VariantAdd(Shape("p", Red), -1)
                 Style.UpdatePanel(Style.VariantBase.Count)
                 ' "ab" and "cd" are selected; "b", a part of "ab", is not.
                 MelviNo.Guardian.SelectedOf = 0
                 MelviNo.Guardian.CheckString = "ab,cd"
-                Press.Invoke(Grid, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+                StudioEventsTests.LeftPress(Grid, 5, 5)
                 Assert.Equal({Red, Black, Red}, {Record(0)(45), Record(1)(45), Record(2)(45)})
                 ' Then "b" alone is selected and the press lands beside the only tile.
                 MelviNo.Guardian.SelectedOf = 1
                 MelviNo.Guardian.CheckString = "b"
-                Press.Invoke(Grid, {New MouseEventArgs(MouseButtons.Left, 1, 100, 5, 0)})
+                StudioEventsTests.LeftPress(Grid, 100, 5)
                 Assert.Equal(Black, Record(1)(45))
             Finally
                 MelviNo.Guardian.SelectedOf = -1
