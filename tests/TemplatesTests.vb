@@ -28,8 +28,8 @@ Public Class TemplatesTests
         Return FileName
     End Function
 
-    Private Shared Function Template(PathOf As String, Name As String) As String
-        Return WriteTemplate(PathOf, Name, "Document<Value>XD4</Value>Version<Value>1.0.28</Value>ThumbnailImage<Value>" & Picture(30, 20) & "</Value>")
+    Private Shared Function Template(PathOf As String, Name As String, Optional Thumbnail As String = Nothing) As String
+        Return WriteTemplate(PathOf, Name, "Document<Value>XD4</Value>Version<Value>1.0.28</Value>ThumbnailImage<Value>" & If(Thumbnail, Picture(30, 20)) & "</Value>")
     End Function
 
     Private Shared ReadOnly Property Browser As MelviNo.uTemplates
@@ -67,10 +67,10 @@ Public Class TemplatesTests
     Public Sub TemplatesWithABrokenThumbnailLeaveTheOthersWithTheirOwnPictures()
         Dim PathOf As String = Folder()
         ' Two of them, so that in any file order a broken one can come before a good one.
-        WriteTemplate(PathOf, "Broken A", "Document<Value>XD4</Value>Version<Value>1.0.28</Value>ThumbnailImage<Value>not a picture</Value>")
-        WriteTemplate(PathOf, "Broken B", "Document<Value>XD4</Value>Version<Value>1.0.28</Value>ThumbnailImage<Value>not a picture</Value>")
-        WriteTemplate(PathOf, "Wide", "Document<Value>XD4</Value>Version<Value>1.0.28</Value>ThumbnailImage<Value>" & Picture(40, 10) & "</Value>")
-        WriteTemplate(PathOf, "Tall", "Document<Value>XD4</Value>Version<Value>1.0.28</Value>ThumbnailImage<Value>" & Picture(10, 40) & "</Value>")
+        Template(PathOf, "Broken A", "not a picture")
+        Template(PathOf, "Broken B", "not a picture")
+        Template(PathOf, "Wide", Picture(40, 10))
+        Template(PathOf, "Tall", Picture(10, 40))
 
         MelviNo.Guardian.TemplatesFiles(PathOf)
         MelviNo.Guardian.TemplatesSearch("", False)
