@@ -726,9 +726,9 @@ Public Class Fusion
                     LongString = LongString & "stroke-width:" & AR2(1) & vbTab
             End Select
 
-            ' Fires on the leading "<line" token, whose text contains "line". "<polyline" is
-            ' excluded so that polylines get no x1 fields. For example, x1=10 y1=20 x2=30 y2=40
-            ' gives x1:10=y1:20=x2:30=y2:40.
+            ' Fires only on a token that is exactly "<line" (in any case), the leading token of a
+            ' line tag; "<polyline" is not that token, so polylines get no x1 fields. For example,
+            ' x1=10 y1=20 x2=30 y2=40 gives x1:10=y1:20=x2:30=y2:40.
             Select Case LCase(SRString).Contains(LCase("<" & "polyline"))
                 Case False
                     Select Case LCase(SRString) = LCase("<" & "line")
