@@ -857,7 +857,7 @@ Partial Public Class Fusion
                 Case Else
                     ' The second line does not start where the first ended, so GDI+ joins them
                     ' with a segment along the bottom edge. AddRectangle then adds its own closed
-                    ' figure around the rounded box x.
+                    ' figure around the box, as rect holds it (in whole units).
                     PathOf.AddLine(xOf, yOf, xOf + wOf, yOf + hOf)
                     PathOf.AddLine(xOf, yOf + hOf, xOf + wOf, yOf)
                     PathOf.AddRectangle(rect)
