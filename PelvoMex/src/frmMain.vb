@@ -1069,9 +1069,6 @@ EndOfFunction: ' End Function
 
         On Error Resume Next
 
-        ' Define Brush
-        Dim BackOfBrush As New Pen(Color.FromArgb(130, 135, 144))
-
         ' Empty
         Select Case ImageOf.Width
             Case 0
@@ -1102,11 +1099,6 @@ EndOfFunction: ' End Function
                 ' Image
                 e.Graphics.DrawImage(ImageOf, wChange + 10, hChange + 10)
         End Select
-
-        ' Defind Brush
-        BackOfBrush.Dispose()
-        BackOfBrush = New Pen(Color.FromArgb(240, 240, 240))
-        BackOfBrush.Dispose()
 
     End Sub
 
