@@ -454,11 +454,8 @@ Partial Public Class frmMain
                                 ' previous image stays shown.
                                 Case Is > 2
                                     ' Set image
-                                    Dim SetImage As Image = Me.ImageSetStream(SubData(1), 0, 0)
-                                    Dim NewBitmap As New Bitmap(SetImage)
-                                    SetImage.Dispose()
                                     If ImageOf IsNot Nothing Then ImageOf.Dispose()
-                                    ImageOf = NewBitmap
+                                    ImageOf = Me.ImageSetStream(SubData(1), 0, 0)
                             End Select
                         Case LCase("PreviewInside")
                             ' Thumbnail Image size
