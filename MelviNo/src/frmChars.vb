@@ -404,57 +404,6 @@ wereNextOf:
 
     End Sub
 
-    ''' <summary>
-    ''' With RadiusOf 0 a plain rectangle is used; otherwise four arcs are joined clockwise from the
-    ''' top-right corner, each RadiusOf wide, so on the 23 x 23 selection outline each corner curve
-    ''' spans 8 pixels. FillOf False only strokes the path with ColorOf.
-    ''' </summary>
-    Private Sub DrawRoundEdged(ByVal g As Graphics, ByVal FillOf As Boolean, ByVal GradientOf As Boolean, ByVal ColorOf As Pen, ByVal xOf As Single, ByVal yOf As Single, ByVal wOf As Single, ByVal hOf As Single, ByVal RadiusOf As Integer)
-
-        On Error Resume Next
-
-        Dim rectOf As Rectangle = New Rectangle(xOf - 1, yOf - 1, wOf + 1, hOf + 1)
-        Dim shape As System.Drawing.Drawing2D.GraphicsPath = New System.Drawing.Drawing2D.GraphicsPath()
-
-        If RadiusOf = 0 Then
-
-            rectOf = New Rectangle(xOf, yOf, wOf, hOf)
-            shape.AddRectangle(rectOf)
-
-        Else
-
-            shape.StartFigure()
-
-            shape.AddArc(xOf + wOf - RadiusOf, yOf, RadiusOf, RadiusOf, 270, 90)
-            shape.AddArc(xOf + wOf - RadiusOf, yOf + hOf - RadiusOf, RadiusOf, RadiusOf, 0, 90)
-            shape.AddArc(xOf, yOf + hOf - RadiusOf, RadiusOf, RadiusOf, 90, 90)
-            shape.AddArc(xOf, yOf, RadiusOf, RadiusOf, 180, 90)
-
-            shape.CloseFigure()
-
-        End If
-
-        Select Case FillOf
-            Case True
-
-                Select Case GradientOf
-                    Case True
-                        Dim InsideBrush As New System.Drawing.Drawing2D.LinearGradientBrush(rectOf, Color.FromArgb(ColorOf.Color.R, ColorOf.Color.G, ColorOf.Color.B), Color.FromArgb(ColorOf.Color.R - 10, ColorOf.Color.G - 10, ColorOf.Color.B - 10), Drawing2D.LinearGradientMode.Vertical)
-                        g.FillPath(InsideBrush, shape)
-                    Case Else
-                        g.FillPath(ColorOf.Brush, shape)
-
-                End Select
-
-            Case Else
-                g.DrawPath(ColorOf, shape)
-
-        End Select
-
-        shape.Dispose()
-
-    End Sub
-
     Private Sub UpdatePanel(ByVal TotalOf As Integer)
 
         On Error Resume Next

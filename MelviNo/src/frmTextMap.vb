@@ -453,60 +453,6 @@ bPRoNone:
         DesignTextFileName = FileName
     End Sub
 
-
-    Private Sub DrawRoundEdged(g As System.Drawing.Graphics, _
-    FillOf As Boolean, GradientOf As Boolean, ColorOf As Drawing.Pen, _
-    xOf As Single, yOf As Single, wOf As Single, hOf As Single, _
-    RadiusOf As Integer)
-        On Error Resume Next
-
-        ' ctl only bounds the gradient brush and the square-corner path.
-        Dim ctl As Rectangle = New Drawing.Rectangle(xOf - 1, yOf - 1, wOf + 1, hOf + 1)
-        Dim path As Drawing.Drawing2D.GraphicsPath = New Drawing.Drawing2D.GraphicsPath
-
-        Select Case RadiusOf
-            Case 0
-
-                ctl = New Drawing.Rectangle(xOf, yOf, wOf, hOf)
-                path.AddRectangle(ctl)
-
-            Case Else
-
-                path.StartFigure()
-                ' AddArc takes a bounding box, so RadiusOf acts as the arc's diameter, and
-                ' RadiusOf 8 gives corners of 4 px radius. The arcs run clockwise from the
-                ' top-right corner.
-                path.AddArc(xOf + wOf - RadiusOf, yOf, RadiusOf, RadiusOf, 270, 90)
-                path.AddArc(xOf + wOf - RadiusOf, yOf + hOf - RadiusOf, RadiusOf, RadiusOf, 0, 90)
-                path.AddArc(xOf, yOf + hOf - RadiusOf, RadiusOf, RadiusOf, 90, 90)
-                path.AddArc(xOf, yOf, RadiusOf, RadiusOf, 180, 90)
-                path.CloseFigure()
-        End Select
-
-        Dim True2 As Boolean = True
-        Select Case FillOf
-            Case True2
-
-                Select Case GradientOf
-                    Case True2
-
-                        ' The gradient runs top to bottom from ColorOf to 10 units darker per
-                        ' channel.
-                        Dim br As Drawing.Drawing2D.LinearGradientBrush = New Drawing.Drawing2D.LinearGradientBrush(ctl, Color.FromArgb(ColorOf.Color.R, ColorOf.Color.G, ColorOf.Color.B), Color.FromArgb(ColorOf.Color.R - 10, ColorOf.Color.G - 10, ColorOf.Color.B - 10), Drawing.Drawing2D.LinearGradientMode.Vertical)
-                        g.FillPath(br, path)
-                    Case Else
-
-                        g.FillPath(ColorOf.Brush, path)
-                End Select
-
-            Case Else
-
-                g.DrawPath(ColorOf, path)
-        End Select
-
-
-    End Sub
-
     Private Sub UpdatePanel(TotalOf As Integer)
         On Error Resume Next
 

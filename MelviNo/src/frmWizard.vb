@@ -412,41 +412,6 @@ Public Class frmWizard
         End If
     End Sub
     '###
-    Private Sub DrawRoundEdged(ByVal g As Graphics, ByVal FillOf As Boolean, ByVal GradientOf As Boolean, ByVal ColorOf As Pen, ByVal xOf As Single, ByVal yOf As Single, ByVal wOf As Single, ByVal hOf As Single, ByVal RadiusOf As Integer)
-        On Error Resume Next
-        Dim rectBack As New Rectangle(xOf - 1, yOf - 1, wOf + 1, hOf + 1)
-        Dim XP As New GraphicsPath()
-        Select Case RadiusOf
-            Case Is = 0
-                rectBack = New Rectangle(xOf, yOf, wOf, hOf)
-                XP.AddRectangle(rectBack)
-            Case Else
-                XP.StartFigure()
-                ' RadiusOf is the arc's bounding size, so the visible corner radius is half of it.
-                ' The arcs run clockwise from the top-right corner.
-                XP.AddArc(xOf + wOf - RadiusOf, yOf, RadiusOf, RadiusOf, 270, 90)
-                XP.AddArc(xOf + wOf - RadiusOf, yOf + hOf - RadiusOf, RadiusOf, RadiusOf, 0, 90)
-                XP.AddArc(xOf, yOf + hOf - RadiusOf, RadiusOf, RadiusOf, 90, 90)
-                XP.AddArc(xOf, yOf, RadiusOf, RadiusOf, 180, 90)
-                XP.CloseFigure()
-        End Select
-        ' With FillOf False only the outline is drawn and GradientOf has no effect. rectBack is
-        ' used only by the gradient brush.
-        Select Case FillOf
-            Case True
-                Select Case GradientOf
-                    Case True
-                        Dim BGP As New LinearGradientBrush(rectBack, Color.FromArgb(ColorOf.Color.R, ColorOf.Color.G, ColorOf.Color.B), Color.FromArgb(ColorOf.Color.R - 10, ColorOf.Color.G - 10, ColorOf.Color.B - 10), LinearGradientMode.Vertical)
-                        g.FillPath(BGP, XP)
-                        BGP.Dispose()
-                    Case Else
-                        g.FillPath(ColorOf.Brush, XP)
-                End Select
-            Case Else
-                g.DrawPath(ColorOf, XP)
-        End Select
-        XP.Dispose()
-    End Sub
     Private Sub UpdatePanel(ByVal TotalOf As Integer)
         On Error Resume Next
         PTEM.BringToFront()

@@ -310,41 +310,6 @@ Partial Public Class uStyle
                 End Select
         End Select
     End Sub
-    Private Sub DrawRoundEdged(ByVal g As Graphics, ByVal FillOf As Boolean, ByVal GradientOf As Boolean, ByVal ColorOf As Pen, ByVal xOf As Single, ByVal yOf As Single, ByVal wOf As Single, ByVal hOf As Single, ByVal RadiusOf As Integer)
-        On Error Resume Next
-        ' This rectangle is used only as the gradient bounds when corners are rounded.
-        Dim r As New Rectangle(xOf - 1, yOf - 1, wOf + 1, hOf + 1)
-        Dim gp As New GraphicsPath()
-        Select Case RadiusOf
-            Case Is = 0
-                r = New Rectangle(xOf, yOf, wOf, hOf)
-                gp.AddRectangle(r)
-            Case Else
-                gp.StartFigure()
-                ' RadiusOf is the arc's width and height, so each corner curve spans RadiusOf
-                ' pixels. Arcs run clockwise from the top-right corner.
-                gp.AddArc(xOf + wOf - RadiusOf, yOf, RadiusOf, RadiusOf, 270, 90)
-                gp.AddArc(xOf + wOf - RadiusOf, yOf + hOf - RadiusOf, RadiusOf, RadiusOf, 0, 90)
-                gp.AddArc(xOf, yOf + hOf - RadiusOf, RadiusOf, RadiusOf, 90, 90)
-                gp.AddArc(xOf, yOf, RadiusOf, RadiusOf, 180, 90)
-                gp.CloseFigure()
-        End Select
-        Select Case FillOf
-            Case True
-                Select Case GradientOf
-                    Case True
-                        Dim Gradient As LinearGradientBrush
-                        ' The gradient runs from the pen colour at the top to 10 less per channel
-                        ' at the bottom.
-                        Gradient = New LinearGradientBrush(r, Color.FromArgb(ColorOf.Color.R, ColorOf.Color.G, ColorOf.Color.B), Color.FromArgb(ColorOf.Color.R - 10, ColorOf.Color.G - 10, ColorOf.Color.B - 10), LinearGradientMode.Vertical)
-                        g.FillPath(Gradient, gp)
-                        Gradient.Dispose()
-                    Case Else : g.FillPath(ColorOf.Brush, gp)
-                End Select
-            Case Else : g.DrawPath(ColorOf, gp)
-        End Select
-        gp.Dispose()
-    End Sub
     Public Sub UpdatePanel(ByVal TotalOf As Integer)
         On Error Resume Next
         PTEM.BringToFront()
