@@ -67,9 +67,6 @@ Public Class frmChars
         ' both edges.
         e.Graphics.FillRectangle(ColorOf.Brush, -1, -1, Me.Width + 2, 6)
 
-        Dim RectOf As Rectangle = New Rectangle(0, 0, Me.Width, 24)
-        Dim BrushOf As Brush = New Drawing2D.LinearGradientBrush(RectOf, Color.FromArgb(255, frmMain.OU10.BackColor.R - 10, frmMain.OU10.BackColor.G - 10, frmMain.OU10.BackColor.B - 10), Color.FromArgb(255, 255, 255, 255), 90.0F)
-        BrushOf.Dispose()
         ColorOf.Dispose()
 
     End Sub
@@ -264,10 +261,6 @@ Public Class frmChars
         e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
         e.Graphics.TextRenderingHint = TextRenderingHint.ClearTypeGridFit
 
-        Dim MainPen As Pen = Nothing
-
-        MainPen = New Pen(Color.FromArgb(11, 11, 11))
-
         ' CountOf and IndexOf are the x and y of the current cell and BodyOf its index, which must
         ' match the index used by LocationBase and BodyIndex.
         Dim CountOf As Integer = Me.BodyPlus
@@ -284,21 +277,11 @@ Public Class frmChars
                     IndexOf = IndexOf + Me.BodyHeight + Me.BodyPlus
             End Select
 
-            Dim BorderOf As Pen = New Pen(Color.FromArgb(11, 11, 11))
-
-            MainPen.Dispose()
-            MainPen = New Pen(Color.FromArgb( _
-                                frmMain.LineColor.Color.R, _
-                                frmMain.LineColor.Color.G, _
-                                frmMain.LineColor.Color.B))
-
             ' Only the cell at BodyIndex gets an outline, a rounded rectangle inset by 1 pixel
             ' with radius 8.
             Select Case BodyOf
                 Case Me.BodyIndex
-                    Dim InsideOf As Pen = New Pen(Color.FromArgb(248, 248, 248))
-                    InsideOf.Dispose()
-                    InsideOf = New Pen(Color.FromArgb(150, 150, 150))
+                    Dim InsideOf As Pen = New Pen(Color.FromArgb(150, 150, 150))
                     DrawRoundEdged(e.Graphics, _
                                    False, False, _
                                    InsideOf, _
@@ -306,12 +289,6 @@ Public Class frmChars
                                    Me.BodyWidth - 2, Me.BodyHeight - 2, _
                                    8)
                     InsideOf.Dispose()
-                Case Else
-                    MainPen.Dispose()
-                    MainPen = New Pen(Color.FromArgb(150, _
-                                        frmMain.LineColor.Color.R, _
-                                        frmMain.LineColor.Color.G, _
-                                        frmMain.LineColor.Color.B))
             End Select
 
             Dim stringFont As Font = Nothing
@@ -333,15 +310,12 @@ Public Class frmChars
             End Select
 
             stringFont.Dispose()
-            BorderOf.Dispose()
 
             CountOf = CountOf + (Me.BodyWidth + Me.BodyPlus)
 
             BodyOf = BodyOf + 1
 
         Next
-
-        MainPen.Dispose()
 
     End Sub
 

@@ -290,8 +290,6 @@ Public Class frmTextMap
 
         e.Graphics.SmoothingMode = Drawing.Drawing2D.SmoothingMode.AntiAlias
 
-        Dim ShadowColor As Drawing.Pen = New Drawing.Pen(Color.FromArgb(11, 11, 11))
-
         Dim sLeft As Integer = BodyPlus
         Dim [sTop] As Integer = BodyPlus
 
@@ -334,33 +332,20 @@ Public Class frmTextMap
 
             End Select
 
-            Dim ShadowColor2 As Drawing.Pen = New Drawing.Pen(Color.FromArgb(11, 11, 11))
-            Dim LineColor As Drawing.Pen = New Drawing.Pen(Color.FromArgb(frmMain.LineColor.Color.R, frmMain.LineColor.Color.G, frmMain.LineColor.Color.B))
             Select Case ii
                 Case BodyIndex
 
-                    Dim BodyIndexColor As Drawing.Pen = New Drawing.Pen(Color.FromArgb(248, 248, 248))
-
-                    BodyIndexColor.Dispose()
-                    BodyIndexColor = New Drawing.Pen(Color.FromArgb(150, 150, 150))
+                    Dim BodyIndexColor As Drawing.Pen = New Drawing.Pen(Color.FromArgb(150, 150, 150))
                     ' Draws an outline only, because FillOf is False, inset by 1 px with a corner
                     ' box of 8.
                     DrawRoundEdged(e.Graphics, False, False, BodyIndexColor, sLeft + 1, [sTop] + 1, BodyWidth - 2, BodyHeight - 2, 8)
                     BodyIndexColor.Dispose()
 
-                Case Else
-
-                    LineColor.Dispose()
-                    LineColor = New Drawing.Pen(Color.FromArgb(frmMain.LineColor.Color.R, frmMain.LineColor.Color.G, frmMain.LineColor.Color.B))
             End Select
-
-            ShadowColor2.Dispose()
-            LineColor.Dispose()
 
             sLeft += BodyWidth + BodyPlus
             ii += 1
         Next
-        ShadowColor.Dispose()
 
     End Sub
 

@@ -355,19 +355,12 @@ Public Class frmWizard
             ' The caption box is 16 pixels high, sits 26 pixels above the tile bottom, and is
             ' inset CC pixels on each side, so 130 wide.
             TextRenderer.DrawText(e.Graphics, Title, TitleFont, New Rectangle(XX + CC, YY + BodyHeight - 26, BodyWidth - (CC * 2), 16), TitleColor.Color, TitleFlags)
-            Dim ColorOf As New Pen(Color.FromArgb(frmMain.LineColor.Color.R, frmMain.LineColor.Color.G, frmMain.LineColor.Color.B))
             Select Case Counter
                 Case BodyIndex
-                    Dim ColorBodyLight As New Pen(Color.FromArgb(248, 248, 248))
                     Dim ColorBodyDark As New Pen(Color.FromArgb(150, 150, 150))
                     DrawRoundEdged(e.Graphics, False, False, ColorBodyDark, XX + 1, YY + 1, BodyWidth - 2, BodyHeight - 2, 8)
-                    ColorBodyLight.Dispose()
                     ColorBodyDark.Dispose()
-                Case Else
-                    Dim ColorBodyLine As New Pen(Color.FromArgb(frmMain.LineColor.Color.R, frmMain.LineColor.Color.G, frmMain.LineColor.Color.B))
-                    ColorBodyLine.Dispose()
             End Select
-            ColorOf.Dispose()
             XX = XX + (BodyWidth + BodyPlus)
             Counter = Counter + 1
         Next

@@ -871,7 +871,6 @@ Partial Public Class uView
 
         '***Variables***
         Dim pw As New Pen(Color.FromArgb(245, 245, 245), 2) 'White MainPen
-        Dim ps As New Pen(Color.FromArgb(217, 163, 101))
         Dim pD() As String
         Dim pF As Pen
 
@@ -881,7 +880,6 @@ Partial Public Class uView
             Case 0
 
                 pw.Dispose()
-                ps.Dispose()
                 Exit Sub
 
         End Select
@@ -891,7 +889,6 @@ Partial Public Class uView
             Case -1
 
                 pw.Dispose()
-                ps.Dispose()
                 Exit Sub
 
         End Select
@@ -920,7 +917,6 @@ Partial Public Class uView
         g.DrawEllipse(frmMain.LineColor, 0, 0, 14, 14)
         pF.Dispose()
         pw.Dispose()
-        ps.Dispose()
 
     End Sub
     ''' <summary>
