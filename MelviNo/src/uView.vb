@@ -706,67 +706,59 @@ Partial Public Class uView
     Private Sub ScrollDelta(ByVal DeltaOf As Integer)
         On Error Resume Next
 
-        Select Case True
+        Select Case DeltaOf
 
-            Case True
+            ' Scrolling up adds five rows (110 px) to the negative Top. A Top of 0, or one
+            ' above 1, is set back to 0 instead.
+            Case 1
 
-                Select Case DeltaOf
+                Dim yP As Integer = PTEM.Top
 
-                    ' Scrolling up adds five rows (110 px) to the negative Top. A Top of 0, or one
-                    ' above 1, is set back to 0 instead.
-                    Case 1
+                Select Case yP
 
-                        Dim yP As Integer = PTEM.Top
+                    Case 0
 
-                        Select Case yP
+                        PTEM.Top = 0
 
-                            Case 0
+                    Case Is > 1
 
-                                PTEM.Top = 0
-
-                            Case Is > 1
-
-                                PTEM.Top = 0
-
-                            Case Else
-
-                                PTEM.Top += BodyHeight * 5
-
-                        End Select
-
-                    ' Scrolling down subtracts 110 px only while the list bottom still reaches the
-                    ' bottom of PAEN. With Height 243 and a viewport of 127, Top goes 0, -110,
-                    ' -220, then stops because -220 + 243 = 23 < 127.
-                    Case 2
-
-                        Dim yH As Integer = PTEM.Height + PTEM.Top
-
-                        Select Case yH
-
-                            Case Is < PAEN.Height
-
-                            Case Else
-
-                                PTEM.Top -= BodyHeight * 5
-
-                        End Select
-
-                End Select
-
-                Select Case TmFocus.Enabled
-
-                    Case True
-
-                        Exit Sub
+                        PTEM.Top = 0
 
                     Case Else
 
-                        TmFocus.Interval = 30
-                        TmFocus.Enabled = True
+                        PTEM.Top += BodyHeight * 5
 
                 End Select
 
+            ' Scrolling down subtracts 110 px only while the list bottom still reaches the
+            ' bottom of PAEN. With Height 243 and a viewport of 127, Top goes 0, -110,
+            ' -220, then stops because -220 + 243 = 23 < 127.
+            Case 2
+
+                Dim yH As Integer = PTEM.Height + PTEM.Top
+
+                Select Case yH
+
+                    Case Is < PAEN.Height
+
+                    Case Else
+
+                        PTEM.Top -= BodyHeight * 5
+
+                End Select
+
+        End Select
+
+        Select Case TmFocus.Enabled
+
+            Case True
+
+                Exit Sub
+
             Case Else
+
+                TmFocus.Interval = 30
+                TmFocus.Enabled = True
 
         End Select
 
