@@ -40,7 +40,6 @@ Public Class uScroll
         ' The panel is inset by 1 px so the edge lines drawn in uScroll_Paint stay visible.
         PHOL.Left = 1
         PHOL.Top = 1
-        PHOL.Width = Me.Width - 2
         PHOL.Height = Me.Height - 2
 
         PSCR.BackColor = PHOL.BackColor
@@ -202,11 +201,9 @@ L0:
         ScrollRange = RangeOf
 
         Select Case ScrollMax
-            Case Is < 100
+            Case Is < 1000
                 ' For a maximum below 10000, the scale works out to max / 1000, so the maximum
                 ' maps to 100 px. A maximum of 10000 or more is left unscaled.
-                MaximumOf = MaximumOf / 1000
-            Case Is < 1000
                 MaximumOf = MaximumOf / 1000
             Case Is < 10000
                 MaximumOf = MaximumOf * 10 / 10000
