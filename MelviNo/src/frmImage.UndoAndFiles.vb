@@ -72,7 +72,6 @@ Partial Public Class frmImage
                 _UndoBase.UndoImage30 = Img
                 ' Once all 30 slots are used, the index is held at 30, so every later add
                 ' overwrites slot 30 while slots 1 to 29 stay as they are.
-                UndoIndex = 30
         End Select
     End Sub
     Public Sub ImageUndo(IndexOf As Integer)
