@@ -498,7 +498,9 @@ Public Class frmPreview
             End If
 
             '* *** Save image as
+            XIGfx.Dispose() : XIImg.Dispose()
         End With
+        XISave.Dispose()
     End Sub
     Private Sub ReduceImageSizeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReduceImageSizeToolStripMenuItem.Click
         On Error Resume Next
