@@ -56,20 +56,17 @@ Partial Public Class frmText
             Dim ArrB As String = ArrData(3)
             ' Starts from the current colour, so a value FromArgb rejects, such as one outside 0
             ' to 255, leaves the colour unchanged.
-            Dim ArrRGB As New Pen(Color.FromArgb(TCOA.BackColor.A, TCOA.BackColor.R, TCOA.BackColor.G, TCOA.BackColor.B))
-            Dim ArrPen As Pen = ArrRGB
+            Dim ArrRGB As Color = Color.FromArgb(TCOA.BackColor.A, TCOA.BackColor.R, TCOA.BackColor.G, TCOA.BackColor.B)
             If ArrB = "" Then
-                ArrRGB = New Pen(Color.FromArgb(255, ArrData(0), ArrData(1), ArrData(2)))
+                ArrRGB = Color.FromArgb(255, ArrData(0), ArrData(1), ArrData(2))
             Else
-                ArrRGB = New Pen(Color.FromArgb(ArrData(0), ArrData(1), ArrData(2), ArrData(3)))
+                ArrRGB = Color.FromArgb(ArrData(0), ArrData(1), ArrData(2), ArrData(3))
             End If
-            If ArrRGB IsNot ArrPen Then ArrPen.Dispose()
-            TCOA.BackColor = ArrRGB.Color
+            TCOA.BackColor = ArrRGB
             UndoPoint()
             ' The data is "PenSizeIndex,A,R,G,B". ColorIndex 3, 4 and 5 write fields 48, 49 and
             ' 50, and any other index writes field 48.
-            Dim NewData As String = frmMain.PenSizeIndex & "," & ArrRGB.Color.A & "," & ArrRGB.Color.R & "," & ArrRGB.Color.G & "," & ArrRGB.Color.B
-            ArrRGB.Dispose()
+            Dim NewData As String = frmMain.PenSizeIndex & "," & ArrRGB.A & "," & ArrRGB.R & "," & ArrRGB.G & "," & ArrRGB.B
             Select Case frmMain.ColorIndex
                 Case 3 : ObjectChange(SelectedOf, 48, NewData, True)
                 Case 4 : ObjectChange(SelectedOf, 49, NewData, True)
