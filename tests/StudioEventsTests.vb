@@ -24,8 +24,8 @@ Public Class StudioEventsTests
         Return Condition()
     End Function
 
-    Private Shared Sub LeftPress(ControlOf As Control)
-        GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ControlOf, {New MouseEventArgs(MouseButtons.Left, 1, 4, 4, 0)})
+    Friend Shared Sub LeftPress(ControlOf As Control, Optional X As Integer = 4, Optional Y As Integer = 4)
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ControlOf, {New MouseEventArgs(MouseButtons.Left, 1, X, Y, 0)})
     End Sub
 
     Private Shared Function Record(Index As Integer) As String()
@@ -136,14 +136,11 @@ Public Class StudioEventsTests
         Try
             MelviNo.Guardian.ObjectBase.Clear()
             For Each Key As String In {"#A1", "#B2", "#C3"}
-                Dim FieldOf(70) As String
-                For i As Integer = 0 To 70 : FieldOf(i) = "0" : Next
-                FieldOf(0) = Key : FieldOf(2) = "1300" : FieldOf(6) = "100" : FieldOf(7) = "50" : FieldOf(39) = "True"
-                MelviNo.Guardian.ObjectBase.Add(Join(FieldOf, "|"))
+                MelviNo.Guardian.ObjectBase.Add(ControlsTests.Record(Key, 2, "1300", 6, "100", 7, "50", 39, "True"))
             Next
             MelviNo.Guardian.SelectedOf = -1
             Dim List As Control = Studio.UView1.Controls.Find("PTEM", True)(0)
-            GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(List, {New MouseEventArgs(MouseButtons.Left, 1, 60, 22, 0)})
+            LeftPress(List, 60, 22)
             Assert.Equal(1, MelviNo.Guardian.SelectedOf)
         Finally
             MelviNo.Guardian.ObjectBase.Clear()

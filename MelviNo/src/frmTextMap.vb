@@ -290,8 +290,6 @@ Public Class frmTextMap
 
         e.Graphics.SmoothingMode = Drawing.Drawing2D.SmoothingMode.AntiAlias
 
-        Dim ShadowColor As Drawing.Pen = New Drawing.Pen(Color.FromArgb(11, 11, 11))
-
         Dim sLeft As Integer = BodyPlus
         Dim [sTop] As Integer = BodyPlus
 
@@ -334,33 +332,20 @@ Public Class frmTextMap
 
             End Select
 
-            Dim ShadowColor2 As Drawing.Pen = New Drawing.Pen(Color.FromArgb(11, 11, 11))
-            Dim LineColor As Drawing.Pen = New Drawing.Pen(Color.FromArgb(frmMain.LineColor.Color.R, frmMain.LineColor.Color.G, frmMain.LineColor.Color.B))
             Select Case ii
                 Case BodyIndex
 
-                    Dim BodyIndexColor As Drawing.Pen = New Drawing.Pen(Color.FromArgb(248, 248, 248))
-
-                    BodyIndexColor.Dispose()
-                    BodyIndexColor = New Drawing.Pen(Color.FromArgb(150, 150, 150))
+                    Dim BodyIndexColor As Drawing.Pen = New Drawing.Pen(Color.FromArgb(150, 150, 150))
                     ' Draws an outline only, because FillOf is False, inset by 1 px with a corner
                     ' box of 8.
                     DrawRoundEdged(e.Graphics, False, False, BodyIndexColor, sLeft + 1, [sTop] + 1, BodyWidth - 2, BodyHeight - 2, 8)
                     BodyIndexColor.Dispose()
 
-                Case Else
-
-                    LineColor.Dispose()
-                    LineColor = New Drawing.Pen(Color.FromArgb(frmMain.LineColor.Color.R, frmMain.LineColor.Color.G, frmMain.LineColor.Color.B))
             End Select
-
-            ShadowColor2.Dispose()
-            LineColor.Dispose()
 
             sLeft += BodyWidth + BodyPlus
             ii += 1
         Next
-        ShadowColor.Dispose()
 
     End Sub
 
@@ -451,60 +436,6 @@ bPRoNone:
         ' Collection is 1-based while BodyIndex is 0-based, so index 0 reads Item(1).
         Dim FileName As String = PlugInBase.Item(IndexOf + 1)
         DesignTextFileName = FileName
-    End Sub
-
-
-    Private Sub DrawRoundEdged(g As System.Drawing.Graphics, _
-    FillOf As Boolean, GradientOf As Boolean, ColorOf As Drawing.Pen, _
-    xOf As Single, yOf As Single, wOf As Single, hOf As Single, _
-    RadiusOf As Integer)
-        On Error Resume Next
-
-        ' ctl only bounds the gradient brush and the square-corner path.
-        Dim ctl As Rectangle = New Drawing.Rectangle(xOf - 1, yOf - 1, wOf + 1, hOf + 1)
-        Dim path As Drawing.Drawing2D.GraphicsPath = New Drawing.Drawing2D.GraphicsPath
-
-        Select Case RadiusOf
-            Case 0
-
-                ctl = New Drawing.Rectangle(xOf, yOf, wOf, hOf)
-                path.AddRectangle(ctl)
-
-            Case Else
-
-                path.StartFigure()
-                ' AddArc takes a bounding box, so RadiusOf acts as the arc's diameter, and
-                ' RadiusOf 8 gives corners of 4 px radius. The arcs run clockwise from the
-                ' top-right corner.
-                path.AddArc(xOf + wOf - RadiusOf, yOf, RadiusOf, RadiusOf, 270, 90)
-                path.AddArc(xOf + wOf - RadiusOf, yOf + hOf - RadiusOf, RadiusOf, RadiusOf, 0, 90)
-                path.AddArc(xOf, yOf + hOf - RadiusOf, RadiusOf, RadiusOf, 90, 90)
-                path.AddArc(xOf, yOf, RadiusOf, RadiusOf, 180, 90)
-                path.CloseFigure()
-        End Select
-
-        Dim True2 As Boolean = True
-        Select Case FillOf
-            Case True2
-
-                Select Case GradientOf
-                    Case True2
-
-                        ' The gradient runs top to bottom from ColorOf to 10 units darker per
-                        ' channel.
-                        Dim br As Drawing.Drawing2D.LinearGradientBrush = New Drawing.Drawing2D.LinearGradientBrush(ctl, Color.FromArgb(ColorOf.Color.R, ColorOf.Color.G, ColorOf.Color.B), Color.FromArgb(ColorOf.Color.R - 10, ColorOf.Color.G - 10, ColorOf.Color.B - 10), Drawing.Drawing2D.LinearGradientMode.Vertical)
-                        g.FillPath(br, path)
-                    Case Else
-
-                        g.FillPath(ColorOf.Brush, path)
-                End Select
-
-            Case Else
-
-                g.DrawPath(ColorOf, path)
-        End Select
-
-
     End Sub
 
     Private Sub UpdatePanel(TotalOf As Integer)

@@ -355,19 +355,12 @@ Public Class frmWizard
             ' The caption box is 16 pixels high, sits 26 pixels above the tile bottom, and is
             ' inset CC pixels on each side, so 130 wide.
             TextRenderer.DrawText(e.Graphics, Title, TitleFont, New Rectangle(XX + CC, YY + BodyHeight - 26, BodyWidth - (CC * 2), 16), TitleColor.Color, TitleFlags)
-            Dim ColorOf As New Pen(Color.FromArgb(frmMain.LineColor.Color.R, frmMain.LineColor.Color.G, frmMain.LineColor.Color.B))
             Select Case Counter
                 Case BodyIndex
-                    Dim ColorBodyLight As New Pen(Color.FromArgb(248, 248, 248))
                     Dim ColorBodyDark As New Pen(Color.FromArgb(150, 150, 150))
                     DrawRoundEdged(e.Graphics, False, False, ColorBodyDark, XX + 1, YY + 1, BodyWidth - 2, BodyHeight - 2, 8)
-                    ColorBodyLight.Dispose()
                     ColorBodyDark.Dispose()
-                Case Else
-                    Dim ColorBodyLine As New Pen(Color.FromArgb(frmMain.LineColor.Color.R, frmMain.LineColor.Color.G, frmMain.LineColor.Color.B))
-                    ColorBodyLine.Dispose()
             End Select
-            ColorOf.Dispose()
             XX = XX + (BodyWidth + BodyPlus)
             Counter = Counter + 1
         Next
@@ -412,41 +405,6 @@ Public Class frmWizard
         End If
     End Sub
     '###
-    Private Sub DrawRoundEdged(ByVal g As Graphics, ByVal FillOf As Boolean, ByVal GradientOf As Boolean, ByVal ColorOf As Pen, ByVal xOf As Single, ByVal yOf As Single, ByVal wOf As Single, ByVal hOf As Single, ByVal RadiusOf As Integer)
-        On Error Resume Next
-        Dim rectBack As New Rectangle(xOf - 1, yOf - 1, wOf + 1, hOf + 1)
-        Dim XP As New GraphicsPath()
-        Select Case RadiusOf
-            Case Is = 0
-                rectBack = New Rectangle(xOf, yOf, wOf, hOf)
-                XP.AddRectangle(rectBack)
-            Case Else
-                XP.StartFigure()
-                ' RadiusOf is the arc's bounding size, so the visible corner radius is half of it.
-                ' The arcs run clockwise from the top-right corner.
-                XP.AddArc(xOf + wOf - RadiusOf, yOf, RadiusOf, RadiusOf, 270, 90)
-                XP.AddArc(xOf + wOf - RadiusOf, yOf + hOf - RadiusOf, RadiusOf, RadiusOf, 0, 90)
-                XP.AddArc(xOf, yOf + hOf - RadiusOf, RadiusOf, RadiusOf, 90, 90)
-                XP.AddArc(xOf, yOf, RadiusOf, RadiusOf, 180, 90)
-                XP.CloseFigure()
-        End Select
-        ' With FillOf False only the outline is drawn and GradientOf has no effect. rectBack is
-        ' used only by the gradient brush.
-        Select Case FillOf
-            Case True
-                Select Case GradientOf
-                    Case True
-                        Dim BGP As New LinearGradientBrush(rectBack, Color.FromArgb(ColorOf.Color.R, ColorOf.Color.G, ColorOf.Color.B), Color.FromArgb(ColorOf.Color.R - 10, ColorOf.Color.G - 10, ColorOf.Color.B - 10), LinearGradientMode.Vertical)
-                        g.FillPath(BGP, XP)
-                        BGP.Dispose()
-                    Case Else
-                        g.FillPath(ColorOf.Brush, XP)
-                End Select
-            Case Else
-                g.DrawPath(ColorOf, XP)
-        End Select
-        XP.Dispose()
-    End Sub
     Private Sub UpdatePanel(ByVal TotalOf As Integer)
         On Error Resume Next
         PTEM.BringToFront()

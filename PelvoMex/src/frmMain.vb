@@ -454,11 +454,8 @@ Partial Public Class frmMain
                                 ' previous image stays shown.
                                 Case Is > 2
                                     ' Set image
-                                    Dim SetImage As Image = Me.ImageSetStream(SubData(1), 0, 0)
-                                    Dim NewBitmap As New Bitmap(SetImage)
-                                    SetImage.Dispose()
                                     If ImageOf IsNot Nothing Then ImageOf.Dispose()
-                                    ImageOf = NewBitmap
+                                    ImageOf = Me.ImageSetStream(SubData(1), 0, 0)
                             End Select
                         Case LCase("PreviewInside")
                             ' Thumbnail Image size
@@ -1069,9 +1066,6 @@ EndOfFunction: ' End Function
 
         On Error Resume Next
 
-        ' Define Brush
-        Dim BackOfBrush As New Pen(Color.FromArgb(130, 135, 144))
-
         ' Empty
         Select Case ImageOf.Width
             Case 0
@@ -1102,11 +1096,6 @@ EndOfFunction: ' End Function
                 ' Image
                 e.Graphics.DrawImage(ImageOf, wChange + 10, hChange + 10)
         End Select
-
-        ' Defind Brush
-        BackOfBrush.Dispose()
-        BackOfBrush = New Pen(Color.FromArgb(240, 240, 240))
-        BackOfBrush.Dispose()
 
     End Sub
 
