@@ -28,7 +28,7 @@ Partial Public Class frmMain
         Dim i As Boolean = True
         ' Any failing statement is skipped and execution continues with the next one. A record
         ' with missing fields or a missing image can therefore leave out its element, or part of
-        ' it, without stopping the export.
+        ' it, without stopping the export. Only a failure to write the file is reported.
         On Error Resume Next
 
         Dim svgStr As String = ""
@@ -274,6 +274,7 @@ Partial Public Class frmMain
 
         FileName = Replace$(FileName, "\\", "\")
 
+        Err.Clear()
         ' OpenOrCreate does not truncate. Deleting first keeps the tail of a longer old file from
         ' surviving.
         Dim f1 As Boolean = (File.Exists(FileName))
@@ -291,6 +292,13 @@ Partial Public Class frmMain
             End Using
             fStream.Close()
         End Using
+
+        ' A file that could not be written, for example a read-only one, is reported and ends the
+        ' export.
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description, MsgBoxStyle.Critical, Guardian.ApplicationTitle)
+            Exit Sub
+        End If
 
         If writeNotSupported = i Then
             MsgBox(mLang.I10062A, vbInformation, Guardian.ApplicationTitle)
@@ -453,6 +461,7 @@ Partial Public Class frmMain
         Dim FileSizeOfIcon As Long = fff.Length
         Dim iconExists As Boolean = File.Exists(PathOfIcon)
 
+        Err.Clear()
         ' Without an icon file, the page is written on its own.
         If Not iconExists Then
 
@@ -490,6 +499,11 @@ Partial Public Class frmMain
         End If
 
         Cursor.Current = Cursors.Default
+
+        ' A file that could not be written, for example a read-only one, is reported.
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description, MsgBoxStyle.Critical, Guardian.ApplicationTitle)
+        End If
 
     End Sub
 
