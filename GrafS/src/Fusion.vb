@@ -1234,9 +1234,6 @@ Public Class Fusion
             End Select
         Next
 
-        ' Replaces whatever is on the system clipboard with the cleaned number list.
-        My.Computer.Clipboard.Clear()
-        My.Computer.Clipboard.SetText(StringOf)
         Dim AR() As String
         Dim SIZ As Integer = Split(StringOf, " ").Length
         Dim spf(SIZ - 1) As System.Drawing.PointF
