@@ -40,7 +40,7 @@ Partial Public Class frmMain
         svgStr = svgStr & "<svg xmlns=" & ChrW(34) & "http://www.w3.org/2000/svg" & ChrW(34) & " xmlns:xlink=" & ChrW(34) & "http://www.w3.org/1999/xlink" & ChrW(34) & " version=" & ChrW(34) & "1.1" & ChrW(34) & " width=" & ChrW(34) & pDRAW.Width & "px" & ChrW(34) & " height=" & ChrW(34) & pDRAW.Height & "px" & ChrW(34) & ">" & vbNewLine
         ' This assumes FileName ends in the four characters ".svg". "C:\art\logo.svg" becomes
         ' "C:\art\logo".
-        svgStr = svgStr & "<desc>" & Strings.Left(FileName, Len(FileName) - Len(".svg")) & "</desc>" & vbNewLine
+        svgStr = svgStr & "<desc>" & SvgGetTheXml(Strings.Left(FileName, Len(FileName) - Len(".svg"))) & "</desc>" & vbNewLine
 
         Dim writeNotSupported As Boolean = False
 
@@ -77,8 +77,8 @@ Partial Public Class frmMain
             End Select
 
             Dim theText As String = cisT(28)
-            ' "&" must become "&amp;" to be legal in XML text.
-            theText = Replace$(theText, "&", "&amp;")
+            ' "&", "<" and ">" must become "&amp;", "&lt;" and "&gt;" to be legal in XML text.
+            theText = SvgGetTheXml(theText)
             theText = Replace$(theText, vbLf, " ")
             theText = Replace$(theText, vbCr, " ")
             theText = Replace$(theText, vbCrLf, " ")
@@ -215,8 +215,8 @@ Partial Public Class frmMain
                     theBmp.Save(newImageName)
 
                     svgStr = svgStr & "<image x=" & ChrW(34) & cisT(3) & ChrW(34) & " y=" & ChrW(34) & cisT(4) & ChrW(34) & " width=" & ChrW(34) & cisT(6) & ChrW(34) & " height=" & ChrW(34) & cisT(7) & ChrW(34) & vbNewLine
-                    svgStr = svgStr & "xlink:href=" & ChrW(34) & Path.GetFileName(newImageName) & ChrW(34) & ">" & vbNewLine
-                    svgStr = svgStr & "<title>" & Path.GetFileName(newImageName) & "</title>" & vbNewLine
+                    svgStr = svgStr & "xlink:href=" & ChrW(34) & Replace$(SvgGetTheXml(Path.GetFileName(newImageName)), ChrW(34), "&quot;") & ChrW(34) & ">" & vbNewLine
+                    svgStr = svgStr & "<title>" & SvgGetTheXml(Path.GetFileName(newImageName)) & "</title>" & vbNewLine
                     svgStr = svgStr & "</image>" & vbNewLine
 
                 Case "9000"
@@ -328,6 +328,15 @@ Partial Public Class frmMain
 
         Return PenParts(0)
 
+    End Function
+    ''' <summary>
+    ''' Escapes text for XML, so "R&D <1>" gives "R&amp;D &lt;1&gt;". Quotes stay, so an
+    ''' attribute value needs its quotes replaced as well.
+    ''' </summary>
+    Private Function SvgGetTheXml(ByVal StringOf As String) As String
+        StringOf = Replace$(StringOf, "&", "&amp;")
+        StringOf = Replace$(StringOf, "<", "&lt;")
+        Return Replace$(StringOf, ">", "&gt;")
     End Function
     ''' <summary>
     ''' Writes a standalone HTML application showing a reduced JPEG preview of the canvas. The icon
