@@ -272,7 +272,9 @@ Partial Public Class frmMain
 
         svgStr = svgStr & "</svg>" & vbNewLine
 
-        FileName = Replace$(FileName, "\\", "\")
+        ' Doubled backslashes are collapsed after the first character, so a network path keeps its
+        ' leading "\\".
+        FileName = Strings.Left(FileName, 1) & Replace$(Mid(FileName, 2), "\\", "\")
 
         Err.Clear()
         ' OpenOrCreate does not truncate. Deleting first keeps the tail of a longer old file from
