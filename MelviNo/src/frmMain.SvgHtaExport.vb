@@ -163,10 +163,10 @@ Partial Public Class frmMain
 
                         Case "1030"
 
-                            ' translate(0 0) leaves the rotation centred on the SVG origin, not on
-                            ' the rectangle. An angle of 180 in field 11 writes rotate(0). Modes
-                            ' other than 1030 write nothing.
-                            svgStr = svgStr & "<rect x=" & ChrW(34) & cisT(3) & ChrW(34) & " y=" & ChrW(34) & cisT(4) & ChrW(34) & " fill=" & ChrW(34) & fillColor & ChrW(34) & " stroke=" & ChrW(34) & strokeColor & ChrW(34) & " stroke-width=" & ChrW(34) & strokeWidth & ChrW(34) & " width=" & ChrW(34) & cisT(6) & ChrW(34) & " height=" & ChrW(34) & cisT(7) & ChrW(34) & " transform=" & ChrW(34) & "translate(0 0) rotate(" & CStr(Val(cisT(11)) - 180) & ")" & ChrW(34) & "/>" & vbNewLine
+                            ' The rectangle turns about its centre, as the studio draws it. An angle
+                            ' of 180 in field 11 writes rotate(0 ...). Modes other than 1030 write
+                            ' nothing.
+                            svgStr = svgStr & "<rect x=" & ChrW(34) & cisT(3) & ChrW(34) & " y=" & ChrW(34) & cisT(4) & ChrW(34) & " fill=" & ChrW(34) & fillColor & ChrW(34) & " stroke=" & ChrW(34) & strokeColor & ChrW(34) & " stroke-width=" & ChrW(34) & strokeWidth & ChrW(34) & " width=" & ChrW(34) & cisT(6) & ChrW(34) & " height=" & ChrW(34) & cisT(7) & ChrW(34) & " transform=" & ChrW(34) & "translate(0 0) rotate(" & CStr(Val(cisT(11)) - 180) & " " & Trim(Str(Val(cisT(3)) + (Val(cisT(6)) / 2))) & " " & Trim(Str(Val(cisT(4)) + (Val(cisT(7)) / 2))) & ")" & ChrW(34) & "/>" & vbNewLine
 
                     End Select
 
