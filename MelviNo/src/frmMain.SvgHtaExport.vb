@@ -179,9 +179,9 @@ Partial Public Class frmMain
 
                         Case "1030"
 
-                            ' The ellipse comes from its bounding box. x=100, w=60 gives cx=130,
-                            ' rx=30.
-                            svgStr = svgStr & "<ellipse style=" & ChrW(34) & "fill:" & fillColor & "; stroke:" & strokeColor & "; stroke-width:" & strokeWidth & ChrW(34) & " cx=" & ChrW(34) & CStr(Val(cisT(3)) + (Val(cisT(6)) / 2)) & ChrW(34) & " cy=" & ChrW(34) & CStr(Val(cisT(4)) + (Val(cisT(7)) / 2)) & ChrW(34) & " rx=" & ChrW(34) & CStr((Val(cisT(6)) / 2)) & ChrW(34) & " ry=" & ChrW(34) & CStr(Val(cisT(7)) / 2) & ChrW(34) & "/>" & vbNewLine
+                            ' The ellipse comes from its bounding box. x=100, w=61 gives cx=130.5,
+                            ' rx=30.5, with a point as SVG needs whatever the decimal separator.
+                            svgStr = svgStr & "<ellipse style=" & ChrW(34) & "fill:" & fillColor & "; stroke:" & strokeColor & "; stroke-width:" & strokeWidth & ChrW(34) & " cx=" & ChrW(34) & Trim(Str(Val(cisT(3)) + (Val(cisT(6)) / 2))) & ChrW(34) & " cy=" & ChrW(34) & Trim(Str(Val(cisT(4)) + (Val(cisT(7)) / 2))) & ChrW(34) & " rx=" & ChrW(34) & Trim(Str((Val(cisT(6)) / 2))) & ChrW(34) & " ry=" & ChrW(34) & Trim(Str(Val(cisT(7)) / 2)) & ChrW(34) & "/>" & vbNewLine
 
                     End Select
 
