@@ -44,6 +44,15 @@ Public Class GrafSTests
     End Sub
 
     <Fact>
+    Public Sub OpenFileLeavesTheClipboardAlone()
+        System.Windows.Forms.Clipboard.SetText("the user's words")
+        Dim Lines() As String = LinesOf(New GrafS.Fusion, "grafs-clipboard.svg", "<svg width=""200px"" height=""100px"">" & vbCrLf &
+            "<path d=""M200 20 L300 40 L250 120 Z""/>" & vbCrLf & "</svg>")
+        Assert.StartsWith("path" & vbTab & "d:300,40,300,40#250,120,250,120#200,20,200,20", Lines(0))
+        Assert.Equal("the user's words", System.Windows.Forms.Clipboard.GetText())
+    End Sub
+
+    <Fact>
     Public Sub OpenFileTellsWhatIsWrongWithTheFile()
         Dim Reader As New GrafS.Fusion
         Assert.Equal("Code #10001", Reader.OpenFile(Path.Combine(Path.GetTempPath(), "no-such-file.svg")))

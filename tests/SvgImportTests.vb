@@ -49,4 +49,77 @@ Public Class SvgImportTests
         Assert.Equal("0", Split(R(1)(14), ",")(1))
     End Sub
 
+    ' Imports Body onto an empty page, lets Change alter the page, exports it through the studio's
+    ' SVG save into a new folder named Folder, reads the result back as XML and removes the folder.
+    Private Shared Function ExportSvg(Body As String, Folder As String, Name As String, Change As Action) As System.Xml.XmlDocument
+        MelviNo.Guardian.ObjectBase.Clear()
+        ImportSvg(Body)
+        Change()
+        Dim Dir As String = Path.Combine(Path.GetTempPath(), "svgexport-" & Guid.NewGuid().ToString("N"), Folder)
+        Directory.CreateDirectory(Dir)
+        Global.MelviNo.My.MyProject.Forms.frmMain.SvgSaveConstruct(Path.Combine(Dir, Name))
+        MelviNo.Guardian.ChangesOf = False
+        Dim Svg As New System.Xml.XmlDocument
+        Using Reader As System.Xml.XmlReader = System.Xml.XmlReader.Create(Path.Combine(Dir, Name), New System.Xml.XmlReaderSettings With {.DtdProcessing = System.Xml.DtdProcessing.Ignore})
+            Svg.Load(Reader)
+        End Using
+        Directory.Delete(Path.GetDirectoryName(Dir), True)
+        Return Svg
+    End Function
+
+    <Fact>
+    Public Sub SvgExportKeepsLessThanAndAmpersandOfTextAndFileNameAsXml()
+        Dim Svg As System.Xml.XmlDocument = ExportSvg("<text transform=""matrix(1 0 0 1 50 250)"" font-size=""20"">Hello</text>" & vbCrLf,
+            "R&D", "a&b.svg",
+            Sub()
+                MelviNo.Guardian.ObjectChange(MelviNo.Guardian.ObjectBase.Count - 1, 28, "x < y & z", False)
+                Using Bmp As New Bitmap(20, 10), Stream As New MemoryStream
+                    Bmp.Save(Stream, Imaging.ImageFormat.Png)
+                    Global.MelviNo.My.MyProject.Forms.frmMain.AddNewImage(Convert.ToBase64String(Stream.ToArray()), 20, 10)
+                End Using
+            End Sub)
+        Assert.Equal("x < y & z", Svg.GetElementsByTagName("text")(0).InnerText)
+        Assert.EndsWith(Path.Combine("R&D", "a&b"), Svg.GetElementsByTagName("desc")(0).InnerText)
+        Assert.StartsWith("a&b_", CType(Svg.GetElementsByTagName("image")(0), System.Xml.XmlElement).GetAttribute("href", "http://www.w3.org/1999/xlink"))
+    End Sub
+
+    <Fact>
+    Public Sub SvgExportTurnsARectangleAboutItsCentre()
+        ' A stored angle of 225 is a turn of 45 degrees; the studio turns the shape about the
+        ' centre of its box, 40 + 100 / 2 and 30 + 50 / 2.
+        Dim Svg As System.Xml.XmlDocument = ExportSvg("<rect x=""40"" y=""30"" width=""100"" height=""50""/>" & vbCrLf,
+            "art", "art.svg", Sub() MelviNo.Guardian.ObjectChange(MelviNo.Guardian.ObjectBase.Count - 1, 11, "225", False))
+        Assert.Equal("translate(0 0) rotate(45 90 55)", CType(Svg.GetElementsByTagName("rect")(0), System.Xml.XmlElement).GetAttribute("transform"))
+    End Sub
+
+    <Fact>
+    Public Sub SvgExportWritesHalfPixelsOfAnEllipseWithAPointInADanishCulture()
+        Dim Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("da-DK")
+        Try
+            ' The box x=170, width=61 gives cx 170 + 61 / 2.
+            Dim Svg As System.Xml.XmlDocument = ExportSvg("<ellipse cx=""200"" cy=""100"" rx=""30"" ry=""20""/>" & vbCrLf,
+                "art", "art.svg", Sub() MelviNo.Guardian.ObjectChange(MelviNo.Guardian.ObjectBase.Count - 1, 6, "61", False))
+            Dim Ellipse As System.Xml.XmlElement = CType(Svg.GetElementsByTagName("ellipse")(0), System.Xml.XmlElement)
+            Assert.Equal({"200.5", "100", "30.5", "20"}, {Ellipse.GetAttribute("cx"), Ellipse.GetAttribute("cy"), Ellipse.GetAttribute("rx"), Ellipse.GetAttribute("ry")})
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Culture
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SvgAndHtaExportSaySoWhenTheFileCannotBeWritten()
+        MelviNo.Guardian.ObjectBase.Clear()
+        ImportSvg("<rect x=""40"" y=""30"" width=""100"" height=""50""/>" & vbCrLf)
+        ' The folder is not there.
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "svgexport-" & Guid.NewGuid().ToString("N"))
+        Dim Studio As MelviNo.frmMain = Global.MelviNo.My.MyProject.Forms.frmMain
+        Assert.Equal(1, StudioCoreTests.AnsweringDialogs(Sub() Studio.SvgSaveConstruct(Path.Combine(Folder, "art.svg"))))
+        ' The save dialog calls CreateHTAFile for a name ending in .hta.
+        Dim Hta As Reflection.MethodInfo = GetType(MelviNo.frmMain).GetMethod("CreateHTAFile", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Assert.Equal(1, StudioCoreTests.AnsweringDialogs(Sub() Hta.Invoke(Studio, {Path.Combine(Folder, "art.hta")})))
+        Assert.False(Directory.Exists(Folder))
+        MelviNo.Guardian.ChangesOf = False
+    End Sub
+
 End Class
