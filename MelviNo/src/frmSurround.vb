@@ -108,9 +108,12 @@ Public Class frmSurround
         Me.LOTE.Text = "6"
 
         ' PreventSurround is still True here, so SetupOf fills the controls without writing to any
-        ' object.
+        ' object. SetupOf clears it, so it is set again around UpdateOf: opening the form schedules
+        ' no apply, and only the user's own changes do.
         Call SetupOf(frmMain.SurroundShadows)
+        PreventSurround = True
         Call UpdateOf()
+        PreventSurround = False
 
         Call mLang.SetAllLabelText(Me, True, "0", "center", "none", 30)
         Call mLang.SetAllMenuContext(CMPL, True)
