@@ -284,8 +284,8 @@ Public Class frmSurround
 
                     Dim CurrentNumber As String = ItemColors(0)
 
-                    Dim InList As Boolean = xID.Contains(CurrentNumber)
-                    Dim InGroup As Boolean = Guardian.CheckString.Contains(CurrentNumber)
+                    Dim InList As Boolean = Guardian.IdInList(xID, CurrentNumber)
+                    Dim InGroup As Boolean = Guardian.IdInList(Guardian.CheckString, CurrentNumber)
 
                     Select Case InGroup
                         Case = True
