@@ -563,7 +563,8 @@ Public Class frmTexture
                 Q1 = My.Computer.Clipboard.GetText()
 
                 ' Only clipboard text containing "#" is accepted. It is written unchanged into
-                ' field 64, and the texture is regenerated on the next tick.
+                ' field 64, applied and shown in the form, and the texture is regenerated on the
+                ' next tick.
                 Select Case Q1.Contains("#")
 
                     Case True
@@ -571,6 +572,13 @@ Public Class frmTexture
                         Dim Q3 As Integer
                         Q3 = SelectedOf
                         ObjectChange(Q3, 64, Q1, True)
+                        TextureSetColorSettings(Q1)
+                        TCOA.BackColor = TextureObjectColor.Color
+                        ' Each box's change reads both boxes back through UpdateOf(1), so the
+                        ' pasted size is kept in Q4 while the distance box is filled first.
+                        Dim Q4 As Integer = TextureSizeOf
+                        TXYC.Text = CStr(TextureDistance)
+                        TXXC.Text = CStr(Q4)
                         TmUpdate.Interval = 500
                         TmUpdate.Enabled = True
 
