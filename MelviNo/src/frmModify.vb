@@ -439,8 +439,9 @@ Public Class frmModify
     End Sub
 
     ''' <summary>
-    ''' Same pattern as the corner handlers, but the floor is 2, so "-0" and anything below 2 become
-    ''' "2". For example, "1" becomes "2". There is no mirroring to other boxes.
+    ''' Same pattern as the corner handlers, but the floor is 2. "-0" becomes "2" at once; a value
+    ''' below 2 is left as typed and not stored, since "1" may start 10 to 19, and LFIF_Leave
+    ''' raises it to "2" when the box is left. There is no mirroring to other boxes.
     ''' </summary>
     Private Sub LFIF_TextChanged(sender As Object, e As System.EventArgs) Handles LFIF.TextChanged
 
@@ -472,10 +473,7 @@ Public Class frmModify
                     Select Case Val(sender.Text)
 
                         Case Is < 2
-                            sender.Text = "2"
-                            sender.SelectionStart = Len(sender.Text)
-                            sender.SelectionLength = 0
-                            sender.Focus()
+                            Exit Sub
                         Case Is > 100
                             sender.Text = "100"
                             sender.SelectionStart = Len(sender.Text)
@@ -524,10 +522,7 @@ Public Class frmModify
                     Select Case Val(sender.Text)
 
                         Case Is < 2
-                            sender.Text = "2"
-                            sender.SelectionStart = Len(sender.Text)
-                            sender.SelectionLength = 0
-                            sender.Focus()
+                            Exit Sub
                         Case Is > 100
                             sender.Text = "100"
                             sender.SelectionStart = Len(sender.Text)
@@ -543,6 +538,14 @@ Public Class frmModify
             End Select
 
         End If
+
+    End Sub
+
+    Private Sub LFIF_Leave(sender As Object, e As System.EventArgs) Handles LFIF.Leave, LFIG.Leave
+
+        On Error Resume Next
+
+        If frmMain.CheckValue(sender.Text) = True And Val(sender.Text) < 2 Then sender.Text = "2"
 
     End Sub
 
