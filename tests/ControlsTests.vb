@@ -204,4 +204,99 @@ Public Class ControlsTests
         End Using
     End Sub
 
+    ' Runs Check with ObjectBase holding only Shapes, the last one selected, and puts the studio's
+    ' shapes, selection, texture settings and timer back afterwards.
+    Private Shared Sub WithSelectedShapes(Check As Action, ByVal ParamArray Shapes() As String)
+        Dim Saved() As Object = MelviNo.Guardian.ObjectBase.ToArray()
+        Dim SavedSelected As Integer = MelviNo.Guardian.SelectedOf, SavedCheck As String = MelviNo.Guardian.CheckString
+        Dim SavedTexture As String = CStr(MelviNo.Guardian.TextureGetColorSettings())
+        Try
+            MelviNo.Guardian.ObjectBase.Clear()
+            MelviNo.Guardian.ObjectBase.AddRange(Shapes)
+            MelviNo.Guardian.SelectedOf = Shapes.Length - 1
+            MelviNo.Guardian.CheckString = ""
+            Check()
+        Finally
+            Global.MelviNo.My.MyProject.Forms.frmMain.TmTech.Enabled = False
+            MelviNo.Guardian.ObjectBase.Clear()
+            MelviNo.Guardian.ObjectBase.AddRange(Saved)
+            MelviNo.Guardian.SelectedOf = SavedSelected
+            MelviNo.Guardian.CheckString = SavedCheck
+            MelviNo.Guardian.TextureSetColorSettings(SavedTexture)
+            MelviNo.Guardian.ChangesOf = False
+        End Try
+    End Sub
+
+    Private Shared Function Field(Index As Integer, FieldOf As Integer) As String
+        Return Split(CStr(MelviNo.Guardian.ObjectBase(Index)), "|")(FieldOf)
+    End Function
+
+    <Fact>
+    Public Sub OpeningTheSurroundFormLeavesTheSelectedShapeAsItIs()
+        ' The shape has no surround (field 19 "0"); the form only opens, nothing is changed in it.
+        WithSelectedShapes(Sub()
+                               Global.MelviNo.My.MyProject.Forms.frmMain.SurroundShadows = "0"
+                               Using Dialog As New MelviNo.frmSurround
+                                   GetType(MelviNo.frmSurround).GetMethod("frmSurround_Load", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Dialog, {Dialog, EventArgs.Empty})
+                                   Assert.True(StudioEventsTests.WaitFor(Function() Not Dialog.TmUpdate.Enabled))
+                               End Using
+                               Assert.Equal("0", Field(0, 19))
+                           End Sub, Record("#S1", 2, 1300, 19, "0"))
+    End Sub
+
+    <Fact>
+    Public Sub SurroundResetReachesTheSelectedShapeOnlyNotShapesWhoseIdsLieInsideItsId()
+        ' "#12" is selected; "#1" is a part of its id but is not selected.
+        Dim Lit As String = "1/255/10/20/30/6/6/0/0/0/0/#"
+        WithSelectedShapes(Sub()
+                               Using Dialog As New MelviNo.frmSurround
+                                   GetType(MelviNo.frmSurround).GetMethod("bReset_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Dialog, {Dialog, EventArgs.Empty})
+                               End Using
+                               Assert.Equal({Lit, Lit, "0/255/254/254/254/6/0/0/0/0/#"}, {Field(0, 19), Field(1, 19), Field(2, 19)})
+                           End Sub, Record("#1", 2, 1300, 19, Lit), Record("#2", 2, 1300, 19, Lit), Record("#12", 2, 1300, 19, Lit))
+    End Sub
+
+    <Fact>
+    Public Sub PastedTextureSettingsShowInTheFormAndOutlastTheNextEdit()
+        ' A star texture of size 20 and distance 20; circles of size 40 and distance 50 are pasted.
+        Dim Star As String = "5#20#20#0#0,0,0#255,255,255##"
+        WithSelectedShapes(Sub()
+                               MelviNo.Guardian.TextureSetColorSettings(Star)
+                               Using Dialog As New MelviNo.frmTexture
+                                   ' As the style panel's Settings item opens it.
+                                   Dialog.UpdateOf(0)
+                                   Dialog.Show()
+                                   System.Windows.Forms.Clipboard.SetText("1#50#40#0#10,20,30#200,100,50##")
+                                   Dialog.PasteSettingsToolStripMenuItem.PerformClick()
+                                   Assert.True(StudioEventsTests.WaitFor(Function() Global.MelviNo.My.MyProject.Forms.frmMain.TmTech.Enabled = False))
+                                   Assert.Equal({"40", "50"}, {Dialog.TXXC.Text, Dialog.TXYC.Text})
+                                   ' The size is changed next; the pasted distance stays.
+                                   Dialog.TXXC.Text = "45"
+                                   Dialog.TmUpdate.Enabled = False
+                                   Assert.Equal({45, 50}, {MelviNo.Guardian.TextureSizeOf, MelviNo.Guardian.TextureDistance})
+                               End Using
+                           End Sub, Record("#T1", 2, 1300, 6, 200, 7, 150, 64, Star))
+    End Sub
+
+    <Fact>
+    Public Sub ShapeValueFrom10To19CanBeTypedAndOneBelow2IsRaisedWhenTheBoxIsLeft()
+        ' A shape with two values (not the four corners of 1030): its first value box is typed in
+        ' key by key.
+        WithSelectedShapes(Sub()
+                               Dim Studio As MelviNo.frmMain = Global.MelviNo.My.MyProject.Forms.frmMain
+                               Studio.FigureValueE = 5
+                               Using Dialog As New MelviNo.frmModify
+                                   Dialog.Show()
+                                   Dialog.LFIF.Text = ""
+                                   Dialog.LFIF.AppendText("1")
+                                   Dialog.LFIF.AppendText("5")
+                                   Assert.Equal({"15", "15"}, {Dialog.LFIF.Text, CStr(Studio.FigureValueE)})
+                                   Dialog.LFIF.Text = ""
+                                   Dialog.LFIF.AppendText("1")
+                                   GetType(Windows.Forms.Control).GetMethod("OnLeave", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Dialog.LFIF, {EventArgs.Empty})
+                                   Assert.Equal({"2", "2"}, {Dialog.LFIF.Text, CStr(Studio.FigureValueE)})
+                               End Using
+                           End Sub, Record("#M1", 2, 1340, 6, 200, 7, 150, 10, "1098,0,0,0,0,5,5,0,0"))
+    End Sub
+
 End Class
