@@ -309,4 +309,26 @@ Public Class StudioFaultsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub APaletteFileThatCannotBeOpenedLeavesThePaletteAsItWas()
+        Dim F As MelviNo.frmMain = Studio
+        Dim FileName As String = Path.Combine(Path.GetTempPath(), "faults-" & Guid.NewGuid().ToString("N") & ".txt")
+        File.WriteAllText(FileName, "[Palette]" & vbCrLf & "Color<Value>255, 1, 2, 3</Value>" & vbCrLf)
+        Dim Palette As ArrayList = F.PaletteBase
+        F.PaletteBase = New ArrayList From {"255, 9, 8, 7"}
+        Try
+            ' Held with no sharing, as another program holding the file keeps it; the open runs on
+            ' a thread of its own, so one that never returns fails here instead of hanging the run.
+            Using Lock As New FileStream(FileName, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+                Dim Opening As New Threading.Thread(Sub() F.PaletteOpen(FileName)) With {.IsBackground = True}
+                Opening.Start()
+                Assert.True(Opening.Join(10000))
+            End Using
+            Assert.Equal({"255, 9, 8, 7"}, F.PaletteBase.ToArray())
+        Finally
+            F.PaletteBase = Palette
+            File.Delete(FileName)
+        End Try
+    End Sub
+
 End Class

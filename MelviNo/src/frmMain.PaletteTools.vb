@@ -361,11 +361,15 @@ Partial Public Class frmMain
         Select Case System.IO.File.Exists(FileName)
             Case True
                 Application.DoEvents()
+                Dim LineCount As String = FreeFile()
+                Err.Clear()
+                FileOpen(LineCount, FileName, OpenMode.Input)
+                ' A file that cannot be opened (one locked by another process) is not read, since
+                ' the EOF test would fail and be skipped for good; it leaves the palette unchanged.
+                If Err.Number <> 0 Then Exit Select
                 ' The palette is cleared before reading, so a file with no Color lines leaves it
                 ' empty. A missing file leaves it unchanged.
                 PaletteBase.Clear()
-                Dim LineCount As String = FreeFile()
-                FileOpen(LineCount, FileName, OpenMode.Input)
                 Dim s As String
                 Dim sP() As String
                 While Not EOF(LineCount)
