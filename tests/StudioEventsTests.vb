@@ -149,4 +149,23 @@ Public Class StudioEventsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub APressOnTheMarkInTheFirstColumnOfTheObjectListHidesThatObject()
+        Dim Saved() As Object = MelviNo.Guardian.ObjectBase.ToArray(), SavedSelected As Integer = MelviNo.Guardian.SelectedOf
+        Try
+            MelviNo.Guardian.ObjectBase.Clear()
+            For Each Key As String In {"#A1", "#B2"}
+                MelviNo.Guardian.ObjectBase.Add(ControlsTests.Record(Key, 2, "1300", 6, "100", 7, "50", 39, "True"))
+            Next
+            MelviNo.Guardian.SelectedOf = -1
+            ' The shown mark of the second row sits at x 8 to 16, y 29 to 37.
+            LeftPress(Studio.UView1.Controls.Find("PTEM", True)(0), 12, 33)
+            Assert.Equal({"True", "False"}, {Record(0)(39), Record(1)(39)})
+        Finally
+            MelviNo.Guardian.ObjectBase.Clear()
+            MelviNo.Guardian.ObjectBase.AddRange(Saved)
+            MelviNo.Guardian.SelectedOf = SavedSelected
+        End Try
+    End Sub
+
 End Class

@@ -233,6 +233,9 @@ Partial Public Class uView
 
                                         End Select
 
+                                        ' Written back to the record, as RoutineVisibleOf writes the Visible box.
+                                        ObjectChange(SelectedOf, Fx.FXState, oO, False)
+
                                 End Select
                             Case e.X >= Column04 AndAlso e.X <= sender.Width
 
