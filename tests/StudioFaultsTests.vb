@@ -331,4 +331,31 @@ Public Class StudioFaultsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AScanThatFailsSaysSoAndGivesTheCursorBack()
+        Dim F As MelviNo.frmMain = Studio
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "faults-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+        Dim PageFile As String = Path.Combine(Folder, "page.png")
+        Using Page As New Bitmap(30, 20)
+            Page.Save(PageFile, Imaging.ImageFormat.Png)
+        End Using
+        ' The scan folder's name is taken by a file, so the dated folder cannot be made in it.
+        File.WriteAllText(Path.Combine(Folder, "scans"), "")
+        Dim Output As String = MelviNo.Guardian.ScanOutputDirectory, Count As Integer = MelviNo.Guardian.ScanOutputCount
+        Environment.SetEnvironmentVariable("WIA_SCANNER_IMAGE", PageFile)
+        Try
+            MelviNo.Guardian.ScanOutputDirectory = Path.Combine(Folder, "scans")
+            Assert.Equal(1, StudioCoreTests.AnsweringDialogs(Sub() F.ImportFromScannerToolStripMenuItem.PerformClick()))
+            ' The scanner was found (the count moved on), so the message was the scan's error.
+            Assert.Equal(Count + 1, MelviNo.Guardian.ScanOutputCount)
+            Assert.Equal(Cursors.Default, Cursor.Current)
+        Finally
+            Environment.SetEnvironmentVariable("WIA_SCANNER_IMAGE", Nothing)
+            MelviNo.Guardian.ScanOutputDirectory = Output
+            MelviNo.Guardian.ScanOutputCount = Count
+            Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
 End Class

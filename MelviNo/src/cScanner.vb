@@ -104,9 +104,15 @@ AhHell:
         Cursor.Current = Cursors.Default
         Exit Sub
 AhHell:
-        ' After any error ScanDeviceFound stays False, so later Scann calls and timer ticks do
-        ' nothing.
-        ScanDeviceFound = False
+        ' A cancelled or failed scan leaves ScanDeviceFound as New found it, so a later Scann
+        ' tries again. A cancelled dialog gives no image (error 91) and ends quietly; any other
+        ' error is shown.
+        Cursor.Current = Cursors.Default
+        Select Case Err.Number
+            Case 91
+            Case Else
+                MsgBox(Err.Description, MsgBoxStyle.Exclamation, ApplicationTitle)
+        End Select
     End Sub
 
 
