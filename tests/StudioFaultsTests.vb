@@ -332,6 +332,14 @@ Public Class StudioFaultsTests
     End Sub
 
     <Fact>
+    Public Sub AScanWithNoScannerAttachedGivesTheCursorBack()
+        Environment.SetEnvironmentVariable("WIA_SCANNER_IMAGE", Nothing)
+        ' The one message is the studio's "no scanner found".
+        Assert.Equal(1, StudioCoreTests.AnsweringDialogs(Sub() Studio.ImportFromScannerToolStripMenuItem.PerformClick()))
+        Assert.Equal(Cursors.Default, Cursor.Current)
+    End Sub
+
+    <Fact>
     Public Sub AScanThatFailsSaysSoAndGivesTheCursorBack()
         Dim F As MelviNo.frmMain = Studio
         Dim Folder As String = Path.Combine(Path.GetTempPath(), "faults-" & Guid.NewGuid().ToString("N"))

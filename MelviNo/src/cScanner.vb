@@ -36,6 +36,7 @@ Public Class cScanner
 
 AhHell:
         ScanDeviceFound = False
+        Cursor.Current = Cursors.Default
     End Sub
 
     Public Sub Scann()
