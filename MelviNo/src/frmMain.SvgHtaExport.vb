@@ -40,7 +40,7 @@ Partial Public Class frmMain
         svgStr = svgStr & "<svg xmlns=" & ChrW(34) & "http://www.w3.org/2000/svg" & ChrW(34) & " xmlns:xlink=" & ChrW(34) & "http://www.w3.org/1999/xlink" & ChrW(34) & " version=" & ChrW(34) & "1.1" & ChrW(34) & " width=" & ChrW(34) & pDRAW.Width & "px" & ChrW(34) & " height=" & ChrW(34) & pDRAW.Height & "px" & ChrW(34) & ">" & vbNewLine
         ' This assumes FileName ends in the four characters ".svg". "C:\art\logo.svg" becomes
         ' "C:\art\logo".
-        svgStr = svgStr & "<desc>" & SvgGetTheXml(Strings.Left(FileName, Len(FileName) - Len(".svg"))) & "</desc>" & vbNewLine
+        svgStr = svgStr & "<desc>" & SvgXmlText(Strings.Left(FileName, Len(FileName) - Len(".svg"))) & "</desc>" & vbNewLine
 
         Dim writeNotSupported As Boolean = False
 
@@ -78,7 +78,7 @@ Partial Public Class frmMain
 
             Dim theText As String = cisT(28)
             ' "&", "<" and ">" must become "&amp;", "&lt;" and "&gt;" to be legal in XML text.
-            theText = SvgGetTheXml(theText)
+            theText = SvgXmlText(theText)
             theText = Replace$(theText, vbLf, " ")
             theText = Replace$(theText, vbCr, " ")
             theText = Replace$(theText, vbCrLf, " ")
@@ -215,8 +215,8 @@ Partial Public Class frmMain
                     theBmp.Save(newImageName)
 
                     svgStr = svgStr & "<image x=" & ChrW(34) & cisT(3) & ChrW(34) & " y=" & ChrW(34) & cisT(4) & ChrW(34) & " width=" & ChrW(34) & cisT(6) & ChrW(34) & " height=" & ChrW(34) & cisT(7) & ChrW(34) & vbNewLine
-                    svgStr = svgStr & "xlink:href=" & ChrW(34) & Replace$(SvgGetTheXml(Path.GetFileName(newImageName)), ChrW(34), "&quot;") & ChrW(34) & ">" & vbNewLine
-                    svgStr = svgStr & "<title>" & SvgGetTheXml(Path.GetFileName(newImageName)) & "</title>" & vbNewLine
+                    svgStr = svgStr & "xlink:href=" & ChrW(34) & Replace$(SvgXmlText(Path.GetFileName(newImageName)), ChrW(34), "&quot;") & ChrW(34) & ">" & vbNewLine
+                    svgStr = svgStr & "<title>" & SvgXmlText(Path.GetFileName(newImageName)) & "</title>" & vbNewLine
                     svgStr = svgStr & "</image>" & vbNewLine
 
                 Case "9000"
@@ -335,7 +335,7 @@ Partial Public Class frmMain
     ''' Escapes text for XML, so "R&D <1>" gives "R&amp;D &lt;1&gt;". Quotes stay, so an
     ''' attribute value needs its quotes replaced as well.
     ''' </summary>
-    Private Function SvgGetTheXml(ByVal StringOf As String) As String
+    Private Function SvgXmlText(ByVal StringOf As String) As String
         StringOf = Replace$(StringOf, "&", "&amp;")
         StringOf = Replace$(StringOf, "<", "&lt;")
         Return Replace$(StringOf, ">", "&gt;")
