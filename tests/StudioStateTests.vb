@@ -91,6 +91,39 @@ Public Class StudioStateTests
     End Sub
 
     <Fact>
+    Public Sub ATabClickedWhileAPageWithFormControlsLoadsLeavesEachPageItsOwnRecords()
+        Dim F As MelviNo.frmMain = Global.MelviNo.My.MyProject.Forms.frmMain
+        Try
+            F.PageMemory(1, False)
+            F.InsertTextbox()
+            Dim PageOne As Integer = MelviNo.Guardian.ObjectBase.Count
+            F.PageMemory(2, False)
+            F.InsertNewText()
+            ' A click on the fourth tab, due while page 1 loads and run when the load lets it.
+            Using Click As New System.Windows.Forms.Timer With {.Interval = 1}
+                AddHandler Click.Tick, Sub()
+                                           Click.Stop()
+                                           Mouse(F.LBPGD, "OnMouseDown", 4, 4)
+                                       End Sub
+                Click.Start()
+                Threading.Thread.Sleep(20)
+                F.PageMemory(1, True)
+                Click.Stop()
+            End Using
+            Assert.Equal(1, MelviNo.Guardian.Page02Base.Count)
+            Assert.Equal("1700", Split(CStr(MelviNo.Guardian.Page02Base(0)), "|")(2))
+            Assert.Equal(1, F.PageIndex)
+            Assert.Equal(PageOne, MelviNo.Guardian.ObjectBase.Count)
+        Finally
+            F.PageMemory(0, False)
+            MelviNo.Guardian.Page01Base.Clear()
+            MelviNo.Guardian.Page02Base.Clear()
+            MelviNo.Guardian.Page03Base.Clear()
+            MelviNo.Guardian.SelectedOf = -1
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PageContentPastesOntoAnotherPageButNotOntoItsOwn()
         Dim F As MelviNo.frmMain = Global.MelviNo.My.MyProject.Forms.frmMain
         F.InsertNewText()

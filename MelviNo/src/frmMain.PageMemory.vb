@@ -10,6 +10,9 @@ Partial Public Class frmMain
     ''' page being left, loads the chosen page, then rebuilds the canvas.
     ''' </summary>
     Public Sub PageMemory(ByVal IndexOf As Integer, ByVal UpdateOf As Boolean)
+        ' True while a switch runs. GetPageBase lets queued clicks run (DoEvents) while PageIndex
+        ' still names the page being left, so a switch asked for then is passed over.
+        Static PageWorking As Boolean
         On Error Resume Next
         ' Clicking the active tab returns here, before the wait cursor and before any save or
         ' reload.
@@ -17,6 +20,8 @@ Partial Public Class frmMain
             Case IndexOf
                 Exit Sub
         End Select
+        If PageWorking = True Then Exit Sub
+        PageWorking = True
         Cursor.Current = Cursors.WaitCursor
         ' The current page must be saved before the chosen one is loaded, because GetPageBase
         ' clears ObjectBase. Each inner Select leaves out IndexOf itself, since that case has
@@ -138,6 +143,7 @@ Partial Public Class frmMain
                 PBUI.Invalidate()
         End Select
         Cursor.Current = Cursors.Default
+        PageWorking = False
     End Sub
 
     ''' <summary>
@@ -201,8 +207,8 @@ Partial Public Class frmMain
                 Exit Sub
         End Select
         ' Once any "9000" record exists, every record of the page goes to FormControlsHandle, not
-        ' only the "9000" ones. DoEvents lets queued messages, including further tab clicks, run
-        ' between records.
+        ' only the "9000" ones. DoEvents lets queued messages run between records; a tab click
+        ' among them is passed over by PageMemory, since this switch is not finished.
         For Each eRecord As String In ObjectBase
             Application.DoEvents()
             Call FormControlsHandle(eRecord, True)
