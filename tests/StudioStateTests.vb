@@ -19,6 +19,50 @@ Public Class StudioStateTests
         Return MelviNo.Guardian.ObjectBase.Count - 1
     End Function
 
+    ' Runs Action while one timer answers its save dialog with FileName, as a user types it,
+    ' and another presses OK on each message box that follows; gives the number of message
+    ' boxes.
+    Private Shared Function SavingAs(FileName As String, Action As Action) As Integer
+        Dim Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+        Dim Messages As Integer = 0
+        Dim Answer As New System.Windows.Forms.Timer With {.Interval = 200}
+        Dim Confirm As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler Answer.Tick, Sub()
+                                    For Each FormOf As Form In Application.OpenForms
+                                        Dim OwnerField As FieldInfo = FormOf.GetType().GetField("owner", Hidden)
+                                        If OwnerField Is Nothing Then Continue For
+                                        Dim DialogOf As FileDialog = TryCast(OwnerField.GetValue(FormOf), FileDialog)
+                                        If DialogOf Is Nothing Then Continue For
+                                        Answer.Stop()
+                                        CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(DialogOf), ComboBox).Text = FileName
+                                        CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(DialogOf), Button).PerformClick()
+                                        Exit For
+                                    Next
+                                End Sub
+        AddHandler Confirm.Tick, Sub()
+                                     For Each FormOf As Form In Application.OpenForms
+                                         If FormOf.GetType().Name <> "MessageBoxForm" Then Continue For
+                                         Messages += 1
+                                         For Each ButtonOf As Control In FormOf.Controls
+                                             If ButtonOf.Text = "OK" Then
+                                                 CType(ButtonOf, Button).PerformClick()
+                                                 Exit For
+                                             End If
+                                         Next
+                                         Exit For
+                                     Next
+                                 End Sub
+        Answer.Start()
+        Confirm.Start()
+        Try
+            Action()
+        Finally
+            Answer.Dispose()
+            Confirm.Dispose()
+        End Try
+        Return Messages
+    End Function
+
     <Fact>
     Public Sub APaletteColourOnAPageNotVisitedBeforeColoursThatPage()
         Dim F As MelviNo.frmMain = Global.MelviNo.My.MyProject.Forms.frmMain
@@ -87,6 +131,27 @@ Public Class StudioStateTests
             F.StateOf = 0
             MelviNo.Guardian.SelectedOf = -1
             MelviNo.Guardian.ObjectBase.RemoveAt(Index)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SavingADrawingWhileTheShapeDrawnLastHasNoPathWritesTheDrawing()
+        Dim F As MelviNo.frmMain = Global.MelviNo.My.MyProject.Forms.frmMain
+        Dim FileName As String = Path.Combine(Path.GetTempPath(), "drawing-" & Guid.NewGuid().ToString("N") & ".efdrw")
+        F.InsertNewText()
+        Dim Index As Integer = MelviNo.Guardian.ObjectBase.Count - 1
+        Try
+            MelviNo.Guardian.SelectedOf = Index
+            F.TmUpdate.Enabled = False
+            ' The path of the shape drawn last: empty before the board has drawn any, or after a
+            ' freehand without points.
+            MelviNo.Guardian.PathShape.Reset()
+            Assert.Equal(0, SavingAs(FileName, Sub() F.SaveOfDraw("")))
+            Assert.Contains("<Description>" & Path.GetFileNameWithoutExtension(FileName) & "|", File.ReadAllText(FileName))
+        Finally
+            MelviNo.Guardian.SelectedOf = -1
+            MelviNo.Guardian.ObjectBase.RemoveAt(Index)
+            File.Delete(FileName)
         End Try
     End Sub
 

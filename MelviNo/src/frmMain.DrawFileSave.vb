@@ -111,7 +111,9 @@ Partial Public Class frmMain
 
                 ' NewPathShape contem o caminho da forma e iterador para definição
                 ' de quatro pontos do caminho 2D
-                NewPathShape.AddPath(Guardian.PathShape, False)
+                ' An empty PathShape (nothing drawn yet, or a freehand without points drawn last)
+                ' is not handed to AddPath, which kills the process under Mono's GDI+.
+                If Guardian.PathShape.PointCount > 0 Then NewPathShape.AddPath(Guardian.PathShape, False)
 
                 Dim NewGra As System.Drawing.Drawing2D.GraphicsPathIterator = New System.Drawing.Drawing2D.GraphicsPathIterator(NewPathShape)
 
