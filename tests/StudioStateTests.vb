@@ -156,6 +156,27 @@ Public Class StudioStateTests
     End Sub
 
     <Fact>
+    Public Sub SavingADrawingFromARecordTooShortSaysSoAndKeepsTheDrawingOnDisk()
+        Dim F As MelviNo.frmMain = Global.MelviNo.My.MyProject.Forms.frmMain
+        Dim FileName As String = Path.Combine(Path.GetTempPath(), "drawing-" & Guid.NewGuid().ToString("N") & ".efdrw")
+        File.WriteAllText(FileName, "a drawing saved before")
+        MelviNo.Guardian.ObjectBase.Add("X1|1|1300|10|10|0|50|50")
+        Dim Index As Integer = MelviNo.Guardian.ObjectBase.Count - 1
+        Try
+            MelviNo.Guardian.SelectedOf = Index
+            ' No edit of the format boxes is pending that would write them into the selected record.
+            F.TmUpdate.Enabled = False
+            ' The first message box asks to replace the file; the second tells the save failed.
+            Assert.Equal(2, SavingAs(FileName, Sub() F.SaveOfDraw("")))
+            Assert.Equal("a drawing saved before", File.ReadAllText(FileName))
+        Finally
+            MelviNo.Guardian.SelectedOf = -1
+            MelviNo.Guardian.ObjectBase.RemoveAt(Index)
+            File.Delete(FileName)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ATabClickedWhileAPageWithFormControlsLoadsLeavesEachPageItsOwnRecords()
         Dim F As MelviNo.frmMain = Global.MelviNo.My.MyProject.Forms.frmMain
         Try

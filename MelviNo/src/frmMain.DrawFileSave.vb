@@ -11,7 +11,8 @@ Partial Public Class frmMain
         Dim Rtn As Boolean = True
 
         ' From here on a failing statement is skipped and the next one runs. A short record or a
-        ' bad path therefore leaves variables at their previous values instead of raising.
+        ' bad path therefore leaves variables at their previous values instead of raising; Err is
+        ' read where such a failure would spoil the drawing, and the save then says so.
         On Error Resume Next
 
         Dim FileNumber As String
@@ -83,8 +84,8 @@ Partial Public Class frmMain
                 End Select
 
                 ' Writing and then removing a ".tmp" file beside the target shows the folder is
-                ' writable before the existing drawing is deleted. If the temp file is missing
-                ' afterwards, the save jumps to EndSub and the old drawing stays.
+                ' writable. If the temp file is missing afterwards, the save says so and jumps to
+                ' EndSub, and the old drawing stays.
                 FileNumber = FreeFile()
                 FileOpen(FileNumber, GeometryFileName & ".tmp", OpenMode.Output, OpenAccess.Write)
                 Print(FileNumber, vbCrLf)
@@ -96,12 +97,8 @@ Partial Public Class frmMain
                     Case Rtn
                         System.IO.File.Delete(GeometryFileName & ".tmp")
                     Case Else
+                        MsgBox("Can't save file: " & Err.Description & vbNewLine & "Filename: " & GeometryFileName, MsgBoxStyle.Critical, ApplicationTitle)
                         GoTo EndSub
-                End Select
-
-                Select Case System.IO.File.Exists(GeometryFileName)
-                    Case Rtn
-                        System.IO.File.Delete(GeometryFileName)
                 End Select
 
                 ' Salva os arquivos baseados no código de leitura do arquivo
@@ -145,6 +142,7 @@ Partial Public Class frmMain
                 ' A constante Guardian.SelectedOf resulta em
                 ' -1 ou um < número >= 0
 
+                Err.Clear()
                 Select Case Guardian.SelectedOf
 
                     ' With no selection the description and points stay empty, and only the region
@@ -243,6 +241,13 @@ Partial Public Class frmMain
                         End Select
                 End Select
 
+                ' A selected record too short for the fields read above leaves the description
+                ' unset, so the save says so and stops before any file is written.
+                If Err.Number <> 0 Then
+                    MsgBox("Can't save file: " & Err.Description & vbNewLine & "Filename: " & GeometryFileName, MsgBoxStyle.Critical, ApplicationTitle)
+                    GoTo EndSub
+                End If
+
                 ' Define as informações de geometria por string
 
                 Dim MyPoint() As String
@@ -293,8 +298,10 @@ Partial Public Class frmMain
 
                 FileNumber = FreeFile()
 
-                ' Output mode replaces any existing content of the file.
-                FileOpen(FileNumber, GeometryFileName, OpenMode.Output, OpenAccess.Write)
+                ' The drawing goes to the ".tmp" file first and replaces the existing one only when
+                ' the whole write went through, so a failed write leaves the old drawing.
+                Err.Clear()
+                FileOpen(FileNumber, GeometryFileName & ".tmp", OpenMode.Output, OpenAccess.Write)
                 ' Layout: a blank line, then three bracketed sections, each with one tagged line
                 ' and blank lines between them.
                 Print(FileNumber, Chr(13) + Chr(10))
@@ -311,6 +318,17 @@ Partial Public Class frmMain
                 Print(FileNumber, Chr(13) + Chr(10))
                 FileClose(FileNumber)
 
+                If Err.Number = 0 Then
+                    Select Case System.IO.File.Exists(GeometryFileName)
+                        Case Rtn
+                            System.IO.File.Delete(GeometryFileName)
+                    End Select
+                    System.IO.File.Move(GeometryFileName & ".tmp", GeometryFileName)
+                End If
+                If Err.Number <> 0 Then
+                    MsgBox("Can't save file: " & Err.Description & vbNewLine & "Filename: " & GeometryFileName, MsgBoxStyle.Critical, ApplicationTitle)
+                End If
+
                 NewGra.Dispose()
                 NewReg.Dispose()
                 NewMatGeometry.Dispose()
@@ -325,7 +343,7 @@ EndSub:
 
         saveFile.Dispose()
 
-        ' Reached after a save, a cancel or a missing temp file. The 500 ms timer is restarted
+        ' Reached after a save, a cancel or a failed save. The 500 ms timer is restarted
         ' only if it is not already running.
         If TmRelease.Enabled = False Then
             TmRelease.Interval = 500
