@@ -210,6 +210,30 @@ Public Class StudioStateTests
     End Sub
 
     <Fact>
+    Public Sub StraightLinesDraggedAlongTheirOwnDirectionAreAdded()
+        Dim F As MelviNo.frmMain = Global.MelviNo.My.MyProject.Forms.frmMain
+        Dim Count As Integer = MelviNo.Guardian.ObjectBase.Count
+        Try
+            ' A vertical line 1140 dragged from (100, 10) to (100, 80), a horizontal line 1150
+            ' from (10, 40) to (60, 40).
+            F.StateOf = 1140
+            F.SetSettings(True, MelviNo.Guardian.GenerateIdentity(), 1140, 100, 10, 100, 80)
+            F.StateOf = 1150
+            F.SetSettings(True, MelviNo.Guardian.GenerateIdentity(), 1150, 10, 40, 60, 40)
+            Assert.Equal(Count + 2, MelviNo.Guardian.ObjectBase.Count)
+            Dim Vertical() As String = Split(CStr(MelviNo.Guardian.ObjectBase(Count)), "|")
+            Dim Horizontal() As String = Split(CStr(MelviNo.Guardian.ObjectBase(Count + 1)), "|")
+            Assert.Equal({"1140", "1", "70"}, {Vertical(2), Vertical(6), Vertical(7)})
+            Assert.Equal({"1150", "50", "1"}, {Horizontal(2), Horizontal(6), Horizontal(7)})
+        Finally
+            F.StateOf = 0
+            Do While MelviNo.Guardian.ObjectBase.Count > Count
+                MelviNo.Guardian.ObjectBase.RemoveAt(Count)
+            Loop
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PageContentPastesOntoAnotherPageButNotOntoItsOwn()
         Dim F As MelviNo.frmMain = Global.MelviNo.My.MyProject.Forms.frmMain
         F.InsertNewText()

@@ -16,8 +16,8 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Builds one "|"-delimited record from the current tool settings and the given geometry and
-    ''' returns it. It returns "Error" when busy or when the size is under 1. With AddOf True it
-    ''' also adds the record to the drawing.
+    ''' returns it. It returns "Error" when busy or when the size is under 1 (the straight lines
+    ''' 1100 to 1150 excepted). With AddOf True it also adds the record to the drawing.
     ''' </summary>
     Public Function SetSettings(AddOf As Boolean, SubjectOf As String, CodeOf As Integer, xOf As Integer, yOf As Integer, wOf As Integer, hOf As Integer) As Object
         ' A failing statement is skipped and its variable stays Nothing, which concatenates as an
@@ -58,7 +58,7 @@ Partial Public Class frmMain
                 End If
         End Select
         ' Sizes are capped at 2999. There is no lower bound here; the check near the end turns
-        ' sizes under 1 into "Error".
+        ' sizes under 1 into "Error", but for the straight lines.
         Select Case NewRectangle.Width
             Case Is > 2999 : NewRectangle.Width = 2999
         End Select
@@ -229,10 +229,11 @@ Partial Public Class frmMain
         Select Case StateOf
             Case 9000 : FormControlsHandle(Complete, True) : Case 9001 : FormControlsHandle(Complete, True)
         End Select
-        ' Any size under 1 replaces the whole record with "Error". When AddOf is True, that value
-        ' is still passed to ObjectAdd.
+        ' Any size under 1 replaces the whole record with "Error", except for the straight lines
+        ' 1100 to 1150, which a drag along the line gives no width or no height. When AddOf is
+        ' True, that value is still passed to ObjectAdd, which does not store it.
         Select Case CodeOf
-            Case 1100 : Case 1110 : Case 1120 : Case 1130
+            Case 1100 : Case 1110 : Case 1120 : Case 1130 : Case 1140 : Case 1150
             Case Else
                 Select Case NewRectangle.Width
                     Case Is < 1 : Complete = "Error"
