@@ -83,6 +83,24 @@ Public Class TemplatesTests
     End Sub
 
     <Fact>
+    Public Sub ASearchListsTheTemplatesWhoseNameHoldsTheTextWithTheirOwnPictures()
+        Dim PathOf As String = Folder()
+        Template(PathOf, "Birthday Card", Picture(30, 20))
+        Template(PathOf, "Wedding Card", Picture(40, 10))
+        Template(PathOf, "Invitation for a birthday", Picture(10, 40))
+
+        MelviNo.Guardian.TemplatesFiles(PathOf)
+        MelviNo.Guardian.TemplatesSearch("Birthday", False)
+
+        Assert.Equal({"Birthday Card", "Invitation for a birthday"}, Names().OrderBy(Function(N) N).ToArray())
+        For i As Integer = 1 To MelviNo.Guardian.TemplatesEngine.Count
+            Dim EntryOf() As String = Split(CStr(MelviNo.Guardian.TemplatesEngine(i)), "|")
+            Assert.Equal(New Size(CInt(EntryOf(2)), CInt(EntryOf(3))), CType(MelviNo.Guardian.TemplatesLayout(i), Image).Size)
+        Next
+        Assert.Equal(2, Cells())
+    End Sub
+
+    <Fact>
     Public Sub AnEmptyProjectTemplateHeadsItsFolder()
         Dim PathOf As String = Folder()
         Template(PathOf, "Alpha")

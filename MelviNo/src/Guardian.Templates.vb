@@ -229,10 +229,15 @@ Partial Module Guardian
 
         Select Case TemplatesGroup.Count
             Case Else
-                ' At most the first 100 entries of TemplatesBase are shown; TemplateCount
-                ' stays equal to the entry's position so its image can be found.
+                ' The entries whose name holds SearchOf are shown (all of them for an empty
+                ' search), at most 100; TemplateCount stays equal to each entry's position, the
+                ' passed-over ones counted too, so its image can be found.
                 For Each GroupItem As String In TemplatesBase
                     ArrayPart = Split(GroupItem, "|")
+                    If LCase(ArrayPart(1)).Contains(SearchOf) = False Then
+                        TemplateCount = TemplateCount + 1
+                        Continue For
+                    End If
                     TemplatesSaveCount = TemplatesSaveCount + 1
                     Select Case TemplatesSaveCount
                         Case Is > 100
