@@ -309,4 +309,61 @@ Public Class StudioFaultsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub APaletteFileThatCannotBeOpenedLeavesThePaletteAsItWas()
+        Dim F As MelviNo.frmMain = Studio
+        Dim FileName As String = Path.Combine(Path.GetTempPath(), "faults-" & Guid.NewGuid().ToString("N") & ".txt")
+        File.WriteAllText(FileName, "[Palette]" & vbCrLf & "Color<Value>255, 1, 2, 3</Value>" & vbCrLf)
+        Dim Palette As ArrayList = F.PaletteBase
+        F.PaletteBase = New ArrayList From {"255, 9, 8, 7"}
+        Try
+            ' Held with no sharing, as another program holding the file keeps it; the open runs on
+            ' a thread of its own, so one that never returns fails here instead of hanging the run.
+            Using Lock As New FileStream(FileName, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+                Dim Opening As New Threading.Thread(Sub() F.PaletteOpen(FileName)) With {.IsBackground = True}
+                Opening.Start()
+                Assert.True(Opening.Join(10000))
+            End Using
+            Assert.Equal({"255, 9, 8, 7"}, F.PaletteBase.ToArray())
+        Finally
+            F.PaletteBase = Palette
+            File.Delete(FileName)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AScanWithNoScannerAttachedGivesTheCursorBack()
+        Environment.SetEnvironmentVariable("WIA_SCANNER_IMAGE", Nothing)
+        ' The one message is the studio's "no scanner found".
+        Assert.Equal(1, StudioCoreTests.AnsweringDialogs(Sub() Studio.ImportFromScannerToolStripMenuItem.PerformClick()))
+        Assert.Equal(Cursors.Default, Cursor.Current)
+    End Sub
+
+    <Fact>
+    Public Sub AScanThatFailsSaysSoAndGivesTheCursorBack()
+        Dim F As MelviNo.frmMain = Studio
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "faults-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+        Dim PageFile As String = Path.Combine(Folder, "page.png")
+        Using Page As New Bitmap(30, 20)
+            Page.Save(PageFile, Imaging.ImageFormat.Png)
+        End Using
+        ' The scan folder's name is taken by a file, so the dated folder cannot be made in it.
+        File.WriteAllText(Path.Combine(Folder, "scans"), "")
+        Dim Output As String = MelviNo.Guardian.ScanOutputDirectory, Count As Integer = MelviNo.Guardian.ScanOutputCount
+        Environment.SetEnvironmentVariable("WIA_SCANNER_IMAGE", PageFile)
+        Try
+            MelviNo.Guardian.ScanOutputDirectory = Path.Combine(Folder, "scans")
+            Assert.Equal(1, StudioCoreTests.AnsweringDialogs(Sub() F.ImportFromScannerToolStripMenuItem.PerformClick()))
+            ' The scanner was found (the count moved on), so the message was the scan's error.
+            Assert.Equal(Count + 1, MelviNo.Guardian.ScanOutputCount)
+            Assert.Equal(Cursors.Default, Cursor.Current)
+        Finally
+            Environment.SetEnvironmentVariable("WIA_SCANNER_IMAGE", Nothing)
+            MelviNo.Guardian.ScanOutputDirectory = Output
+            MelviNo.Guardian.ScanOutputCount = Count
+            Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
 End Class

@@ -19,6 +19,50 @@ Public Class StudioStateTests
         Return MelviNo.Guardian.ObjectBase.Count - 1
     End Function
 
+    ' Runs Action while one timer answers its save dialog with FileName, as a user types it,
+    ' and another presses OK on each message box that follows; gives the number of message
+    ' boxes.
+    Private Shared Function SavingAs(FileName As String, Action As Action) As Integer
+        Dim Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+        Dim Messages As Integer = 0
+        Dim Answer As New System.Windows.Forms.Timer With {.Interval = 200}
+        Dim Confirm As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler Answer.Tick, Sub()
+                                    For Each FormOf As Form In Application.OpenForms
+                                        Dim OwnerField As FieldInfo = FormOf.GetType().GetField("owner", Hidden)
+                                        If OwnerField Is Nothing Then Continue For
+                                        Dim DialogOf As FileDialog = TryCast(OwnerField.GetValue(FormOf), FileDialog)
+                                        If DialogOf Is Nothing Then Continue For
+                                        Answer.Stop()
+                                        CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(DialogOf), ComboBox).Text = FileName
+                                        CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(DialogOf), Button).PerformClick()
+                                        Exit For
+                                    Next
+                                End Sub
+        AddHandler Confirm.Tick, Sub()
+                                     For Each FormOf As Form In Application.OpenForms
+                                         If FormOf.GetType().Name <> "MessageBoxForm" Then Continue For
+                                         Messages += 1
+                                         For Each ButtonOf As Control In FormOf.Controls
+                                             If ButtonOf.Text = "OK" Then
+                                                 CType(ButtonOf, Button).PerformClick()
+                                                 Exit For
+                                             End If
+                                         Next
+                                         Exit For
+                                     Next
+                                 End Sub
+        Answer.Start()
+        Confirm.Start()
+        Try
+            Action()
+        Finally
+            Answer.Dispose()
+            Confirm.Dispose()
+        End Try
+        Return Messages
+    End Function
+
     <Fact>
     Public Sub APaletteColourOnAPageNotVisitedBeforeColoursThatPage()
         Dim F As MelviNo.frmMain = Global.MelviNo.My.MyProject.Forms.frmMain
@@ -87,6 +131,105 @@ Public Class StudioStateTests
             F.StateOf = 0
             MelviNo.Guardian.SelectedOf = -1
             MelviNo.Guardian.ObjectBase.RemoveAt(Index)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SavingADrawingWhileTheShapeDrawnLastHasNoPathWritesTheDrawing()
+        Dim F As MelviNo.frmMain = Global.MelviNo.My.MyProject.Forms.frmMain
+        Dim FileName As String = Path.Combine(Path.GetTempPath(), "drawing-" & Guid.NewGuid().ToString("N") & ".efdrw")
+        F.InsertNewText()
+        Dim Index As Integer = MelviNo.Guardian.ObjectBase.Count - 1
+        Try
+            MelviNo.Guardian.SelectedOf = Index
+            F.TmUpdate.Enabled = False
+            ' The path of the shape drawn last: empty before the board has drawn any, or after a
+            ' freehand without points.
+            MelviNo.Guardian.PathShape.Reset()
+            Assert.Equal(0, SavingAs(FileName, Sub() F.SaveOfDraw("")))
+            Assert.Contains("<Description>" & Path.GetFileNameWithoutExtension(FileName) & "|", File.ReadAllText(FileName))
+        Finally
+            MelviNo.Guardian.SelectedOf = -1
+            MelviNo.Guardian.ObjectBase.RemoveAt(Index)
+            File.Delete(FileName)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SavingADrawingFromARecordTooShortSaysSoAndKeepsTheDrawingOnDisk()
+        Dim F As MelviNo.frmMain = Global.MelviNo.My.MyProject.Forms.frmMain
+        Dim FileName As String = Path.Combine(Path.GetTempPath(), "drawing-" & Guid.NewGuid().ToString("N") & ".efdrw")
+        File.WriteAllText(FileName, "a drawing saved before")
+        MelviNo.Guardian.ObjectBase.Add("X1|1|1300|10|10|0|50|50")
+        Dim Index As Integer = MelviNo.Guardian.ObjectBase.Count - 1
+        Try
+            MelviNo.Guardian.SelectedOf = Index
+            ' No edit of the format boxes is pending that would write them into the selected record.
+            F.TmUpdate.Enabled = False
+            ' The first message box asks to replace the file; the second tells the save failed.
+            Assert.Equal(2, SavingAs(FileName, Sub() F.SaveOfDraw("")))
+            Assert.Equal("a drawing saved before", File.ReadAllText(FileName))
+        Finally
+            MelviNo.Guardian.SelectedOf = -1
+            MelviNo.Guardian.ObjectBase.RemoveAt(Index)
+            File.Delete(FileName)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ATabClickedWhileAPageWithFormControlsLoadsLeavesEachPageItsOwnRecords()
+        Dim F As MelviNo.frmMain = Global.MelviNo.My.MyProject.Forms.frmMain
+        Try
+            F.PageMemory(1, False)
+            F.InsertTextbox()
+            Dim PageOne As Integer = MelviNo.Guardian.ObjectBase.Count
+            F.PageMemory(2, False)
+            F.InsertNewText()
+            ' A click on the fourth tab, due while page 1 loads and run when the load lets it.
+            Using Click As New System.Windows.Forms.Timer With {.Interval = 1}
+                AddHandler Click.Tick, Sub()
+                                           Click.Stop()
+                                           Mouse(F.LBPGD, "OnMouseDown", 4, 4)
+                                       End Sub
+                Click.Start()
+                Threading.Thread.Sleep(20)
+                F.PageMemory(1, True)
+                Click.Stop()
+            End Using
+            Assert.Equal(1, MelviNo.Guardian.Page02Base.Count)
+            Assert.Equal("1700", Split(CStr(MelviNo.Guardian.Page02Base(0)), "|")(2))
+            Assert.Equal(1, F.PageIndex)
+            Assert.Equal(PageOne, MelviNo.Guardian.ObjectBase.Count)
+        Finally
+            F.PageMemory(0, False)
+            MelviNo.Guardian.Page01Base.Clear()
+            MelviNo.Guardian.Page02Base.Clear()
+            MelviNo.Guardian.Page03Base.Clear()
+            MelviNo.Guardian.SelectedOf = -1
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StraightLinesDraggedAlongTheirOwnDirectionAreAdded()
+        Dim F As MelviNo.frmMain = Global.MelviNo.My.MyProject.Forms.frmMain
+        Dim Count As Integer = MelviNo.Guardian.ObjectBase.Count
+        Try
+            ' A vertical line 1140 dragged from (100, 10) to (100, 80), a horizontal line 1150
+            ' from (10, 40) to (60, 40).
+            F.StateOf = 1140
+            F.SetSettings(True, MelviNo.Guardian.GenerateIdentity(), 1140, 100, 10, 100, 80)
+            F.StateOf = 1150
+            F.SetSettings(True, MelviNo.Guardian.GenerateIdentity(), 1150, 10, 40, 60, 40)
+            Assert.Equal(Count + 2, MelviNo.Guardian.ObjectBase.Count)
+            Dim Vertical() As String = Split(CStr(MelviNo.Guardian.ObjectBase(Count)), "|")
+            Dim Horizontal() As String = Split(CStr(MelviNo.Guardian.ObjectBase(Count + 1)), "|")
+            Assert.Equal({"1140", "1", "70"}, {Vertical(2), Vertical(6), Vertical(7)})
+            Assert.Equal({"1150", "50", "1"}, {Horizontal(2), Horizontal(6), Horizontal(7)})
+        Finally
+            F.StateOf = 0
+            Do While MelviNo.Guardian.ObjectBase.Count > Count
+                MelviNo.Guardian.ObjectBase.RemoveAt(Count)
+            Loop
         End Try
     End Sub
 

@@ -28,7 +28,7 @@ Partial Public Class frmMain
         Dim i As Boolean = True
         ' Any failing statement is skipped and execution continues with the next one. A record
         ' with missing fields or a missing image can therefore leave out its element, or part of
-        ' it, without stopping the export.
+        ' it, without stopping the export. Only a failure to write the file is reported.
         On Error Resume Next
 
         Dim svgStr As String = ""
@@ -40,7 +40,7 @@ Partial Public Class frmMain
         svgStr = svgStr & "<svg xmlns=" & ChrW(34) & "http://www.w3.org/2000/svg" & ChrW(34) & " xmlns:xlink=" & ChrW(34) & "http://www.w3.org/1999/xlink" & ChrW(34) & " version=" & ChrW(34) & "1.1" & ChrW(34) & " width=" & ChrW(34) & pDRAW.Width & "px" & ChrW(34) & " height=" & ChrW(34) & pDRAW.Height & "px" & ChrW(34) & ">" & vbNewLine
         ' This assumes FileName ends in the four characters ".svg". "C:\art\logo.svg" becomes
         ' "C:\art\logo".
-        svgStr = svgStr & "<desc>" & Strings.Left(FileName, Len(FileName) - Len(".svg")) & "</desc>" & vbNewLine
+        svgStr = svgStr & "<desc>" & SvgXmlText(Strings.Left(FileName, Len(FileName) - Len(".svg"))) & "</desc>" & vbNewLine
 
         Dim writeNotSupported As Boolean = False
 
@@ -77,8 +77,8 @@ Partial Public Class frmMain
             End Select
 
             Dim theText As String = cisT(28)
-            ' "&" must become "&amp;" to be legal in XML text.
-            theText = Replace$(theText, "&", "&amp;")
+            ' "&", "<" and ">" must become "&amp;", "&lt;" and "&gt;" to be legal in XML text.
+            theText = SvgXmlText(theText)
             theText = Replace$(theText, vbLf, " ")
             theText = Replace$(theText, vbCr, " ")
             theText = Replace$(theText, vbCrLf, " ")
@@ -163,10 +163,10 @@ Partial Public Class frmMain
 
                         Case "1030"
 
-                            ' translate(0 0) leaves the rotation centred on the SVG origin, not on
-                            ' the rectangle. An angle of 180 in field 11 writes rotate(0). Modes
-                            ' other than 1030 write nothing.
-                            svgStr = svgStr & "<rect x=" & ChrW(34) & cisT(3) & ChrW(34) & " y=" & ChrW(34) & cisT(4) & ChrW(34) & " fill=" & ChrW(34) & fillColor & ChrW(34) & " stroke=" & ChrW(34) & strokeColor & ChrW(34) & " stroke-width=" & ChrW(34) & strokeWidth & ChrW(34) & " width=" & ChrW(34) & cisT(6) & ChrW(34) & " height=" & ChrW(34) & cisT(7) & ChrW(34) & " transform=" & ChrW(34) & "translate(0 0) rotate(" & CStr(Val(cisT(11)) - 180) & ")" & ChrW(34) & "/>" & vbNewLine
+                            ' The rectangle turns about its centre, as the studio draws it. An angle
+                            ' of 180 in field 11 writes rotate(0 ...). Modes other than 1030 write
+                            ' nothing.
+                            svgStr = svgStr & "<rect x=" & ChrW(34) & cisT(3) & ChrW(34) & " y=" & ChrW(34) & cisT(4) & ChrW(34) & " fill=" & ChrW(34) & fillColor & ChrW(34) & " stroke=" & ChrW(34) & strokeColor & ChrW(34) & " stroke-width=" & ChrW(34) & strokeWidth & ChrW(34) & " width=" & ChrW(34) & cisT(6) & ChrW(34) & " height=" & ChrW(34) & cisT(7) & ChrW(34) & " transform=" & ChrW(34) & "translate(0 0) rotate(" & CStr(Val(cisT(11)) - 180) & " " & Trim(Str(Val(cisT(3)) + (Val(cisT(6)) / 2))) & " " & Trim(Str(Val(cisT(4)) + (Val(cisT(7)) / 2))) & ")" & ChrW(34) & "/>" & vbNewLine
 
                     End Select
 
@@ -179,9 +179,9 @@ Partial Public Class frmMain
 
                         Case "1030"
 
-                            ' The ellipse comes from its bounding box. x=100, w=60 gives cx=130,
-                            ' rx=30.
-                            svgStr = svgStr & "<ellipse style=" & ChrW(34) & "fill:" & fillColor & "; stroke:" & strokeColor & "; stroke-width:" & strokeWidth & ChrW(34) & " cx=" & ChrW(34) & CStr(Val(cisT(3)) + (Val(cisT(6)) / 2)) & ChrW(34) & " cy=" & ChrW(34) & CStr(Val(cisT(4)) + (Val(cisT(7)) / 2)) & ChrW(34) & " rx=" & ChrW(34) & CStr((Val(cisT(6)) / 2)) & ChrW(34) & " ry=" & ChrW(34) & CStr(Val(cisT(7)) / 2) & ChrW(34) & "/>" & vbNewLine
+                            ' The ellipse comes from its bounding box. x=100, w=61 gives cx=130.5,
+                            ' rx=30.5, with a point as SVG needs whatever the decimal separator.
+                            svgStr = svgStr & "<ellipse style=" & ChrW(34) & "fill:" & fillColor & "; stroke:" & strokeColor & "; stroke-width:" & strokeWidth & ChrW(34) & " cx=" & ChrW(34) & Trim(Str(Val(cisT(3)) + (Val(cisT(6)) / 2))) & ChrW(34) & " cy=" & ChrW(34) & Trim(Str(Val(cisT(4)) + (Val(cisT(7)) / 2))) & ChrW(34) & " rx=" & ChrW(34) & Trim(Str((Val(cisT(6)) / 2))) & ChrW(34) & " ry=" & ChrW(34) & Trim(Str(Val(cisT(7)) / 2)) & ChrW(34) & "/>" & vbNewLine
 
                     End Select
 
@@ -215,8 +215,8 @@ Partial Public Class frmMain
                     theBmp.Save(newImageName)
 
                     svgStr = svgStr & "<image x=" & ChrW(34) & cisT(3) & ChrW(34) & " y=" & ChrW(34) & cisT(4) & ChrW(34) & " width=" & ChrW(34) & cisT(6) & ChrW(34) & " height=" & ChrW(34) & cisT(7) & ChrW(34) & vbNewLine
-                    svgStr = svgStr & "xlink:href=" & ChrW(34) & Path.GetFileName(newImageName) & ChrW(34) & ">" & vbNewLine
-                    svgStr = svgStr & "<title>" & Path.GetFileName(newImageName) & "</title>" & vbNewLine
+                    svgStr = svgStr & "xlink:href=" & ChrW(34) & Replace$(SvgXmlText(Path.GetFileName(newImageName)), ChrW(34), "&quot;") & ChrW(34) & ">" & vbNewLine
+                    svgStr = svgStr & "<title>" & SvgXmlText(Path.GetFileName(newImageName)) & "</title>" & vbNewLine
                     svgStr = svgStr & "</image>" & vbNewLine
 
                 Case "9000"
@@ -272,8 +272,11 @@ Partial Public Class frmMain
 
         svgStr = svgStr & "</svg>" & vbNewLine
 
-        FileName = Replace$(FileName, "\\", "\")
+        ' Doubled backslashes are collapsed after the first character, so a network path keeps its
+        ' leading "\\".
+        FileName = Strings.Left(FileName, 1) & Replace$(Mid(FileName, 2), "\\", "\")
 
+        Err.Clear()
         ' OpenOrCreate does not truncate. Deleting first keeps the tail of a longer old file from
         ' surviving.
         Dim f1 As Boolean = (File.Exists(FileName))
@@ -291,6 +294,13 @@ Partial Public Class frmMain
             End Using
             fStream.Close()
         End Using
+
+        ' A file that could not be written, for example a read-only one, is reported and ends the
+        ' export.
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description, MsgBoxStyle.Critical, Guardian.ApplicationTitle)
+            Exit Sub
+        End If
 
         If writeNotSupported = i Then
             MsgBox(mLang.I10062A, vbInformation, Guardian.ApplicationTitle)
@@ -320,6 +330,15 @@ Partial Public Class frmMain
 
         Return PenParts(0)
 
+    End Function
+    ''' <summary>
+    ''' Escapes text for XML, so "R&D <1>" gives "R&amp;D &lt;1&gt;". Quotes stay, so an
+    ''' attribute value needs its quotes replaced as well.
+    ''' </summary>
+    Private Function SvgXmlText(ByVal StringOf As String) As String
+        StringOf = Replace$(StringOf, "&", "&amp;")
+        StringOf = Replace$(StringOf, "<", "&lt;")
+        Return Replace$(StringOf, ">", "&gt;")
     End Function
     ''' <summary>
     ''' Writes a standalone HTML application showing a reduced JPEG preview of the canvas. The icon
@@ -453,6 +472,7 @@ Partial Public Class frmMain
         Dim FileSizeOfIcon As Long = fff.Length
         Dim iconExists As Boolean = File.Exists(PathOfIcon)
 
+        Err.Clear()
         ' Without an icon file, the page is written on its own.
         If Not iconExists Then
 
@@ -490,6 +510,11 @@ Partial Public Class frmMain
         End If
 
         Cursor.Current = Cursors.Default
+
+        ' A file that could not be written, for example a read-only one, is reported.
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description, MsgBoxStyle.Critical, Guardian.ApplicationTitle)
+        End If
 
     End Sub
 
