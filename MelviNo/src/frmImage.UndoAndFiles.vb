@@ -459,8 +459,9 @@ Partial Public Class frmImage
                         Newbmp.Save(mysave.FileName, ImageFormat.Bmp)
                     Case "jpg", "jpeg"
                         ImageFilter = 2
-                        ' JPEG is written at quality 100. The other formats use the plain Save
-                        ' call with their ImageFormat.
+                        ' JPEG, and exif whose files are JPEG, is written at quality 100; wmf and
+                        ' emf go through SaveMetafile. The other formats use the plain Save call
+                        ' with their ImageFormat.
                         SaveJpgWithCompression(Newbmp, mysave.FileName, 100)
                     Case "gif"
                         ImageFilter = 3
@@ -473,13 +474,13 @@ Partial Public Class frmImage
                         Newbmp.Save(mysave.FileName, ImageFormat.Tiff)
                     Case "wmf"
                         ImageFilter = 6
-                        Newbmp.Save(mysave.FileName, ImageFormat.Wmf)
+                        SaveMetafile(Newbmp, mysave.FileName, True)
                     Case "emf"
                         ImageFilter = 7
-                        Newbmp.Save(mysave.FileName, ImageFormat.Emf)
+                        SaveMetafile(Newbmp, mysave.FileName, False)
                     Case "exif"
                         ImageFilter = 8
-                        Newbmp.Save(mysave.FileName, ImageFormat.Exif)
+                        SaveJpgWithCompression(Newbmp, mysave.FileName, 100)
                 End Select
                 Select Case Err.Number
                     Case 0

@@ -223,15 +223,15 @@ StartRelease:
                         ImageFilter = 5
 
                     Case "wmf"
-                        ImageMaxi.Save(FileSave.FileName, System.Drawing.Imaging.ImageFormat.Wmf)
+                        Guardian.SaveMetafile(ImageMaxi, FileSave.FileName, True)
                         ImageFilter = 6
 
                     Case "emf"
-                        ImageMaxi.Save(FileSave.FileName, System.Drawing.Imaging.ImageFormat.Emf)
+                        Guardian.SaveMetafile(ImageMaxi, FileSave.FileName, False)
                         ImageFilter = 7
 
                     Case "exif"
-                        ImageMaxi.Save(FileSave.FileName, System.Drawing.Imaging.ImageFormat.Exif)
+                        Guardian.SaveJpgWithCompression(ImageMaxi, FileSave.FileName, 100L)
                         ImageFilter = 8
 
                     Case "pdf"

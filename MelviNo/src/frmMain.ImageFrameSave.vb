@@ -137,9 +137,9 @@ Partial Public Class frmMain
                 Case Is = "gif" : ImageFilter = 3 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Gif)
                 Case Is = "png" : ImageFilter = 4 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Png)
                 Case Is = "tif", "tiff" : ImageFilter = 5 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Tiff)
-                Case Is = "wmf" : ImageFilter = 6 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Wmf)
-                Case Is = "emf" : ImageFilter = 7 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Emf)
-                Case Is = "exif" : ImageFilter = 8 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Exif)
+                Case Is = "wmf" : ImageFilter = 6 : Guardian.SaveMetafile(Bmp, sfd.FileName, True)
+                Case Is = "emf" : ImageFilter = 7 : Guardian.SaveMetafile(Bmp, sfd.FileName, False)
+                Case Is = "exif" : ImageFilter = 8 : Guardian.SaveJpgWithCompression(Bmp, sfd.FileName, 100)
                 ' The PDF case does not use Bmp and leaves ImageFilter unchanged, so the dialog
                 ' reopens on the previous format.
                 Case Is = "pdf" : PortableDocumentFormat(sfd.FileName)
@@ -362,9 +362,9 @@ Partial Public Class frmMain
                 Case Is = "gif" : ImageFilter = 3 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Gif)
                 Case Is = "png" : ImageFilter = 4 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Png)
                 Case Is = "tif", "tiff" : ImageFilter = 5 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Tiff)
-                Case Is = "wmf" : ImageFilter = 6 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Wmf)
-                Case Is = "emf" : ImageFilter = 7 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Emf)
-                Case Is = "exif" : ImageFilter = 8 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Exif)
+                Case Is = "wmf" : ImageFilter = 6 : Guardian.SaveMetafile(Bmp, sfd.FileName, True)
+                Case Is = "emf" : ImageFilter = 7 : Guardian.SaveMetafile(Bmp, sfd.FileName, False)
+                Case Is = "exif" : ImageFilter = 8 : Guardian.SaveJpgWithCompression(Bmp, sfd.FileName, 100)
                 ' ICO is offered only in this dialog, as filter 9.
                 Case Is = "ico" : ImageFilter = 9 : Guardian.IconFileSave(sfd.FileName, Bmp)
                 Case Is = "pdf" : PortableDocumentFormat(sfd.FileName)
