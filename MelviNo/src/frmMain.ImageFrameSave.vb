@@ -129,8 +129,10 @@ Partial Public Class frmMain
             Dim tCapture As String = sfd.FileName
             ' The format comes from the extension of the chosen name, not from FilterIndex, and
             ' "jpeg" and "tiff" are accepted as well. An extension outside these cases saves
-            ' nothing, but ImageFileName is still updated below.
+            ' nothing, but ImageFileName is still updated below. A failed save is reported and
+            ' leaves ImageFileName as it was.
             tCapture = tCapture.Substring(tCapture.LastIndexOf(".") + 1).ToLower
+            Err.Clear()
             Select Case tCapture
                 Case Is = "bmp" : ImageFilter = 1 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Bmp)
                 Case Is = "jpg", "jpeg" : ImageFilter = 2 : Guardian.SaveJpgWithCompression(Bmp, sfd.FileName, 100)
@@ -145,7 +147,12 @@ Partial Public Class frmMain
                 Case Is = "pdf" : PortableDocumentFormat(sfd.FileName)
             End Select
 
-            ImageFileName = sfd.FileName()
+            If Err.Number <> 0 Then
+                MsgBox(Err.Description, MsgBoxStyle.Critical)
+                Err.Clear()
+            Else
+                ImageFileName = sfd.FileName()
+            End If
         End If
 
         ' Started only if not already running, so repeated saves do not restart the 500 ms
@@ -356,6 +363,7 @@ Partial Public Class frmMain
         If sfd.ShowDialog = Windows.Forms.DialogResult.OK Then
             Dim tCapture As String = sfd.FileName
             tCapture = tCapture.Substring(tCapture.LastIndexOf(".") + 1).ToLower
+            Err.Clear()
             Select Case tCapture
                 Case Is = "bmp" : ImageFilter = 1 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Bmp)
                 Case Is = "jpg", "jpeg" : ImageFilter = 2 : Guardian.SaveJpgWithCompression(Bmp, sfd.FileName, 100)
@@ -369,6 +377,13 @@ Partial Public Class frmMain
                 Case Is = "ico" : ImageFilter = 9 : Guardian.IconFileSave(sfd.FileName, Bmp)
                 Case Is = "pdf" : PortableDocumentFormat(sfd.FileName)
             End Select
+            ' A failed save is reported. The ico case is left out: IconFileSave runs under Resume
+            ' Next, and under Mono its DestroyIcon call leaves an error even when the icon is
+            ' written.
+            If Err.Number <> 0 And tCapture <> "ico" Then
+                MsgBox(Err.Description, MsgBoxStyle.Critical)
+                Err.Clear()
+            End If
         End If
 
         With TmRelease
