@@ -474,13 +474,13 @@ StartTimers:
                         ImageToSave.Save(NewSaveFile.FileName, ImageFormat.Tiff)
                     Case Is = "wmf"
                         ImageFilter = 6
-                        ImageToSave.Save(NewSaveFile.FileName, ImageFormat.Wmf)
+                        Guardian.SaveMetafile(ImageToSave, NewSaveFile.FileName, True)
                     Case Is = "emf"
                         ImageFilter = 7
-                        ImageToSave.Save(NewSaveFile.FileName, ImageFormat.Emf)
+                        Guardian.SaveMetafile(ImageToSave, NewSaveFile.FileName, False)
                     Case Is = "exif"
                         ImageFilter = 8
-                        ImageToSave.Save(NewSaveFile.FileName, ImageFormat.Exif)
+                        Guardian.SaveJpgWithCompression(ImageToSave, NewSaveFile.FileName, 100)
                     Case Is = "ico"
                         ImageFilter = 9
                         Guardian.IconFileSave(NewSaveFile.FileName, ImageToSave)

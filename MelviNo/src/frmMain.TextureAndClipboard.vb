@@ -298,19 +298,19 @@ Partial Public Class frmMain
                                 '// Save
                                 TextureFilter = 6
                                 '// Save
-                                bBitmap.Save(SaveFileDialog.FileName, ImageFormat.Wmf)
+                                Guardian.SaveMetafile(bBitmap, SaveFileDialog.FileName, True)
                             '// Save format emf
                             Case Is = "emf"
                                 '// Save
                                 TextureFilter = 7
                                 '// Save
-                                bBitmap.Save(SaveFileDialog.FileName, ImageFormat.Emf)
+                                Guardian.SaveMetafile(bBitmap, SaveFileDialog.FileName, False)
                             '// Save format exif
                             Case Is = "exif"
                                 '// Save
                                 TextureFilter = 8
                                 '// Save
-                                bBitmap.Save(SaveFileDialog.FileName, ImageFormat.Exif)
+                                Guardian.SaveJpgWithCompression(bBitmap, SaveFileDialog.FileName, 100)
                             '// Save format ico
                             Case Is = "ico"
                                 '// Save

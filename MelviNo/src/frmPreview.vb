@@ -296,9 +296,9 @@ Public Class frmPreview
                     Case "gif" : ImageFilter = 3 : XIImg.Save(XISave.FileName, System.Drawing.Imaging.ImageFormat.Gif)
                     Case "png" : ImageFilter = 4 : XIImg.Save(XISave.FileName, System.Drawing.Imaging.ImageFormat.Png)
                     Case "tif", "tiff" : ImageFilter = 5 : XIImg.Save(XISave.FileName, System.Drawing.Imaging.ImageFormat.Tiff)
-                    Case "wmf" : ImageFilter = 6 : XIImg.Save(XISave.FileName, System.Drawing.Imaging.ImageFormat.Wmf)
-                    Case "emf" : ImageFilter = 7 : XIImg.Save(XISave.FileName, System.Drawing.Imaging.ImageFormat.Emf)
-                    Case "exif" : ImageFilter = 8 : XIImg.Save(XISave.FileName, System.Drawing.Imaging.ImageFormat.Exif)
+                    Case "wmf" : ImageFilter = 6 : Guardian.SaveMetafile(XIImg, XISave.FileName, True)
+                    Case "emf" : ImageFilter = 7 : Guardian.SaveMetafile(XIImg, XISave.FileName, False)
+                    Case "exif" : ImageFilter = 8 : Guardian.SaveJpgWithCompression(XIImg, XISave.FileName, 100)
                 End Select
                 ' After a successful save the chosen path is remembered and seeds the next save dialog.
                 If Err.Number <> 0 Then
@@ -486,9 +486,9 @@ Public Class frmPreview
                     Case "gif" : ImageFilter = 3 : XIImg.Save(XISave.FileName, System.Drawing.Imaging.ImageFormat.Gif)
                     Case "png" : ImageFilter = 4 : XIImg.Save(XISave.FileName, System.Drawing.Imaging.ImageFormat.Png)
                     Case "tif", "tiff" : ImageFilter = 5 : XIImg.Save(XISave.FileName, System.Drawing.Imaging.ImageFormat.Tiff)
-                    Case "wmf" : ImageFilter = 6 : XIImg.Save(XISave.FileName, System.Drawing.Imaging.ImageFormat.Wmf)
-                    Case "emf" : ImageFilter = 7 : XIImg.Save(XISave.FileName, System.Drawing.Imaging.ImageFormat.Emf)
-                    Case "exif" : ImageFilter = 8 : XIImg.Save(XISave.FileName, System.Drawing.Imaging.ImageFormat.Exif)
+                    Case "wmf" : ImageFilter = 6 : Guardian.SaveMetafile(XIImg, XISave.FileName, True)
+                    Case "emf" : ImageFilter = 7 : Guardian.SaveMetafile(XIImg, XISave.FileName, False)
+                    Case "exif" : ImageFilter = 8 : Guardian.SaveJpgWithCompression(XIImg, XISave.FileName, 100)
                 End Select
                 If Err.Number <> 0 Then
                     MsgBox(Err.Description, MsgBoxStyle.Exclamation, Guardian.ApplicationTitle)
