@@ -129,23 +129,30 @@ Partial Public Class frmMain
             Dim tCapture As String = sfd.FileName
             ' The format comes from the extension of the chosen name, not from FilterIndex, and
             ' "jpeg" and "tiff" are accepted as well. An extension outside these cases saves
-            ' nothing, but ImageFileName is still updated below.
+            ' nothing, but ImageFileName is still updated below. A failed save is reported and
+            ' leaves ImageFileName as it was.
             tCapture = tCapture.Substring(tCapture.LastIndexOf(".") + 1).ToLower
+            Err.Clear()
             Select Case tCapture
                 Case Is = "bmp" : ImageFilter = 1 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Bmp)
                 Case Is = "jpg", "jpeg" : ImageFilter = 2 : Guardian.SaveJpgWithCompression(Bmp, sfd.FileName, 100)
                 Case Is = "gif" : ImageFilter = 3 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Gif)
                 Case Is = "png" : ImageFilter = 4 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Png)
                 Case Is = "tif", "tiff" : ImageFilter = 5 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Tiff)
-                Case Is = "wmf" : ImageFilter = 6 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Wmf)
-                Case Is = "emf" : ImageFilter = 7 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Emf)
-                Case Is = "exif" : ImageFilter = 8 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Exif)
+                Case Is = "wmf" : ImageFilter = 6 : Guardian.SaveMetafile(Bmp, sfd.FileName, True)
+                Case Is = "emf" : ImageFilter = 7 : Guardian.SaveMetafile(Bmp, sfd.FileName, False)
+                Case Is = "exif" : ImageFilter = 8 : Guardian.SaveJpgWithCompression(Bmp, sfd.FileName, 100)
                 ' The PDF case does not use Bmp and leaves ImageFilter unchanged, so the dialog
                 ' reopens on the previous format.
                 Case Is = "pdf" : PortableDocumentFormat(sfd.FileName)
             End Select
 
-            ImageFileName = sfd.FileName()
+            If Err.Number <> 0 Then
+                MsgBox(Err.Description, MsgBoxStyle.Critical)
+                Err.Clear()
+            Else
+                ImageFileName = sfd.FileName()
+            End If
         End If
 
         ' Started only if not already running, so repeated saves do not restart the 500 ms
@@ -356,19 +363,27 @@ Partial Public Class frmMain
         If sfd.ShowDialog = Windows.Forms.DialogResult.OK Then
             Dim tCapture As String = sfd.FileName
             tCapture = tCapture.Substring(tCapture.LastIndexOf(".") + 1).ToLower
+            Err.Clear()
             Select Case tCapture
                 Case Is = "bmp" : ImageFilter = 1 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Bmp)
                 Case Is = "jpg", "jpeg" : ImageFilter = 2 : Guardian.SaveJpgWithCompression(Bmp, sfd.FileName, 100)
                 Case Is = "gif" : ImageFilter = 3 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Gif)
                 Case Is = "png" : ImageFilter = 4 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Png)
                 Case Is = "tif", "tiff" : ImageFilter = 5 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Tiff)
-                Case Is = "wmf" : ImageFilter = 6 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Wmf)
-                Case Is = "emf" : ImageFilter = 7 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Emf)
-                Case Is = "exif" : ImageFilter = 8 : Bmp.Save(sfd.FileName, Imaging.ImageFormat.Exif)
+                Case Is = "wmf" : ImageFilter = 6 : Guardian.SaveMetafile(Bmp, sfd.FileName, True)
+                Case Is = "emf" : ImageFilter = 7 : Guardian.SaveMetafile(Bmp, sfd.FileName, False)
+                Case Is = "exif" : ImageFilter = 8 : Guardian.SaveJpgWithCompression(Bmp, sfd.FileName, 100)
                 ' ICO is offered only in this dialog, as filter 9.
                 Case Is = "ico" : ImageFilter = 9 : Guardian.IconFileSave(sfd.FileName, Bmp)
                 Case Is = "pdf" : PortableDocumentFormat(sfd.FileName)
             End Select
+            ' A failed save is reported. The ico case is left out: IconFileSave runs under Resume
+            ' Next, and under Mono its DestroyIcon call leaves an error even when the icon is
+            ' written.
+            If Err.Number <> 0 And tCapture <> "ico" Then
+                MsgBox(Err.Description, MsgBoxStyle.Critical)
+                Err.Clear()
+            End If
         End If
 
         With TmRelease
