@@ -168,30 +168,22 @@ Public Class ControlsTests
     Public Sub ACatalogueClickRestylesTheChosenShapesWithoutSquashingTheSelectedOne()
         ' A rectangle 50 high is selected and a horizontal line (1110, 1 high) chosen with it.
         ' Clicking a catalogue shape restyles both; the line's height of 1 stays with the line.
-        Dim Saved() As Object = MelviNo.Guardian.ObjectBase.ToArray()
-        Dim SavedSelected As Integer = MelviNo.Guardian.SelectedOf, SavedCheck As String = MelviNo.Guardian.CheckString
-        Try
-            MelviNo.Guardian.ObjectBase.Clear()
-            MelviNo.Guardian.ObjectBase.Add(Record("#R1", 2, 1300, 6, 100, 7, 50, 10, "1030,0,0,0,0,0,0,0,0"))
-            MelviNo.Guardian.ObjectBase.Add(Record("#L2", 2, 1110, 6, 100, 7, 1, 10, "1030,0,0,0,0,0,0,0,0"))
-            MelviNo.Guardian.SelectedOf = 0
-            MelviNo.Guardian.CheckString = "#R1,#L2"
-            Using Shapes As New MelviNo.uShape
-                Shapes.ComposingSetup(1)
-                Shapes.ComposingSet(Record("c", 2, 1300, 10, "1190,0,0,0,0,0,0,0,0"))
-                GetType(MelviNo.uShape).GetMethod("ItemClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Shapes, {Shapes.ComposingIndex, "x"})
-            End Using
-            Dim Rectangle() As String = Split(CStr(MelviNo.Guardian.ObjectBase(0)), "|")
-            Dim Line() As String = Split(CStr(MelviNo.Guardian.ObjectBase(1)), "|")
-            Assert.Equal({"1300", "1190", "50"}, {Rectangle(2), Split(Rectangle(10), ",")(0), Rectangle(7)})
-            Assert.Equal({"1300", "1190", "1"}, {Line(2), Split(Line(10), ",")(0), Line(7)})
-        Finally
-            Global.MelviNo.My.MyProject.Forms.frmMain.TmTech.Enabled = False
-            MelviNo.Guardian.ObjectBase.Clear()
-            MelviNo.Guardian.ObjectBase.AddRange(Saved)
-            MelviNo.Guardian.SelectedOf = SavedSelected
-            MelviNo.Guardian.CheckString = SavedCheck
-        End Try
+        WithSelectedShapes(
+            Sub()
+                MelviNo.Guardian.SelectedOf = 0
+                MelviNo.Guardian.CheckString = "#R1,#L2"
+                Using Shapes As New MelviNo.uShape
+                    Shapes.ComposingSetup(1)
+                    Shapes.ComposingSet(Record("c", 2, 1300, 10, "1190,0,0,0,0,0,0,0,0"))
+                    GetType(MelviNo.uShape).GetMethod("ItemClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Shapes, {Shapes.ComposingIndex, "x"})
+                End Using
+                Dim Rectangle() As String = Split(CStr(MelviNo.Guardian.ObjectBase(0)), "|")
+                Dim Line() As String = Split(CStr(MelviNo.Guardian.ObjectBase(1)), "|")
+                Assert.Equal({"1300", "1190", "50"}, {Rectangle(2), Split(Rectangle(10), ",")(0), Rectangle(7)})
+                Assert.Equal({"1300", "1190", "1"}, {Line(2), Split(Line(10), ",")(0), Line(7)})
+            End Sub,
+            Record("#R1", 2, 1300, 6, 100, 7, 50, 10, "1030,0,0,0,0,0,0,0,0"),
+            Record("#L2", 2, 1110, 6, 100, 7, 1, 10, "1030,0,0,0,0,0,0,0,0"))
     End Sub
 
     <Fact>

@@ -62,21 +62,16 @@ Public Class StudioCoreTests
     End Function
 
     ' Runs Action while a timer answers the file dialog it opens as a user would: the file's name
-    ' typed into the name box, then Open. Mono draws that dialog as a form of its own, whose
-    ' owner field leads to the FileDialog and its controls.
+    ' typed into the name box, then Open.
     Private Shared Function AnsweringFileDialog(FileName As String, Action As Action) As Boolean
         Dim Answered As Boolean = False
-        Dim Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
         Dim Answer As New System.Windows.Forms.Timer With {.Interval = 200}
         AddHandler Answer.Tick, Sub()
                                     For Each FormOf As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                        Dim OwnerField As FieldInfo = FormOf.GetType().GetField("owner", Hidden)
-                                        If OwnerField Is Nothing Then Continue For
-                                        Dim DialogOf As FileDialog = TryCast(OwnerField.GetValue(FormOf), FileDialog)
+                                        Dim DialogOf As FileDialog = FileDialogOf(FormOf)
                                         If DialogOf Is Nothing Then Continue For
                                         Answer.Stop()
-                                        CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(DialogOf), ComboBox).Text = FileName
-                                        CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(DialogOf), Button).PerformClick()
+                                        ChooseFile(DialogOf, FileName)
                                         Answered = True
                                     Next
                                 End Sub
@@ -88,6 +83,54 @@ Public Class StudioCoreTests
             Answer.Dispose()
         End Try
         Return Answered
+    End Function
+
+    ' The FileDialog that FormOf shows, or Nothing: Mono draws a file dialog as a form of its own,
+    ' whose owner field leads to the FileDialog.
+    Friend Shared Function FileDialogOf(FormOf As Form) As FileDialog
+        Dim OwnerField As FieldInfo = FormOf.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic)
+        If OwnerField Is Nothing Then Return Nothing
+        Return TryCast(OwnerField.GetValue(FormOf), FileDialog)
+    End Function
+
+    ' Types FileName into the dialog's name box and presses its Open or Save button.
+    Friend Shared Sub ChooseFile(DialogOf As FileDialog, FileName As String)
+        Dim Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+        CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(DialogOf), ComboBox).Text = FileName
+        CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(DialogOf), Button).PerformClick()
+    End Sub
+
+    ' Runs Action while a timer answers as a user would: the save dialog with FileName typed into
+    ' its name box, then Save; a message box with Yes. Returns the texts of the message boxes.
+    Friend Shared Function Answering(FileName As String, Action As Action) As List(Of String)
+        Dim Shown As New List(Of String)
+        Dim Seen As New List(Of Form)
+        Dim Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+        Dim Answer As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler Answer.Tick, Sub()
+                                    For Each FormOf As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                        If Seen.Contains(FormOf) Then Continue For
+                                        Dim TextField As FieldInfo = FormOf.GetType().GetField("msgbox_text", Hidden)
+                                        Dim DialogOf As FileDialog = FileDialogOf(FormOf)
+                                        If TextField IsNot Nothing Then
+                                            Seen.Add(FormOf)
+                                            Shown.Add(CStr(TextField.GetValue(FormOf)))
+                                            FormOf.DialogResult = DialogResult.Yes
+                                            FormOf.Close()
+                                        ElseIf DialogOf IsNot Nothing Then
+                                            Seen.Add(FormOf)
+                                            ChooseFile(DialogOf, FileName)
+                                        End If
+                                    Next
+                                End Sub
+        Answer.Start()
+        Try
+            Action()
+        Finally
+            Answer.Stop()
+            Answer.Dispose()
+        End Try
+        Return Shown
     End Function
 
     Private Shared Function Record(Index As Integer) As String()

@@ -23,19 +23,15 @@ Public Class StudioStateTests
     ' and another presses OK on each message box that follows; gives the number of message
     ' boxes.
     Private Shared Function SavingAs(FileName As String, Action As Action) As Integer
-        Dim Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
         Dim Messages As Integer = 0
         Dim Answer As New System.Windows.Forms.Timer With {.Interval = 200}
         Dim Confirm As New System.Windows.Forms.Timer With {.Interval = 200}
         AddHandler Answer.Tick, Sub()
                                     For Each FormOf As Form In Application.OpenForms
-                                        Dim OwnerField As FieldInfo = FormOf.GetType().GetField("owner", Hidden)
-                                        If OwnerField Is Nothing Then Continue For
-                                        Dim DialogOf As FileDialog = TryCast(OwnerField.GetValue(FormOf), FileDialog)
+                                        Dim DialogOf As FileDialog = StudioCoreTests.FileDialogOf(FormOf)
                                         If DialogOf Is Nothing Then Continue For
                                         Answer.Stop()
-                                        CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(DialogOf), ComboBox).Text = FileName
-                                        CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(DialogOf), Button).PerformClick()
+                                        StudioCoreTests.ChooseFile(DialogOf, FileName)
                                         Exit For
                                     Next
                                 End Sub

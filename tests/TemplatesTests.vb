@@ -46,6 +46,14 @@ Public Class TemplatesTests
         Return (From EntryOf As String In MelviNo.Guardian.TemplatesEngine Select Split(EntryOf, "|")(1)).ToArray()
     End Function
 
+    ' Each listed entry's picture has the size its entry gives, so no entry shows another's.
+    Private Shared Sub AssertEachEntryHasItsOwnPicture()
+        For i As Integer = 1 To MelviNo.Guardian.TemplatesEngine.Count
+            Dim EntryOf() As String = Split(CStr(MelviNo.Guardian.TemplatesEngine(i)), "|")
+            Assert.Equal(New Size(CInt(EntryOf(2)), CInt(EntryOf(3))), CType(MelviNo.Guardian.TemplatesLayout(i), Image).Size)
+        Next
+    End Sub
+
     <Fact>
     Public Sub TheBrowserListsTheTemplatesOfAFolder()
         Dim PathOf As String = Folder()
@@ -76,10 +84,7 @@ Public Class TemplatesTests
         MelviNo.Guardian.TemplatesSearch("", False)
 
         Assert.Equal({"Tall", "Wide"}, Names().OrderBy(Function(N) N).ToArray())
-        For i As Integer = 1 To MelviNo.Guardian.TemplatesEngine.Count
-            Dim EntryOf() As String = Split(CStr(MelviNo.Guardian.TemplatesEngine(i)), "|")
-            Assert.Equal(New Size(CInt(EntryOf(2)), CInt(EntryOf(3))), CType(MelviNo.Guardian.TemplatesLayout(i), Image).Size)
-        Next
+        AssertEachEntryHasItsOwnPicture()
     End Sub
 
     <Fact>
@@ -93,10 +98,7 @@ Public Class TemplatesTests
         MelviNo.Guardian.TemplatesSearch("Birthday", False)
 
         Assert.Equal({"Birthday Card", "Invitation for a birthday"}, Names().OrderBy(Function(N) N).ToArray())
-        For i As Integer = 1 To MelviNo.Guardian.TemplatesEngine.Count
-            Dim EntryOf() As String = Split(CStr(MelviNo.Guardian.TemplatesEngine(i)), "|")
-            Assert.Equal(New Size(CInt(EntryOf(2)), CInt(EntryOf(3))), CType(MelviNo.Guardian.TemplatesLayout(i), Image).Size)
-        Next
+        AssertEachEntryHasItsOwnPicture()
         Assert.Equal(2, Cells())
     End Sub
 
