@@ -2,8 +2,8 @@ Imports System.IO
 Partial Module Guardian
 
     ''' <summary>
-    ''' FileMode.Create overwrites an existing file. Under Resume Next, any failure is skipped
-    ''' silently and no error reaches the caller.
+    ''' FileMode.Create overwrites an existing file. Under Resume Next, a failure is skipped and
+    ''' raises nothing; it stays in Err, where the callers' save reports read it.
     ''' </summary>
     Public Sub IconFileSave(FileName As String, SourceImage As Image)
         On Error Resume Next
@@ -56,6 +56,9 @@ Partial Module Guardian
         Dim hIcon As IntPtr = tempImage.GetHicon
         Dim icoImage As Icon = CType(Icon.FromHandle(hIcon).Clone, Icon)
         DestroyIcon(hIcon)
+        ' DestroyIcon only frees the handle, and the clone stays good where it fails (user32 is
+        ' missing under Mono), so its error is not left for the caller's save to report.
+        Err.Clear()
         tempImage.Dispose()
         bMap.Dispose()
         Return icoImage

@@ -377,10 +377,8 @@ Partial Public Class frmMain
                 Case Is = "ico" : ImageFilter = 9 : Guardian.IconFileSave(sfd.FileName, Bmp)
                 Case Is = "pdf" : PortableDocumentFormat(sfd.FileName)
             End Select
-            ' A failed save is reported. The ico case is left out: IconFileSave runs under Resume
-            ' Next, and under Mono its DestroyIcon call leaves an error even when the icon is
-            ' written.
-            If Err.Number <> 0 And tCapture <> "ico" Then
+            ' A failed save is reported.
+            If Err.Number <> 0 Then
                 MsgBox(Err.Description, MsgBoxStyle.Critical)
                 Err.Clear()
             End If
